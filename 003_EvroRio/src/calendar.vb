@@ -144,7 +144,7 @@ myExit:
 
         ' Year zero only raises a message, and the conversion continues.
         If pYr = 0 Then
-            messaging.VALRILINMsg("Year zero passed to julday", "", messaging.msgType.Errors)
+            messaging.AWBMsg("Year zero passed to julday", "", messaging.msgType.Errors)
         End If
 
         pM = pMn
@@ -167,7 +167,7 @@ myExit:
             ' between Oct. 4 and 15 1582
             If pMn > 10 Or pDy >= 15 Then GoTo L10
             ' After the message, the Gregorian correction is still applied.
-            messaging.VALRILINMsg("Impossible date passed to julday", "", messaging.msgType.Errors)
+            messaging.AWBMsg("Impossible date passed to julday", "", messaging.msgType.Errors)
         End If
 
 L10:
@@ -397,7 +397,7 @@ L1:
         ' An invalid date only raises a message. The calculation below still runs on whatever
         ' nDate holds.
         If Not fieldValidation.utlValidDate(Pdate, nDate, nDay, nMonth, nYrl, sErr) Then
-            messaging.VALRILINMsg(sErr, "Date", messaging.msgType.Errors)
+            messaging.AWBMsg(sErr, "Date", messaging.msgType.Errors)
         End If
 
         ' Calculates last day in month

@@ -453,7 +453,7 @@ Public Class moon
         Dim AU, AuR, [AS] As Double
         Dim MPos(3, 3) As Object
         Dim ii As Integer
-        Dim NS, S, C, cd, NL, S1, X, y As Object
+        Dim NS, S, C, cd, NL, S1, SY1, X, y As Object
         Dim i, N1, F0, F1, F2, mtx, m1, H, h1, hm, PM As Object
         Dim cds As Object = 0
         Dim cds1 As Object = 0
@@ -739,7 +739,7 @@ Public Class moon
         Dim crdnt As New calculatiions
         ' Check for year zero in calendar
         If p_yr = 0 Then
-            messaging.VALRILINMsg("Year zero passed to julday", "", messaging.msgType.Errors)
+            messaging.AWBMsg("Year zero passed to julday", "", messaging.msgType.Errors)
         End If
         Dim a, b, c, d As Double
         Dim m As Long = p_mn  'Month (1..12)
@@ -767,7 +767,7 @@ Public Class moon
                 gregorian = False
             ElseIf Not (p_mn > 10 Or p_dy >= 15) Then
                 'the calendar skips the days from the 5th to the 14th of October 1582
-                messaging.VALRILINMsg("Impossible date passed to julday", "", messaging.msgType.Errors)
+                messaging.AWBMsg("Impossible date passed to julday", "", messaging.msgType.Errors)
             End If
         End If
         If gregorian Then

@@ -79,7 +79,7 @@ Public Class planetsCalc
         gh = ""
 
         If Not fieldValidation.utlValidDate(Pdate, tDate, Pmonth, Pday, pYear, msg) Then
-            messaging.VALRILINMsg(msg, "Date", messaging.msgType.Errors)
+            messaging.AWBMsg(msg, "Date", messaging.msgType.Errors)
             Exit Sub
         End If
 

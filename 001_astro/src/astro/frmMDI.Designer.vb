@@ -1,0 +1,222 @@
+Namespace astro
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmMDI
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStarCharts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjects As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTelescope As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindowCascade As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindowTileHorizontal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindowTileVertical As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindowArrangeIcons As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpWebSite As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsImageBrowser As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpDonation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpTimeZones As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblMoonToday As System.Windows.Forms.ToolStripStatusLabel
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuFileExit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSetup = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStarCharts = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjects = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuTools = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuTelescope = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuWindow = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuWindowCascade = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuWindowTileHorizontal = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuWindowTileVertical = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuWindowArrangeIcons = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHelpHelp = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHelpWebSite = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsImageBrowser = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHelpDonation = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHelpTimeZones = New System.Windows.Forms.ToolStripMenuItem()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.lblMoonToday = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.MenuStrip1.SuspendLayout()
+        Me.StatusStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuSetup, Me.mnuStarCharts, Me.mnuObjects, Me.mnuSolarSystem, Me.mnuTools, Me.mnuTelescope, Me.mnuWindow, Me.mnuHelp})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.MdiWindowListItem = Me.mnuWindow
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(1024, 24)
+        Me.MenuStrip1.TabIndex = 0
+        '
+        'mnuFile
+        '
+        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFileExit})
+        Me.mnuFile.Name = "mnuFile"
+        Me.mnuFile.Text = "&File"
+        '
+        'mnuFileExit
+        '
+        Me.mnuFileExit.Name = "mnuFileExit"
+        Me.mnuFileExit.Text = "E&xit"
+        '
+        'mnuSetup
+        '
+        Me.mnuSetup.Name = "mnuSetup"
+        Me.mnuSetup.Text = "&Setup"
+        '
+        'mnuStarCharts
+        '
+        Me.mnuStarCharts.Name = "mnuStarCharts"
+        Me.mnuStarCharts.Text = "Star &Charts"
+        '
+        'mnuObjects
+        '
+        Me.mnuObjects.Name = "mnuObjects"
+        Me.mnuObjects.Text = "&Objects"
+        '
+        'mnuSolarSystem
+        '
+        Me.mnuSolarSystem.Name = "mnuSolarSystem"
+        Me.mnuSolarSystem.Text = "Solar S&ystem"
+        '
+        'mnuTools
+        '
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser})
+        Me.mnuTools.Name = "mnuTools"
+        Me.mnuTools.Text = "&Tools"
+        '
+        'mnuTelescope
+        '
+        Me.mnuTelescope.Name = "mnuTelescope"
+        Me.mnuTelescope.Text = "T&elescope"
+        '
+        'mnuWindow
+        '
+        Me.mnuWindow.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuWindowCascade, Me.mnuWindowTileHorizontal, Me.mnuWindowTileVertical, Me.mnuWindowArrangeIcons})
+        Me.mnuWindow.Name = "mnuWindow"
+        Me.mnuWindow.Text = "&Window"
+        '
+        'mnuWindowCascade
+        '
+        Me.mnuWindowCascade.Name = "mnuWindowCascade"
+        Me.mnuWindowCascade.Text = "&Cascade"
+        '
+        'mnuWindowTileHorizontal
+        '
+        Me.mnuWindowTileHorizontal.Name = "mnuWindowTileHorizontal"
+        Me.mnuWindowTileHorizontal.Text = "Tile &Horizontal"
+        '
+        'mnuWindowTileVertical
+        '
+        Me.mnuWindowTileVertical.Name = "mnuWindowTileVertical"
+        Me.mnuWindowTileVertical.Text = "Tile &Vertical"
+        '
+        'mnuWindowArrangeIcons
+        '
+        Me.mnuWindowArrangeIcons.Name = "mnuWindowArrangeIcons"
+        Me.mnuWindowArrangeIcons.Text = "&Arrange Icons"
+        '
+        'mnuHelp
+        '
+        Me.mnuHelp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHelpHelp, Me.mnuHelpWebSite, Me.mnuHelpDonation, Me.mnuHelpTimeZones})
+        Me.mnuHelp.Name = "mnuHelp"
+        Me.mnuHelp.Text = "&Help"
+        '
+        'mnuHelpHelp
+        '
+        Me.mnuHelpHelp.Name = "mnuHelpHelp"
+        Me.mnuHelpHelp.ShortcutKeyDisplayString = "F1"
+        Me.mnuHelpHelp.Text = "&Help"
+        '
+        'mnuHelpWebSite
+        '
+        Me.mnuHelpWebSite.Name = "mnuHelpWebSite"
+        Me.mnuHelpWebSite.Text = "&Web Site"
+        '
+        'mnuToolsImageBrowser
+        '
+        Me.mnuToolsImageBrowser.Name = "mnuToolsImageBrowser"
+        Me.mnuToolsImageBrowser.Text = "&Image Browser"
+        '
+        'mnuHelpDonation
+        '
+        Me.mnuHelpDonation.Name = "mnuHelpDonation"
+        Me.mnuHelpDonation.Text = "&Donate / Registration"
+        '
+        'mnuHelpTimeZones
+        '
+        Me.mnuHelpTimeZones.Name = "mnuHelpTimeZones"
+        Me.mnuHelpTimeZones.Text = "World &Time Zones"
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.lblSunToday, Me.lblMoonToday})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 706)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(1024, 22)
+        Me.StatusStrip1.TabIndex = 1
+        '
+        'lblSunToday
+        '
+        Me.lblSunToday.Name = "lblSunToday"
+        Me.lblSunToday.Text = ""
+        '
+        'lblMoonToday
+        '
+        Me.lblMoonToday.Name = "lblMoonToday"
+        Me.lblMoonToday.Text = ""
+        '
+        'frmMDI
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1024, 728)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.IsMdiContainer = True
+        Me.KeyPreview = True
+        Me.MainMenuStrip = Me.MenuStrip1
+        Me.Name = "frmMDI"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "AstroWorkBench"
+        Me.MenuStrip1.ResumeLayout(False)
+        Me.MenuStrip1.PerformLayout()
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+End Class
+End Namespace

@@ -1,0 +1,178 @@
+Imports EvroRio
+Imports EvroRio.messaging
+
+Namespace astro
+''' <summary>
+''' The program's main window: the MDI container every screen opens in, its menu, the background
+''' logo and today's sun and moon summary in the status bar.
+''' </summary>
+Public Class frmMDI
+
+    Private Sub frmMDI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            ' A menu shows once a screen of its group is in the program.
+            For Each m As ToolStripMenuItem In MenuStrip1.Items
+                m.Visible = m.HasDropDownItems
+            Next
+            ShowMDITodaysSunAndMoon(Today)
+            RestablishMDILogo()
+        Catch ex As Exception
+            UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
+    End Sub
+
+    Private Sub frmMDI_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        RestablishMDILogo()
+    End Sub
+
+    ''' <summary>
+    ''' Redraws the background of the MDI client area (gradient or solid colour, with the logo
+    ''' centred). Called by every child's FormClosed, so it only draws and never throws.
+    ''' </summary>
+    Public Sub RestablishMDILogo()
+        Try
+            Dim client As MdiClient = Controls.OfType(Of MdiClient)().FirstOrDefault()
+            If client Is Nothing OrElse client.ClientSize.Width < 1 OrElse client.ClientSize.Height < 1 Then Exit Sub
+
+            Dim bmp As New Bitmap(client.ClientSize.Width, client.ClientSize.Height)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                Dim area As New Rectangle(0, 0, bmp.Width, bmp.Height)
+                If My.Settings.MDIGradient = "Y" Then
+                    Using br As New Drawing2D.LinearGradientBrush(area, My.Settings.MDISolidColour, Color.Black, Drawing2D.LinearGradientMode.Vertical)
+                        g.FillRectangle(br, area)
+                    End Using
+                Else
+                    g.Clear(My.Settings.MDISolidColour)
+                End If
+                Dim logo As Image = My.Resources.splash
+                g.DrawImage(logo, (bmp.Width - logo.Width) \ 2, (bmp.Height - logo.Height) \ 2, logo.Width, logo.Height)
+            End Using
+            Dim old As Image = client.BackgroundImage
+            client.BackgroundImageLayout = ImageLayout.None
+            client.BackgroundImage = bmp
+            If old IsNot Nothing Then old.Dispose()
+        Catch ex As Exception
+            Console.WriteLine("RestablishMDILogo: " & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Places a form in the middle of the MDI client area when it is a child of this window, else
+    ''' in the middle of the screen. The callers set StartPosition to Manual.
+    ''' </summary>
+    Public Sub utlCenterForm(ByVal pForm As Form, Optional ByVal pCentre As Boolean = True)
+        Try
+            If Not pCentre Then Exit Sub
+            Dim area As Rectangle
+            If pForm.MdiParent Is Me Then
+                Dim client As MdiClient = Controls.OfType(Of MdiClient)().First()
+                area = New Rectangle(0, 0, client.ClientSize.Width, client.ClientSize.Height)
+            Else
+                area = Screen.FromControl(Me).WorkingArea
+            End If
+            pForm.Location = New Point(area.Left + Math.Max(0, (area.Width - pForm.Width) \ 2), area.Top + Math.Max(0, (area.Height - pForm.Height) \ 2))
+        Catch ex As Exception
+            UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows the moon's rise, set and phase for pDate at the place in the settings.
+    ''' </summary>
+    Public Sub ShowMDITodaysSunAndMoon(ByVal pDate As Date)
+        Try
+            Dim lMoon As New moon
+            Dim lPhase, lAge, lDistance As Double
+            Dim lRiseUT, lSetUT, lRiseLocal, lSetLocal, lRiseAz, lSetAz As String
+            Dim lMsg As Integer
+            lMoon.CalcMoonData(pDate.Day, pDate.Month, pDate.Year, My.Settings.TimeZone, My.Settings.DayLightSaving, My.Settings.latitude, _
+                               My.Settings.longitude, 0, lPhase, lAge, lDistance, lRiseUT, lSetUT, lRiseLocal, lSetLocal, lRiseAz, lSetAz, lMsg)
+            lblMoonToday.Text = "Moon " & pDate.ToShortDateString() & ": rise " & lRiseLocal & ", set " & lSetLocal & _
+                                ", age " & lAge.ToString("0") & " days, phase " & lPhase.ToString("0") & "%"
+        Catch ex As Exception
+            UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' ESC closes the active screen through its own KeyExit, F1 shows its help (KeyHelp) or the
+    ''' program's help.
+    ''' </summary>
+    Private Sub frmMDI_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+        Try
+            Dim child As Object = ActiveMdiChild
+            If e.KeyCode = Keys.Escape AndAlso child IsNot Nothing Then
+                child.KeyExit()
+                e.Handled = True
+            ElseIf e.KeyCode = Keys.F1 Then
+                If child IsNot Nothing AndAlso child.GetType().GetMethod("KeyHelp") IsNot Nothing Then child.KeyHelp() Else Help.showHelp()
+                e.Handled = True
+            End If
+        Catch ex As MissingMemberException
+            ' The active screen has no KeyExit: ESC leaves it open.
+        Catch ex As Exception
+            UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens a screen inside the main window.
+    ''' </summary>
+    Private Sub ShowChild(ByVal pForm As Form)
+        Try
+            pForm.MdiParent = Me
+            pForm.Show()
+        Catch ex As Exception
+            UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
+    End Sub
+
+#Region "Menu"
+
+    Private Sub mnuFileExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFileExit.Click
+        Close()
+    End Sub
+
+    Private Sub mnuWindowCascade_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuWindowCascade.Click
+        LayoutMdi(MdiLayout.Cascade)
+    End Sub
+
+    Private Sub mnuWindowTileHorizontal_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuWindowTileHorizontal.Click
+        LayoutMdi(MdiLayout.TileHorizontal)
+    End Sub
+
+    Private Sub mnuWindowTileVertical_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuWindowTileVertical.Click
+        LayoutMdi(MdiLayout.TileVertical)
+    End Sub
+
+    Private Sub mnuWindowArrangeIcons_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuWindowArrangeIcons.Click
+        LayoutMdi(MdiLayout.ArrangeIcons)
+    End Sub
+
+    Private Sub mnuHelpHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuHelpHelp.Click
+        Help.showHelp()
+    End Sub
+
+    Private Sub mnuHelpWebSite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuHelpWebSite.Click
+        Help.InvokeGarvaTiaWebSite()
+    End Sub
+
+    Private Sub mnuHelpDonation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuHelpDonation.Click
+        Dim f As New frmDonation
+        f.ShowDialog(Me)
+    End Sub
+
+    Private Sub mnuHelpTimeZones_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuHelpTimeZones.Click
+        Dim f As New frmImgPopup
+        f.gPopUpImgType = "TIMEZONE"
+        ShowChild(f)
+    End Sub
+
+    Private Sub mnuToolsImageBrowser_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsImageBrowser.Click
+        ShowChild(New frmImageBrowser)
+    End Sub
+
+#End Region
+
+End Class
+End Namespace

@@ -1,0 +1,42 @@
+''' <summary>
+''' The main window: its menu opens a screen inside it, ESC closes the active screen through its
+''' own KeyExit, and each close redraws the background logo.
+''' </summary>
+<Collection("The program")>
+Public Class MainWindowTests
+    Private ReadOnly app As TheProgram
+
+    Public Sub New(ByVal pApp As TheProgram)
+        app = pApp
+    End Sub
+
+    <Fact>
+    Public Sub MenuOpensAScreenInsideTheMainWindowAndClosingItRedrawsTheLogo()
+        app.OnUI(Sub()
+                     Dim mdi = app.Main
+                     mdi.mnuToolsImageBrowser.PerformClick()
+                     Dim child = mdi.MdiChildren.OfType(Of astro.frmImageBrowser)().Single()
+                     Dim client = mdi.Controls.OfType(Of MdiClient)().Single()
+                     Dim before = client.BackgroundImage
+                     Assert.NotNull(before)
+                     child.Close()
+                     Assert.Empty(mdi.MdiChildren.OfType(Of astro.frmImageBrowser)())
+                     Assert.NotSame(before, client.BackgroundImage)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EscapeClosesTheActiveScreenThroughItsKeyExit()
+        app.OnUI(Sub()
+                     Dim mdi = app.Main
+                     mdi.mnuHelpTimeZones.PerformClick()
+                     Dim child = mdi.MdiChildren.OfType(Of astro.frmImgPopup)().Single()
+                     Assert.Equal("World Time Zones", child.Text)
+                     child.Activate()
+                     Dim onKeyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                     onKeyDown.Invoke(mdi, New Object() {New KeyEventArgs(Keys.Escape)})
+                     Assert.True(child.IsDisposed)
+                 End Sub)
+    End Sub
+
+End Class
