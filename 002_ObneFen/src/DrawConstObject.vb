@@ -5,7 +5,7 @@ Imports System.Drawing
 ''' Draws one chart symbol per call, centred on the given point, onto whatever surface gObject
 ''' holds. Later symbols are drawn over earlier ones.
 ''' </summary>
-Public Class drawConstObject
+Public Class DrawConstObject
     ''' <summary>
     ''' Must be set before any draw call, because every drawing path uses it directly and a Nothing
     ''' value throws.

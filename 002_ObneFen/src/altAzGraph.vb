@@ -5,7 +5,7 @@ Imports System.Drawing.Drawing2D
 ''' Draws an altitude chart for a noon-to-noon span into a PictureBox. InitChart draws axes and
 ''' shading; DrawChart draws data from plotXYPoints; AddPlot overlays more data on the same image.
 ''' </summary>
-Public Class altAzGraph
+Public Class AltAzGraph
     ''' <summary>
     ''' Brushes and pens are built once from these colours, so later colour changes need a new
     ''' instance. The only exception is dataLinePenColour, which replaces the line pen.
@@ -547,7 +547,7 @@ Public Class altAzGraph
     ''' Expects a 2D array with one row per point and columns 0 = hour, 1 = azimuth, 2 = altitude;
     ''' DrawChart reads these by GetValue(i, 0..2).
     ''' </summary>
-    Public Property plotXYPoints As Array
+    Public Property PlotXYPoints As Array
         Get
             Return m_plotPoints
         End Get

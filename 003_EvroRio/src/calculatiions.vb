@@ -1,4 +1,4 @@
-Public Class calculatiions
+Public Class Calculatiions
     Public Function CalcDegrees(ByVal W As Double) As Double
         Return 57.29578F * W
 

@@ -1,4 +1,4 @@
-Public Class calendar
+Public Class Calendar
 
 
 

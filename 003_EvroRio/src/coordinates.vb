@@ -4,7 +4,7 @@ Imports System.Math
 ''' Converts a star's right ascension and declination into altitude and azimuth for an observer, and
 ''' estimates rise and set times in local clock hours.
 ''' </summary>
-Public Class coordinates
+Public Class Coordinates
    '
    'convert Right Ascension,Declination to Altitude,Azimuth,Time
    Public Sub RADecToAltaz(ByVal p_ds As Integer, ByVal p_tz As Integer, _

@@ -6,7 +6,7 @@ Imports System.Windows.Forms.Cursor
 ''' Shared helpers for filtering keystrokes in text boxes and for checking numbers, dates and times
 ''' typed into forms.
 ''' </summary>
-Public Class fieldValidation
+Public Class FieldValidation
 
 #Region "Variables & Constants"
    ''' <summary>
@@ -220,7 +220,7 @@ Public Class fieldValidation
       Return Now.ToShortTimeString
    End Function
    '
-   Public Shared Sub utlChangeCursor(ByVal pType As Int16)
+   Public Shared Sub UtlChangeCursor(ByVal pType As Int16)
       On Error Resume Next
       Select Case pType
          Case Working
