@@ -20,6 +20,13 @@ Public Class FieldValidation
    ''' </summary>
    Public Const Working As Int16 = 0
    Public Const Normal As Int16 = 1
+   ''' <summary>
+   ''' The cursor kinds by name, for UtlChangeCursor.
+   ''' </summary>
+   Public Enum cursorType As Short
+      cursorHourGlass = Working
+      cursorDefault = Normal
+   End Enum
 
 #End Region
 
@@ -220,7 +227,7 @@ Public Class FieldValidation
       Return Now.ToShortTimeString
    End Function
    '
-   Public Shared Sub UtlChangeCursor(ByVal pType As Int16)
+   Public Shared Sub UtlChangeCursor(Optional ByVal pType As Int16 = Normal)
       On Error Resume Next
       Select Case pType
          Case Working

@@ -7,6 +7,20 @@ Public Class messaging
         Warning
         Errors 'regular errors, e.g. small error found which should not be happening
         FatalError 'used when duitIt is called
+        ' Other names the screens use for the same four kinds.
+        errorMsg = Errors
+        errMsg = Errors
+        msgError = Errors
+        Err_Msg = Errors
+        amtError = Errors
+        infoMsg = Info
+        msgInfo = Info
+        Information = Info
+        warningMsg = Warning
+        stopMessage = FatalError
+        CriticalMsg = FatalError
+        Critical = FatalError
+        mscritical = FatalError
     End Enum
 
     ''' <summary>

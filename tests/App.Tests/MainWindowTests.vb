@@ -39,4 +39,10 @@ Public Class MainWindowTests
                  End Sub)
     End Sub
 
+    <Fact>
+    Public Sub HelpWithoutTheHelpFileSaysWhichFileItCouldNotShow()
+        Dim said = Dialogs.Answering(app, Sub() app.Main.mnuHelpHelp.PerformClick())
+        Assert.Contains(said, Function(t) t.Contains("Could not show the pdf file AWBHelp.pdf"))
+    End Sub
+
 End Class

@@ -567,7 +567,7 @@ public partial class ASCOMFilterWheelFrmMain
     {
         try
         {
-            astro.My.MyProject.Forms.frmMDI.RestablishMDILogo();
+            My.MyProject.Forms.frmMDI.RestablishMDILogo();
         }
 
         catch (Exception ex)

@@ -1419,7 +1419,7 @@ public partial class frmSpiralSearchMain : Form
     {
         try
         {
-            astro.My.MyProject.Forms.frmMDI.RestablishMDILogo();
+            My.MyProject.Forms.frmMDI.RestablishMDILogo();
         }
         catch (Exception ex)
         {

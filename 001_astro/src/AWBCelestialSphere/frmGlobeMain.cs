@@ -8,7 +8,7 @@ using System.Windows.Forms;
 using AWBCelestialSphere.BL;
 using EvroRio;
 using astro;
-using astro.My;
+using My;
 
 namespace AWBCelestialSphere
 {

@@ -564,7 +564,7 @@ namespace AWBSolarSystem
         {
             try
             {
-                astro.My.MyProject.Forms.frmMDI.RestablishMDILogo();
+                My.MyProject.Forms.frmMDI.RestablishMDILogo();
             }
             catch (Exception ex)
             {

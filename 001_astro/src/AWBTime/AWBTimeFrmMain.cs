@@ -387,7 +387,7 @@ public class AWBTimeFrmMain : System.Windows.Forms.Form
 		try
 		{
 			// Reload the mdi Logo
-			astro.My.MyProject.Forms.frmMDI.RestablishMDILogo();
+			My.MyProject.Forms.frmMDI.RestablishMDILogo();
 		}
 		catch (Exception ex)
 		{

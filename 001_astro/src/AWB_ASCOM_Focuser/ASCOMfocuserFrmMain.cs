@@ -518,7 +518,7 @@ namespace AWB_ASCOM_Focuser
 		{
 			try
 			{
-				astro.My.MyProject.Forms.frmMDI.RestablishMDILogo();
+				My.MyProject.Forms.frmMDI.RestablishMDILogo();
 			}
 			catch (Exception eError)
 			{

@@ -80,7 +80,7 @@ namespace AWB_Time_Lapse_Video
             try
             {
                 // Show the all sky software logo in the MDI as no image in preview
-                astro.My.MyProject.Forms.frmMDI.RestablishMDILogo();
+                My.MyProject.Forms.frmMDI.RestablishMDILogo();
             }
             catch (Exception ex)
             {

@@ -1,4 +1,4 @@
-using astro.My;
+using My;
 using System;
 using System.ComponentModel;
 using System.Diagnostics;

@@ -615,7 +615,7 @@ namespace astro
                 dtpDateLocal.Value = DateTime.Now.Date;
                 dtpTimeLocal.Value = dateTime;
                 // The MDI window's sun and moon summary is updated to match the reset date.
-                astro.My.MyProject.Forms.frmMDI.ShowMDITodaysSunAndMoon(dtpDateLocal.Value);
+                My.MyProject.Forms.frmMDI.ShowMDITodaysSunAndMoon(dtpDateLocal.Value);
                 dtpDateLocal.Focus();
             }
             catch (Exception ex)

@@ -344,7 +344,7 @@ namespace astro
             try
                 {
                 // Closing this form restores the MDI logo.
-                astro.My.MyProject.Forms.frmMDI.RestablishMDILogo();
+                My.MyProject.Forms.frmMDI.RestablishMDILogo();
                 }
             catch (Exception exc)
                 {

@@ -242,7 +242,7 @@ partial class FrmASCOMCameraMain : Form
       {
       try
         {
-        astro.My.MyProject.Forms.frmMDI.RestablishMDILogo();
+        My.MyProject.Forms.frmMDI.RestablishMDILogo();
         }
       catch (Exception ex)
         {
