@@ -106,7 +106,7 @@ Public Class AltAzGraph
                 v = CInt(m_x_axis_0_pt + (i * m_x_axis_label_dist))
                 m_graphics.DrawLine(axisPen, v, CInt(m_y_axis_0_pt), v, m_y_axis_0_pt + 10)
                 m_graphics.DrawLine(axisPen, v, CInt(m_y_axis_0_pt), CInt(v + m_3d_axis_width), CInt(m_y_axis_0_pt - m_3d_axis_width)) '3d effect
-                m_graphics.DrawString(Convert.ToString(position), m_LabelFont, brushAxisLine, CSng(v - 10), CSng(m_y_axis_0_pt + 10))
+                m_graphics.DrawString(Convert.ToString(If(m_clock24, position, If(position Mod 12 = 0, 12, position Mod 12))), m_LabelFont, brushAxisLine, CSng(v - 10), CSng(m_y_axis_0_pt + 10))
             Next
 
 
@@ -343,7 +343,7 @@ Public Class AltAzGraph
 
                 ' Azimuth labels are written only for the first plot, since they would overlap for
                 ' added plots.
-                If Not pAddPlot Then
+                If Not pAddPlot AndAlso m_showAzimuthLabels Then
                     m_graphics.DrawString(Format(az, "#00"), m_LabelFont, BrushAxisText, CSng(x_axis_pos), CSng(m_y_axis_0_pt + 20))
                 End If
 
