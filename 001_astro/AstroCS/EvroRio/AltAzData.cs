@@ -10,7 +10,8 @@ namespace EvroRio
 
         /// <summary>
         /// 24 rows from 12:00 on pDate to 11:00 the next day (local clock time): column 0 the
-        /// clock hour, column 1 the altitude and column 2 the azimuth in degrees.
+        /// clock hour, column 1 the azimuth and column 2 the altitude in degrees (the layout of
+        /// Coordinates.getAltAzData, which the altitude/azimuth graph plots).
         /// </summary>
         public Array GetMoon12to12AltAz(DateTime pDate, int pDS, int pTZ, double pLatitude, double pLongitude)
         {
@@ -23,8 +24,8 @@ namespace EvroRio
                 moonPos.CalcMoonRADec(at.Date, (short)at.Hour, 0, pTZ, pDS, pLatitude, pLongitude, ref ra, ref dec, ref distance, ref parallax);
                 RADecToAltAzType.RADecResult altAz = radec.RADecToAltAz(ra, dec, pLongitude, latRads, at.Day, at.Month, at.Year, at.Hour, pDS, pTZ);
                 result.SetValue((float)at.Hour, i, 0);
-                result.SetValue((float)altAz.Alt, i, 1);
-                result.SetValue((float)altAz.Az, i, 2);
+                result.SetValue((float)altAz.Az, i, 1);
+                result.SetValue((float)altAz.Alt, i, 2);
             }
             return result;
         }

@@ -224,6 +224,7 @@ namespace AWBScopeCalculations {
                     // Accepted range is 1 to 99999 inclusive; 0 and 100000 both fail.
                     if ((Convert.ToInt32(cell.Value.ToString(), System.Globalization.CultureInfo.InvariantCulture) < 1) | (Convert.ToInt32(cell.Value.ToString(), System.Globalization.CultureInfo.InvariantCulture) > 99999))
 					{
+                        cell.ErrorText = "Aperture must be between 1 and 99999";
                         TelescopesDataGridView.Rows[cell.RowIndex].ErrorText = "Aperture must be between 1 and 99999";
 						return false;
 					}
@@ -266,6 +267,7 @@ namespace AWBScopeCalculations {
                     // passes.
                     if ((Convert.ToSingle(cell.Value.ToString(), System.Globalization.CultureInfo.InvariantCulture) < 1) | (Convert.ToSingle(cell.Value.ToString(), System.Globalization.CultureInfo.InvariantCulture) > 99.99))
 					{
+                        cell.ErrorText = "Focal ratio must be between 1 and 99.99";
                         TelescopesDataGridView.Rows[cell.RowIndex].ErrorText = "Focal ratio must be between 1 and 99.99";
 						return false;
 					}
@@ -308,6 +310,15 @@ namespace AWBScopeCalculations {
 				// Validate commits the pending cell edit and raises the validating events, so
 				// error text is current before it is checked.
 				this.Validate();
+				// Mono's grid raises no RowValidating, so every row gets the row checks here too.
+				foreach (DataGridViewRow r in TelescopesDataGridView.Rows)
+				{
+					if (r.IsNewRow || r.DataBoundItem is null)
+						continue;
+					r.ErrorText = null;
+					DataGridViewCell make = r.Cells["make"], model = r.Cells["model"], aperture = r.Cells["aperture"], fratio = r.Cells["fratio"];
+					_ = IsMakeGood(ref make) && IsModelGood(ref model) && IsApertureGood(ref aperture) && IsFratioGood(ref fratio);
+				}
 
 				if (DoesGridHaveErrors())
 				{
@@ -335,7 +346,7 @@ namespace AWBScopeCalculations {
 			{
 				foreach (DataGridViewCell c in r.Cells)
 				{
-					if (c.ErrorText.Length > 0)
+					if (!string.IsNullOrEmpty(c.ErrorText))
 					{
 						blErrors = true;
 						break;

@@ -68,7 +68,7 @@ namespace astro
 				time.longitudeDegrees = globalSettings.UserLongitude;
 				time.longitudeRads = calc.DegreesToRads(globalSettings.UserLongitude);
 	
-				var timePlot = new System.TimeOnly(time.localHr, time.localMin, time.localSecs);
+				var timePlot = new DateTime(1, 1, 1, time.localHr, time.localMin, time.localSecs);
 
 				var userTimeZoneInfo = TimeZoneInfo.FindSystemTimeZoneById(globalSettings.UserTZInfo.Id);
 				

@@ -12,10 +12,32 @@ Module StartUp
             Application.EnableVisualStyles()
             Application.SetCompatibleTextRenderingDefault(False)
             ResourceGlobals.InitGlobals()
+            LoadUserSettings()
             Application.Run(frmMDI)
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Loads the C# screens' settings (MySettings.config in the user's AstroWorkBench folder). On a
+    ''' clean machine the folder is made, the file written with the code's defaults, and an empty
+    ''' telescope list (make, model, aperture, f-ratio) set out for Setup - Telescopes.
+    ''' </summary>
+    Private Sub LoadUserSettings()
+        Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\AstroWorkBench"
+        IO.Directory.CreateDirectory(folder)
+        If IO.File.Exists(globalConsts.MySettingsFile) Then
+            globalSettings.InitGlobals()
+        Else
+            globalSettings.ResetAllToDefaultValues()
+        End If
+        If Not IO.File.Exists(folder & "\telescopes.xml") Then
+            Using telescopes As New DataSet("NewDataSet")
+                telescopes.Tables.Add("row").Columns.AddRange({New DataColumn("make"), New DataColumn("model"), New DataColumn("aperture"), New DataColumn("fratio")})
+                telescopes.WriteXml(folder & "\telescopes.xml", XmlWriteMode.WriteSchema)
+            End Using
+        End If
     End Sub
 
 End Module

@@ -31,6 +31,8 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsImageBrowser As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelpDonation As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelpTimeZones As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsFrmClocks As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetupTelescopes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblMoonToday As System.Windows.Forms.ToolStripStatusLabel
@@ -63,6 +65,8 @@ Partial Class frmMDI
         Me.mnuToolsImageBrowser = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHelpDonation = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHelpTimeZones = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsFrmClocks = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSetupTelescopes = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblMoonToday = New System.Windows.Forms.ToolStripStatusLabel()
@@ -92,6 +96,7 @@ Partial Class frmMDI
         '
         'mnuSetup
         '
+        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupTelescopes})
         Me.mnuSetup.Name = "mnuSetup"
         Me.mnuSetup.Text = "&Setup"
         '
@@ -112,7 +117,7 @@ Partial Class frmMDI
         '
         'mnuTools
         '
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser})
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsFrmClocks})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "&Tools"
         '
@@ -168,6 +173,16 @@ Partial Class frmMDI
         '
         Me.mnuToolsImageBrowser.Name = "mnuToolsImageBrowser"
         Me.mnuToolsImageBrowser.Text = "&Image Browser"
+        '
+        'mnuToolsFrmClocks
+        '
+        Me.mnuToolsFrmClocks.Name = "mnuToolsFrmClocks"
+        Me.mnuToolsFrmClocks.Text = "&Clocks"
+        '
+        'mnuSetupTelescopes
+        '
+        Me.mnuSetupTelescopes.Name = "mnuSetupTelescopes"
+        Me.mnuSetupTelescopes.Text = "&Maintain Telescopes"
         '
         'mnuHelpDonation
         '

@@ -172,6 +172,14 @@ Public Class frmMDI
         ShowChild(New frmImageBrowser)
     End Sub
 
+    Private Sub mnuToolsFrmClocks_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsFrmClocks.Click
+        ShowChild(New frmClocks)
+    End Sub
+
+    Private Sub mnuSetupTelescopes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupTelescopes.Click
+        ShowChild(New AWBScopeCalculations.frmMaintainTelescopes)
+    End Sub
+
 #End Region
 
 End Class

@@ -1105,9 +1105,10 @@ public sealed class globalSettings
 			string sC23 = fromColour.ConvertToString(tC23);
 			// Resetting marks the next start as a first use again.
 			myAppSettings.StartupFirstUse = true;
-			// This must be a time zone ID that FindSystemTimeZoneById can find on Windows. If it
-			// cannot, InitGlobals fails at its first step after a reset.
-			myAppSettings.UserTZID = "GMT Standard Time";
+			// This must be a time zone ID that FindSystemTimeZoneById can find on this machine
+			// (the IANA names under Mono). If it cannot, InitGlobals fails at its first step after
+			// a reset.
+			myAppSettings.UserTZID = "Europe/London";
 			// The default observer is at 52°0'0" North and 1°30'0" West. InitGlobals turns this
 			// into a latitude of 52 and a negative longitude.
 			myAppSettings.UserLatitudeDegs = 52;

@@ -1,0 +1,19 @@
+using System.Drawing;
+using System.Resources;
+
+namespace astro
+{
+    /// <summary>
+    /// The C# screens' images (placeholders), from AstroCS/Resources/Resources.resx.
+    /// </summary>
+    internal static class Resources
+    {
+        private static readonly ResourceManager resourceMan = new ResourceManager("astro.Resources", typeof(Resources).Assembly);
+
+        internal static Bitmap GlobeScope => (Bitmap)resourceMan.GetObject("GlobeScope");
+
+        internal static Bitmap celestial => (Bitmap)resourceMan.GetObject("celestial");
+
+        internal static Bitmap NoImageAvailable => (Bitmap)resourceMan.GetObject("NoImageAvailable");
+    }
+}
