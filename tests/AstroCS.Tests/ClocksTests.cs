@@ -1,0 +1,59 @@
+using System;
+using System.Globalization;
+using System.Linq;
+using System.Windows.Forms;
+using astro;
+using astro.BAL;
+using Xunit;
+
+namespace AstroCS.Tests
+{
+    /// <summary>Tools - Clocks shows local, universal and sidereal time and the Julian date for the settings' place.</summary>
+    [Collection("The program")]
+    public class ClocksTests
+    {
+        private readonly TheProgram app;
+
+        public ClocksTests(TheProgram pApp)
+        {
+            app = pApp;
+        }
+
+        [Fact]
+        public void ClocksShowUniversalAndSiderealTimeForThePlaceInTheSettings()
+        {
+            app.OnUI(() =>
+            {
+                // The settings' zone is the machine's, whose clock the screen reads as local time.
+                MyAppSettings settings = MyAppSettings.Load(globalConsts.MySettingsFile);
+                settings.UserTZID = TimeZoneInfo.Local.Id;
+                settings.Save(globalConsts.MySettingsFile);
+                globalSettings.setUsersLocation(40.0, -105.0);
+
+                app.ClickMenu("mnuToolsFrmClocks");
+                Form clocks = app.Main.MdiChildren.OfType<frmClocks>().Single();
+                DateTime utc = DateTime.UtcNow;
+                string ut = Text(clocks, "txtUT"), lst = Text(clocks, "txtLST"), jd = Text(clocks, "txtJD");
+                clocks.Close();
+
+                Assert.InRange(Math.Abs(Seconds(ut) - Seconds(utc.ToString("HH:mm:ss", CultureInfo.InvariantCulture))), 0, 2);
+                // Mean sidereal time by the U.S. Naval Observatory's formula:
+                // GMST = 18.697374558 + 24.06570982441908 D hours, D days from JD 2451545.0.
+                double julian = (utc - new DateTime(1970, 1, 1)).TotalDays + 2440587.5;
+                double expectedLST = (18.697374558 + 24.06570982441908 * (julian - 2451545.0) - 105.0 / 15.0) % 24.0;
+                if (expectedLST < 0) expectedLST += 24.0;
+                double gap = Math.Abs(Seconds(lst) - expectedLST * 3600.0);
+                Assert.InRange(Math.Min(gap, 86400 - gap), 0, 3);
+                Assert.InRange(double.Parse(jd, CultureInfo.InvariantCulture), julian - 0.0002, julian + 0.0002);
+            });
+        }
+
+        private static string Text(Form pForm, string pName) => pForm.Controls.Find(pName, true).Single().Text;
+
+        private static double Seconds(string pHMS)
+        {
+            string[] parts = pHMS.Split(':');
+            return int.Parse(parts[0], CultureInfo.InvariantCulture) * 3600 + int.Parse(parts[1], CultureInfo.InvariantCulture) * 60 + int.Parse(parts[2], CultureInfo.InvariantCulture);
+        }
+    }
+}

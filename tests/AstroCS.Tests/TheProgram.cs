@@ -1,0 +1,120 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Threading;
+using System.Windows.Forms;
+using Xunit;
+
+namespace AstroCS.Tests
+{
+    /// <summary>
+    /// Starts the real program once, as a user starts it (Sub Main on its own thread), on a clean
+    /// machine: the user's folder is a new empty one. Steps run on the program's window thread.
+    /// </summary>
+    public sealed class TheProgram : IDisposable
+    {
+        public readonly Form Main;
+        public readonly string UserFolder;
+        private readonly string configHome;
+
+        public TheProgram()
+        {
+            configHome = Path.Combine(Path.GetTempPath(), "AstroCS.Tests." + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(configHome);
+            // Mono finds the user's application data folder through XDG_CONFIG_HOME.
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", configHome);
+            UserFolder = Path.Combine(configHome, "AstroWorkBench");
+            var t = new Thread(() => typeof(astro.frmMDI).Assembly.EntryPoint.Invoke(null, null));
+            t.SetApartmentState(ApartmentState.STA);
+            t.IsBackground = true;
+            t.Start();
+            DateTime until = DateTime.Now.AddSeconds(60);
+            while (Main == null && DateTime.Now < until)
+            {
+                Thread.Sleep(200);
+                Main = Application.OpenForms["frmMDI"];
+            }
+            Assert.NotNull(Main);
+            while (!(Main.IsHandleCreated && Main.Visible))
+                Thread.Sleep(100);
+        }
+
+        /// <summary>Runs pStep on the program's window thread and waits for it.</summary>
+        public void OnUI(Action pStep)
+        {
+            Exception failure = null;
+            Main.Invoke((Action)(() =>
+            {
+                try { pStep(); }
+                catch (Exception ex) { failure = ex; }
+            }));
+            if (failure != null)
+                throw new Exception(failure.Message, failure);
+        }
+
+        /// <summary>Clicks the main window's menu entry of that name.</summary>
+        public void ClickMenu(string pName)
+        {
+            MenuStrip menu = Main.Controls.OfType<MenuStrip>().Single();
+            ToolStripMenuItem item = menu.Items.OfType<ToolStripMenuItem>().SelectMany(m => m.DropDownItems.OfType<ToolStripMenuItem>()).Single(m => m.Name == pName);
+            item.PerformClick();
+        }
+
+        /// <summary>
+        /// Runs pStep on the window thread; every message box it shows is read and closed with OK.
+        /// Returns the boxes' texts in the order shown.
+        /// </summary>
+        public List<string> Answering(Action pStep)
+        {
+            var texts = new List<string>();
+            bool done = false;
+            var watcher = new Thread(() =>
+            {
+                while (!done)
+                {
+                    Thread.Sleep(100);
+                    foreach (Form f in Application.OpenForms.Cast<Form>().ToList())
+                    {
+                        if (f.GetType().Name == "MessageBoxForm" && f.Visible)
+                        {
+                            FieldInfo field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance);
+                            texts.Add(field == null ? f.Text : (string)field.GetValue(f));
+                            f.Invoke((Action)(() => f.DialogResult = DialogResult.OK));
+                        }
+                    }
+                }
+            });
+            watcher.IsBackground = true;
+            watcher.Start();
+            try
+            {
+                OnUI(pStep);
+            }
+            finally
+            {
+                done = true;
+                watcher.Join();
+            }
+            return texts;
+        }
+
+        public void Dispose()
+        {
+            try
+            {
+                Main.Invoke((Action)(() => Main.Close()));
+                Directory.Delete(configHome, true);
+            }
+            catch
+            {
+            }
+        }
+    }
+
+    [CollectionDefinition("The program")]
+    public class TheProgramCollection : ICollectionFixture<TheProgram>
+    {
+    }
+}
