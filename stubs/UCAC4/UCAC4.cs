@@ -3,7 +3,9 @@
 // imports the type with "using static UCAC4". It reads the catalogue's own binary zone files: z001..z900,
 // one per 0.2 degree band of declination from the south pole, each a run of 78-byte little-endian records
 // sorted by RA, of which it uses RA and south pole distance at J2000.0 (mas), the model and aperture
-// magnitudes (mmag) and the proper motions (0.1 mas/yr). Each result's ToString() is "ra dec mag" (degrees,
+// magnitudes (mmag) and the proper motions (0.1 mas/yr). Within a zone it finds the RA range by binary
+// search over the RA-sorted records, so it does not need u4index.asc (which only speeds up the same lookup).
+// Each result's ToString() is "ra dec mag" (degrees,
 // invariant culture) at the epoch asked for. MakeCatalogue writes a tiny catalogue folder in the same
 // format (all 900 zone files and u4index.asc) for tests and tries.
 using System;
