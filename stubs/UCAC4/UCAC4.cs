@@ -5,9 +5,9 @@
 // sorted by RA, of which it uses RA and south pole distance at J2000.0 (mas), the model and aperture
 // magnitudes (mmag) and the proper motions (0.1 mas/yr). Within a zone it finds the RA range by binary
 // search over the RA-sorted records, so it does not need u4index.asc (which only speeds up the same lookup).
-// Each result's ToString() is "ra dec mag" (degrees,
-// invariant culture) at the epoch asked for. MakeCatalogue writes a tiny catalogue folder in the same
-// format (all 900 zone files and u4index.asc) for tests and tries.
+// Each result's ToString() is "ra dec mag" (degrees, invariant culture) at the epoch asked for.
+// MakeCatalogue writes a tiny catalogue folder in the same format (all 900 zone files and u4index.asc)
+// for tests and tries.
 using System;
 using System.Collections.Generic;
 using System.Globalization;
