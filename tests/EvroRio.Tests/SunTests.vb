@@ -1,0 +1,60 @@
+''' <summary>
+''' Sun rise and set against published almanac times (London and Los Angeles on the 2026 June
+''' solstice), and the rules the screens rely on: twilight zeniths, no event in polar day or night,
+''' and times that wrap past midnight.
+''' </summary>
+Public Class SunTests
+
+    Private Const TwoMinutes As Double = 2 / 60.0
+
+    <Fact>
+    Public Sub LondonSolsticeRiseAndSetMatchTheAlmanac()
+        ' Almanac, London 21 June 2026: sunrise 04:43 BST (03:43 UT), sunset 21:21 BST (20:21 UT).
+        Dim msg As String = "x"
+        Dim srs = New sun().CalcSunRiseSet(New Date(2026, 6, 21), 90.8333, 0, 1, 51.5, 0, msg)
+        Assert.InRange(srs.sunRiseUT, 3 + 43 / 60.0 - TwoMinutes, 3 + 43 / 60.0 + TwoMinutes)
+        Assert.InRange(srs.sunSetUT, 20 + 21 / 60.0 - TwoMinutes, 20 + 21 / 60.0 + TwoMinutes)
+        Assert.Equal(srs.sunRiseUT + 1, srs.sunRiseLocal, 6)
+        Assert.Equal(srs.sunSetUT + 1, srs.sunSetLocal, 6)
+        Assert.Equal("", msg)
+    End Sub
+
+    <Fact>
+    Public Sub DeeperTwilightZenithsWidenTheDayUntilAstronomicalTwilightNeverEnds()
+        Dim msg As String = ""
+        Dim s As New sun
+        Dim d As New Date(2026, 6, 21)
+        Dim visible = s.CalcSunRiseSet(d, 90.8333, 0, 0, 51.5, 0, msg)
+        Dim civil = s.CalcSunRiseSet(d, 96, 0, 0, 51.5, 0, msg)
+        Dim nautical = s.CalcSunRiseSet(d, 102, 0, 0, 51.5, 0, msg)
+        Assert.True(nautical.sunRiseUT < civil.sunRiseUT AndAlso civil.sunRiseUT < visible.sunRiseUT)
+        Assert.True(nautical.sunSetUT > civil.sunSetUT AndAlso civil.sunSetUT > visible.sunSetUT)
+        ' Near the solstice the Sun never gets 18 degrees below London's horizon.
+        Dim astro = s.CalcSunRiseSet(d, 108, 0, 1, 51.5, 0, msg)
+        Assert.Equal(0, astro.sunSetUT)
+        Assert.Equal(0, astro.sunSetLocal)
+        Assert.Equal(0, astro.sunRiseLocal)
+        Assert.Contains("does not", msg)
+    End Sub
+
+    <Fact>
+    Public Sub PolarDayAndPolarNightGiveNoTimesAndSaySo()
+        Dim msg As String = ""
+        Dim summer = New sun().CalcSunRiseSet(New Date(2026, 6, 21), 90.8333, 1, 0, 70, 25, msg)
+        Assert.Contains("does not set", msg)
+        Assert.Equal(0, summer.sunSetUT)
+        Dim winter = New sun().CalcSunRiseSet(New Date(2026, 12, 21), 90.8333, 1, 0, 70, 25, msg)
+        Assert.Contains("does not rise", msg)
+        Assert.Equal(0, winter.sunRiseUT)
+    End Sub
+
+    <Fact>
+    Public Sub SunsetAfterUTMidnightWrapsIntoTheDay()
+        ' Almanac, Los Angeles 21 June 2026: sunset 20:08 PDT, which is 03:08 UT on 22 June.
+        Dim msg As String = ""
+        Dim srs = New sun().CalcSunRiseSet(New Date(2026, 6, 21), 90.8333, -8, 1, 34.05, -118.25, msg)
+        Assert.InRange(srs.sunSetUT, 3 + 8 / 60.0 - TwoMinutes, 3 + 8 / 60.0 + TwoMinutes)
+        Assert.InRange(srs.sunSetLocal, 20 + 8 / 60.0 - TwoMinutes, 20 + 8 / 60.0 + TwoMinutes)
+    End Sub
+
+End Class
