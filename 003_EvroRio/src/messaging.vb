@@ -16,6 +16,7 @@ Public Class messaging
         infoMsg = Info
         msgInfo = Info
         Information = Info
+        [Error] = Errors
         warningMsg = Warning
         stopMessage = FatalError
         CriticalMsg = FatalError

@@ -31,6 +31,13 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsImageBrowser As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelpDonation As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelpTimeZones As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjectsVisibility As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemSun As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemMoon As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemJupiter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemSaturn As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsTimer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsClocks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblMoonToday As System.Windows.Forms.ToolStripStatusLabel
@@ -63,6 +70,13 @@ Partial Class frmMDI
         Me.mnuToolsImageBrowser = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHelpDonation = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHelpTimeZones = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjectsVisibility = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemSun = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemMoon = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemJupiter = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemSaturn = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsTimer = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsClocks = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblMoonToday = New System.Windows.Forms.ToolStripStatusLabel()
@@ -102,17 +116,19 @@ Partial Class frmMDI
         '
         'mnuObjects
         '
+        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsVisibility})
         Me.mnuObjects.Name = "mnuObjects"
         Me.mnuObjects.Text = "&Objects"
         '
         'mnuSolarSystem
         '
+        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemSun, Me.mnuSolarSystemMoon, Me.mnuSolarSystemJupiter, Me.mnuSolarSystemSaturn})
         Me.mnuSolarSystem.Name = "mnuSolarSystem"
         Me.mnuSolarSystem.Text = "Solar S&ystem"
         '
         'mnuTools
         '
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser})
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsTimer, Me.mnuToolsClocks})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "&Tools"
         '
@@ -178,6 +194,41 @@ Partial Class frmMDI
         '
         Me.mnuHelpTimeZones.Name = "mnuHelpTimeZones"
         Me.mnuHelpTimeZones.Text = "World &Time Zones"
+        '
+        'mnuObjectsVisibility
+        '
+        Me.mnuObjectsVisibility.Name = "mnuObjectsVisibility"
+        Me.mnuObjectsVisibility.Text = "Object &Visibility"
+        '
+        'mnuSolarSystemSun
+        '
+        Me.mnuSolarSystemSun.Name = "mnuSolarSystemSun"
+        Me.mnuSolarSystemSun.Text = "Sun &Rise && Set"
+        '
+        'mnuSolarSystemMoon
+        '
+        Me.mnuSolarSystemMoon.Name = "mnuSolarSystemMoon"
+        Me.mnuSolarSystemMoon.Text = "&Moon Data"
+        '
+        'mnuSolarSystemJupiter
+        '
+        Me.mnuSolarSystemJupiter.Name = "mnuSolarSystemJupiter"
+        Me.mnuSolarSystemJupiter.Text = "&Jupiter's Satellites"
+        '
+        'mnuSolarSystemSaturn
+        '
+        Me.mnuSolarSystemSaturn.Name = "mnuSolarSystemSaturn"
+        Me.mnuSolarSystemSaturn.Text = "&Saturn's Satellites"
+        '
+        'mnuToolsTimer
+        '
+        Me.mnuToolsTimer.Name = "mnuToolsTimer"
+        Me.mnuToolsTimer.Text = "&Timer"
+        '
+        'mnuToolsClocks
+        '
+        Me.mnuToolsClocks.Name = "mnuToolsClocks"
+        Me.mnuToolsClocks.Text = "&Clocks"
         '
         'StatusStrip1
         '

@@ -77,10 +77,20 @@ Public Class frmMDI
     End Sub
 
     ''' <summary>
-    ''' Shows the moon's rise, set and phase for pDate at the place in the settings.
+    ''' Shows the sun's and the moon's rise and set, and the moon's phase, for pDate at the place
+    ''' in the settings, in local time.
     ''' </summary>
     Public Sub ShowMDITodaysSunAndMoon(ByVal pDate As Date)
         Try
+            Dim lSunMsg As String = ""
+            Dim lSun As sun.SunRiseSet = New sun().CalcSunRiseSet(pDate, 90.8333, My.Settings.TimeZone, My.Settings.DayLightSaving, _
+                                                                 My.Settings.latitude, My.Settings.longitude, lSunMsg)
+            If lSunMsg <> "" Then
+                lblSunToday.Text = lSunMsg
+            Else
+                lblSunToday.Text = "Sun " & pDate.ToShortDateString() & ": rise " & DateTime.MinValue.AddHours(lSun.sunRiseLocal).ToString("HH:mm") & _
+                                   ", set " & DateTime.MinValue.AddHours(lSun.sunSetLocal).ToString("HH:mm")
+            End If
             Dim lMoon As New moon
             Dim lPhase, lAge, lDistance As Double
             Dim lRiseUT, lSetUT, lRiseLocal, lSetLocal, lRiseAz, lSetAz As String
@@ -170,6 +180,34 @@ Public Class frmMDI
 
     Private Sub mnuToolsImageBrowser_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsImageBrowser.Click
         ShowChild(New frmImageBrowser)
+    End Sub
+
+    Private Sub mnuObjectsVisibility_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsVisibility.Click
+        ShowChild(New frmVisibility)
+    End Sub
+
+    Private Sub mnuSolarSystemSun_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemSun.Click
+        ShowChild(New frmSolar)
+    End Sub
+
+    Private Sub mnuSolarSystemMoon_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemMoon.Click
+        ShowChild(New frmMoon)
+    End Sub
+
+    Private Sub mnuSolarSystemJupiter_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemJupiter.Click
+        ShowChild(New frmJupiterMoons)
+    End Sub
+
+    Private Sub mnuSolarSystemSaturn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemSaturn.Click
+        ShowChild(New frmSaturnMoons)
+    End Sub
+
+    Private Sub mnuToolsTimer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsTimer.Click
+        ShowChild(New frmTimer)
+    End Sub
+
+    Private Sub mnuToolsClocks_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsClocks.Click
+        ShowChild(New FrmAstroClocks)
     End Sub
 
 #End Region

@@ -519,7 +519,7 @@ Partial Public Class frmSaturnMoons
             ' Reset so a previous call's maximum never carries over.
             pMax = 0
             For day = 1 To noOfDays
-                For hour = 0 To 23
+                For hour As Integer = 0 To 23
                     Select Case pSat
 
                         Case "Mimas"

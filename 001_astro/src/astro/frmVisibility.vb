@@ -54,13 +54,13 @@ Public Class frmVisibility
             ' the user never entered and left.
             If f_ra_hrs.Text = "" Or f_ra_mins.Text = "" Or f_ra_secs.Text = "" _
                 Or f_decDegs.Text = "" Or f_decMins.Text = "" Or f_date.Text = "" Then
-                EvroRio.messaging.AWBMsg("Fields RA, Dec and Date must be entered", msgTitle:="Date", msgStyle:=EvroRio.messaging.msgType.Err_Msg)
+                EvroRio.messaging.AWBMsg("Fields RA, Dec and Date must be entered", "Date", EvroRio.messaging.msgType.Err_Msg)
                 f_ra_hrs.Focus()
                 Exit Sub
             End If
             'if value okay then value passed back in call.
             If Not EvroRio.fieldValidation.utlValidDate(f_date.Text, dt, intDay, intMonth, intYear, strMsg) Then
-                EvroRio.messaging.AWBMsg(msg:=strMsg, msgTitle:="Date", msgStyle:=EvroRio.messaging.msgType.Err_Msg)
+                EvroRio.messaging.AWBMsg(strMsg, "Date", EvroRio.messaging.msgType.Err_Msg)
                 f_date.Focus()
                 Exit Sub
             End If
@@ -73,7 +73,7 @@ Public Class frmVisibility
 
             ' validate dec in range
             If dec > 90 Or dec < -90 Then
-                EvroRio.messaging.AWBMsg(msg:="Dec must be between -90 and +90", msgTitle:="Dec", msgStyle:=EvroRio.messaging.msgType.Err_Msg)
+                EvroRio.messaging.AWBMsg("Dec must be between -90 and +90", "Dec", EvroRio.messaging.msgType.Err_Msg)
                 f_decDegs.Focus()
                 Exit Sub
             End If
@@ -388,7 +388,7 @@ Public Class frmVisibility
             ' check current date
             ' if value okay then value passed back in call.
             If Not EvroRio.fieldValidation.utlValidDate(Today, dt, intDay, intMonth, intYear, strMsg) Then
-                EvroRio.messaging.AWBMsg(msg:=strMsg, msgTitle:="Date", msgStyle:=EvroRio.messaging.msgType.Err_Msg)
+                EvroRio.messaging.AWBMsg(strMsg, "Date", EvroRio.messaging.msgType.Err_Msg)
                 Exit Sub
             End If
 
@@ -442,7 +442,7 @@ Public Class frmVisibility
             ' If the date is invalid, srs and both time boxes keep the values from the previous
             ' date.
             If Not EvroRio.fieldValidation.utlValidDate(f_date.Text, dtSelectedDate, intDay, intMonth, intYr, strMsg) Then
-                EvroRio.messaging.AWBMsg(msg:=strMsg, msgTitle:="Date", msgStyle:=EvroRio.messaging.msgType.Err_Msg)
+                EvroRio.messaging.AWBMsg(strMsg, "Date", EvroRio.messaging.msgType.Err_Msg)
                 Exit Sub
             End If
 
