@@ -31,7 +31,9 @@ namespace AWBMoonLib
         public MoonData CalcMoonData(int pDay, int pMonth, int pYear, int pTZ, int pDS, double pLatitude, double pLongitude, double pUTHours)
         {
             double phase = 0, age = 0, distance = 0;
-            string riseUT = "", setUT = "", rise = "", set = "", riseAz = "", setAz = "";
+            string riseUT = "", setUT = "", rise = "", set = "";
+            // EvroRio's rise/set routine holds the azimuths as numbers: they go in empty (null).
+            string riseAz = null, setAz = null;
             int noEvent = 0;
             moon.CalcMoonData(pDay, pMonth, pYear, pTZ, pDS, pLatitude, pLongitude, pUTHours, ref phase, ref age, ref distance, ref riseUT, ref setUT, ref rise, ref set, ref riseAz, ref setAz, ref noEvent);
             MoonData data = default;

@@ -310,10 +310,11 @@ namespace AWBScopeCalculations {
 				// Validate commits the pending cell edit and raises the validating events, so
 				// error text is current before it is checked.
 				this.Validate();
-				// Mono's grid raises no RowValidating, so every row gets the row checks here too.
+				// Mono's grid raises no RowValidating, so every row of the list gets the row checks
+				// here too (a row still being added is not in the list).
 				foreach (DataGridViewRow r in TelescopesDataGridView.Rows)
 				{
-					if (r.IsNewRow || r.DataBoundItem is null)
+					if (r.IsNewRow || !(r.DataBoundItem is System.Data.DataRowView view) || view.IsNew)
 						continue;
 					r.ErrorText = null;
 					DataGridViewCell make = r.Cells["make"], model = r.Cells["model"], aperture = r.Cells["aperture"], fratio = r.Cells["fratio"];

@@ -40,6 +40,7 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsClocks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsFrmClocks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupTelescopes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemSunMoonPresence As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblMoonToday As System.Windows.Forms.ToolStripStatusLabel
@@ -81,6 +82,7 @@ Partial Class frmMDI
         Me.mnuToolsClocks = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsFrmClocks = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupTelescopes = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemSunMoonPresence = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblMoonToday = New System.Windows.Forms.ToolStripStatusLabel()
@@ -127,7 +129,7 @@ Partial Class frmMDI
         '
         'mnuSolarSystem
         '
-        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemSun, Me.mnuSolarSystemMoon, Me.mnuSolarSystemJupiter, Me.mnuSolarSystemSaturn})
+        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemSun, Me.mnuSolarSystemMoon, Me.mnuSolarSystemJupiter, Me.mnuSolarSystemSaturn, Me.mnuSolarSystemSunMoonPresence})
         Me.mnuSolarSystem.Name = "mnuSolarSystem"
         Me.mnuSolarSystem.Text = "Solar S&ystem"
         '
@@ -199,6 +201,11 @@ Partial Class frmMDI
         '
         Me.mnuSetupTelescopes.Name = "mnuSetupTelescopes"
         Me.mnuSetupTelescopes.Text = "&Maintain Telescopes"
+        '
+        'mnuSolarSystemSunMoonPresence
+        '
+        Me.mnuSolarSystemSunMoonPresence.Name = "mnuSolarSystemSunMoonPresence"
+        Me.mnuSolarSystemSunMoonPresence.Text = "Sun and Moon &Presence"
         '
         'mnuHelpDonation
         '

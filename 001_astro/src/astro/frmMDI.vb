@@ -218,6 +218,10 @@ Public Class frmMDI
         ShowChild(New AWBScopeCalculations.frmMaintainTelescopes)
     End Sub
 
+    Private Sub mnuSolarSystemSunMoonPresence_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemSunMoonPresence.Click
+        ShowChild(New FrmSunMoonPresence)
+    End Sub
+
 #End Region
 
 End Class
