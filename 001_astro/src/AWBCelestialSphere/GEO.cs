@@ -40,7 +40,7 @@ namespace AWBCelestialSphere
                     // All whitespace is removed first so the keyword compare and the bracket
                     // splits see compact text.
                     string line = Regex.Replace(rawLine, "\\s+", "");
-                    int firstColon = line.IndexOf(':', StringComparison.InvariantCulture);
+                    int firstColon = line.IndexOf(':');
                     int secondColon = line.IndexOf(':', firstColon + 1);
                     string geometryKind = line.Substring(secondColon + 1).Split(';')[0];
 
@@ -118,8 +118,8 @@ namespace AWBCelestialSphere
         private static string StripBrackets(string pText)
         {
             return pText.Trim()
-                        .Replace("[", "", StringComparison.InvariantCulture)
-                        .Replace("]", "", StringComparison.InvariantCulture);
+                        .Replace("[", "")
+                        .Replace("]", "");
         }
 
         /// <summary>

@@ -4,7 +4,6 @@ using DotNetExample;
 using System.Windows.Forms;
 using System.Reflection;
 using EvroRio;
-using static EvroRio.Basic;
 
 namespace AWB_Plate_Solver
 {

@@ -1,5 +1,4 @@
 using EvroRio;
-using EvroRio.MathStructures;
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -226,7 +225,7 @@ namespace AWB_Plate_Solver
                 char[] headerRecord = new char[HeaderRecSize];
                 for (int i = 0; i < headerRecord.Length; i++) headerRecord[i] = (char)fitsFileContents[i];
                 string record = new(headerRecord);
-                if (record.Trim().Replace(" ", "", StringComparison.InvariantCulture)[..8] == "SIMPLE=T") return true;
+                if (record.Trim().Replace(" ", "").Substring(0, 8) == "SIMPLE=T") return true;
                 return false;
             }
             catch (Exception ex)
@@ -252,7 +251,7 @@ namespace AWB_Plate_Solver
             try
             {
                 // get the name, always in characters 0-7
-                lName = lRecord[..8].Trim();
+                lName = lRecord.Substring(0, 8).Trim();
                 if (lName.Length == 0) return true; // ignore blank names
                 if (lName == "END") return true;    // only a name
                 if (lName == "COMMENT")
@@ -266,7 +265,7 @@ namespace AWB_Plate_Solver
                     lComment = lRecord.Substring(8, 71 /* 80-8-1 */).Trim();
                     return true;
                 }
-                int eqPos = lRecord.IndexOf('=', StringComparison.InvariantCulture);
+                int eqPos = lRecord.IndexOf('=');
                 // Accepts '=' only at index 8 or 9, one column later than the standard's fixed
                 // index 8 allows.
                 if (eqPos != 8 && eqPos != 9)
@@ -277,7 +276,7 @@ namespace AWB_Plate_Solver
                     return false;
                 }
                 // If a slash character (/) appears between the value and column 80, then everything after the slash is interpreted as a comment
-                int slashPos = lRecord.IndexOf('/', StringComparison.InvariantCulture);
+                int slashPos = lRecord.IndexOf('/');
                 if (slashPos != -1)
                 {
                     lValue = lRecord.Substring(eqPos + 1, slashPos - eqPos - 1).Trim();
@@ -438,14 +437,14 @@ namespace AWB_Plate_Solver
                 string s = GetKeyvalue("BZERO");
                 // Any fractional part is dropped, so BZERO 32768.0 becomes 32768 and BSCALE 0.5
                 // becomes 0.
-                if (s.IndexOf('.', StringComparison.InvariantCulture) > -1) s = s[..s.IndexOf('.', StringComparison.InvariantCulture)];
+                if (s.IndexOf('.') > -1) s = s.Substring(0, s.IndexOf('.'));
                 bzero = Convert.ToInt32(s, CultureInfo.InvariantCulture);
             }
             int bscale = 1;
             if (IsKeyPresent("BSCALE"))
             {
                 string s = GetKeyvalue("BSCALE");
-                if (s.IndexOf('.', StringComparison.InvariantCulture) > -1) s = s[..s.IndexOf('.', StringComparison.InvariantCulture)];
+                if (s.IndexOf('.') > -1) s = s.Substring(0, s.IndexOf('.'));
                 bscale = Convert.ToInt32(s, CultureInfo.InvariantCulture);
             }
 
@@ -844,7 +843,7 @@ namespace AWB_Plate_Solver
                 if (pBin.Length == 1)
                     bin = Convert.ToInt32(pBin, CultureInfo.InvariantCulture);
                 if (pBin.Length > 1)
-                    bin = Convert.ToInt32(pBin[..1], CultureInfo.InvariantCulture);
+                    bin = Convert.ToInt32(pBin.Substring(0, 1), CultureInfo.InvariantCulture);
                 charArr = ("XBINNING= " + bin.ToString(CultureInfo.InvariantCulture)).PadRight(HeaderRecSize).ToCharArray();
                 bytes = Encoding.UTF8.GetBytes(charArr);
                 for (int i = 0; i < bytes.Length; i++)

@@ -3,6 +3,7 @@ using System.Runtime.InteropServices;
 
 namespace DotNetExample
 {
+#if ARTEMIS_WIN32_ENUMS // repeats of ArtemisSimpleInterface.cs's enums (other values); that file's are built
     /// <summary>
     /// Numbering starts at 1, so default(ArtemisCameraConnectionState), which is 0, matches no
     /// named state.
@@ -26,6 +27,7 @@ namespace DotNetExample
         Downloading = 4,
         Flushing = 5
     }
+#endif
 
     /// <summary>
     /// Only OK has an explicit value, and the rest follow as 1 to 8. Inserting a member renumbers

@@ -1,5 +1,5 @@
 using EvroRio;
-using astro.AWBDALLib;
+using AWBDALLib;
 using System;
 using System.Collections.Generic;
 using System.Data;
@@ -10,8 +10,7 @@ using System.Linq;
 using System.Reflection;
 using System.Threading.Tasks;
 using System.Xml;
-using static astro.AWBDALLib.ChartObjectsDataSets;
-using static astro.globals;
+using static AWBDALLib.ChartObjectsDataSets;
 
 namespace astro;
 
@@ -1296,7 +1295,7 @@ public class DataAccessLayer
                 // - 1.
                 if (i > 0)  //ignore header
                 {
-                    var parts = line.Split("|");
+                    var parts = line.Split('|');
                     // Every data line must split into exactly 19 pipe-separated fields. A single
                     // bad line aborts the whole load through the catch, which reports the line
                     // index, and the loaded flag stays false.
@@ -1592,7 +1591,7 @@ public class DataAccessLayer
                 {
                     // double.Round with no mode rounds half to even, so "2.5x1" gives 2 and "3.5"
                     // gives 4.
-                    pMaxSize = Convert.ToInt32(double.Round(Convert.ToDouble(xysizes[0], CultureInfo.InvariantCulture) > Convert.ToDouble(xysizes[1], CultureInfo.InvariantCulture)
+                    pMaxSize = Convert.ToInt32(Math.Round(Convert.ToDouble(xysizes[0], CultureInfo.InvariantCulture) > Convert.ToDouble(xysizes[1], CultureInfo.InvariantCulture)
                                              ? Convert.ToDouble(xysizes[0], CultureInfo.InvariantCulture) : Convert.ToDouble(xysizes[1], CultureInfo.InvariantCulture)), CultureInfo.InvariantCulture);
                 }
                 else
@@ -1606,7 +1605,7 @@ public class DataAccessLayer
                 // a text with letters or units such as "7'" gives -99.
                 if (double.TryParse(pSize.Trim(), out _))
                 {
-                    pMaxSize = Convert.ToInt32(double.Round(Convert.ToDouble(pSize.Trim(), CultureInfo.InvariantCulture)), CultureInfo.InvariantCulture);
+                    pMaxSize = Convert.ToInt32(Math.Round(Convert.ToDouble(pSize.Trim(), CultureInfo.InvariantCulture)), CultureInfo.InvariantCulture);
                 }
                 else
                 {

@@ -1322,7 +1322,7 @@ namespace astro
                 }
                 else
                 {
-                    if (pSize.Trim().ToUpper().Contains('X', StringComparison.InvariantCulture))
+                    if (pSize.Trim().ToUpper().Contains("X"))
                     {
                         string[] s = pSize.Trim().ToUpper().Split('X');
                         // "6.5x0.8" splits into "6.5" and "0.8". Both must parse, and a trailing x

@@ -1,10 +1,8 @@
 using EvroRio;
-using astro.constellations;
 using System.Drawing;
 
 using System.Windows.Forms;
 
-using static astro.constConstellations;
 
 
 

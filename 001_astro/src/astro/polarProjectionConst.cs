@@ -1,6 +1,6 @@
 using EvroRio;
 using ObneFen;
-using constDataItems;
+using static astro.constDataItems;
 using System;
 using System.Drawing;
 using System.Drawing.Drawing2D;
