@@ -7,7 +7,6 @@ using System.Windows.Forms;
 using ASCOM.Astrometry;
 using ASCOM.Astrometry.AstroTools;
 using ASCOM.Tools;
-using AstroWorkBench.gs;
 using AWB_Plate_Solver;
 using AWBDALLib;
 using EvroRio;
