@@ -5,15 +5,13 @@ using ASCOM.Common.DeviceInterfaces;
 using ASCOM.Common.Interfaces;
 using EvroRio;
 using astro;
-using static astro.PlanetarySupport;
-using static astro.eventcode;
 using System;
 using System.Globalization;
 using System.Reflection;
 using System.Threading.Tasks;
 using System.Windows.Forms;
 using static System.Math;
-using static astro.My.Resources.Resources;
+using static astro.Resources;
 
 namespace AWB_ASCOM_Focuser
 {

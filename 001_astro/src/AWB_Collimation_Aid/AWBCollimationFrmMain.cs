@@ -3,7 +3,6 @@ using System.Drawing;
 using System.Drawing.Drawing2D;
 using System.Reflection;
 using System.Windows.Forms;
-using static EvroRio.AwbFuncs;
 using static EvroRio.AwbMsg;
 
 namespace AWB_Collimation_Aid

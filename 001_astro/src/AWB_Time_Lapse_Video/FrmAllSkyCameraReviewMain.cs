@@ -1,11 +1,16 @@
 using astroSharedLibrary;
 using EvroRio;
 using AWB_Time_Lapse_Video.PL;
+using System;
 using System.Collections.Concurrent;
+using System.Collections.Generic;
 using System.ComponentModel;
 using System.Diagnostics;
+using System.Drawing;
+using System.IO;
+using System.Linq;
 using System.Windows;
-using static AWB_Time_Lapse_Video.PL.FrmImagePreview;
+using System.Windows.Forms;
 using Image = System.Drawing.Image;
 
 namespace AWB_Time_Lapse_Video

@@ -9,7 +9,6 @@ using System.Windows.Forms;
 using System.Reflection;
 using System.Globalization;
 
-using AstroWorkBench;
 using Microsoft.VisualBasic;
 using ObneFen;
 using EvroRio;

@@ -1,5 +1,4 @@
 using EvroRio;
-using astro.constellations;
 using System;
 using System.CodeDom.Compiler;
 using System.Drawing;
@@ -234,8 +233,8 @@ namespace astro
                 bytesOff = globalSettings.USBRelayBytesOFF;
 
                 // Split at comma, 
-                snOn = bytesOn.Split(",");
-                snOff = bytesOff.Split(",");
+                snOn = bytesOn.Split(',');
+                snOff = bytesOff.Split(',');
                 int i1 = 1;
                 foreach (var s in snOn)
                 {

@@ -1,22 +1,13 @@
 using EvroRio;
-using astro.ObjectHandler;
 using System;
 using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using System.Xml.Serialization;
 using System.Reflection;
-using static astro.gblStarCharts;
-using static astro.gblMain;
 using static astro.globalConsts;
-using static astro.lib.gblFITS;
-using astro.lib;
-using AWBDALLib.Resources;
 using AWBDALLib;
-using static astro.gblChartHandling;
-using static astro.earth.common.gblUserPrefs;
 using Microsoft.VisualBasic;
-using astro.lib.ChartingCore;
 using System.Globalization;
 
 namespace astro

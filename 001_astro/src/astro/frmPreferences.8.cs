@@ -4,18 +4,7 @@ using System;
 using System.Drawing;
 using System.Drawing.Drawing2D;
 using System.Windows.Forms;
-using static EvroRio.AWBValidation;
-using static EvroRio.FileSearch;
-using static EvroRio.ApplicationPath;
-using static EvroRio.DateFunctions;
 using static EvroRio.FieldValidation;
-using static EvroRio.GeneralConversions;
-using static EvroRio.InfoAndLogging;
-using static EvroRio.MathConversions;
-using static EvroRio.StringValidation;
-using static EvroRio.Versions;
-using static AWBSunLib.CalcSunPosn;
-using static EvroRio.GeoTimezones;
 using EvroRio;
 using AWBDALLib;
 

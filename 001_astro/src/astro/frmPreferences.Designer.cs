@@ -5,9 +5,6 @@ using System.Diagnostics;
 using System.Drawing;
 using System.Windows.Forms;
 
-using static astro.modASCOMMount;
-using static astro.modUtilitys;
-using static astro.modWorldMap;
 
 
 

@@ -4,7 +4,7 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using System.Drawing.Imaging;
-using static astro.My.Resources;
+using static astro.Resources;
 
 
 namespace astro.PL.ASCOMCamera_PL;

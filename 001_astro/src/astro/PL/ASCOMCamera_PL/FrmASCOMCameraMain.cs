@@ -2,7 +2,7 @@ using System;
 using System.Drawing;
 using System.Windows.Forms;
 using System.Threading;
-using static astro.My.Resources;
+using static astro.Resources;
 
 
 namespace astro.PL.ASCOMCamera_PL

@@ -1,13 +1,11 @@
 using System;
 using System.Collections.Generic;
 using System.Windows.Forms;
-using astro.Science;
 using ObneFen;
 using System.Drawing;
 using EvroRio;
 using System.Reflection;
 using System.Data;
-using static EvroRio.DataTableExtensions;
 using System.Globalization;
 
 #nullable disable
