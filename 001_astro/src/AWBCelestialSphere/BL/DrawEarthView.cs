@@ -245,7 +245,7 @@ internal class DrawEarthView
 			if (!geoWorld.WorldGEOFileLoaded)
 			{
 				// A relative path, so it resolves against the current working directory.
-				_ = geoWorld.ReadWorldGEOfile(@"GEO/world_geo.txt");
+				geoWorld.ReadWorldGEOfile(@"GEO/world_geo.txt");
 			}
 			DrawCountry(pGeoCountry: geoWorld,
 									 pGlobeCircleDiameter: pGlobeCircleDiameter,
