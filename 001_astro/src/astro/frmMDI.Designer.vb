@@ -38,6 +38,8 @@ Partial Class frmMDI
     Friend WithEvents mnuSolarSystemSaturn As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsTimer As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsClocks As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsFrmClocks As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetupTelescopes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblMoonToday As System.Windows.Forms.ToolStripStatusLabel
@@ -77,6 +79,8 @@ Partial Class frmMDI
         Me.mnuSolarSystemSaturn = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsTimer = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsClocks = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsFrmClocks = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSetupTelescopes = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblMoonToday = New System.Windows.Forms.ToolStripStatusLabel()
@@ -106,6 +110,7 @@ Partial Class frmMDI
         '
         'mnuSetup
         '
+        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupTelescopes})
         Me.mnuSetup.Name = "mnuSetup"
         Me.mnuSetup.Text = "&Setup"
         '
@@ -128,7 +133,7 @@ Partial Class frmMDI
         '
         'mnuTools
         '
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsTimer, Me.mnuToolsClocks})
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsTimer, Me.mnuToolsClocks, Me.mnuToolsFrmClocks})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "&Tools"
         '
@@ -184,6 +189,16 @@ Partial Class frmMDI
         '
         Me.mnuToolsImageBrowser.Name = "mnuToolsImageBrowser"
         Me.mnuToolsImageBrowser.Text = "&Image Browser"
+        '
+        'mnuToolsFrmClocks
+        '
+        Me.mnuToolsFrmClocks.Name = "mnuToolsFrmClocks"
+        Me.mnuToolsFrmClocks.Text = "&Clocks"
+        '
+        'mnuSetupTelescopes
+        '
+        Me.mnuSetupTelescopes.Name = "mnuSetupTelescopes"
+        Me.mnuSetupTelescopes.Text = "&Maintain Telescopes"
         '
         'mnuHelpDonation
         '
