@@ -481,6 +481,15 @@ Public Class globalVars
         Planet
         Personal
         Star
+        ' Names the callers use: insertAgenda's type codes MSR, CAL, PLT, BO and STR, and the
+        ' planet and best-object screens.
+        microstar = Messier
+        calibrationstar = caldwell
+        plt = Planet
+        enum_Planet = Planet
+        bestObject = Personal
+        occurring = Personal
+        staticFromOperator = Star
     End Enum
 
 

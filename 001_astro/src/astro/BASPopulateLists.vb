@@ -293,7 +293,7 @@ Module BASPopulateLists
         End If
         'NGC objects 
         If pchkNGC = True Then
-            Dim x As DataTable = GetAllNGCTypesDescriptions()
+            GetAllNGCTypesDescriptions()
             Dim ngcDesc As String = ""
             myDT = GetAllNGCAsDataTable()
             For Each dr As DataRow In myDT.Rows

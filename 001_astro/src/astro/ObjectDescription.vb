@@ -156,30 +156,30 @@ Public Class ObjectDescription
                     pdec = dSign & deg.ToString("00") & ":" & min.ToString("00")
                     Exit Select
                 Case ObjectDescription.objectDescType.NGC
-                    pRaDouble = NGC.pos(i).Ra
-                    pDecDouble = NGC.pos(i).Dec
-                    pified = NGC.pos(i).no.ToString()
-                    If NGC.pos(i).Typ <> "" Then
-                        pified = pified & ", Type: " & NGC.pos(i).Typ
+                    pRaDouble = globalVars.NGC.pos(i).Ra
+                    pDecDouble = globalVars.NGC.pos(i).Dec
+                    pified = globalVars.NGC.pos(i).no.ToString()
+                    If globalVars.NGC.pos(i).Typ <> "" Then
+                        pified = pified & ", Type: " & globalVars.NGC.pos(i).Typ
                     Else
                         pified = pified & ", Type: ? "
                     End If
                     ' A diameter or magnitude of zero is treated as unknown and shown as "?". A
                     ' listed value of exactly 0 also shows "?".
-                    If NGC.pos(i).Diam <> 0 Then
-                        pified = pified & ", Diam: " & NGC.pos(i).Diam.ToString("#0.0")
+                    If globalVars.NGC.pos(i).Diam <> 0 Then
+                        pified = pified & ", Diam: " & globalVars.NGC.pos(i).Diam.ToString("#0.0")
                     Else
                         pified = pified & ", Diam: ?"
                     End If
-                    If NGC.pos(i).Magnitude <> 0 Then
-                        pified = pified & ", Mag: " & NGC.pos(i).Magnitude.ToString("#0.0")
+                    If globalVars.NGC.pos(i).Magnitude <> 0 Then
+                        pified = pified & ", Mag: " & globalVars.NGC.pos(i).Magnitude.ToString("#0.0")
                     Else
                         pified = pified & ", Mag: ?"
                     End If
-                    pified = pified & ",  Desc: " & NGC.pos(i).desc
-                    decimalToHMS(NGC.pos(i).Ra, deg, min, sec)
+                    pified = pified & ",  Desc: " & globalVars.NGC.pos(i).desc
+                    decimalToHMS(globalVars.NGC.pos(i).Ra, deg, min, sec)
                     pra = deg.ToString("00") & ":" & min.ToString("00")
-                    decimalToHMS(NGC.pos(i).Dec, deg, min, sec)
+                    decimalToHMS(globalVars.NGC.pos(i).Dec, deg, min, sec)
                     If deg < 0 Then
                         dSign = ""
                     Else

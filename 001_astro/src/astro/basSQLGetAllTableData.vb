@@ -1039,7 +1039,7 @@ Module basSQLGetAllTableData
         Dim decdegrees As Long
         Dim decmins As Long
 
-        If NGC.NGCLoaded Then Return
+        If globalVars.NGC.NGCLoaded Then Return
 
         'Select All NGC Objects
 
@@ -1047,79 +1047,79 @@ Module basSQLGetAllTableData
 
         i = 1
         limit = 1000
-        ReDim NGC.pos(limit)
+        ReDim globalVars.NGC.pos(limit)
 
         For Each row As DataRow In dt.Rows
-            NGC.pos(i).no = row("id")
-            NGC.pos(i).NGCorIC = row("ic_or_ngc")
-            NGC.pos(i).ConstCode = row("const_code")
+            globalVars.NGC.pos(i).no = row("id")
+            globalVars.NGC.pos(i).NGCorIC = row("ic_or_ngc")
+            globalVars.NGC.pos(i).ConstCode = row("const_code")
             ' A null type becomes "Unknown", so ExpandedDesc never shows an empty type.
             If IsDBNull(row("type")) Then
-                NGC.pos(i).Typ = "Unknown"
+                globalVars.NGC.pos(i).Typ = "Unknown"
             Else
-                NGC.pos(i).Typ = row("type").ToString
+                globalVars.NGC.pos(i).Typ = row("type").ToString
             End If
-            NGC.pos(i).Magnitude = row("magnitude")
+            globalVars.NGC.pos(i).Magnitude = row("magnitude")
 
             ' Set "Unknown" when the magnitude type is missing
             If IsDBNull(row("mag_type")) Then
-                NGC.pos(i).MagAndType = "Unknown"
+                globalVars.NGC.pos(i).MagAndType = "Unknown"
             Else
-                NGC.pos(i).MagAndType = row("mag_type").ToString
+                globalVars.NGC.pos(i).MagAndType = row("mag_type").ToString
             End If
 
             ' A null diameter, brightness scale or size scale is stored as 0.
             If IsDBNull(row("diameter")) Then
-                NGC.pos(i).Diam = 0
+                globalVars.NGC.pos(i).Diam = 0
             Else
-                NGC.pos(i).Diam = row("diameter")
+                globalVars.NGC.pos(i).Diam = row("diameter")
             End If
 
             radegrees = row("ra_hrs")
             ramins = row("ra_mins")
-            HMStoDecimal(radegrees, ramins, 0, NGC.pos(i).Ra)
+            HMStoDecimal(radegrees, ramins, 0, globalVars.NGC.pos(i).Ra)
 
             decdegrees = row("dec_degs")
             decmins = row("dec_mins")
-            HMStoDecimal(decdegrees, decmins, 0, NGC.pos(i).Dec)
+            HMStoDecimal(decdegrees, decmins, 0, globalVars.NGC.pos(i).Dec)
 
             If IsDBNull(row("description")) Then
                 ' A null description becomes a single space, so ExpandedDesc still ends with ", "
                 ' and a space.
-                NGC.pos(i).desc = " "
+                globalVars.NGC.pos(i).desc = " "
             Else
-                NGC.pos(i).desc = row("description")
+                globalVars.NGC.pos(i).desc = row("description")
             End If
 
             If IsDBNull(row("brightness_scale")) Then
-                NGC.pos(i).BrightnessScale = 0
+                globalVars.NGC.pos(i).BrightnessScale = 0
             Else
-                NGC.pos(i).BrightnessScale = row("brightness_scale")
+                globalVars.NGC.pos(i).BrightnessScale = row("brightness_scale")
             End If
 
             If IsDBNull(row("size_scale")) Then
-                NGC.pos(i).SizeScale = 0
+                globalVars.NGC.pos(i).SizeScale = 0
             Else
-                NGC.pos(i).SizeScale = row("size_scale")
+                globalVars.NGC.pos(i).SizeScale = row("size_scale")
             End If
 
             ' The "#0.0" format always keeps one digit before the point. A magnitude of 12.34
             ' shows as 12.3, and a diameter of 0.5 as 0.5.
-            NGC.pos(i).ExpandedDesc = "Type:" & NGC.pos(i).Typ & ", Mag:" & Format(NGC.pos(i).Magnitude, "#0.0") & ", Size:" & Format(NGC.pos(i).Diam, "##0.0") & ", " & NGC.pos(i).desc
+            globalVars.NGC.pos(i).ExpandedDesc = "Type:" & globalVars.NGC.pos(i).Typ & ", Mag:" & Format(globalVars.NGC.pos(i).Magnitude, "#0.0") & ", Size:" & Format(globalVars.NGC.pos(i).Diam, "##0.0") & ", " & globalVars.NGC.pos(i).desc
             i = i + 1
 
 
             If i = limit Then
                 limit = limit + 1000
-                ReDim Preserve NGC.pos(limit)
+                ReDim Preserve globalVars.NGC.pos(limit)
             End If
 
         Next
 
-        NGC.Total = i - 1
-        ' This trims to i, leaving one spare slot past NGC.Total.
-        ReDim Preserve NGC.pos(i)
-        NGC.NGCLoaded = True
+        globalVars.NGC.Total = i - 1
+        ' This trims to i, leaving one spare slot past globalVars.NGC.Total.
+        ReDim Preserve globalVars.NGC.pos(i)
+        globalVars.NGC.NGCLoaded = True
 
     End Sub
 

@@ -67,7 +67,7 @@ Public Class frmImageLoad
             Next
             AWBMsg("Messier images inserted", "", msgType.Info)
         Catch ex As Exception
-            AWBMsg("ERROR: " & Err.Description, "", msgType.Error)
+            AWBMsg("ERROR: " & Err.Description, "", msgType.Errors)
         Finally
             cnn.Close()
         End Try

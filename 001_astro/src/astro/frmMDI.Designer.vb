@@ -31,6 +31,18 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsImageBrowser As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelpDonation As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelpTimeZones As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetupMyLocations As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjectsBestDoubleStars As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjectsGCVSStars As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjectsUGC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjectsLX200AlignStars As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemPlanetEvents As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemLunarEclipses As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemSolarEclipses As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsAgenda As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsNotes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsImageLoad As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsPopulateNGC As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblMoonToday As System.Windows.Forms.ToolStripStatusLabel
@@ -63,6 +75,18 @@ Partial Class frmMDI
         Me.mnuToolsImageBrowser = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHelpDonation = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHelpTimeZones = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSetupMyLocations = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjectsBestDoubleStars = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjectsGCVSStars = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjectsUGC = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjectsLX200AlignStars = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemPlanetEvents = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemLunarEclipses = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemSolarEclipses = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsAgenda = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsNotes = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsImageLoad = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsPopulateNGC = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblMoonToday = New System.Windows.Forms.ToolStripStatusLabel()
@@ -92,6 +116,7 @@ Partial Class frmMDI
         '
         'mnuSetup
         '
+        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupMyLocations})
         Me.mnuSetup.Name = "mnuSetup"
         Me.mnuSetup.Text = "&Setup"
         '
@@ -102,17 +127,20 @@ Partial Class frmMDI
         '
         'mnuObjects
         '
+        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsBestDoubleStars, Me.mnuObjectsGCVSStars, Me.mnuObjectsUGC, Me.mnuObjectsLX200AlignStars})
         Me.mnuObjects.Name = "mnuObjects"
         Me.mnuObjects.Text = "&Objects"
         '
         'mnuSolarSystem
         '
+        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemPlanetEvents, Me.mnuSolarSystemLunarEclipses, Me.mnuSolarSystemSolarEclipses})
         Me.mnuSolarSystem.Name = "mnuSolarSystem"
         Me.mnuSolarSystem.Text = "Solar S&ystem"
         '
         'mnuTools
         '
         Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser})
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsAgenda, Me.mnuToolsNotes})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "&Tools"
         '
@@ -178,6 +206,66 @@ Partial Class frmMDI
         '
         Me.mnuHelpTimeZones.Name = "mnuHelpTimeZones"
         Me.mnuHelpTimeZones.Text = "World &Time Zones"
+        '
+        'mnuSetupMyLocations
+        '
+        Me.mnuSetupMyLocations.Name = "mnuSetupMyLocations"
+        Me.mnuSetupMyLocations.Text = "&My Observation Locations"
+        '
+        'mnuObjectsBestDoubleStars
+        '
+        Me.mnuObjectsBestDoubleStars.Name = "mnuObjectsBestDoubleStars"
+        Me.mnuObjectsBestDoubleStars.Text = "Best &Double Stars"
+        '
+        'mnuObjectsGCVSStars
+        '
+        Me.mnuObjectsGCVSStars.Name = "mnuObjectsGCVSStars"
+        Me.mnuObjectsGCVSStars.Text = "&GCVS Variable Stars"
+        '
+        'mnuObjectsUGC
+        '
+        Me.mnuObjectsUGC.Name = "mnuObjectsUGC"
+        Me.mnuObjectsUGC.Text = "&UGC Objects"
+        '
+        'mnuObjectsLX200AlignStars
+        '
+        Me.mnuObjectsLX200AlignStars.Name = "mnuObjectsLX200AlignStars"
+        Me.mnuObjectsLX200AlignStars.Text = "&LX200 Alignment Stars"
+        '
+        'mnuSolarSystemPlanetEvents
+        '
+        Me.mnuSolarSystemPlanetEvents.Name = "mnuSolarSystemPlanetEvents"
+        Me.mnuSolarSystemPlanetEvents.Text = "&Planet Events"
+        '
+        'mnuSolarSystemLunarEclipses
+        '
+        Me.mnuSolarSystemLunarEclipses.Name = "mnuSolarSystemLunarEclipses"
+        Me.mnuSolarSystemLunarEclipses.Text = "&Lunar Eclipses"
+        '
+        'mnuSolarSystemSolarEclipses
+        '
+        Me.mnuSolarSystemSolarEclipses.Name = "mnuSolarSystemSolarEclipses"
+        Me.mnuSolarSystemSolarEclipses.Text = "&Solar Eclipses"
+        '
+        'mnuToolsAgenda
+        '
+        Me.mnuToolsAgenda.Name = "mnuToolsAgenda"
+        Me.mnuToolsAgenda.Text = "Observation &Agenda"
+        '
+        'mnuToolsNotes
+        '
+        Me.mnuToolsNotes.Name = "mnuToolsNotes"
+        Me.mnuToolsNotes.Text = "Observation &Notes"
+        '
+        'mnuToolsImageLoad
+        '
+        Me.mnuToolsImageLoad.Name = "mnuToolsImageLoad"
+        Me.mnuToolsImageLoad.Text = "Load &Images"
+        '
+        'mnuToolsPopulateNGC
+        '
+        Me.mnuToolsPopulateNGC.Name = "mnuToolsPopulateNGC"
+        Me.mnuToolsPopulateNGC.Text = "Populate NGC &Sizes"
         '
         'StatusStrip1
         '

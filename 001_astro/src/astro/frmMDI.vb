@@ -10,6 +10,8 @@ Public Class frmMDI
 
     Private Sub frmMDI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            ' The developer tools are on the Tools menu only when the program's switch allows them.
+            If Not globalConsts.gDisableDevFeatures Then mnuTools.DropDownItems.AddRange(New ToolStripItem() {mnuToolsImageLoad, mnuToolsPopulateNGC})
             ' A menu shows once a screen of its group is in the program.
             For Each m As ToolStripMenuItem In MenuStrip1.Items
                 m.Visible = m.HasDropDownItems
@@ -170,6 +172,56 @@ Public Class frmMDI
 
     Private Sub mnuToolsImageBrowser_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsImageBrowser.Click
         ShowChild(New frmImageBrowser)
+    End Sub
+
+    Private Sub mnuSetupMyLocations_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupMyLocations.Click
+        ShowChild(New frmMyLocations)
+    End Sub
+
+    Private Sub mnuObjectsBestDoubleStars_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsBestDoubleStars.Click
+        ShowChild(New frmBestDoubleStars)
+    End Sub
+
+    Private Sub mnuObjectsGCVSStars_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsGCVSStars.Click
+        ShowChild(New frmGCVSStars)
+    End Sub
+
+    Private Sub mnuObjectsUGC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsUGC.Click
+        ShowChild(New frmUGC)
+    End Sub
+
+    Private Sub mnuObjectsLX200AlignStars_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsLX200AlignStars.Click
+        ShowChild(New frmLX200AlignStars)
+    End Sub
+
+    Private Sub mnuSolarSystemPlanetEvents_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemPlanetEvents.Click
+        ShowChild(New frmPlanetEvents)
+    End Sub
+
+    Private Sub mnuSolarSystemLunarEclipses_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemLunarEclipses.Click
+        ShowChild(New frmLunarEclipse)
+    End Sub
+
+    Private Sub mnuSolarSystemSolarEclipses_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemSolarEclipses.Click
+        ShowChild(New frmSolarEclipse)
+    End Sub
+
+    Private Sub mnuToolsAgenda_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsAgenda.Click
+        ShowChild(New frmAgenda)
+    End Sub
+
+    Private Sub mnuToolsNotes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsNotes.Click
+        ShowChild(New frmNotes)
+    End Sub
+
+    Private Sub mnuToolsImageLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsImageLoad.Click
+        Dim f As New frmImageLoad
+        f.ShowDialog(Me)
+    End Sub
+
+    Private Sub mnuToolsPopulateNGC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsPopulateNGC.Click
+        Dim f As New PopulateNGC
+        f.ShowDialog(Me)
     End Sub
 
 #End Region
