@@ -40,6 +40,18 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsClocks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsFrmClocks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupTelescopes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetupMyLocations As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjectsBestDoubleStars As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjectsGCVSStars As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjectsUGC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjectsLX200AlignStars As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemPlanetEvents As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemLunarEclipses As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemSolarEclipses As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsAgenda As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsNotes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsImageLoad As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsPopulateNGC As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblMoonToday As System.Windows.Forms.ToolStripStatusLabel
@@ -81,6 +93,18 @@ Partial Class frmMDI
         Me.mnuToolsClocks = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsFrmClocks = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupTelescopes = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSetupMyLocations = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjectsBestDoubleStars = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjectsGCVSStars = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjectsUGC = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjectsLX200AlignStars = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemPlanetEvents = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemLunarEclipses = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemSolarEclipses = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsAgenda = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsNotes = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsImageLoad = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsPopulateNGC = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblMoonToday = New System.Windows.Forms.ToolStripStatusLabel()
@@ -110,7 +134,7 @@ Partial Class frmMDI
         '
         'mnuSetup
         '
-        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupTelescopes})
+        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupTelescopes, Me.mnuSetupMyLocations})
         Me.mnuSetup.Name = "mnuSetup"
         Me.mnuSetup.Text = "&Setup"
         '
@@ -121,19 +145,19 @@ Partial Class frmMDI
         '
         'mnuObjects
         '
-        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsVisibility})
+        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsVisibility, Me.mnuObjectsBestDoubleStars, Me.mnuObjectsGCVSStars, Me.mnuObjectsUGC, Me.mnuObjectsLX200AlignStars})
         Me.mnuObjects.Name = "mnuObjects"
         Me.mnuObjects.Text = "&Objects"
         '
         'mnuSolarSystem
         '
-        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemSun, Me.mnuSolarSystemMoon, Me.mnuSolarSystemJupiter, Me.mnuSolarSystemSaturn})
+        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemSun, Me.mnuSolarSystemMoon, Me.mnuSolarSystemJupiter, Me.mnuSolarSystemSaturn, Me.mnuSolarSystemPlanetEvents, Me.mnuSolarSystemLunarEclipses, Me.mnuSolarSystemSolarEclipses})
         Me.mnuSolarSystem.Name = "mnuSolarSystem"
         Me.mnuSolarSystem.Text = "Solar S&ystem"
         '
         'mnuTools
         '
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsTimer, Me.mnuToolsClocks, Me.mnuToolsFrmClocks})
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsTimer, Me.mnuToolsClocks, Me.mnuToolsFrmClocks, Me.mnuToolsAgenda, Me.mnuToolsNotes})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "&Tools"
         '
@@ -244,6 +268,66 @@ Partial Class frmMDI
         '
         Me.mnuToolsClocks.Name = "mnuToolsClocks"
         Me.mnuToolsClocks.Text = "&Clocks"
+        '
+        'mnuSetupMyLocations
+        '
+        Me.mnuSetupMyLocations.Name = "mnuSetupMyLocations"
+        Me.mnuSetupMyLocations.Text = "&My Observation Locations"
+        '
+        'mnuObjectsBestDoubleStars
+        '
+        Me.mnuObjectsBestDoubleStars.Name = "mnuObjectsBestDoubleStars"
+        Me.mnuObjectsBestDoubleStars.Text = "Best &Double Stars"
+        '
+        'mnuObjectsGCVSStars
+        '
+        Me.mnuObjectsGCVSStars.Name = "mnuObjectsGCVSStars"
+        Me.mnuObjectsGCVSStars.Text = "&GCVS Variable Stars"
+        '
+        'mnuObjectsUGC
+        '
+        Me.mnuObjectsUGC.Name = "mnuObjectsUGC"
+        Me.mnuObjectsUGC.Text = "&UGC Objects"
+        '
+        'mnuObjectsLX200AlignStars
+        '
+        Me.mnuObjectsLX200AlignStars.Name = "mnuObjectsLX200AlignStars"
+        Me.mnuObjectsLX200AlignStars.Text = "&LX200 Alignment Stars"
+        '
+        'mnuSolarSystemPlanetEvents
+        '
+        Me.mnuSolarSystemPlanetEvents.Name = "mnuSolarSystemPlanetEvents"
+        Me.mnuSolarSystemPlanetEvents.Text = "&Planet Events"
+        '
+        'mnuSolarSystemLunarEclipses
+        '
+        Me.mnuSolarSystemLunarEclipses.Name = "mnuSolarSystemLunarEclipses"
+        Me.mnuSolarSystemLunarEclipses.Text = "&Lunar Eclipses"
+        '
+        'mnuSolarSystemSolarEclipses
+        '
+        Me.mnuSolarSystemSolarEclipses.Name = "mnuSolarSystemSolarEclipses"
+        Me.mnuSolarSystemSolarEclipses.Text = "&Solar Eclipses"
+        '
+        'mnuToolsAgenda
+        '
+        Me.mnuToolsAgenda.Name = "mnuToolsAgenda"
+        Me.mnuToolsAgenda.Text = "Observation &Agenda"
+        '
+        'mnuToolsNotes
+        '
+        Me.mnuToolsNotes.Name = "mnuToolsNotes"
+        Me.mnuToolsNotes.Text = "Observation &Notes"
+        '
+        'mnuToolsImageLoad
+        '
+        Me.mnuToolsImageLoad.Name = "mnuToolsImageLoad"
+        Me.mnuToolsImageLoad.Text = "Load &Images"
+        '
+        'mnuToolsPopulateNGC
+        '
+        Me.mnuToolsPopulateNGC.Name = "mnuToolsPopulateNGC"
+        Me.mnuToolsPopulateNGC.Text = "Populate NGC &Sizes"
         '
         'StatusStrip1
         '
