@@ -74,7 +74,9 @@ public class AWBTimeFrmMain : System.Windows.Forms.Form
 
 				// Split up the response
                 const char SPACE = ' ';
-                string[] NISTResponseStringArray = NISTResponse.Split(SPACE);
+                // The server frames its line with line feeds, which are trimmed so that they do not
+                // stay on the first and last fields.
+                string[] NISTResponseStringArray = NISTResponse.Trim().Split(SPACE);
                 // Indexes 0 to 7 are read below, and fewer than nine space-separated fields is
                 // treated as an unrecognised format. The raw text above has already been stored by
                 // then.
@@ -141,8 +143,8 @@ public class AWBTimeFrmMain : System.Windows.Forms.Form
 		StringBuilder NISTResponse = new StringBuilder();
 		try
 		{
-			// Setup client with the NIST address and port
-			using (TcpClient TCPClient = new TcpClient("time.nist.gov", 13))
+			// Setup client with the NIST address and port (settings NISTServerName/NISTServerPort, by default time.nist.gov and 13)
+			using (TcpClient TCPClient = new TcpClient(astro.globalSettings.NISTServerName, astro.globalSettings.NISTServerPort))
 			{
 				// Connected to NIST, read all data into a string
 				while (TCPClient.Connected)

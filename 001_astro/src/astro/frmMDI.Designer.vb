@@ -39,6 +39,7 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsTimer As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsClocks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsFrmClocks As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsNISTTime As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupTelescopes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupMyLocations As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsBestDoubleStars As System.Windows.Forms.ToolStripMenuItem
@@ -92,6 +93,7 @@ Partial Class frmMDI
         Me.mnuToolsTimer = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsClocks = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsFrmClocks = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsNISTTime = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupTelescopes = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupMyLocations = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsBestDoubleStars = New System.Windows.Forms.ToolStripMenuItem()
@@ -157,7 +159,7 @@ Partial Class frmMDI
         '
         'mnuTools
         '
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsTimer, Me.mnuToolsClocks, Me.mnuToolsFrmClocks, Me.mnuToolsAgenda, Me.mnuToolsNotes})
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsTimer, Me.mnuToolsClocks, Me.mnuToolsFrmClocks, Me.mnuToolsNISTTime, Me.mnuToolsAgenda, Me.mnuToolsNotes})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "&Tools"
         '
@@ -218,6 +220,11 @@ Partial Class frmMDI
         '
         Me.mnuToolsFrmClocks.Name = "mnuToolsFrmClocks"
         Me.mnuToolsFrmClocks.Text = "&Clocks"
+        '
+        'mnuToolsNISTTime
+        '
+        Me.mnuToolsNISTTime.Name = "mnuToolsNISTTime"
+        Me.mnuToolsNISTTime.Text = "&NIST Time"
         '
         'mnuSetupTelescopes
         '

@@ -216,6 +216,10 @@ Public Class frmMDI
         ShowChild(New frmClocks)
     End Sub
 
+    Private Sub mnuToolsNISTTime_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsNISTTime.Click
+        ShowChild(New AWBTime.AWBTimeFrmMain)
+    End Sub
+
     Private Sub mnuSetupTelescopes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupTelescopes.Click
         ShowChild(New AWBScopeCalculations.frmMaintainTelescopes)
     End Sub

@@ -614,6 +614,10 @@ public sealed class globalSettings
 
 	public static bool GlobeShowEarthAxisTilt;
 
+	public static string NISTServerName;
+
+	public static int NISTServerPort;
+
 	/// <summary>
 	/// Loads every preference from the settings file into the static fields. Call it at startup
 	/// before any field is read. Until then, fields hold only their type defaults or the two
@@ -942,6 +946,8 @@ public sealed class globalSettings
 			GlobeShowLongitudeLabels = mySettings.GlobeShowLongitudeLabels;
 			GlobeShowLatitudeLabels = mySettings.GlobeShowLatitudeLabels;
 			GlobeShowEarthAxisTilt = mySettings.GlobeShowEarthAxisTilt;
+			NISTServerName = mySettings.NISTServerName;
+			NISTServerPort = mySettings.NISTServerPort;
 		}
 		catch (Exception ex)
 		{

@@ -470,6 +470,10 @@ namespace astro.BAL {
 
         // Globe Options - End
 
+        // NIST Time screen: the daytime server it asks for UTC
+        public string? NISTServerName { get; set; } = "time.nist.gov";
+        public int NISTServerPort { get; set; } = 13;
+
         // --- Helper methods for persistence ---
         // Method to LOAD settings from the file
         public static MyAppSettings? Load(string pConfigPath) {
