@@ -1,0 +1,134 @@
+''' <summary>
+''' The notes (file records) and my observation locations screens opened from the main menu, and
+''' the location list of values; seed rows are those of DAL/AWB.seed.sql.
+''' </summary>
+<Collection("The program")>
+Public Class NotesAndLocationsTests
+    Private ReadOnly app As TheProgram
+
+    Public Sub New(ByVal pApp As TheProgram)
+        app = pApp
+        TheDatabases.Fresh()
+    End Sub
+
+    Private Shared Function Column(ByVal pGrid As DataGridView, ByVal pName As String) As List(Of String)
+        Return pGrid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(pName).Value & "")).ToList()
+    End Function
+
+    <Fact>
+    Public Sub ANotesRecordIsAddedAmendedAndDeleted()
+        Dim notes As astro.frmNotes = Nothing
+        app.OnUI(Sub()
+                     app.Main.mnuToolsNotes.PerformClick()
+                     notes = app.Main.MdiChildren.OfType(Of astro.frmNotes)().Single()
+                     notes.cmdAdd.PerformClick()
+                     notes.txtAddNewShortDescription.Text = "Marathon"
+                     notes.txtAddNewDescription.Text = "Checklist for the March Messier marathon"
+                     notes.txtAddNewFileName.Text = "$AWBHOME\Notes\Marathon.txt"
+                 End Sub)
+        Try
+            Assert.Equal({"Record created"}, Dialogs.Answering(app, Sub() notes.CmdAddRecOK.PerformClick()))
+            app.OnUI(Sub()
+                         Assert.Equal({"Observing log", "Equipment list", "Marathon"}, Column(notes.grdDataGrid2, "shortdescription"))
+                         ModalForms.SelectRow(notes.grdDataGrid2, "shortdescription", "Marathon")
+                         notes.CmdAmend.PerformClick()
+                         notes.txtAddNewShortDescription.Text = "Messier marathon"
+                     End Sub)
+            Assert.Equal({"Record updated"}, Dialogs.Answering(app, Sub() notes.CmdAddRecOK.PerformClick()))
+            app.OnUI(Sub()
+                         Assert.Equal({"Observing log", "Equipment list", "Messier marathon"}, Column(notes.grdDataGrid2, "shortdescription"))
+                         ModalForms.SelectRow(notes.grdDataGrid2, "shortdescription", "Messier marathon")
+                     End Sub)
+            Dim said = Dialogs.Answering(app, Sub() notes.cmdDelete.PerformClick(), DialogResult.OK)
+            Assert.Equal({"Delete record for  'Messier marathon'; are you sure?"}, said)
+            app.OnUI(Sub() Assert.Equal({"Observing log", "Equipment list"}, Column(notes.grdDataGrid2, "shortdescription")))
+        Finally
+            app.OnUI(Sub() notes.Close())
+        End Try
+    End Sub
+
+    Private Function OpenMyLocations() As astro.frmMyLocations
+        app.Main.mnuSetupMyLocations.PerformClick()
+        Return app.Main.MdiChildren.OfType(Of astro.frmMyLocations)().Single()
+    End Function
+
+    <Fact>
+    Public Sub AnEditedLocationIsSavedAndShownNextTime()
+        Dim locations As astro.frmMyLocations = Nothing
+        app.OnUI(Sub()
+                     locations = OpenMyLocations()
+                     Assert.Equal("Paris Observatory", locations.txtName_9.Text)
+                     locations.txtName_9.Text = "Meudon Observatory"
+                     locations.txtlatitude_9.Text = "48.81"
+                     locations.txtLongitude_9.Text = "2.23"
+                 End Sub)
+        Assert.Equal({"All Locations saved"}, Dialogs.Answering(app, Sub() locations.cmdSave.PerformClick()))
+        app.OnUI(Sub()
+                     locations.Close()
+                     locations = OpenMyLocations()
+                     Try
+                         Assert.Equal("Meudon Observatory", locations.txtName_9.Text)
+                         Assert.Equal("48.81", locations.txtlatitude_9.Text)
+                         Assert.Equal("2.23", locations.txtLongitude_9.Text)
+                         Assert.Equal("Royal Observatory Greenwich", locations.txtName_0.Text)
+                     Finally
+                         locations.Close()
+                     End Try
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ALocationWithoutANameIsRefusedAndNothingIsSaved()
+        Dim locations As astro.frmMyLocations = Nothing
+        app.OnUI(Sub()
+                     locations = OpenMyLocations()
+                     locations.txtName_8.Text = ""
+                     locations.txtlatitude_7.Text = "-31.5"
+                 End Sub)
+        Dim said = Dialogs.Answering(app, Sub() locations.cmdSave.PerformClick())
+        Assert.Equal({"A location must specify a name, latitude and longitude or all must be blank"}, said)
+        app.OnUI(Sub()
+                     locations.Close()
+                     locations = OpenMyLocations()
+                     Try
+                         Assert.Equal("Roque de los Muchachos", locations.txtName_8.Text)
+                         Assert.Equal("-31.27", locations.txtlatitude_7.Text)
+                     Finally
+                         locations.Close()
+                     End Try
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ACityIsPickedByCountryFromTheLocationList()
+        Dim lov As New astro.frmLocationLOV
+        lov.LOVParams.Initialize()
+        ModalForms.Answering(app, Sub() lov.ShowDialog(app.Main),
+                             Function(f) f Is lov,
+                             Sub(f)
+                                 Assert.Equal({"My Locations", "Australia", "Ireland", "United Kingdom", "United States"}, lov.LstLocations.Items.Cast(Of String)())
+                                 lov.LstLocations.SelectedIndex = 3
+                                 Assert.Equal({"Edinburgh", "London", "Manchester"}, Column(lov.grdPlaces2, "name"))
+                                 ModalForms.SelectRow(lov.grdPlaces2, "name", "London")
+                                 lov.cmdOk.PerformClick()
+                             End Sub)
+        Assert.Equal("-0.13", lov.LOVParams.OutParams(0))
+        Assert.Equal("51.51", lov.LOVParams.OutParams(1))
+    End Sub
+
+    ''' <summary>
+    ''' The code binds its values with SqlDbType (Float, NVarChar, Int); they must reach the
+    ''' database as numbers and text, not as the DbType of the same number.
+    ''' </summary>
+    <Fact>
+    Public Sub ValuesAreStoredWithTheTypesTheCodeGivesThem()
+        app.OnUI(Sub()
+                     Assert.True(astro.SQLRoutines.updateMyLocations(1, "Royal Observatory Greenwich", -0.0015F, 51.4769F))
+                     Assert.True(astro.SQLRoutines.updateFileManager(5, "Equipment list", "Telescopes, eyepieces and filters", "$AWBHOME\Notes\Equipment.txt"))
+                 End Sub)
+        Assert.Equal("real real text", TheDatabases.Scalar("SELECT typeof(latitude) || ' ' || typeof(longitude) || ' ' || typeof(name) FROM cities WHERE ID = 1"))
+        Assert.Equal(51.4769, CDbl(TheDatabases.Scalar("SELECT latitude FROM cities WHERE ID = 1")), 4)
+        Assert.Equal("text", TheDatabases.Scalar("SELECT typeof(full_description) FROM filemanager WHERE ID = 5"))
+    End Sub
+
+End Class
