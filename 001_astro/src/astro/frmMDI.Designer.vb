@@ -31,6 +31,15 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsImageBrowser As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelpDonation As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelpTimeZones As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjectsVisibility As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemSun As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemMoon As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemJupiter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemSaturn As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsTimer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsClocks As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsFrmClocks As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetupTelescopes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupMyLocations As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsBestDoubleStars As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsGCVSStars As System.Windows.Forms.ToolStripMenuItem
@@ -75,6 +84,15 @@ Partial Class frmMDI
         Me.mnuToolsImageBrowser = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHelpDonation = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHelpTimeZones = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjectsVisibility = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemSun = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemMoon = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemJupiter = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemSaturn = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsTimer = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsClocks = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsFrmClocks = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSetupTelescopes = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupMyLocations = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsBestDoubleStars = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsGCVSStars = New System.Windows.Forms.ToolStripMenuItem()
@@ -116,7 +134,7 @@ Partial Class frmMDI
         '
         'mnuSetup
         '
-        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupMyLocations})
+        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupTelescopes, Me.mnuSetupMyLocations})
         Me.mnuSetup.Name = "mnuSetup"
         Me.mnuSetup.Text = "&Setup"
         '
@@ -127,20 +145,19 @@ Partial Class frmMDI
         '
         'mnuObjects
         '
-        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsBestDoubleStars, Me.mnuObjectsGCVSStars, Me.mnuObjectsUGC, Me.mnuObjectsLX200AlignStars})
+        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsVisibility, Me.mnuObjectsBestDoubleStars, Me.mnuObjectsGCVSStars, Me.mnuObjectsUGC, Me.mnuObjectsLX200AlignStars})
         Me.mnuObjects.Name = "mnuObjects"
         Me.mnuObjects.Text = "&Objects"
         '
         'mnuSolarSystem
         '
-        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemPlanetEvents, Me.mnuSolarSystemLunarEclipses, Me.mnuSolarSystemSolarEclipses})
+        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemSun, Me.mnuSolarSystemMoon, Me.mnuSolarSystemJupiter, Me.mnuSolarSystemSaturn, Me.mnuSolarSystemPlanetEvents, Me.mnuSolarSystemLunarEclipses, Me.mnuSolarSystemSolarEclipses})
         Me.mnuSolarSystem.Name = "mnuSolarSystem"
         Me.mnuSolarSystem.Text = "Solar S&ystem"
         '
         'mnuTools
         '
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser})
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsAgenda, Me.mnuToolsNotes})
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsTimer, Me.mnuToolsClocks, Me.mnuToolsFrmClocks, Me.mnuToolsAgenda, Me.mnuToolsNotes})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "&Tools"
         '
@@ -197,6 +214,16 @@ Partial Class frmMDI
         Me.mnuToolsImageBrowser.Name = "mnuToolsImageBrowser"
         Me.mnuToolsImageBrowser.Text = "&Image Browser"
         '
+        'mnuToolsFrmClocks
+        '
+        Me.mnuToolsFrmClocks.Name = "mnuToolsFrmClocks"
+        Me.mnuToolsFrmClocks.Text = "&Clocks"
+        '
+        'mnuSetupTelescopes
+        '
+        Me.mnuSetupTelescopes.Name = "mnuSetupTelescopes"
+        Me.mnuSetupTelescopes.Text = "&Maintain Telescopes"
+        '
         'mnuHelpDonation
         '
         Me.mnuHelpDonation.Name = "mnuHelpDonation"
@@ -206,6 +233,41 @@ Partial Class frmMDI
         '
         Me.mnuHelpTimeZones.Name = "mnuHelpTimeZones"
         Me.mnuHelpTimeZones.Text = "World &Time Zones"
+        '
+        'mnuObjectsVisibility
+        '
+        Me.mnuObjectsVisibility.Name = "mnuObjectsVisibility"
+        Me.mnuObjectsVisibility.Text = "Object &Visibility"
+        '
+        'mnuSolarSystemSun
+        '
+        Me.mnuSolarSystemSun.Name = "mnuSolarSystemSun"
+        Me.mnuSolarSystemSun.Text = "Sun &Rise && Set"
+        '
+        'mnuSolarSystemMoon
+        '
+        Me.mnuSolarSystemMoon.Name = "mnuSolarSystemMoon"
+        Me.mnuSolarSystemMoon.Text = "&Moon Data"
+        '
+        'mnuSolarSystemJupiter
+        '
+        Me.mnuSolarSystemJupiter.Name = "mnuSolarSystemJupiter"
+        Me.mnuSolarSystemJupiter.Text = "&Jupiter's Satellites"
+        '
+        'mnuSolarSystemSaturn
+        '
+        Me.mnuSolarSystemSaturn.Name = "mnuSolarSystemSaturn"
+        Me.mnuSolarSystemSaturn.Text = "&Saturn's Satellites"
+        '
+        'mnuToolsTimer
+        '
+        Me.mnuToolsTimer.Name = "mnuToolsTimer"
+        Me.mnuToolsTimer.Text = "&Timer"
+        '
+        'mnuToolsClocks
+        '
+        Me.mnuToolsClocks.Name = "mnuToolsClocks"
+        Me.mnuToolsClocks.Text = "&Clocks"
         '
         'mnuSetupMyLocations
         '
