@@ -32,11 +32,28 @@ Module StartUp
         Else
             globalSettings.ResetAllToDefaultValues()
         End If
+        CopyPlaceToMySettings()
         If Not IO.File.Exists(folder & "\telescopes.xml") Then
             Using telescopes As New DataSet("NewDataSet")
                 telescopes.Tables.Add("row").Columns.AddRange({New DataColumn("make"), New DataColumn("model"), New DataColumn("aperture"), New DataColumn("fratio")})
                 telescopes.WriteXml(folder & "\telescopes.xml", XmlWriteMode.WriteSchema)
             End Using
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The VB screens read the observing place from My.Settings, the C# screens and Preferences
+    ''' from globalSettings (MySettings.config): this gives the VB side the saved place. Both hold
+    ''' degrees north and east positive; My.Settings.TimeZone is the zone's standard offset in whole
+    ''' hours east of UT and DayLightSaving 1 while the zone keeps summer time today (the EvroRio
+    ''' routines take local time = UT + TimeZone + DayLightSaving).
+    ''' </summary>
+    Friend Sub CopyPlaceToMySettings()
+        My.Settings.latitude = CSng(globalSettings.UserLatitude)
+        My.Settings.longitude = CSng(globalSettings.UserLongitude)
+        If globalSettings.UserTZInfo IsNot Nothing Then
+            My.Settings.TimeZone = CInt(globalSettings.UserTZInfo.BaseUtcOffset.TotalHours)
+            My.Settings.DayLightSaving = If(globalSettings.UserTZInfo.IsDaylightSavingTime(DateTime.UtcNow), 1, 0)
         End If
     End Sub
 

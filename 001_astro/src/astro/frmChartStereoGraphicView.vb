@@ -1072,7 +1072,7 @@ Public Class FrmChartStereoGraphicView
         'show preferences with the filters displayed
         Try
             Dim lfrmPref As New frmPreferences
-            lfrmPref.TabPreferences.SelectedIndex = 3
+            lfrmPref.TabPreferences.SelectedIndex = globalConsts.gNGCFilterTabIndex
 
             lfrmPref.ShowDialog()
 

@@ -150,8 +150,7 @@ Partial Public Class frmChartsClassicView
     Private Sub showNGCFilter_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles showNGCFilter.Click
         Try
             Dim prefs As New frmPreferences()
-            ' SelectedIndex is zero-based, so 3 opens the fourth tab.
-            prefs.TabPreferences.SelectedIndex = 3
+            prefs.TabPreferences.SelectedIndex = globalConsts.gNGCFilterTabIndex
             prefs.ShowDialog()
         Catch ex As Exception
             UtlErr(ex.Message, MethodBase.GetCurrentMethod().Name)

@@ -40,6 +40,7 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsClocks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsFrmClocks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsNISTTime As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetupPreferences As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupTelescopes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupMyLocations As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsBestDoubleStars As System.Windows.Forms.ToolStripMenuItem
@@ -95,6 +96,7 @@ Partial Class frmMDI
         Me.mnuToolsClocks = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsFrmClocks = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsNISTTime = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSetupPreferences = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupTelescopes = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupMyLocations = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsBestDoubleStars = New System.Windows.Forms.ToolStripMenuItem()
@@ -138,7 +140,7 @@ Partial Class frmMDI
         '
         'mnuSetup
         '
-        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupTelescopes, Me.mnuSetupMyLocations})
+        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupPreferences, Me.mnuSetupTelescopes, Me.mnuSetupMyLocations})
         Me.mnuSetup.Name = "mnuSetup"
         Me.mnuSetup.Text = "&Setup"
         '
@@ -227,6 +229,11 @@ Partial Class frmMDI
         '
         Me.mnuToolsNISTTime.Name = "mnuToolsNISTTime"
         Me.mnuToolsNISTTime.Text = "&NIST Time"
+        '
+        'mnuSetupPreferences
+        '
+        Me.mnuSetupPreferences.Name = "mnuSetupPreferences"
+        Me.mnuSetupPreferences.Text = "&Preferences"
         '
         'mnuSetupTelescopes
         '

@@ -16,6 +16,7 @@ Public Class frmMDI
             For Each m As ToolStripMenuItem In MenuStrip1.Items
                 m.Visible = m.HasDropDownItems
             Next
+            If globalSettings.StartupMDIMaximised Then WindowState = FormWindowState.Maximized
             ShowMDITodaysSunAndMoon(Today)
             RestablishMDILogo()
         Catch ex As Exception
@@ -39,12 +40,13 @@ Public Class frmMDI
             Dim bmp As New Bitmap(client.ClientSize.Width, client.ClientSize.Height)
             Using g As Graphics = Graphics.FromImage(bmp)
                 Dim area As New Rectangle(0, 0, bmp.Width, bmp.Height)
-                If My.Settings.MDIGradient = "Y" Then
-                    Using br As New Drawing2D.LinearGradientBrush(area, My.Settings.MDISolidColour, Color.Black, Drawing2D.LinearGradientMode.Vertical)
+                ' The colours Preferences edits (its Startup tab).
+                If globalSettings.StartupMDIGradient Then
+                    Using br As New Drawing2D.LinearGradientBrush(area, globalSettings.StartupColourMDIGradientStart, globalSettings.StartupColourMDIGradientEnd, Drawing2D.LinearGradientMode.Vertical)
                         g.FillRectangle(br, area)
                     End Using
                 Else
-                    g.Clear(My.Settings.MDISolidColour)
+                    g.Clear(globalSettings.StartupMDISolidColour)
                 End If
                 Dim logo As Image = My.Resources.splash
                 g.DrawImage(logo, (bmp.Width - logo.Width) \ 2, (bmp.Height - logo.Height) \ 2, logo.Width, logo.Height)
@@ -218,6 +220,22 @@ Public Class frmMDI
 
     Private Sub mnuToolsNISTTime_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsNISTTime.Click
         ShowChild(New AWBTime.AWBTimeFrmMain)
+    End Sub
+
+    ''' <summary>
+    ''' The settings dialog. The VB screens read the place and time zone from My.Settings, so the
+    ''' ones saved there are copied over when it closes, and the status bar's sun and moon follow.
+    ''' </summary>
+    Private Sub mnuSetupPreferences_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupPreferences.Click
+        Try
+            Using f As New frmPreferences
+                f.ShowDialog(Me)
+            End Using
+            StartUp.CopyPlaceToMySettings()
+            ShowMDITodaysSunAndMoon(Today)
+        Catch ex As Exception
+            UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
     End Sub
 
     Private Sub mnuSetupTelescopes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupTelescopes.Click

@@ -475,10 +475,12 @@ namespace astro
                 {
                     SaveApplicationSettings(true);
 
+#if DEVICE_FORMS
                     using (var frm = new AWBASCOMFilterWheelControl.ASCOMFilterWheelFrmMain())
                     {
                         frm.ShowDialog();
                     }
+#endif
 
 
                 }
@@ -502,10 +504,12 @@ namespace astro
                 {
                     SaveApplicationSettings(true);
 
+#if DEVICE_FORMS
                     using (var frm = new AWB_ASCOM_Focuser.ASCOMfocuserFrmMain())
                     {
                         frm.ShowDialog();
                     }
+#endif
 
                 }
 

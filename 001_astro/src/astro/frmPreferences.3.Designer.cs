@@ -87,7 +87,7 @@ namespace astro
 
 
 		public System.Windows.Forms.TabPage _TabNGCFilter;
-		public System.Windows.Forms.Panel _TabNGCBestFilter;
+		public System.Windows.Forms.TabPage _TabNGCBestFilter;
 
 		[System.Diagnostics.DebuggerStepThrough()]
 		private void InitializeComponentPart4()

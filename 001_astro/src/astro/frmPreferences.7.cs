@@ -82,8 +82,8 @@ namespace astro
                 // These globals are written only after both range checks pass. A rejected entry
                 // never reaches them.
                 globalSettings.UserLongitude = longitude;
-                txtCalcLatitude.Text = (globalSettings.UserLatitude).ToString("-00.0###;+00.0###", CultureInfo.InvariantCulture);
-                txtCalcLongitude.Text = (globalSettings.UserLongitude).ToString("-000.0###;+000.0###", CultureInfo.InvariantCulture);
+                txtCalcLatitude.Text = (globalSettings.UserLatitude).ToString("+00.0###;-00.0###", CultureInfo.InvariantCulture);
+                txtCalcLongitude.Text = (globalSettings.UserLongitude).ToString("+000.0###;-000.0###", CultureInfo.InvariantCulture);
                 retval = true;
             }
             catch (Exception ex)

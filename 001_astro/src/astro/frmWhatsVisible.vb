@@ -137,9 +137,9 @@ Public Class frmWhatsVisible
     Private Sub cmdNGCFilter_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNGCFilter.Click
         Try
             Dim frmNgcFilter As New frmPreferences
-            ' Opens the preferences form modally on tab index 3. The query is not rerun when it
+            ' Opens the preferences form modally on its NGC filter tab. The query is not rerun when it
             ' closes.
-            frmNgcFilter.TabPreferences.SelectedIndex = 3
+            frmNgcFilter.TabPreferences.SelectedIndex = globalConsts.gNGCFilterTabIndex
             frmNgcFilter.ShowDialog()
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name)
