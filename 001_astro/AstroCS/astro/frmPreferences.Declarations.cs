@@ -601,7 +601,6 @@ namespace astro
         public System.Windows.Forms.CheckBox cbDrawMilkyWayInnerRegion { get => _cbDrawMilkyWayInnerRegion; set => _cbDrawMilkyWayInnerRegion = value; }
         public System.Windows.Forms.CheckBox cbDrawMilkyWayOuterRegion { get => _cbDrawMilkyWayOuterRegion; set => _cbDrawMilkyWayOuterRegion = value; }
         public System.Windows.Forms.PictureBox picColourDemo { get => _picColourDemo; set => _picColourDemo = value; }
-        public System.Windows.Forms.GroupBox gbShowNGCICBoth { get => _gbShowNGCICBoth; set => _gbShowNGCICBoth = value; }
         public System.Windows.Forms.RadioButton rgNGCFilterShownNGCandIC { get => _rgNGCFilterShownNGCandIC; set => _rgNGCFilterShownNGCandIC = value; }
         public System.Windows.Forms.RadioButton rgNGCFilterShownICOnly { get => _rgNGCFilterShownICOnly; set => _rgNGCFilterShownICOnly = value; }
         public System.Windows.Forms.RadioButton rgNGCFilterShownNGCOnly { get => _rgNGCFilterShownNGCOnly; set => _rgNGCFilterShownNGCOnly = value; }

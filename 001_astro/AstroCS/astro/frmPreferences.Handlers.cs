@@ -346,7 +346,8 @@ namespace astro
         #region NGC filter
 
         /// <summary>
-        /// The NGC/IC criteria apply only while the filter is on, so they can be changed only then.
+        /// The filter's criteria (types, magnitude and size) apply only while it is on, so they can
+        /// be changed only then; the NGC / IC / both choice applies either way.
         /// </summary>
         private void RgNGCFilterOn_CheckedChanged(object sender, EventArgs e)
         {
@@ -356,7 +357,6 @@ namespace astro
                 gbShowNGCTypes.Enabled = on;
                 gbShowNGCMagThreshold.Enabled = on;
                 gbShowNGCSizeThreshold.Enabled = on;
-                gbShowNGCICBoth.Enabled = on;
             }
             catch (Exception ex)
             {

@@ -44,9 +44,9 @@ Module StartUp
     ''' <summary>
     ''' The VB screens read the observing place from My.Settings, the C# screens and Preferences
     ''' from globalSettings (MySettings.config): this gives the VB side the saved place. Both hold
-    ''' degrees north and east positive; My.Settings.TimeZone is the zone's standard offset in whole
-    ''' hours east of UT and DayLightSaving 1 while the zone keeps summer time today (the EvroRio
-    ''' routines take local time = UT + TimeZone + DayLightSaving).
+    ''' degrees north and east positive; My.Settings.TimeZone is the zone's standard offset in hours
+    ''' east of UT (an Integer, as the EvroRio routines take it) and DayLightSaving 1 while the zone
+    ''' keeps summer time today (those routines take local time = UT + TimeZone + DayLightSaving).
     ''' </summary>
     Friend Sub CopyPlaceToMySettings()
         My.Settings.latitude = CSng(globalSettings.UserLatitude)
