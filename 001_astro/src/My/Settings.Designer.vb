@@ -1675,6 +1675,18 @@ Namespace My
                 Me("helpFileName") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("90.8333")>  _
+        Public Property altitude_horizon() As Double
+            Get
+                Return CType(Me("altitude_horizon"),Double)
+            End Get
+            Set
+                Me("altitude_horizon") = value
+            End Set
+        End Property
     End Class
 End Namespace
 

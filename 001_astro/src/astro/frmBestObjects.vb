@@ -710,9 +710,6 @@ Public Class frmBestObjects
 
             End If
 
-            'default the screen with the first parameter file
-            PopulateGrid("")
-
             'Initialise chart container and the drawing area (create Software personalisation table entries after)
             _drawAltAzGraph = New ObneFen.altAzGraph(altAzGraph, "Best Object Altitude / Azimuth", My.Settings.Colour_AltAzBorderLineColour, _
                                                         My.Settings.Colour_AltAzGphBackground, My.Settings.Colour_AltAzGph3DBorder, My.Settings.Colour_AltAzGraphDataLines, _
@@ -728,6 +725,10 @@ Public Class frmBestObjects
             Else
                 _drawAltAzGraph.InitChart(srs.sunRiseLocal, srs.sunSetLocal, False)
             End If
+
+            'default the screen with the first parameter file (after the chart exists: filling
+            'the grid enters its first row, and RowEnter draws that row's chart)
+            PopulateGrid("")
 
             'set the focus so the first row in the data set can be selected
             grdDataGrid2.Select()

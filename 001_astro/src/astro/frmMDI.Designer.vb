@@ -43,6 +43,8 @@ Partial Class frmMDI
     Friend WithEvents mnuSetupTelescopes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupMyLocations As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsBestDoubleStars As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjectsBestObjects As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemPlanets As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsGCVSStars As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsUGC As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsLX200AlignStars As System.Windows.Forms.ToolStripMenuItem
@@ -97,6 +99,8 @@ Partial Class frmMDI
         Me.mnuSetupTelescopes = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupMyLocations = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsBestDoubleStars = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjectsBestObjects = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemPlanets = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsGCVSStars = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsUGC = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsLX200AlignStars = New System.Windows.Forms.ToolStripMenuItem()
@@ -147,13 +151,13 @@ Partial Class frmMDI
         '
         'mnuObjects
         '
-        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsVisibility, Me.mnuObjectsBestDoubleStars, Me.mnuObjectsGCVSStars, Me.mnuObjectsUGC, Me.mnuObjectsLX200AlignStars})
+        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsVisibility, Me.mnuObjectsBestObjects, Me.mnuObjectsBestDoubleStars, Me.mnuObjectsGCVSStars, Me.mnuObjectsUGC, Me.mnuObjectsLX200AlignStars})
         Me.mnuObjects.Name = "mnuObjects"
         Me.mnuObjects.Text = "&Objects"
         '
         'mnuSolarSystem
         '
-        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemSun, Me.mnuSolarSystemMoon, Me.mnuSolarSystemJupiter, Me.mnuSolarSystemSaturn, Me.mnuSolarSystemPlanetEvents, Me.mnuSolarSystemLunarEclipses, Me.mnuSolarSystemSolarEclipses})
+        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemPlanets, Me.mnuSolarSystemSun, Me.mnuSolarSystemMoon, Me.mnuSolarSystemJupiter, Me.mnuSolarSystemSaturn, Me.mnuSolarSystemPlanetEvents, Me.mnuSolarSystemLunarEclipses, Me.mnuSolarSystemSolarEclipses})
         Me.mnuSolarSystem.Name = "mnuSolarSystem"
         Me.mnuSolarSystem.Text = "Solar S&ystem"
         '
@@ -285,6 +289,16 @@ Partial Class frmMDI
         '
         Me.mnuObjectsBestDoubleStars.Name = "mnuObjectsBestDoubleStars"
         Me.mnuObjectsBestDoubleStars.Text = "Best &Double Stars"
+        '
+        'mnuObjectsBestObjects
+        '
+        Me.mnuObjectsBestObjects.Name = "mnuObjectsBestObjects"
+        Me.mnuObjectsBestObjects.Text = "My &Best Objects"
+        '
+        'mnuSolarSystemPlanets
+        '
+        Me.mnuSolarSystemPlanets.Name = "mnuSolarSystemPlanets"
+        Me.mnuSolarSystemPlanets.Text = "Pla&nets"
         '
         'mnuObjectsGCVSStars
         '

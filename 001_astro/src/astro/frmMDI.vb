@@ -232,6 +232,14 @@ Public Class frmMDI
         ShowChild(New frmBestDoubleStars)
     End Sub
 
+    Private Sub mnuObjectsBestObjects_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsBestObjects.Click
+        ShowChild(New frmBestObjects)
+    End Sub
+
+    Private Sub mnuSolarSystemPlanets_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemPlanets.Click
+        ShowChild(New frmPlanets)
+    End Sub
+
     Private Sub mnuObjectsGCVSStars_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsGCVSStars.Click
         ShowChild(New frmGCVSStars)
     End Sub

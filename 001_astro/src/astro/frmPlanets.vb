@@ -245,10 +245,9 @@ Public Class frmPlanets
 
             ShowSunRiseSet(f_date.Text)
 
-            ShowPlanetPositions()
-
             ' The graph is built after ShowSunRiseSet so srs already holds this date's local rise
-            ' and set for InitChart.
+            ' and set for InitChart, and before ShowPlanetPositions, whose grid enters its first
+            ' row (RowEnter draws on the graph) as soon as it is filled.
             _drawAltAzGraph = New ObneFen.altAzGraph(altAzGraph, "Planet Altitude / Azimuth",
                                                       My.Settings.Colour_AltAzBorderLineColour,
                                                       My.Settings.Colour_AltAzGphBackground,
@@ -260,6 +259,8 @@ Public Class frmPlanets
                                                       My.Settings.Colour_AltAzAltLabelColour)
 
             _drawAltAzGraph.InitChart(srs.sunRiseLocal, srs.sunSetLocal, False)
+
+            ShowPlanetPositions()
 
             grdPlanets2.Select()
 
