@@ -63,6 +63,33 @@ Public Class PlanetsTests
     End Sub
 
     ''' <summary>
+    ''' Visibility opens the altitude graph of the selected planet, at its place, for the date shown.
+    ''' </summary>
+    <Fact>
+    Public Sub VisibilityGraphsTheSelectedPlanetOnTheDateShown()
+        Dim planets = OpenPlanets()
+        Try
+            app.OnUI(Sub()
+                         Dim day As String = New Date(1992, 12, 20).ToShortDateString()
+                         planets.f_date.Text = day
+                         planets.b_calculate.PerformClick()
+                         ModalForms.SelectRow(planets.grdPlanets2, "name", "Venus")
+                         planets.b_call_graph.PerformClick()
+                         Dim graph = app.Main.MdiChildren.OfType(Of astro.frmVisibility)().Single()
+                         Try
+                             Assert.Equal("Co-ordinates for Venus", graph.f_object.Text)
+                             Assert.Equal({"21", "4", "-18", "53"}, {graph.f_ra_hrs.Text, graph.f_ra_mins.Text, graph.f_decDegs.Text, graph.f_decMins.Text})
+                             Assert.Equal(day, graph.f_date.Text)
+                         Finally
+                             graph.Close()
+                         End Try
+                     End Sub)
+        Finally
+            app.OnUI(Sub() planets.Close())
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' All Planets opens the quick view on today's date with every planet on one graph and its
     ''' colour key; Show Daily Motion steps the date a day at a time until stopped.
     ''' </summary>
