@@ -55,6 +55,7 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsNotes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsImageLoad As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsPopulateNGC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemSunMoonPresence As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblMoonToday As System.Windows.Forms.ToolStripStatusLabel
@@ -111,6 +112,7 @@ Partial Class frmMDI
         Me.mnuToolsNotes = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsImageLoad = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsPopulateNGC = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemSunMoonPresence = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblMoonToday = New System.Windows.Forms.ToolStripStatusLabel()
@@ -157,7 +159,7 @@ Partial Class frmMDI
         '
         'mnuSolarSystem
         '
-        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemPlanets, Me.mnuSolarSystemSun, Me.mnuSolarSystemMoon, Me.mnuSolarSystemJupiter, Me.mnuSolarSystemSaturn, Me.mnuSolarSystemPlanetEvents, Me.mnuSolarSystemLunarEclipses, Me.mnuSolarSystemSolarEclipses})
+        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemPlanets, Me.mnuSolarSystemSun, Me.mnuSolarSystemMoon, Me.mnuSolarSystemJupiter, Me.mnuSolarSystemSaturn, Me.mnuSolarSystemPlanetEvents, Me.mnuSolarSystemLunarEclipses, Me.mnuSolarSystemSolarEclipses, Me.mnuSolarSystemSunMoonPresence})
         Me.mnuSolarSystem.Name = "mnuSolarSystem"
         Me.mnuSolarSystem.Text = "Solar S&ystem"
         '
@@ -234,6 +236,11 @@ Partial Class frmMDI
         '
         Me.mnuSetupTelescopes.Name = "mnuSetupTelescopes"
         Me.mnuSetupTelescopes.Text = "&Maintain Telescopes"
+        '
+        'mnuSolarSystemSunMoonPresence
+        '
+        Me.mnuSolarSystemSunMoonPresence.Name = "mnuSolarSystemSunMoonPresence"
+        Me.mnuSolarSystemSunMoonPresence.Text = "Sun and Moon &Presence"
         '
         'mnuHelpDonation
         '

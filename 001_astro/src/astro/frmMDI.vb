@@ -282,6 +282,10 @@ Public Class frmMDI
         f.ShowDialog(Me)
     End Sub
 
+    Private Sub mnuSolarSystemSunMoonPresence_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemSunMoonPresence.Click
+        ShowChild(New FrmSunMoonPresence)
+    End Sub
+
 #End Region
 
 End Class
