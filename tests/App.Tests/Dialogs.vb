@@ -18,7 +18,8 @@ Public Class Dialogs
                                       Do Until done
                                           Thread.Sleep(100)
                                           For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                              If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                              ' Under Mono a form is Visible, and Invoke from this thread runs at once on this thread, while its Load still runs; InvokeRequired is True once the form is ready.
+                                              If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.InvokeRequired Then
                                                   Dim field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                                   texts.Add(If(field Is Nothing, f.Text, CStr(field.GetValue(f))))
                                                   f.Invoke(Sub() f.DialogResult = pAnswer)

@@ -51,7 +51,8 @@ Public Class ModalForms
                                       Do Until done OrElse answered
                                           Thread.Sleep(100)
                                           For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                              If Not answered AndAlso f.Visible AndAlso pFind(f) Then
+                                              ' Under Mono a form is Visible, and Invoke from this thread runs at once on this thread, while its Load still runs; InvokeRequired is True once the form is ready.
+                                              If Not answered AndAlso f.Visible AndAlso f.InvokeRequired AndAlso pFind(f) Then
                                                   answered = True
                                                   f.Invoke(Sub() pAnswer(f))
                                               End If
