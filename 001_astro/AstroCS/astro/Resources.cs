@@ -15,5 +15,8 @@ namespace astro
         internal static Bitmap celestial => (Bitmap)resourceMan.GetObject("celestial");
 
         internal static Bitmap NoImageAvailable => (Bitmap)resourceMan.GetObject("NoImageAvailable");
+
+        /// <summary>The moon's phase picture moon_N, N the step 0, 7, 10, 20 .. 190, 193 of the VB moon screen.</summary>
+        internal static Bitmap MoonPhase(int pStep) => (Bitmap)resourceMan.GetObject("moon_" + pStep.ToString(System.Globalization.CultureInfo.InvariantCulture));
     }
 }

@@ -543,6 +543,7 @@ namespace AWBSolarSystem
         }
         private global::System.Windows.Forms.Button _btnCelestialWindow;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Button btnCelestialEclipticAnimate
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -560,8 +561,10 @@ namespace AWBSolarSystem
                     _btnCelestialEclipticAnimate.Click += btnCelestialEclipticAnimate_Click;
             }
         }
+#endif
         private global::System.Windows.Forms.Button _btnCelestialEclipticAnimate;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Timer TmrAnimateCelestialEcliptic
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -580,8 +583,10 @@ namespace AWBSolarSystem
                     _TmrAnimateCelestialEcliptic.Tick += TmrAnimateCelestialEcliptic_Tick;
             }
         }
+#endif
         private global::System.Windows.Forms.Timer _TmrAnimateCelestialEcliptic;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label lblCelestialEclipticCurrDate
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -589,12 +594,14 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _lblCelestialEclipticCurrDate = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _lblCelestialEclipticCurrDate;
 
         /// <summary>
         /// No event is wired for this track bar here. Its Value is read whenever the animation
         /// needs it, within the Minimum and Maximum set on the control.
         /// </summary>
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TrackBar tbCelestialEclipticAnimSpeed
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -602,12 +609,14 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _tbCelestialEclipticAnimSpeed = value; }
         }
+#endif
         private global::System.Windows.Forms.TrackBar _tbCelestialEclipticAnimSpeed;
 
         /// <summary>
         /// Like the celestial speed bar, this one raises nothing into the form through its property
         /// and is only read.
         /// </summary>
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TrackBar TbEclipticAnimationSpeed
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -615,8 +624,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _TbEclipticAnimationSpeed = value; }
         }
+#endif
         private global::System.Windows.Forms.TrackBar _TbEclipticAnimationSpeed;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.PictureBox pbMoonAltAz
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -624,8 +635,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _pbMoonAltAz = value; }
         }
+#endif
         private global::System.Windows.Forms.PictureBox _pbMoonAltAz;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label13
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -633,8 +646,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label13 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label13;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtMoonRiseSetAzMsg
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -642,8 +657,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtMoonRiseSetAzMsg = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtMoonRiseSetAzMsg;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TabPage tpMonthlyMoon
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -651,8 +668,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _tpMonthlyMoon = value; }
         }
+#endif
         private global::System.Windows.Forms.TabPage _tpMonthlyMoon;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.GroupBox FrameMoon
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -660,9 +679,11 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _FrameMoon = value; }
         }
+#endif
         private global::System.Windows.Forms.GroupBox _FrameMoon;
 
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label16
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -670,8 +691,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label16 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label16;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtMonthlyMoonAge
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -679,8 +702,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtMonthlyMoonAge = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtMonthlyMoonAge;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtMonthlyMoonMsg
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -688,8 +713,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtMonthlyMoonMsg = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtMonthlyMoonMsg;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtMonthlyMoonPhase
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -697,8 +724,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtMonthlyMoonPhase = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtMonthlyMoonPhase;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label20
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -706,8 +735,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label20 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label20;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label21
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -715,8 +746,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label21 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label21;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label22
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -724,8 +757,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label22 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label22;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_30
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -733,8 +768,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_30 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_30;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_29
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -742,8 +779,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_29 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_29;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_28
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -751,8 +790,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_28 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_28;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_27
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -760,8 +801,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_27 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_27;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_26
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -769,8 +812,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_26 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_26;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_25
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -778,8 +823,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_25 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_25;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_24
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -787,8 +834,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_24 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_24;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_23
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -796,8 +845,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_23 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_23;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_22
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -805,8 +856,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_22 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_22;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_21
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -814,8 +867,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_21 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_21;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_20
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -823,8 +878,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_20 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_20;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_19
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -832,8 +889,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_19 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_19;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_18
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -841,8 +900,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_18 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_18;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_17
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -850,8 +911,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_17 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_17;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_16
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -859,8 +922,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_16 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_16;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_15
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -868,8 +933,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_15 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_15;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_14
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -877,8 +944,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_14 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_14;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_13
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -886,8 +955,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_13 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_13;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_12
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -895,8 +966,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_12 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_12;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_11
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -904,8 +977,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_11 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_11;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_10
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -913,8 +988,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_10 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_10;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_9
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -922,8 +999,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_9 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_9;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_8
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -931,8 +1010,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_8 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_8;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_7
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -940,8 +1021,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_7 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_7;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_6
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -949,8 +1032,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_6 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_6;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_5
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -958,8 +1043,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_5 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_5;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_4
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -967,8 +1054,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_4 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_4;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_3
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -976,8 +1065,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_3 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_3;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_2
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -985,8 +1076,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_2 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_2;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_1
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -994,8 +1087,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_1 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_1;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtLabel_0
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1003,6 +1098,7 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtLabel_0 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtLabel_0;
 
         /// <summary>
@@ -1288,6 +1384,7 @@ namespace AWBSolarSystem
         }
         private global::System.Windows.Forms.PictureBox _ImgPhase_1;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtMoonAge
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1295,8 +1392,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtMoonAge = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtMoonAge;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label26
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1304,12 +1403,14 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label26 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label26;
 
         /// <summary>
         /// Unlike CmdReset or btnCalculate, this setter wires no Click handler. Any reaction to
         /// this button has to be attached somewhere other than this property.
         /// </summary>
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Button btnDayMinusOne
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1317,12 +1418,14 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _btnDayMinusOne = value; }
         }
+#endif
         private global::System.Windows.Forms.Button _btnDayMinusOne;
 
         /// <summary>
         /// No Click handler is wired in this setter either, so the property itself gives the button
         /// no behaviour.
         /// </summary>
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Button btnDayPlusOne
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1330,8 +1433,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _btnDayPlusOne = value; }
         }
+#endif
         private global::System.Windows.Forms.Button _btnDayPlusOne;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label23
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1339,8 +1444,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label23 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label23;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtSunSetAstronomical
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1348,8 +1455,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtSunSetAstronomical = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtSunSetAstronomical;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtSunRiseAstronomical
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1357,8 +1466,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtSunRiseAstronomical = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtSunRiseAstronomical;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label25
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1366,8 +1477,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label25 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label25;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label24
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1375,8 +1488,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label24 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label24;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.CheckBox cbEclipticOuterPlanetsAndEarth
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1395,8 +1510,10 @@ namespace AWBSolarSystem
                     _cbEclipticOuterPlanetsAndEarth.CheckedChanged += cbEclipticOuterPlanetsAndEarth_CheckedChanged;
             }
         }
+#endif
         private global::System.Windows.Forms.CheckBox _cbEclipticOuterPlanetsAndEarth;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TabPage tpJupitersMoons
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1404,12 +1521,14 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _tpJupitersMoons = value; }
         }
+#endif
         private global::System.Windows.Forms.TabPage _tpJupitersMoons;
 
         /// <summary>
         /// No event is wired for this grid, so a row change in it calls nothing in this class
         /// through the property.
         /// </summary>
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.DataGridView GridJupiterEvents
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1417,8 +1536,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _GridJupiterEvents = value; }
         }
+#endif
         private global::System.Windows.Forms.DataGridView _GridJupiterEvents;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label28
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1426,8 +1547,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label28 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label28;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtJupiterDateUTC
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1435,8 +1558,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtJupiterDateUTC = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtJupiterDateUTC;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.PictureBox picJupitersMoons
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1444,8 +1569,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _picJupitersMoons = value; }
         }
+#endif
         private global::System.Windows.Forms.PictureBox _picJupitersMoons;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label29
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1453,8 +1580,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label29 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label29;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtJupiterDateLocal
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1462,6 +1591,7 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtJupiterDateLocal = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtJupiterDateLocal;
         
 
@@ -1469,6 +1599,7 @@ namespace AWBSolarSystem
         /// The four Jupiter step buttons have plain setters with no Click wiring. Their handlers,
         /// if any, are not attached through these properties.
         /// </summary>
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Button btnJupiterAdd1Hr
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1476,8 +1607,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _btnJupiterAdd1Hr = value; }
         }
+#endif
         private global::System.Windows.Forms.Button _btnJupiterAdd1Hr;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Button btnJupiterAdd1Min
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1485,8 +1618,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _btnJupiterAdd1Min = value; }
         }
+#endif
         private global::System.Windows.Forms.Button _btnJupiterAdd1Min;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Button btnJupiterMinus1Min
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1494,8 +1629,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _btnJupiterMinus1Min = value; }
         }
+#endif
         private global::System.Windows.Forms.Button _btnJupiterMinus1Min;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Button btnJupiterMinus1Hr
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1503,8 +1640,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _btnJupiterMinus1Hr = value; }
         }
+#endif
         private global::System.Windows.Forms.Button _btnJupiterMinus1Hr;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.GroupBox gbJUpiterView
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1512,8 +1651,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _gbJUpiterView = value; }
         }
+#endif
         private global::System.Windows.Forms.GroupBox _gbJUpiterView;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.RadioButton rgJupiterMirrorView
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1534,8 +1675,10 @@ namespace AWBSolarSystem
                     _rgJupiterMirrorView.Click += RgJupiterView_Click;
             }
         }
+#endif
         private global::System.Windows.Forms.RadioButton _rgJupiterMirrorView;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.RadioButton rgJupiterInvertedView
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1552,8 +1695,10 @@ namespace AWBSolarSystem
                     _rgJupiterInvertedView.Click += RgJupiterView_Click;
             }
         }
+#endif
         private global::System.Windows.Forms.RadioButton _rgJupiterInvertedView;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.RadioButton rgJupiterTerrestrialView
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1570,8 +1715,10 @@ namespace AWBSolarSystem
                     _rgJupiterTerrestrialView.Click += RgJupiterView_Click;
             }
         }
+#endif
         private global::System.Windows.Forms.RadioButton _rgJupiterTerrestrialView;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label lblMonthlyMoonTitle
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1579,8 +1726,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _lblMonthlyMoonTitle = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _lblMonthlyMoonTitle;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox TextBox1
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1588,8 +1737,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _TextBox1 = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _TextBox1;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtMonthlyMoonRiseSet
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1597,8 +1748,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtMonthlyMoonRiseSet = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtMonthlyMoonRiseSet;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.TextBox txtMonthlyMoonRiseSetAz
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1606,8 +1759,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _txtMonthlyMoonRiseSetAz = value; }
         }
+#endif
         private global::System.Windows.Forms.TextBox _txtMonthlyMoonRiseSetAz;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label8
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1615,8 +1770,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label8 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label8;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label2
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1624,8 +1781,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label2 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label2;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label15
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1633,8 +1792,10 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label15 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label15;
 
+#if false // repeat of the property in a piece (kept there)
         internal virtual global::System.Windows.Forms.Label Label14
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
@@ -1642,6 +1803,7 @@ namespace AWBSolarSystem
             [MethodImpl(MethodImplOptions.Synchronized)]
             set { _Label14 = value; }
         }
+#endif
         private global::System.Windows.Forms.Label _Label14;
         /// <summary>
         /// This is a plain field, not a synchronized property. No lock is taken on access, and

@@ -6,7 +6,7 @@ using EvroRio;
 
 namespace astro
 {
-public class BasDataGridUtils
+internal class BasDataGridUtils
 	{
 		public void initReadOnlyDataViewGrid(System.Windows.Forms.DataGridView pGrd, bool pscroll = false)
 		{

@@ -54,6 +54,7 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsImageLoad As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsPopulateNGC As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemSunMoonPresence As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemPlanetaryLunarData As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblMoonToday As System.Windows.Forms.ToolStripStatusLabel
@@ -109,6 +110,7 @@ Partial Class frmMDI
         Me.mnuToolsImageLoad = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsPopulateNGC = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemSunMoonPresence = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemPlanetaryLunarData = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblMoonToday = New System.Windows.Forms.ToolStripStatusLabel()
@@ -155,7 +157,7 @@ Partial Class frmMDI
         '
         'mnuSolarSystem
         '
-        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemSun, Me.mnuSolarSystemMoon, Me.mnuSolarSystemJupiter, Me.mnuSolarSystemSaturn, Me.mnuSolarSystemPlanetEvents, Me.mnuSolarSystemLunarEclipses, Me.mnuSolarSystemSolarEclipses, Me.mnuSolarSystemSunMoonPresence})
+        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemSun, Me.mnuSolarSystemMoon, Me.mnuSolarSystemJupiter, Me.mnuSolarSystemSaturn, Me.mnuSolarSystemPlanetEvents, Me.mnuSolarSystemLunarEclipses, Me.mnuSolarSystemSolarEclipses, Me.mnuSolarSystemSunMoonPresence, Me.mnuSolarSystemPlanetaryLunarData})
         Me.mnuSolarSystem.Name = "mnuSolarSystem"
         Me.mnuSolarSystem.Text = "Solar S&ystem"
         '
@@ -237,6 +239,11 @@ Partial Class frmMDI
         '
         Me.mnuSolarSystemSunMoonPresence.Name = "mnuSolarSystemSunMoonPresence"
         Me.mnuSolarSystemSunMoonPresence.Text = "Sun and Moon &Presence"
+        '
+        'mnuSolarSystemPlanetaryLunarData
+        '
+        Me.mnuSolarSystemPlanetaryLunarData.Name = "mnuSolarSystemPlanetaryLunarData"
+        Me.mnuSolarSystemPlanetaryLunarData.Text = "Planetary && Lunar &Data"
         '
         'mnuHelpDonation
         '

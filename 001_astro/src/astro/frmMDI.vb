@@ -278,6 +278,10 @@ Public Class frmMDI
         ShowChild(New FrmSunMoonPresence)
     End Sub
 
+    Private Sub mnuSolarSystemPlanetaryLunarData_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemPlanetaryLunarData.Click
+        ShowChild(New AWBSolarSystem.frmSolarSystemPlanets)
+    End Sub
+
 #End Region
 
 End Class
