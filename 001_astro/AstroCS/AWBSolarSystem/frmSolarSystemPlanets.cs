@@ -338,7 +338,7 @@ namespace AWBSolarSystem
                 MoonDay(gUTCDateTime.Date, gDS, gUTCDateTime.TimeOfDay.TotalHours, out _, out _, out double age, out double phase, out _, out _);
                 txtMoonRiseSetMsg.Text = riseSet;
                 txtMoonRiseSetAzMsg.Text = riseSetAz;
-                txtMoonPhase.Text = phase.ToString("0", Inv) + "%";
+                txtMoonPhase.Text = PhaseText(phase);
                 txtMoonAge.Text = age.ToString("0.0", Inv);
                 txtMoonMsg.Text = UpDownText(upDown);
                 txtMoonDistanceNow.Text = MoonDistance(gUTCDateTime).ToString("#,##0", Inv) + " km at " + gUTCDateTime.ToString("dd MMM yyyy HH:mm", Inv) + " UTC";
@@ -369,7 +369,7 @@ namespace AWBSolarSystem
                     _MoonMonthlyData[i, 0] = dayRiseSet;
                     _MoonMonthlyData[i, 1] = dayAz;
                     _MoonMonthlyData[i, 2] = dayAge.ToString("0.0", Inv);
-                    _MoonMonthlyData[i, 3] = dayPhase.ToString("0", Inv) + "%";
+                    _MoonMonthlyData[i, 3] = PhaseText(dayPhase);
                     _MoonMonthlyData[i, 4] = dayUpDown.ToString(Inv);
                     _MoonMonthlyData[i, 5] = dayDistance.ToString("#,##0", Inv);
                     _MoonMonthlyimgPhases[i].Image = astro.Resources.MoonPhase(PhaseStep(dayPhase, dayAge));
@@ -429,6 +429,12 @@ namespace AWBSolarSystem
         private static string AzimuthText(string pAz)
         {
             return double.TryParse(pAz, NumberStyles.Float, CultureInfo.CurrentCulture, out double az) ? az.ToString("0", Inv) + "\u00B0" : "-";
+        }
+
+        /// <summary>EvroRio gives the lit percent plus 0.5, to be cut to a whole number.</summary>
+        private static string PhaseText(double pPhase)
+        {
+            return Math.Floor(pPhase).ToString("0", Inv) + "%";
         }
 
         private static string UpDownText(int pUpDown)
