@@ -1,15 +1,23 @@
+Imports System.IO
+Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>
-''' Starts the real program once (Sub Main on its own thread, as a user starts it) and runs the
-''' tests' steps on its window thread.
+''' Starts the real program once (Sub Main on its own thread, as a user starts it) on a clean
+''' machine (a new empty user folder) and runs the tests' steps on its window thread.
 ''' </summary>
 Public Class TheProgram
     Implements IDisposable
 
     Public ReadOnly Main As astro.frmMDI
+    Private ReadOnly home As String
 
     Public Sub New()
+        ' Mono finds the user's folders (application data, the VB settings) through these.
+        home = Path.Combine(Path.GetTempPath(), "App.Tests." & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(home)
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(home, "config"))
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(home, "data"))
         Dim t As New Thread(Sub() astro.StartUp.Main())
         t.SetApartmentState(ApartmentState.STA)
         t.IsBackground = True
@@ -25,22 +33,58 @@ Public Class TheProgram
         Loop
     End Sub
 
-    ''' <summary>Runs pStep on the program's window thread and waits for it.</summary>
+    ''' <summary>
+    ''' Runs pStep on the program's window thread and waits for it. A message box the step shows
+    ''' fails it with the box's text.
+    ''' </summary>
     Public Sub OnUI(ByVal pStep As Action)
-        Dim failure As Exception = Nothing
-        Main.Invoke(Sub()
-                        Try
-                            pStep()
-                        Catch ex As Exception
-                            failure = ex
-                        End Try
-                    End Sub)
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        Dim said = Run(pStep, DialogResult.OK)
+        If said.Count > 0 Then Throw New Exception("Unexpected message: " & String.Join(" | ", said))
     End Sub
+
+    ''' <summary>
+    ''' Runs pStep on the window thread (two minutes at most); every message box it shows is read
+    ''' and closed with pAnswer. Returns the texts of the boxes in the order shown.
+    ''' </summary>
+    Public Function Run(ByVal pStep As Action, ByVal pAnswer As DialogResult) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim done As Boolean = False
+        Dim watcher As New Thread(Sub()
+                                      Do Until done
+                                          Thread.Sleep(100)
+                                          For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                              If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                                  Dim field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                                  texts.Add(If(field Is Nothing, f.Text, CStr(field.GetValue(f))))
+                                                  f.Invoke(Sub() f.DialogResult = pAnswer)
+                                              End If
+                                          Next
+                                      Loop
+                                  End Sub)
+        watcher.IsBackground = True
+        watcher.Start()
+        Dim failure As Exception = Nothing
+        Try
+            Dim r = Main.BeginInvoke(Sub()
+                                         Try
+                                             pStep()
+                                         Catch ex As Exception
+                                             failure = ex
+                                         End Try
+                                     End Sub)
+            If Not r.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("The step did not finish within two minutes")
+        Finally
+            done = True
+            watcher.Join()
+        End Try
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        Return texts
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             Main.Invoke(Sub() Main.Close())
+            Directory.Delete(home, True)
         Catch
         End Try
     End Sub

@@ -41,17 +41,15 @@ namespace AstroCS.Tests
                 Thread.Sleep(100);
         }
 
-        /// <summary>Runs pStep on the program's window thread and waits for it.</summary>
+        /// <summary>
+        /// Runs pStep on the program's window thread and waits for it. A message box the step
+        /// shows fails it with the box's text.
+        /// </summary>
         public void OnUI(Action pStep)
         {
-            Exception failure = null;
-            Main.Invoke((Action)(() =>
-            {
-                try { pStep(); }
-                catch (Exception ex) { failure = ex; }
-            }));
-            if (failure != null)
-                throw new Exception(failure.Message, failure);
+            List<string> said = Run(pStep);
+            if (said.Count > 0)
+                throw new Exception("Unexpected message: " + string.Join(" | ", said));
         }
 
         /// <summary>Clicks the main window's menu entry of that name.</summary>
@@ -66,7 +64,13 @@ namespace AstroCS.Tests
         /// Runs pStep on the window thread; every message box it shows is read and closed with OK.
         /// Returns the boxes' texts in the order shown.
         /// </summary>
-        public List<string> Answering(Action pStep)
+        public List<string> Answering(Action pStep) => Run(pStep);
+
+        /// <summary>
+        /// Runs pStep on the window thread (two minutes at most), reading and closing with OK
+        /// every message box it shows; returns their texts in the order shown.
+        /// </summary>
+        private List<string> Run(Action pStep)
         {
             var texts = new List<string>();
             bool done = false;
@@ -88,15 +92,24 @@ namespace AstroCS.Tests
             });
             watcher.IsBackground = true;
             watcher.Start();
+            Exception failure = null;
             try
             {
-                OnUI(pStep);
+                IAsyncResult r = Main.BeginInvoke((Action)(() =>
+                {
+                    try { pStep(); }
+                    catch (Exception ex) { failure = ex; }
+                }));
+                if (!r.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(2)))
+                    throw new TimeoutException("The step did not finish within two minutes");
             }
             finally
             {
                 done = true;
                 watcher.Join();
             }
+            if (failure != null)
+                throw new Exception(failure.Message, failure);
             return texts;
         }
 
