@@ -118,27 +118,28 @@ Public Class Calculatiions
 
         End If
 
-        ' Ptz is added to local time, so it is the hour offset from local to Greenwich.
-        If Ptz > 0 Then
-            pGMTHour = pGMTHour + Ptz
+        ' Ptz is the zone's offset east of Greenwich (as UTtoLocal and RiseSet take it), so it is
+        ' taken from local time to give Greenwich time.
+        If Ptz < 0 Then
+            pGMTHour = pGMTHour - Ptz
             If pGMTHour >= 24 Then
                 pGMTHour = pGMTHour - 24
                 CalcJulian(pGMTDay, pGMTMonth, pGMTYear, pJd0, "Y")
 
                 pJd0 += 1
                 pnd = True
-                CalcCalendarDate(pJd0, CInt(pGMTYear), CInt(pGMTMonth), CDbl(pGMTDay))
+                Dim lYr As Integer = pGMTYear, lMn As Integer = pGMTMonth : CalcCalendarDate(pJd0, lYr, lMn, pGMTDay) : pGMTYear = lYr : pGMTMonth = lMn
             End If
         End If
-        If Ptz < 0 Then
-            pGMTHour = pGMTHour + Ptz
+        If Ptz > 0 Then
+            pGMTHour = pGMTHour - Ptz
             If pGMTHour < 0 Then
                 pGMTHour = pGMTHour + 24
                 CalcJulian(pGMTDay, pGMTMonth, pGMTYear, pJd0, "Y")
                 pJd0 -= 1
                 pD = True
 
-                CalcCalendarDate(pJd0, CInt(pGMTYear), CInt(pGMTMonth), CDbl(pGMTDay))
+                Dim lYr As Integer = pGMTYear, lMn As Integer = pGMTMonth : CalcCalendarDate(pJd0, lYr, lMn, pGMTDay) : pGMTYear = lYr : pGMTMonth = lMn
 
             End If
         End If

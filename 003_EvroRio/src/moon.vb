@@ -207,7 +207,7 @@ Public Class moon
         K2 = 27.21222039
         'Period of the moon's node
         nd = 6798.363307
-        MET = JD + UT / 24.0
+        MET = JD + pUTime / 24.0
         ' Divide by the mean periods and keep the fraction of a revolution, then turn it into
         ' degrees.
         L = MET / L
