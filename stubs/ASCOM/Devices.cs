@@ -33,25 +33,32 @@ namespace ASCOM.Com.DriverAccess
     {
     }
 
-    /// <summary>A mount that is where it was last slewed or synced to, tracking the sky.</summary>
+    /// <summary>
+    /// A simulated mount. A slew moves RA and Dec from where the mount was toward the target over
+    /// a few seconds (one second plus one more per 30 degrees); the position, Slewing, the
+    /// sidereal time and Altitude/Azimuth are worked out from the clock each time they are read,
+    /// so a caller that waits on the UI thread without pumping messages sees the slew progress.
+    /// With tracking off the mount stays still against the ground, so its RA grows with the
+    /// sidereal time.
+    /// </summary>
     public class Telescope : Device
     {
+        private const double SiderealPerSolar = 1.00273790935;
+        private double fromRA, fromDec, toRA, toDec;
+        private DateTime slewStart, trackingStoppedAt;
+        private double slewSeconds;
+        private bool tracking = true;
+
         public Telescope(string pProgId) : base(pProgId)
         {
         }
 
         public bool AtPark { get; private set; }
         public bool AtHome => false;
-        public bool Slewing => false;
-        public bool Tracking { get; set; } = true;
         public bool CanSlew => true;
         public bool CanSlewAsync => true;
         public bool CanSync => true;
         public bool CanUnpark => true;
-        /// <summary>Hours.</summary>
-        public double RightAscension { get; private set; }
-        /// <summary>Degrees.</summary>
-        public double Declination { get; private set; }
         public double TargetRightAscension { get; set; }
         public double TargetDeclination { get; set; }
         public double SiteLatitude { get; set; }
@@ -59,7 +66,46 @@ namespace ASCOM.Com.DriverAccess
         public double SiteLongitude { get; set; }
         public DateTime UTCDate => DateTime.UtcNow;
 
+        public bool Slewing => slewSeconds > 0 && (DateTime.UtcNow - slewStart).TotalSeconds < slewSeconds;
+
+        public bool Tracking
+        {
+            get => tracking;
+            set
+            {
+                if (value == tracking)
+                    return;
+                Hold(RightAscension, Declination);
+                tracking = value;
+                trackingStoppedAt = DateTime.UtcNow;
+            }
+        }
+
+        /// <summary>Hours.</summary>
+        public double RightAscension
+        {
+            get
+            {
+                double ra = toRA;
+                if (Slewing)
+                {
+                    double part = (DateTime.UtcNow - slewStart).TotalSeconds / slewSeconds;
+                    double delta = toRA - fromRA;
+                    if (delta > 12.0) delta -= 24.0;
+                    if (delta < -12.0) delta += 24.0;
+                    ra = fromRA + delta * part;
+                }
+                if (!tracking)
+                    ra += (DateTime.UtcNow - trackingStoppedAt).TotalHours * SiderealPerSolar;
+                return Hours(ra);
+            }
+        }
+
+        /// <summary>Degrees.</summary>
+        public double Declination => Slewing ? fromDec + (toDec - fromDec) * (DateTime.UtcNow - slewStart).TotalSeconds / slewSeconds : toDec;
+
         public double Altitude => Horizon(out _);
+
         public double Azimuth
         {
             get
@@ -71,18 +117,34 @@ namespace ASCOM.Com.DriverAccess
 
         public void SlewToTargetAsync()
         {
-            RightAscension = TargetRightAscension;
-            Declination = TargetDeclination;
+            if (AtPark)
+                throw new InvalidOperationException("SlewToTargetAsync: the mount is parked");
+            if (TargetRightAscension < 0.0 || TargetRightAscension >= 24.0 || TargetDeclination < -90.0 || TargetDeclination > 90.0)
+                throw new ArgumentOutOfRangeException(nameof(TargetRightAscension), "SlewToTargetAsync: target RA " + TargetRightAscension + " h, Dec " + TargetDeclination + " deg is out of range");
+            double ra = RightAscension, dec = Declination;
+            const double rad = Math.PI / 180.0;
+            double cosDistance = Math.Sin(dec * rad) * Math.Sin(TargetDeclination * rad) + Math.Cos(dec * rad) * Math.Cos(TargetDeclination * rad) * Math.Cos((ra - TargetRightAscension) * 15.0 * rad);
+            double degrees = Math.Acos(Math.Max(-1.0, Math.Min(1.0, cosDistance))) / rad;
+            Hold(ra, dec);
+            fromRA = ra;
+            fromDec = dec;
+            toRA = TargetRightAscension;
+            toDec = TargetDeclination;
+            slewStart = DateTime.UtcNow;
+            slewSeconds = 1.0 + degrees / 30.0;
         }
 
+        /// <summary>Stops where the slew has got to.</summary>
         public void AbortSlew()
         {
+            Hold(RightAscension, Declination);
         }
 
         public void SyncToCoordinates(double pRAHours, double pDecDeg)
         {
-            RightAscension = pRAHours;
-            Declination = pDecDeg;
+            if (pRAHours < 0.0 || pRAHours >= 24.0 || pDecDeg < -90.0 || pDecDeg > 90.0)
+                throw new ArgumentOutOfRangeException(nameof(pRAHours), "SyncToCoordinates: RA " + pRAHours + " h, Dec " + pDecDeg + " deg is out of range");
+            Hold(pRAHours, pDecDeg);
         }
 
         public void Unpark()
@@ -90,10 +152,26 @@ namespace ASCOM.Com.DriverAccess
             AtPark = false;
         }
 
+        /// <summary>Ends any slew and keeps the mount at RA/Dec from now on.</summary>
+        private void Hold(double pRA, double pDec)
+        {
+            slewSeconds = 0;
+            toRA = pRA;
+            toDec = pDec;
+            trackingStoppedAt = DateTime.UtcNow;
+        }
+
+        private static double Hours(double pHours)
+        {
+            pHours %= 24.0;
+            return pHours < 0 ? pHours + 24.0 : pHours;
+        }
+
         /// <summary>Altitude (returned) and azimuth from north through east, degrees, now at the site.</summary>
         private double Horizon(out double pAzimuth)
         {
             const double rad = Math.PI / 180.0;
+            // Local sidereal time from the mean sidereal time at Greenwich (degrees since J2000.0).
             double days = (DateTime.UtcNow - new DateTime(2000, 1, 1, 12, 0, 0, DateTimeKind.Utc)).TotalDays;
             double hourAngle = (280.46061837 + 360.98564736629 * days + SiteLongitude - RightAscension * 15.0) * rad;
             double lat = SiteLatitude * rad, dec = Declination * rad;

@@ -129,7 +129,7 @@ namespace astro
                 // exception returns No without changing the setting.
                 if (tDialogResult != DialogResult.Yes)
                 {
-                    _ = globalSettings.setASCOMenabled(false);
+                    globalSettings.setASCOMenabled(false);
                 }
                 return tDialogResult;
             }
@@ -550,8 +550,8 @@ namespace astro
                         tConfirmWarnings = tConfirmWarnings + "The altitude of this object based upon your system date and time is " + Convert.ToInt32(raDecCoordsAsAltAz.Alt).ToString(CultureInfo.InvariantCulture) + " degrees which is below your warning altitude of " + globalSettings.ASCOMmountSlewAltitudeWarningDegrees.ToString(CultureInfo.InvariantCulture) + " degrees.";
                     }
                 }
-                // Both trailing additions are made only when at least one warning exists.
-                // tConfirmWarnings is built but never handed to the confirmation form shown here.
+                // Both trailing additions are made only when at least one warning exists; the
+                // warnings are shown before the confirmation form.
                 if (tConfirmWarnings.Length > 0)
                 {
                     tConfirmWarnings += "\r\n\r\nYou may configure this warning via the ASCOM tab on the Setup->Preferences screen.";
@@ -559,6 +559,7 @@ namespace astro
                 if (tConfirmWarnings.Length > 0)
                 {
                     tConfirmWarnings += "\r\n\r\n";
+                    AwbMsg.MsgOK(tConfirmWarnings, "Warning");
                 }
                 //pop-up confirmation form with blind checkbox
                 int tConfirmed = 0;
