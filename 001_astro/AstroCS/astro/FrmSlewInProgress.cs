@@ -37,6 +37,7 @@ namespace astro
                 txtTargetDec.Text = Utilities.DegreesToDMS(mTargetDec);
                 txtCurrentRA.Text = txtStartRA.Text;
                 txtCurrentDec.Text = txtStartDec.Text;
+                ActiveControl = BtnAbortSlew;
                 tmrSlew.Start();
             }
             catch (Exception ex)

@@ -104,13 +104,13 @@ namespace astro
             txtScopeRA.Location = new Point(70, 76);
             txtScopeRA.Name = "txtScopeRA";
             txtScopeRA.ReadOnly = true;
-            txtScopeRA.Size = new Size(100, 25);
+            txtScopeRA.Size = new Size(85, 25);
             txtScopeRA.TabIndex = 6;
             // 
             // lblScopeDec
             // 
             lblScopeDec.AutoSize = true;
-            lblScopeDec.Location = new Point(176, 79);
+            lblScopeDec.Location = new Point(160, 79);
             lblScopeDec.Name = "lblScopeDec";
             lblScopeDec.Size = new Size(33, 17);
             lblScopeDec.TabIndex = 7;
@@ -118,10 +118,10 @@ namespace astro
             // 
             // txtScopeDec
             // 
-            txtScopeDec.Location = new Point(215, 76);
+            txtScopeDec.Location = new Point(196, 76);
             txtScopeDec.Name = "txtScopeDec";
             txtScopeDec.ReadOnly = true;
-            txtScopeDec.Size = new Size(75, 25);
+            txtScopeDec.Size = new Size(94, 25);
             txtScopeDec.TabIndex = 8;
             // 
             // BtnConnectScope

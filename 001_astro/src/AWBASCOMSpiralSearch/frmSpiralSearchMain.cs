@@ -1297,6 +1297,13 @@ public partial class frmSpiralSearchMain : Form
             this.txtSpiralCCDX.Text = globalSettings.SpiralSearchFOVCCDX.ToString(CultureInfo.InvariantCulture);
             this.txtSpiralAutoSlewPauseSecs.Text = globalSettings.SpiralSearchTimeBetweenSlewsSecs.ToString(CultureInfo.InvariantCulture);
             this.chkDisplayAsDecimal.Checked = globalSettings.SpiralSearchShowGridValuesAsDecimal;
+            // A mount connected before the form opened is read at once and then every second, as
+            // after a connection from the form's own menu: the grid is built around its position.
+            if (astro.ASCOMscopeCtl.isConnected())
+            {
+                scopePositionTimer.Start();
+                this.ShowCurrentPosition();
+            }
         }
         catch (Exception ex)
         {

@@ -54,6 +54,8 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsImageLoad As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsPopulateNGC As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemSunMoonPresence As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTelescopeMountConnection As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTelescopeSpiralSearch As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblMoonToday As System.Windows.Forms.ToolStripStatusLabel
@@ -109,6 +111,8 @@ Partial Class frmMDI
         Me.mnuToolsImageLoad = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsPopulateNGC = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemSunMoonPresence = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuTelescopeMountConnection = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuTelescopeSpiralSearch = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblMoonToday = New System.Windows.Forms.ToolStripStatusLabel()
@@ -167,8 +171,19 @@ Partial Class frmMDI
         '
         'mnuTelescope
         '
+        Me.mnuTelescope.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuTelescopeMountConnection, Me.mnuTelescopeSpiralSearch})
         Me.mnuTelescope.Name = "mnuTelescope"
         Me.mnuTelescope.Text = "T&elescope"
+        '
+        'mnuTelescopeMountConnection
+        '
+        Me.mnuTelescopeMountConnection.Name = "mnuTelescopeMountConnection"
+        Me.mnuTelescopeMountConnection.Text = "&Mount Connection (ASCOM)"
+        '
+        'mnuTelescopeSpiralSearch
+        '
+        Me.mnuTelescopeSpiralSearch.Name = "mnuTelescopeSpiralSearch"
+        Me.mnuTelescopeSpiralSearch.Text = "&Spiral Search"
         '
         'mnuWindow
         '

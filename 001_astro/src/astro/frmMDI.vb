@@ -16,6 +16,7 @@ Public Class frmMDI
             For Each m As ToolStripMenuItem In MenuStrip1.Items
                 m.Visible = m.HasDropDownItems
             Next
+            SetTelescopeMenu()
             ShowMDITodaysSunAndMoon(Today)
             RestablishMDILogo()
         Catch ex As Exception
@@ -125,6 +126,26 @@ Public Class frmMDI
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The Telescope menu's entries drive ASCOM devices: they are shown only while ASCOM is enabled
+    ''' in the settings, and the menu is hidden with them. Checked again whenever a screen closes or
+    ''' another becomes active, so a change in Preferences shows at once.
+    ''' </summary>
+    Public Sub SetTelescopeMenu()
+        Try
+            For Each item As ToolStripItem In mnuTelescope.DropDownItems
+                item.Visible = globalSettings.ASCOMEnabled
+            Next
+            mnuTelescope.Visible = globalSettings.ASCOMEnabled AndAlso mnuTelescope.HasDropDownItems
+        Catch ex As Exception
+            UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
+    End Sub
+
+    Private Sub frmMDI_MdiChildActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MdiChildActivate
+        SetTelescopeMenu()
     End Sub
 
     ''' <summary>
@@ -276,6 +297,15 @@ Public Class frmMDI
 
     Private Sub mnuSolarSystemSunMoonPresence_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemSunMoonPresence.Click
         ShowChild(New FrmSunMoonPresence)
+    End Sub
+
+    Private Sub mnuTelescopeMountConnection_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTelescopeMountConnection.Click
+        Dim f As New frmScopeConnection
+        f.ShowDialog(Me)
+    End Sub
+
+    Private Sub mnuTelescopeSpiralSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTelescopeSpiralSearch.Click
+        ShowChild(New AWBASCOMSpiralSearch.frmSpiralSearchMain)
     End Sub
 
 #End Region
