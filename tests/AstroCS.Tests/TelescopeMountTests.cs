@@ -131,7 +131,19 @@ namespace AstroCS.Tests
             watcher.Start();
             try
             {
-                app.OnUI(pStep);
+                IAsyncResult r = app.Main.BeginInvoke((Action)(() =>
+                {
+                    try
+                    {
+                        pStep();
+                    }
+                    catch (Exception ex)
+                    {
+                        failure = failure ?? ex;
+                    }
+                }));
+                if (!r.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(2)))
+                    throw new TimeoutException("The step did not finish within two minutes");
             }
             finally
             {
