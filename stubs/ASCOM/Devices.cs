@@ -1,6 +1,7 @@
-// Stand-in for ASCOM.Com.DriverAccess (outside library and devices, not available here): a plain
-// simulated mount, camera, focuser and filter wheel with the members the program calls. Each
-// takes a device id; an empty id fails as an unknown driver does.
+// Stand-in for ASCOM.Com.DriverAccess (outside library and devices, not available here): a
+// simulated mount whose state follows the clock, and a plain camera, focuser and filter wheel,
+// with the members the program calls. Each takes a device id; an empty id fails as an unknown
+// driver does.
 using System;
 using System.Threading.Tasks;
 using ASCOM.Common.DeviceInterfaces;
