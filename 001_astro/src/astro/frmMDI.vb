@@ -24,6 +24,27 @@ Public Class frmMDI
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Under Mono, each time the main window is activated again (for instance when a message box
+    ''' closes) the active screen's field is validated once more though it never lost the focus, so a
+    ''' field that refuses its value with a message would show that message without end. The field
+    ''' is not validated for that activation; moving away from it still validates it.
+    ''' </summary>
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        Const WM_ACTIVATE As Integer = 6
+        Dim field As Control = If(m.Msg = WM_ACTIVATE AndAlso ActiveMdiChild IsNot Nothing, ActiveMdiChild.ActiveControl, Nothing)
+        If field Is Nothing OrElse Not field.CausesValidation Then
+            MyBase.WndProc(m)
+            Exit Sub
+        End If
+        field.CausesValidation = False
+        Try
+            MyBase.WndProc(m)
+        Finally
+            field.CausesValidation = True
+        End Try
+    End Sub
+
     Private Sub frmMDI_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         RestablishMDILogo()
     End Sub
