@@ -445,12 +445,10 @@ namespace astro
         {
             try
             {
-#if MOUNT_FORMS
                 using (var f = new frmScopeConnection())
                 {
                     f.ShowDialog();
                 }
-#endif
             }
             catch (Exception ex)
             {
@@ -491,9 +489,7 @@ namespace astro
                 var bmp = new Bitmap(pbScopePosDisplay.Width, pbScopePosDisplay.Height);
                 var dg = new DrawGraphics();
                 dg.SetGraphicsObject(bmp);
-#if MOUNT_FORMS
                 ASCOMscopeCtl.drawScopePosition(dg, bmp.Width / 2, bmp.Height / 2, type, (int)nudScopePosSize.Value, (int)nudScopeLineThickness.Value, btnScopePosColour.BackColor);
-#endif
                 pbScopePosDisplay.BackColor = globalSettings.ColourChartBackground;
                 pbScopePosDisplay.Image = bmp;
             }

@@ -44,6 +44,8 @@ Partial Class frmMDI
     Friend WithEvents mnuSetupTelescopes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupMyLocations As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsBestDoubleStars As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjectsBestObjects As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemPlanets As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsGCVSStars As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsUGC As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsLX200AlignStars As System.Windows.Forms.ToolStripMenuItem
@@ -55,6 +57,9 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsImageLoad As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsPopulateNGC As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemSunMoonPresence As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTelescopeMountConnection As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTelescopeSpiralSearch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolarSystemPlanetaryLunarData As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblMoonToday As System.Windows.Forms.ToolStripStatusLabel
@@ -100,6 +105,8 @@ Partial Class frmMDI
         Me.mnuSetupTelescopes = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupMyLocations = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsBestDoubleStars = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjectsBestObjects = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemPlanets = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsGCVSStars = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsUGC = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsLX200AlignStars = New System.Windows.Forms.ToolStripMenuItem()
@@ -111,6 +118,9 @@ Partial Class frmMDI
         Me.mnuToolsImageLoad = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsPopulateNGC = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemSunMoonPresence = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuTelescopeMountConnection = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuTelescopeSpiralSearch = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSolarSystemPlanetaryLunarData = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblMoonToday = New System.Windows.Forms.ToolStripStatusLabel()
@@ -151,13 +161,13 @@ Partial Class frmMDI
         '
         'mnuObjects
         '
-        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsVisibility, Me.mnuObjectsBestDoubleStars, Me.mnuObjectsGCVSStars, Me.mnuObjectsUGC, Me.mnuObjectsLX200AlignStars})
+        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsVisibility, Me.mnuObjectsBestObjects, Me.mnuObjectsBestDoubleStars, Me.mnuObjectsGCVSStars, Me.mnuObjectsUGC, Me.mnuObjectsLX200AlignStars})
         Me.mnuObjects.Name = "mnuObjects"
         Me.mnuObjects.Text = "&Objects"
         '
         'mnuSolarSystem
         '
-        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemSun, Me.mnuSolarSystemMoon, Me.mnuSolarSystemJupiter, Me.mnuSolarSystemSaturn, Me.mnuSolarSystemPlanetEvents, Me.mnuSolarSystemLunarEclipses, Me.mnuSolarSystemSolarEclipses, Me.mnuSolarSystemSunMoonPresence})
+        Me.mnuSolarSystem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSolarSystemPlanets, Me.mnuSolarSystemSun, Me.mnuSolarSystemMoon, Me.mnuSolarSystemJupiter, Me.mnuSolarSystemSaturn, Me.mnuSolarSystemPlanetEvents, Me.mnuSolarSystemLunarEclipses, Me.mnuSolarSystemSolarEclipses, Me.mnuSolarSystemSunMoonPresence, Me.mnuSolarSystemPlanetaryLunarData})
         Me.mnuSolarSystem.Name = "mnuSolarSystem"
         Me.mnuSolarSystem.Text = "Solar S&ystem"
         '
@@ -169,8 +179,19 @@ Partial Class frmMDI
         '
         'mnuTelescope
         '
+        Me.mnuTelescope.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuTelescopeMountConnection, Me.mnuTelescopeSpiralSearch})
         Me.mnuTelescope.Name = "mnuTelescope"
         Me.mnuTelescope.Text = "T&elescope"
+        '
+        'mnuTelescopeMountConnection
+        '
+        Me.mnuTelescopeMountConnection.Name = "mnuTelescopeMountConnection"
+        Me.mnuTelescopeMountConnection.Text = "&Mount Connection (ASCOM)"
+        '
+        'mnuTelescopeSpiralSearch
+        '
+        Me.mnuTelescopeSpiralSearch.Name = "mnuTelescopeSpiralSearch"
+        Me.mnuTelescopeSpiralSearch.Text = "&Spiral Search"
         '
         'mnuWindow
         '
@@ -245,6 +266,11 @@ Partial Class frmMDI
         Me.mnuSolarSystemSunMoonPresence.Name = "mnuSolarSystemSunMoonPresence"
         Me.mnuSolarSystemSunMoonPresence.Text = "Sun and Moon &Presence"
         '
+        'mnuSolarSystemPlanetaryLunarData
+        '
+        Me.mnuSolarSystemPlanetaryLunarData.Name = "mnuSolarSystemPlanetaryLunarData"
+        Me.mnuSolarSystemPlanetaryLunarData.Text = "Planetary && Lunar &Data"
+        '
         'mnuHelpDonation
         '
         Me.mnuHelpDonation.Name = "mnuHelpDonation"
@@ -299,6 +325,16 @@ Partial Class frmMDI
         '
         Me.mnuObjectsBestDoubleStars.Name = "mnuObjectsBestDoubleStars"
         Me.mnuObjectsBestDoubleStars.Text = "Best &Double Stars"
+        '
+        'mnuObjectsBestObjects
+        '
+        Me.mnuObjectsBestObjects.Name = "mnuObjectsBestObjects"
+        Me.mnuObjectsBestObjects.Text = "My &Best Objects"
+        '
+        'mnuSolarSystemPlanets
+        '
+        Me.mnuSolarSystemPlanets.Name = "mnuSolarSystemPlanets"
+        Me.mnuSolarSystemPlanets.Text = "Pla&nets"
         '
         'mnuObjectsGCVSStars
         '

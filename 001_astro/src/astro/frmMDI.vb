@@ -16,11 +16,33 @@ Public Class frmMDI
             For Each m As ToolStripMenuItem In MenuStrip1.Items
                 m.Visible = m.HasDropDownItems
             Next
+            SetTelescopeMenu()
             If globalSettings.StartupMDIMaximised Then WindowState = FormWindowState.Maximized
             ShowMDITodaysSunAndMoon(Today)
             RestablishMDILogo()
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono, each time the main window is activated again (for instance when a message box
+    ''' closes) the active screen's field is validated once more though it never lost the focus, so a
+    ''' field that refuses its value with a message would show that message without end. The field
+    ''' is not validated for that activation; moving away from it still validates it.
+    ''' </summary>
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        Const WM_ACTIVATE As Integer = 6
+        Dim field As Control = If(m.Msg = WM_ACTIVATE AndAlso ActiveMdiChild IsNot Nothing, ActiveMdiChild.ActiveControl, Nothing)
+        If field Is Nothing OrElse Not field.CausesValidation Then
+            MyBase.WndProc(m)
+            Exit Sub
+        End If
+        field.CausesValidation = False
+        Try
+            MyBase.WndProc(m)
+        Finally
+            field.CausesValidation = True
         End Try
     End Sub
 
@@ -130,6 +152,26 @@ Public Class frmMDI
     End Sub
 
     ''' <summary>
+    ''' The Telescope menu's entries drive ASCOM devices: they are shown only while ASCOM is enabled
+    ''' in the settings, and the menu is hidden with them. Checked again whenever a screen closes or
+    ''' another becomes active, so a change in Preferences shows at once.
+    ''' </summary>
+    Public Sub SetTelescopeMenu()
+        Try
+            For Each item As ToolStripItem In mnuTelescope.DropDownItems
+                item.Visible = globalSettings.ASCOMEnabled
+            Next
+            mnuTelescope.Visible = globalSettings.ASCOMEnabled AndAlso mnuTelescope.HasDropDownItems
+        Catch ex As Exception
+            UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
+    End Sub
+
+    Private Sub frmMDI_MdiChildActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MdiChildActivate
+        SetTelescopeMenu()
+    End Sub
+
+    ''' <summary>
     ''' Opens a screen inside the main window.
     ''' </summary>
     Private Sub ShowChild(ByVal pForm As Form)
@@ -224,7 +266,8 @@ Public Class frmMDI
 
     ''' <summary>
     ''' The settings dialog. The VB screens read the place and time zone from My.Settings, so the
-    ''' ones saved there are copied over when it closes, and the status bar's sun and moon follow.
+    ''' ones saved there are copied over when it closes; the Telescope menu (ASCOM enabled) and the
+    ''' status bar's sun and moon follow.
     ''' </summary>
     Private Sub mnuSetupPreferences_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupPreferences.Click
         Try
@@ -232,6 +275,7 @@ Public Class frmMDI
                 f.ShowDialog(Me)
             End Using
             StartUp.CopyPlaceToMySettings()
+            SetTelescopeMenu()
             ShowMDITodaysSunAndMoon(Today)
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
@@ -248,6 +292,14 @@ Public Class frmMDI
 
     Private Sub mnuObjectsBestDoubleStars_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsBestDoubleStars.Click
         ShowChild(New frmBestDoubleStars)
+    End Sub
+
+    Private Sub mnuObjectsBestObjects_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsBestObjects.Click
+        ShowChild(New frmBestObjects)
+    End Sub
+
+    Private Sub mnuSolarSystemPlanets_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemPlanets.Click
+        ShowChild(New frmPlanets)
     End Sub
 
     Private Sub mnuObjectsGCVSStars_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsGCVSStars.Click
@@ -294,6 +346,19 @@ Public Class frmMDI
 
     Private Sub mnuSolarSystemSunMoonPresence_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemSunMoonPresence.Click
         ShowChild(New FrmSunMoonPresence)
+    End Sub
+
+    Private Sub mnuTelescopeMountConnection_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTelescopeMountConnection.Click
+        Dim f As New frmScopeConnection
+        f.ShowDialog(Me)
+    End Sub
+
+    Private Sub mnuTelescopeSpiralSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTelescopeSpiralSearch.Click
+        ShowChild(New AWBASCOMSpiralSearch.frmSpiralSearchMain)
+    End Sub
+
+    Private Sub mnuSolarSystemPlanetaryLunarData_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemPlanetaryLunarData.Click
+        ShowChild(New AWBSolarSystem.frmSolarSystemPlanets)
     End Sub
 
 #End Region
