@@ -1,7 +1,6 @@
 // Stand-in for ASCOM.Com.DriverAccess (outside library and devices, not available here): a
-// simulated mount whose state follows the clock, and a plain camera, focuser and filter wheel,
-// with the members the program calls. Each takes a device id; an empty id fails as an unknown
-// driver does.
+// simulated mount, camera, focuser and filter wheel whose state follows the clock, with the members
+// the program calls. Each takes a device id; an empty id fails as an unknown driver does.
 using System;
 using System.Threading.Tasks;
 using ASCOM.Common.DeviceInterfaces;
@@ -183,12 +182,23 @@ namespace ASCOM.Com.DriverAccess
         }
     }
 
-    /// <summary>A small monochrome camera whose exposures finish when their time has passed.</summary>
+
+    /// <summary>
+    /// A small monochrome camera looking at a fixed star field. An exposure lasts its length and
+    /// then reads out for half a second; the state and ImageReady are worked out from the clock
+    /// when read, so a caller that waits on the UI thread sees the exposure end. The image is
+    /// computed for the exposure: sky and stars collect light in proportion to its length and the
+    /// gain, over the bias and noise, and clip at MaxADU.
+    /// </summary>
     public class Camera : Device
     {
+        private const double ReadoutSeconds = 0.5, Bias = 300.0, SkyPerSecond = 40.0;
         private DateTime exposureStart;
-        private bool exposing;
+        private bool started;
         private readonly Random noise = new Random();
+
+        /// <summary>The stars: x and y in sensor pixels, and the ADU per second at their centre at gain 100.</summary>
+        private static readonly double[][] stars = StarPattern();
 
         public Camera(string pProgId) : base(pProgId)
         {
@@ -196,7 +206,17 @@ namespace ASCOM.Com.DriverAccess
             NumY = CameraYSize;
         }
 
-        public CameraState CameraState => exposing && !ImageReady ? CameraState.Exposing : CameraState.Idle;
+        public CameraState CameraState
+        {
+            get
+            {
+                if (!started)
+                    return CameraState.Idle;
+                double elapsed = Elapsed;
+                return elapsed < LastExposureDuration ? CameraState.Exposing : elapsed < LastExposureDuration + ReadoutSeconds ? CameraState.Download : CameraState.Idle;
+            }
+        }
+
         public SensorType SensorType => SensorType.Monochrome;
         /// <summary>Only colour sensors have a Bayer offset.</summary>
         public short BayerOffsetX => throw new NotSupportedException("BayerOffsetX: the sensor is monochrome");
@@ -212,83 +232,163 @@ namespace ASCOM.Com.DriverAccess
         public short Gain { get; set; } = 100;
         public short GainMin => 0;
         public short GainMax => 500;
-        public int CameraXSize => 320;
-        public int CameraYSize => 240;
+        public int CameraXSize => 640;
+        public int CameraYSize => 480;
+        /// <summary>The subframe's size; it starts at the sensor's corner.</summary>
         public int NumX { get; set; }
         public int NumY { get; set; }
         public int MaxADU => 65535;
         public double LastExposureDuration { get; private set; }
 
-        public bool ImageReady => exposing && (DateTime.UtcNow - exposureStart).TotalSeconds >= LastExposureDuration;
+        public bool ImageReady => started && Elapsed >= LastExposureDuration + ReadoutSeconds;
+
+        private double Elapsed => (DateTime.UtcNow - exposureStart).TotalSeconds;
 
         public void StartExposure(double pSeconds, bool pLight)
         {
+            if (pSeconds < ExposureMin || pSeconds > ExposureMax)
+                throw new ArgumentOutOfRangeException(nameof(pSeconds), "StartExposure: " + pSeconds + " s is outside " + ExposureMin + " to " + ExposureMax + " s");
             LastExposureDuration = pSeconds;
             exposureStart = DateTime.UtcNow;
-            exposing = true;
+            started = true;
         }
 
         public void AbortExposure()
         {
-            exposing = false;
+            started = false;
         }
 
-        /// <summary>The exposure's pixels [x, y]: sky background with read noise.</summary>
+        /// <summary>The last exposure's pixels [x, y].</summary>
         public object ImageArray
         {
             get
             {
+                if (!ImageReady)
+                    throw new InvalidOperationException("ImageArray: no image is ready");
+                double scale = LastExposureDuration * Gain / 100.0;
+                var light = new double[NumX, NumY];
+                foreach (double[] star in stars)
+                {
+                    // Each star is a round spot two pixels across (a Gaussian of sigma 1.2 px).
+                    for (int x = Math.Max(0, (int)star[0] - 5); x <= Math.Min(NumX - 1, (int)star[0] + 5); x++)
+                        for (int y = Math.Max(0, (int)star[1] - 5); y <= Math.Min(NumY - 1, (int)star[1] + 5); y++)
+                        {
+                            double dx = x - star[0], dy = y - star[1];
+                            light[x, y] += star[2] * Math.Exp(-(dx * dx + dy * dy) / (2 * 1.2 * 1.2));
+                        }
+                }
                 var pixels = new int[NumX, NumY];
                 for (int x = 0; x < NumX; x++)
                     for (int y = 0; y < NumY; y++)
-                        pixels[x, y] = 1000 + noise.Next(0, 50);
+                    {
+                        double signal = (light[x, y] + SkyPerSecond) * scale;
+                        // Photon noise (the square root of the signal) and read noise of 10 ADU, from a normal deviate.
+                        double normal = Math.Sqrt(-2.0 * Math.Log(1.0 - noise.NextDouble())) * Math.Cos(2.0 * Math.PI * noise.NextDouble());
+                        double value = Bias + signal + normal * Math.Sqrt(signal + 100.0);
+                        pixels[x, y] = (int)Math.Max(0.0, Math.Min(MaxADU, value));
+                    }
                 return pixels;
             }
         }
+
+        /// <summary>Sixty stars spread over the sensor, from magnitude 0 (60000 ADU/s) to 4.5 (950 ADU/s).</summary>
+        private static double[][] StarPattern()
+        {
+            var place = new Random(27);
+            var pattern = new double[60][];
+            for (int i = 0; i < pattern.Length; i++)
+                pattern[i] = new[] { place.NextDouble() * 640.0, place.NextDouble() * 480.0, 60000.0 * Math.Pow(10.0, -0.4 * place.NextDouble() * 4.5) };
+            return pattern;
+        }
     }
 
-    /// <summary>An absolute focuser that reaches each position as it is asked.</summary>
+    /// <summary>
+    /// An absolute focuser with 20000 steps that moves at 1000 steps a second. Its position and
+    /// IsMoving are worked out from the clock when read; a target outside 0 to MaxStep is refused.
+    /// </summary>
     public class Focuser : Device
     {
+        private const double StepsPerSecond = 1000.0;
+        private int from = 5000, to = 5000;
+        private DateTime moveStart;
+
         public Focuser(string pProgId) : base(pProgId)
         {
         }
 
         public bool Absolute => true;
-        public bool IsMoving => false;
-        public int Position { get; private set; } = 5000;
+        public int MaxStep => 20000;
         public double Temperature => 12.3;
+
+        private double Elapsed => (DateTime.UtcNow - moveStart).TotalSeconds;
+
+        public bool IsMoving => Elapsed < Math.Abs(to - from) / StepsPerSecond;
+
+        public int Position => IsMoving ? from + Math.Sign(to - from) * (int)(Elapsed * StepsPerSecond) : to;
 
         public void Move(int pPosition)
         {
-            Position = pPosition;
+            if (pPosition < 0 || pPosition > MaxStep)
+                throw new ArgumentOutOfRangeException(nameof(pPosition), "Move: position " + pPosition + " is outside the focuser's range 0 to " + MaxStep);
+            from = Position;
+            to = pPosition;
+            moveStart = DateTime.UtcNow;
         }
 
+        /// <summary>Stops where the move has got to.</summary>
         public void Halt()
         {
+            from = to = Position;
         }
 
-        public Task MoveAsync(int pPosition)
+        /// <summary>Starts the move; the task ends when the focuser stops.</summary>
+        public async Task MoveAsync(int pPosition)
         {
             Move(pPosition);
-            return Task.FromResult(0);
+            while (IsMoving)
+                await Task.Delay(50).ConfigureAwait(false);
         }
 
         public Task HaltAsync()
         {
             Halt();
-            return Task.FromResult(0);
+            return Task.CompletedTask;
         }
     }
 
-    /// <summary>An eight-slot filter wheel that is at each slot as it is asked.</summary>
+    /// <summary>
+    /// An eight-slot filter wheel. Asked for a slot it turns the shorter way round, a quarter of a
+    /// second per slot, and Position reads -1 until it is there (worked out from the clock when
+    /// read). Slots are numbered from 0.
+    /// </summary>
     public class FilterWheel : Device
     {
+        private const double SecondsPerSlot = 0.25;
+        private short from, to;
+        private DateTime moveStart;
+
         public FilterWheel(string pProgId) : base(pProgId)
         {
         }
 
-        public short Position { get; set; }
-        public string[] Names => new[] { "L", "R", "G", "B", "Ha", "OIII", "SII", "Dark" };
+        public string[] Names => new[] { "L", "Red", "Green", "Blue", "Ha", "OIII", "SII", "Dark" };
+
+        public short Position
+        {
+            get
+            {
+                int slots = Math.Abs(to - from);
+                slots = Math.Min(slots, Names.Length - slots);
+                return (DateTime.UtcNow - moveStart).TotalSeconds < slots * SecondsPerSlot ? (short)-1 : to;
+            }
+            set
+            {
+                if (value < 0 || value >= Names.Length)
+                    throw new ArgumentOutOfRangeException(nameof(value), "Position: slot " + value + " is outside 0 to " + (Names.Length - 1));
+                from = to;
+                to = value;
+                moveStart = DateTime.UtcNow;
+            }
+        }
     }
 }

@@ -59,6 +59,9 @@ Partial Class frmMDI
     Friend WithEvents mnuSolarSystemSunMoonPresence As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuTelescopeMountConnection As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuTelescopeSpiralSearch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTelescopeFilterWheel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTelescopeFocuser As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTelescopeCamera As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemPlanetaryLunarData As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
@@ -120,6 +123,9 @@ Partial Class frmMDI
         Me.mnuSolarSystemSunMoonPresence = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuTelescopeMountConnection = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuTelescopeSpiralSearch = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuTelescopeFilterWheel = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuTelescopeFocuser = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuTelescopeCamera = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemPlanetaryLunarData = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
@@ -179,7 +185,7 @@ Partial Class frmMDI
         '
         'mnuTelescope
         '
-        Me.mnuTelescope.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuTelescopeMountConnection, Me.mnuTelescopeSpiralSearch})
+        Me.mnuTelescope.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuTelescopeMountConnection, Me.mnuTelescopeSpiralSearch, Me.mnuTelescopeFilterWheel, Me.mnuTelescopeFocuser, Me.mnuTelescopeCamera})
         Me.mnuTelescope.Name = "mnuTelescope"
         Me.mnuTelescope.Text = "T&elescope"
         '
@@ -192,6 +198,21 @@ Partial Class frmMDI
         '
         Me.mnuTelescopeSpiralSearch.Name = "mnuTelescopeSpiralSearch"
         Me.mnuTelescopeSpiralSearch.Text = "&Spiral Search"
+        '
+        'mnuTelescopeFilterWheel
+        '
+        Me.mnuTelescopeFilterWheel.Name = "mnuTelescopeFilterWheel"
+        Me.mnuTelescopeFilterWheel.Text = "&Filter Wheel (ASCOM)"
+        '
+        'mnuTelescopeFocuser
+        '
+        Me.mnuTelescopeFocuser.Name = "mnuTelescopeFocuser"
+        Me.mnuTelescopeFocuser.Text = "F&ocuser (ASCOM)"
+        '
+        'mnuTelescopeCamera
+        '
+        Me.mnuTelescopeCamera.Name = "mnuTelescopeCamera"
+        Me.mnuTelescopeCamera.Text = "&Camera (ASCOM)"
         '
         'mnuWindow
         '

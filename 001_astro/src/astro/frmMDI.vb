@@ -357,6 +357,18 @@ Public Class frmMDI
         ShowChild(New AWBASCOMSpiralSearch.frmSpiralSearchMain)
     End Sub
 
+    Private Sub mnuTelescopeFilterWheel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTelescopeFilterWheel.Click
+        ShowChild(New AWBASCOMFilterWheelControl.ASCOMFilterWheelFrmMain)
+    End Sub
+
+    Private Sub mnuTelescopeFocuser_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTelescopeFocuser.Click
+        ShowChild(New AWB_ASCOM_Focuser.ASCOMfocuserFrmMain)
+    End Sub
+
+    Private Sub mnuTelescopeCamera_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTelescopeCamera.Click
+        ShowChild(New astro.PL.ASCOMCamera_PL.FrmASCOMCameraMain)
+    End Sub
+
     Private Sub mnuSolarSystemPlanetaryLunarData_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemPlanetaryLunarData.Click
         ShowChild(New AWBSolarSystem.frmSolarSystemPlanets)
     End Sub

@@ -475,12 +475,10 @@ namespace astro
                 {
                     SaveApplicationSettings(true);
 
-#if DEVICE_FORMS
                     using (var frm = new AWBASCOMFilterWheelControl.ASCOMFilterWheelFrmMain())
                     {
                         frm.ShowDialog();
                     }
-#endif
 
 
                 }
@@ -504,12 +502,10 @@ namespace astro
                 {
                     SaveApplicationSettings(true);
 
-#if DEVICE_FORMS
                     using (var frm = new AWB_ASCOM_Focuser.ASCOMfocuserFrmMain())
                     {
                         frm.ShowDialog();
                     }
-#endif
 
                 }
 
