@@ -13,6 +13,7 @@ Module StartUp
             Application.SetCompatibleTextRenderingDefault(False)
             ResourceGlobals.InitGlobals()
             LoadUserSettings()
+            CopyShippedUserFiles()
             Application.Run(frmMDI)
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
@@ -38,6 +39,19 @@ Module StartUp
                 telescopes.WriteXml(folder & "\telescopes.xml", XmlWriteMode.WriteSchema)
             End Using
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The per-user data files the C# screens read from the user's AstroWorkBench folder: each one
+    ''' missing there (a clean machine) is copied from the defaults shipped in DAL\AstroWorkBench
+    ''' beside the exe.
+    ''' </summary>
+    Private Sub CopyShippedUserFiles()
+        Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\AstroWorkBench\"
+        Dim shipped As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DAL", "AstroWorkBench")
+        For Each name As String In {"MyObjects.xml", "NGC_finest.xml", "meteorShowers.xml", "ChartHorizonPoints.xml", "CometEls.txt"}
+            If Not IO.File.Exists(folder & name) Then IO.File.Copy(IO.Path.Combine(shipped, name), folder & name)
+        Next
     End Sub
 
 End Module
