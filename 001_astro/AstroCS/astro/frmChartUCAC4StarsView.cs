@@ -83,7 +83,6 @@ namespace astro
             Name = "frmChartUCAC4StarsView";
             Text = "UCAC4 Stars";
             Load += frmChartUCAC4StarsView_Load;
-            Resize += (s, e) => DrawStars();
             FormClosed += frmChartUCAC4StarsView_FormClosed;
             pnlTop.ResumeLayout(false);
             pnlTop.PerformLayout();
@@ -98,7 +97,11 @@ namespace astro
                 // chart's object.
                 txtRA.ReadOnly = txtDec.ReadOnly = mInvokedFrom != UCAC4Utils.invokeFrom.mainMenu;
                 btnShow.Visible = mInvokedFrom == UCAC4Utils.invokeFrom.mainMenu;
+                // The picture is sized by docking, so the field is drawn once the layout is done
+                // and again whenever the picture changes size.
+                PerformLayout();
                 DrawStars();
+                picStars.SizeChanged += (s, ev) => DrawStars();
             }
             catch (Exception ex)
             {

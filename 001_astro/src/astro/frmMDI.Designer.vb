@@ -54,6 +54,11 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsImageLoad As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsPopulateNGC As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemSunMoonPresence As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileImportMyObjects As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileImportMeteorShowers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetupNGCBest As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetupChartHorizon As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStarChartsUCAC4 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblMoonToday As System.Windows.Forms.ToolStripStatusLabel
@@ -109,6 +114,11 @@ Partial Class frmMDI
         Me.mnuToolsImageLoad = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsPopulateNGC = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemSunMoonPresence = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuFileImportMyObjects = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuFileImportMeteorShowers = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSetupNGCBest = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSetupChartHorizon = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStarChartsUCAC4 = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblMoonToday = New System.Windows.Forms.ToolStripStatusLabel()
@@ -127,7 +137,7 @@ Partial Class frmMDI
         '
         'mnuFile
         '
-        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFileExit})
+        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFileImportMyObjects, Me.mnuFileImportMeteorShowers, Me.mnuFileExit})
         Me.mnuFile.Name = "mnuFile"
         Me.mnuFile.Text = "&File"
         '
@@ -138,12 +148,13 @@ Partial Class frmMDI
         '
         'mnuSetup
         '
-        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupTelescopes, Me.mnuSetupMyLocations})
+        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupTelescopes, Me.mnuSetupMyLocations, Me.mnuSetupNGCBest, Me.mnuSetupChartHorizon})
         Me.mnuSetup.Name = "mnuSetup"
         Me.mnuSetup.Text = "&Setup"
         '
         'mnuStarCharts
         '
+        Me.mnuStarCharts.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuStarChartsUCAC4})
         Me.mnuStarCharts.Name = "mnuStarCharts"
         Me.mnuStarCharts.Text = "Star &Charts"
         '
@@ -342,6 +353,31 @@ Partial Class frmMDI
         '
         Me.mnuToolsPopulateNGC.Name = "mnuToolsPopulateNGC"
         Me.mnuToolsPopulateNGC.Text = "Populate NGC &Sizes"
+        '
+        'mnuFileImportMyObjects
+        '
+        Me.mnuFileImportMyObjects.Name = "mnuFileImportMyObjects"
+        Me.mnuFileImportMyObjects.Text = "Import &My Objects..."
+        '
+        'mnuFileImportMeteorShowers
+        '
+        Me.mnuFileImportMeteorShowers.Name = "mnuFileImportMeteorShowers"
+        Me.mnuFileImportMeteorShowers.Text = "Import Meteor &Showers..."
+        '
+        'mnuSetupNGCBest
+        '
+        Me.mnuSetupNGCBest.Name = "mnuSetupNGCBest"
+        Me.mnuSetupNGCBest.Text = "&NGC Best List"
+        '
+        'mnuSetupChartHorizon
+        '
+        Me.mnuSetupChartHorizon.Name = "mnuSetupChartHorizon"
+        Me.mnuSetupChartHorizon.Text = "Define Observer's &Horizon"
+        '
+        'mnuStarChartsUCAC4
+        '
+        Me.mnuStarChartsUCAC4.Name = "mnuStarChartsUCAC4"
+        Me.mnuStarChartsUCAC4.Text = "&UCAC4 Stars"
         '
         'StatusStrip1
         '

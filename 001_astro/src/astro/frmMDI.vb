@@ -12,6 +12,8 @@ Public Class frmMDI
         Try
             ' The developer tools are on the Tools menu only when the program's switch allows them.
             If Not globalConsts.gDisableDevFeatures Then mnuTools.DropDownItems.AddRange(New ToolStripItem() {mnuToolsImageLoad, mnuToolsPopulateNGC})
+            ' The UCAC4 stars screen is on the menu only while the preference includes it.
+            mnuStarChartsUCAC4.Visible = globalSettings.UCAC4Enabled
             ' A menu shows once a screen of its group is in the program.
             For Each m As ToolStripMenuItem In MenuStrip1.Items
                 m.Visible = m.HasDropDownItems
@@ -276,6 +278,50 @@ Public Class frmMDI
 
     Private Sub mnuSolarSystemSunMoonPresence_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemSunMoonPresence.Click
         ShowChild(New FrmSunMoonPresence)
+    End Sub
+
+    Private Sub mnuFileImportMyObjects_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFileImportMyObjects.Click
+        Try
+            If New XMLHelper().importMyObjects() Then
+                ' The charts' copy of the list is read again from the file the import wrote.
+                Dim dal As New DataAccessLayer
+                dal.getAllObservationList(True)
+                AWBMsg("Successfully loaded data from export file", "", msgType.Info)
+            End If
+        Catch ex As Exception
+            UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
+    End Sub
+
+    Private Sub mnuFileImportMeteorShowers_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFileImportMeteorShowers.Click
+        Try
+            If New XMLHelper().importMeteorShowers() Then
+                Dim dal As New DataAccessLayer
+                dal.getAllMeteorShowerRadiantsAsChartData(True)
+                AWBMsg("Successfully loaded data from export file", "", msgType.Info)
+            End If
+        Catch ex As Exception
+            UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
+    End Sub
+
+    Private Sub mnuSetupNGCBest_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupNGCBest.Click
+        ShowChild(New frmNGCBestMaintain)
+    End Sub
+
+    Private Sub mnuSetupChartHorizon_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupChartHorizon.Click
+        ShowChild(New PL.StarCharts.frmDefineChartHorizon)
+    End Sub
+
+    ''' <summary>
+    ''' The preference can change while the program runs, so it is read each time the menu opens.
+    ''' </summary>
+    Private Sub mnuStarCharts_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarCharts.DropDownOpening
+        mnuStarChartsUCAC4.Visible = globalSettings.UCAC4Enabled
+    End Sub
+
+    Private Sub mnuStarChartsUCAC4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarChartsUCAC4.Click
+        UCAC4Utils.showUCAC4Form(CSng(globalSettings.UCAC4mainMenuRA), CSng(globalSettings.UCAC4mainMenuDec), Now, Now, False, UCAC4Utils.invokeFrom.mainMenu)
     End Sub
 
 #End Region

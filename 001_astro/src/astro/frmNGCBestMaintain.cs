@@ -476,17 +476,25 @@ namespace astro
                 mdecSecs = Convert.ToDouble(dgvNGCBest.Rows[e.RowIndex].Cells["DecSecs"].Value, CultureInfo.InvariantCulture);
 
 
+                // Setting a cell repaints its row, so a value is set only when it differs;
+                // otherwise every paint would ask for the next one.
+                void setCell(string pColumn, string pValue)
+                {
+                    if (!Equals(dgvNGCBest.Rows[e.RowIndex].Cells[pColumn].Value, pValue))
+                        dgvNGCBest.Rows[e.RowIndex].Cells[pColumn].Value = pValue;
+                }
+
                 // Any value other than "N", including an empty one, is labelled IC.
                 mngcoric = mngcoric == "N" ? "NGC" : "IC";
                 // The three target columns have no data property, so these values live only in the
                 // grid and are not written back to the data set or the file.
-                dgvNGCBest.Rows[e.RowIndex].Cells["NbrWithNGCorIC"].Value = mngcoric + " " + mnbr;
+                setCell("NbrWithNGCorIC", mngcoric + " " + mnbr);
                 // Column name lookup in the grid ignores case, so "ra" and "dec" find the designer
                 // columns "RA" and "Dec". For example, 5 h, 35 m and 17.3 s give "05:35:17.3".
-                dgvNGCBest.Rows[e.RowIndex].Cells["ra"].Value = mraHrs.ToString("00", CultureInfo.InvariantCulture) + ":" + mraMins.ToString("00", CultureInfo.InvariantCulture) + ":" + mraSecs.ToString("00.0", CultureInfo.InvariantCulture);
+                setCell("ra", mraHrs.ToString("00", CultureInfo.InvariantCulture) + ":" + mraMins.ToString("00", CultureInfo.InvariantCulture) + ":" + mraSecs.ToString("00.0", CultureInfo.InvariantCulture));
                 // The sign is put in front with no separator. For example, "-", 5, 23 and 28 give
                 // "-05:23:28.0".
-                dgvNGCBest.Rows[e.RowIndex].Cells["dec"].Value = mdecSign + mdecDegs.ToString("00", CultureInfo.InvariantCulture) + ":" + mdecMins.ToString("00", CultureInfo.InvariantCulture) + ":" + mdecSecs.ToString("00.0", CultureInfo.InvariantCulture);
+                setCell("dec", mdecSign + mdecDegs.ToString("00", CultureInfo.InvariantCulture) + ":" + mdecMins.ToString("00", CultureInfo.InvariantCulture) + ":" + mdecSecs.ToString("00.0", CultureInfo.InvariantCulture));
 
             }
             catch (Exception ex)

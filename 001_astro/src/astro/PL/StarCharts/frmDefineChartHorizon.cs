@@ -249,6 +249,8 @@ public partial class frmDefineChartHorizon
             }
 
             dal.WriteChartHorizonPointsDStoXML(ref ds);
+            // The charts keep the points they read until told to read them again.
+            AWBDALLib.ChartObjectsDataSets.UserHorizonPointsLoaded = false;
             AwbMsg.MsgOK("Horizon datapoints saved", "");
         }
         catch (Exception ex)
