@@ -27,7 +27,9 @@ namespace AstroCS.Tests
                     while (form == null && DateTime.Now < until)
                     {
                         Thread.Sleep(100);
-                        form = Application.OpenForms.Cast<Form>().ToList().FirstOrDefault(f => f.Visible && pMatch(f));
+                        // Under Mono a form is Visible while its Load still runs, and Invoke from here would
+                        // then run on this thread; InvokeRequired is true once the form is ready.
+                        form = Application.OpenForms.Cast<Form>().ToList().FirstOrDefault(f => f.Visible && f.InvokeRequired && pMatch(f));
                     }
                     if (form == null)
                         throw new TimeoutException("the program did not open the expected window");
