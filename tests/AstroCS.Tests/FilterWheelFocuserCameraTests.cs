@@ -53,18 +53,33 @@ namespace AstroCS.Tests
             return (T)field.GetValue(pForm);
         }
 
+        /// <summary>The program's open forms, read from a test thread while the window thread may be opening or closing one.</summary>
+        private static List<Form> OpenForms()
+        {
+            while (true)
+            {
+                try
+                {
+                    return Application.OpenForms.Cast<Form>().ToList();
+                }
+                catch (InvalidOperationException)
+                {
+                }
+            }
+        }
+
         private static void Click(Form pForm, string pName) => Part<object>(pForm, pName).GetType().GetMethod("PerformClick").Invoke(Part<object>(pForm, pName), null);
 
         /// <summary>Runs pStep (which shows a dialog) on the window thread without waiting, and returns the dialog of type T once it has loaded.</summary>
         private T Opening<T>(Action pStep) where T : Form
         {
-            var before = new HashSet<Form>(Application.OpenForms.OfType<T>());
+            var before = new HashSet<Form>(OpenForms().OfType<T>());
             app.Main.BeginInvoke(pStep);
             FieldInfo shown = typeof(Form).GetField("shown_raised", BindingFlags.NonPublic | BindingFlags.Instance);
             DateTime until = DateTime.Now.AddSeconds(30);
             while (DateTime.Now < until)
             {
-                T f = Application.OpenForms.OfType<T>().FirstOrDefault(x => !before.Contains(x) && x.Visible && x.IsHandleCreated && (shown == null || (bool)shown.GetValue(x)));
+                T f = OpenForms().OfType<T>().FirstOrDefault(x => !before.Contains(x) && x.Visible && x.IsHandleCreated && (shown == null || (bool)shown.GetValue(x)));
                 if (f != null)
                     return f;
                 Thread.Sleep(100);
@@ -246,7 +261,7 @@ namespace AstroCS.Tests
                         while (box == null)
                         {
                             Thread.Sleep(100);
-                            box = Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.GetType().Name == "MessageBoxForm" && f.Visible);
+                            box = OpenForms().FirstOrDefault(f => f.GetType().Name == "MessageBoxForm" && f.Visible);
                         }
                         FieldInfo text = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance);
                         said.Add((string)text.GetValue(box));
