@@ -281,12 +281,13 @@ Module BASPopulateLists
             myDT = GetAllBestObjectsAsDataTable()
             For Each dr As DataRow In myDT.Rows
                 ' This table names its columns ra_hours and dec_degrees, unlike the other
-                ' catalogues.
+                ' catalogues, and keeps the declination unsigned with its sign in dec_sign.
+                Dim decSign As Integer = If(dr.Item("dec_sign") = "-", -1, 1)
                 Call calc.HMStoDecimal(dr.Item("ra_hours"), dr.Item("ra_mins"), 0, dRA)
-                Call calc.HMStoDecimal(dr.Item("dec_degrees"), dr.Item("dec_mins"), 0, dDEC)
+                Call calc.HMStoDecimal(decSign * dr.Item("dec_degrees"), decSign * dr.Item("dec_mins"), 0, dDEC)
                 Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dCoHa, dCoAlt, dCoAz, dRA, dDEC, alt, az)
                 If alt > pMinAltitude Then
-                    Obj = New ConstObjectList("Best", dr.Item("nbr"), dr.Item("type"), dr.Item("primary_mag"), dr.Item("ra_hours"), dr.Item("ra_mins"), dr.Item("dec_degrees"), dr.Item("dec_mins"), dr.Item("Description"))
+                    Obj = New ConstObjectList("Best", dr.Item("nbr"), dr.Item("type"), dr.Item("primary_mag"), dr.Item("ra_hours"), dr.Item("ra_mins"), decSign * dr.Item("dec_degrees"), decSign * dr.Item("dec_mins"), dr.Item("Description"))
                     GetAllVisibleObjects.Add(Obj)
                 End If
             Next

@@ -16,15 +16,15 @@ Public Class ConstObjectList
     Public Property dec As Double
 
     Sub New(ByVal psource As String, ByVal pnbr As String, ByVal ptype As String, ByVal pmagnitude As String,
-            ByVal praHrs As Integer, ByVal praMins As Integer, ByVal pdecDegs As Integer, ByVal pdecMins As Integer, ByVal pnotes As String)
+            ByVal praHrs As Integer, ByVal praMins As Double, ByVal pdecDegs As Integer, ByVal pdecMins As Integer, ByVal pnotes As String)
         source = psource
         nbr = pnbr
         type = ptype
         magnitude = pmagnitude
         notes = pnotes
-        raStr = praHrs.ToString("00") & ":" & praMins.ToString("00")
+        raStr = praHrs.ToString("00") & ":" & Int(praMins).ToString("00")
         decStr = If(pdecDegs < 0 Or pdecMins < 0, "-", "+") & Math.Abs(pdecDegs).ToString("00") & ":" & Math.Abs(pdecMins).ToString("00")
-        HMStoDecimal(praHrs, praMins, 0, ra)
+        HMStoDecimal(praHrs, 0, praMins * 60, ra)
         HMStoDecimal(pdecDegs, pdecMins, 0, dec)
     End Sub
 End Class

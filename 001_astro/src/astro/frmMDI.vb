@@ -232,6 +232,10 @@ Public Class frmMDI
         ShowChild(New frmVisibility)
     End Sub
 
+    Private Sub mnuObjectsWhatsVisible_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsWhatsVisible.Click
+        ShowChild(New frmWhatsVisible)
+    End Sub
+
     Private Sub mnuSolarSystemSun_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemSun.Click
         ShowChild(New frmSolar)
     End Sub
