@@ -28,9 +28,9 @@ Public Class WhatsVisibleTests
         Return f.GrdVisible2.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("source").Value & " " & r.Cells("nbr").Value)).ToList()
     End Function
 
-    Private Shared Sub Find(ByVal f As astro.frmWhatsVisible, ByVal pMinAlt As String, ByVal pMessier As Boolean, ByVal pCaldwell As Boolean, ByVal pBest As Boolean, ByVal pNGC As Boolean, ByVal pPlanets As Boolean)
+    Private Shared Sub Find(ByVal f As astro.frmWhatsVisible, ByVal pMinAlt As String, ByVal pMessier As Boolean, ByVal pCaldwell As Boolean, ByVal pBest As Boolean, ByVal pNGC As Boolean, ByVal pPlanets As Boolean, Optional ByVal pTime As String = "23:45")
         f.f_date.Text = New Date(2026, 12, 14).ToShortDateString()
-        f.fTime.Text = "23:45"
+        f.fTime.Text = pTime
         f.f_findMinAlt.Text = pMinAlt
         f.chkMessier.Checked = pMessier : f.chkCaldwell.Checked = pCaldwell : f.chkBestObjects.Checked = pBest
         f.chkNGC.Checked = pNGC : f.chkPlanets.Checked = pPlanets
@@ -60,16 +60,21 @@ Public Class WhatsVisibleTests
                         Assert.True(alt > 33.8, r.Cells("source").Value & " " & r.Cells("nbr").Value & " listed at " & alt.ToString("0.0"))
                     Next
                     ' Worked by hand from the catalogue positions: M1 60, M45 57, M44 40, C14 64,
-                    ' C4 37, my best object 20 (Double Cluster) 64, NGC 869 64 and IC 434 35
-                    ' degrees are above; the Orion Nebula (Dec -5 27) culminates at 32.5 (M42,
-                    ' best object 30, NGC 1976), M13 is at -1 and M8 at -61.
+                    ' C4 37, NGC 869 64 and IC 434 35 degrees, and my best object the Double
+                    ' Cluster 64, are above; the Orion Nebula (Dec -5 27) culminates at 32.5 (M42,
+                    ' NGC 1976 and my best object "Trapezium at its heart"), M13 is at -1 and M8
+                    ' at -61. Best objects are known by their descriptions (renumbering changes
+                    ' their numbers).
                     Dim names = Listed(f)
-                    For Each above In {"Messier 1", "Messier 45", "Messier 44", "Caldwell 14", "Caldwell 4", "Best 20", "NGC NGC  869", "NGC IC   434"}
+                    Dim notes = f.GrdVisible2.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("notes").Value)).ToList()
+                    For Each above In {"Messier 1", "Messier 45", "Messier 44", "Caldwell 14", "Caldwell 4", "NGC NGC  869", "NGC IC   434"}
                         Assert.Contains(above, names)
                     Next
-                    For Each below In {"Messier 42", "Best 30", "NGC NGC 1976", "Messier 13", "Messier 8"}
+                    Assert.Contains("NGC 869 and NGC 884 side by side; low power", notes)
+                    For Each below In {"Messier 42", "NGC NGC 1976", "Messier 13", "Messier 8"}
                         Assert.DoesNotContain(below, names)
                     Next
+                    Assert.DoesNotContain("Trapezium at its heart", notes)
                     Assert.Equal(names.Count, names.Distinct().Count())
                 Finally
                     f.Close()
@@ -83,16 +88,23 @@ Public Class WhatsVisibleTests
             Sub()
                 Dim f = Open()
                 Try
-                    Find(f, "34", True, False, False, False, False)
-                    f.GrdVisible2.CurrentCell = f.GrdVisible2.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("nbr").Value = "1").Cells("source")
-                    ' The row's notes: the comment, then the catalogue notes.
-                    Assert.Equal("Crab Nebula - Remnant of the supernova of 1054", f.txtNotes.Text)
+                    Find(f, "20", True, False, False, False, False, "18:00")
+                    f.GrdVisible2.CurrentCell = f.GrdVisible2.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("nbr").Value = "2").Cells("source")
+                    ' The row's notes: the catalogue notes (M2 has no comment).
+                    Assert.Equal("Rich globular just south of the equator", f.txtNotes.Text)
                     f.b_visibility.PerformClick()
                     Dim v = app.Main.MdiChildren.OfType(Of astro.frmVisibility)().Single()
                     Try
-                        Assert.Equal("Co-ordinates for Messier 1", v.f_object.Text)
-                        Assert.Equal({"5", "34", "30", "22", "1"}, {v.f_ra_hrs.Text, v.f_ra_mins.Text, v.f_ra_secs.Text, v.f_decDegs.Text, v.f_decMins.Text})
+                        ' M2: RA 21h 33.5m, Dec -0 49'.
+                        Assert.Equal("Co-ordinates for Messier 2", v.f_object.Text)
+                        Assert.Equal({"21", "33", "30"}, {v.f_ra_hrs.Text, v.f_ra_mins.Text, v.f_ra_secs.Text})
                         Assert.Equal(New Date(2026, 12, 14).ToShortDateString(), v.f_date.Text)
+                        ' Worked by hand: it culminates at 90 - 52 - 0.82 = 37.2 degrees (38.8 if
+                        ' the sign were lost); the graph samples whole hours.
+                        Dim graph As Object = GetType(astro.frmVisibility).GetField("_drawAltAzGraph", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(v)
+                        Dim points As Array = graph.plotXYPoints
+                        Dim highest = Enumerable.Range(0, points.GetLength(0)).Max(Function(i) CDbl(points.GetValue(i, 2)))
+                        Assert.InRange(highest, 36.5, 37.25)
                     Finally
                         v.Close()
                     End Try
@@ -133,6 +145,11 @@ Public Class WhatsVisibleTests
                         Dim only = sections(i)
                         Assert.Equal(all.Where(Function(n) n.StartsWith(only & " ")).ToList(), Listed(f))
                     Next
+                    ' Neptune stands just south of the equator then (apparent Dec -0 38', from the
+                    ' PyEphem ephemeris); its row keeps the sign.
+                    Dim neptune = f.GrdVisible2.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("Type").Value = "Neptune")
+                    Assert.StartsWith("-00:3", CStr(neptune.Cells("decStr").Value))
+                    Assert.InRange(CDbl(neptune.Cells("dec").Value), -0.75, -0.5)
                     Find(f, "0", False, False, False, False, False)
                     Assert.Equal("0", f.txtTotalFound.Text)
                     Find(f, "0", True, False, False, False, False)

@@ -225,6 +225,8 @@ Module BASPopulateLists
                 If alt > pMinAltitude Then
                     Call calc.decimalToHMS(EvroRio.globalVars.planetData.Ra(x), RaHrs, RaMin, RaSec)
                     Call calc.decimalToHMS(EvroRio.globalVars.planetData.Dec(x), DecDegs, DecMins, DecSecs)
+                    ' decimalToHMS signs only the degrees; signed minutes keep a Dec of -0 d 38 m south.
+                    If EvroRio.globalVars.planetData.Dec(x) < 0 Then DecMins = -DecMins
                     Obj = New ConstObjectList("Planet", "", EvroRio.globalVars.planetData.pname(x), EvroRio.globalVars.planetData.Mag(x).ToString("0.0"),
                                        RaHrs, RaMin, DecDegs, DecMins, EvroRio.globalVars.planetData.pname(x) & ", size: " & EvroRio.globalVars.planetData.Size(x).ToString("0.0"))
                     GetAllVisibleObjects.Add(Obj)

@@ -70,6 +70,8 @@ Public Class frmWhatsVisible
                 decIn = GrdVisible2.CurrentRow.Cells("dec").Value
                 ' Only degrees and minutes are passed on; the declination seconds are dropped.
                 decimalToHMS(decIn, decDegs, decMins, secs)
+                ' decimalToHMS signs only the degrees; between 0 and -1 degree the minutes carry the sign.
+                If decIn < 0 And decDegs = 0 Then decMins = -decMins
                 visibility.p_decDegs = decDegs
                 visibility.p_decMins = decMins
                 visibility.p_object = GrdVisible2.CurrentRow.Cells("source").Value & " " & GrdVisible2.CurrentRow.Cells("nbr").Value
