@@ -190,7 +190,9 @@ namespace AWBCelestialSphere
             // together. The Graphics is non-null whenever the bitmap is.
             if (GlobeStaticGlobals.bmp != null)
             {
-                // Free up the graphics resources so we don't leak memory as we redraw it
+                // Free up the graphics resources so we don't leak memory as we redraw it. The
+                // picture box lets go of the bitmap first: painted once disposed, it would throw.
+                pic.Image = null;
                 GlobeStaticGlobals.bmp.Dispose();
                 GlobeStaticGlobals.mGraphics.Dispose();
             }
@@ -271,7 +273,9 @@ namespace AWBCelestialSphere
                 GlobeStaticGlobals.mGraphics.TranslateTransform(midx, midy);
                 GlobeStaticGlobals.mGraphics.RotateTransform(GlobeStaticGlobals.EarthTiltDegrees);
                 GlobeStaticGlobals.mGraphics.TranslateTransform(-midx, -midy);
-                GlobeStaticGlobals.mGraphics.DrawImage(GlobeStaticGlobals.bmp, 0, 0);
+                // Drawn from a copy: under Mono a bitmap drawn into itself smears as it is read.
+                using (var copy = new Bitmap(GlobeStaticGlobals.bmp))
+                    GlobeStaticGlobals.mGraphics.DrawImage(copy, 0, 0);
                 // The transform is cleared so it does not apply to later drawing on this Graphics.
                 GlobeStaticGlobals.mGraphics.ResetTransform();
             }

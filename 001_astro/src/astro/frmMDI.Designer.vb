@@ -59,6 +59,7 @@ Partial Class frmMDI
     Friend WithEvents mnuTelescopeMountConnection As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuTelescopeSpiralSearch As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemPlanetaryLunarData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStarChartsCelestialSphere As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblMoonToday As System.Windows.Forms.ToolStripStatusLabel
@@ -119,6 +120,7 @@ Partial Class frmMDI
         Me.mnuTelescopeMountConnection = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuTelescopeSpiralSearch = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemPlanetaryLunarData = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStarChartsCelestialSphere = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblMoonToday = New System.Windows.Forms.ToolStripStatusLabel()
@@ -154,6 +156,7 @@ Partial Class frmMDI
         '
         'mnuStarCharts
         '
+        Me.mnuStarCharts.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuStarChartsCelestialSphere})
         Me.mnuStarCharts.Name = "mnuStarCharts"
         Me.mnuStarCharts.Text = "Star &Charts"
         '
@@ -263,6 +266,11 @@ Partial Class frmMDI
         '
         Me.mnuSolarSystemPlanetaryLunarData.Name = "mnuSolarSystemPlanetaryLunarData"
         Me.mnuSolarSystemPlanetaryLunarData.Text = "Planetary && Lunar &Data"
+        '
+        'mnuStarChartsCelestialSphere
+        '
+        Me.mnuStarChartsCelestialSphere.Name = "mnuStarChartsCelestialSphere"
+        Me.mnuStarChartsCelestialSphere.Text = "Celestial Sphere / &Globe"
         '
         'mnuHelpDonation
         '

@@ -341,6 +341,10 @@ Public Class frmMDI
         ShowChild(New AWBSolarSystem.frmSolarSystemPlanets)
     End Sub
 
+    Private Sub mnuStarChartsCelestialSphere_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarChartsCelestialSphere.Click
+        ShowChild(New AWBCelestialSphere.frmGlobeMain)
+    End Sub
+
 #End Region
 
 End Class

@@ -30,8 +30,11 @@ static internal class DrawGlobeUtils
 		pen.StartCap = LineCap.NoAnchor;
 		pen.EndCap = LineCap.NoAnchor;
 
-		// Draw the curve on the Graphics object.
-		GlobeStaticGlobals.mGraphics.DrawCurve(pen, lpoints, 0, pPointsCt, pTension);
+		// Draw the curve on the Graphics object. Only the points in use are handed on: Mono's
+		// DrawCurve draws the whole array whatever the segment count.
+		var points = new Point[pPointsCt + 1];
+		System.Array.Copy(lpoints, points, pPointsCt + 1);
+		GlobeStaticGlobals.mGraphics.DrawCurve(pen, points, 0, pPointsCt, pTension);
 		pen.Dispose();
 	}
 }
