@@ -67,7 +67,7 @@ namespace AWBCelestialSphere {
         /// <summary>
         /// Runs on every close, however the form is closed, so there is no cancel path. The swatch
         /// colours, boxes and font preview hold the pending values, and all of them are written
-        /// back here.
+        /// back here and saved to the settings file.
         /// </summary>
         private void frmPreferences_FormClosing(object sender, FormClosingEventArgs e) {
             try {
@@ -97,6 +97,7 @@ namespace AWBCelestialSphere {
                 astro.globalSettings.GlobeLabelFont = txtLabelFontExample.Font;
                 astro.globalSettings.GlobeEarthCircleColour = pbEarthCircleColour.BackColor;
                 astro.globalSettings.GlobeEarthCircleLineWidth = (int) nudEarthCircleLineWidth.Value;
+                astro.globalSettings.SaveGlobeSettings();
             } catch (Exception ex) {
                 AwbMsg.MsgFatal(ex.Message, MethodBase.GetCurrentMethod().Name);
             }

@@ -1631,4 +1631,47 @@ public sealed class globalSettings
 			AwbMsg.MsgFatal(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name);
 		}
 	}
+
+	/// <summary>
+	/// Writes the globe's settings, as the globe's preferences dialog leaves them, to the file so
+	/// that they are kept after a restart. Colours and the font are stored as converter text, as
+	/// InitGlobals reads them.
+	/// </summary>
+	public static void SaveGlobeSettings()
+	{
+		try
+		{
+			MyAppSettings mySettings = MyAppSettings.Load(globalConsts.MySettingsFile);
+			ComponentModel.TypeConverter toC = ComponentModel.TypeDescriptor.GetConverter(typeof(Color));
+			mySettings.GlobeShowLatAndLongSliders = GlobeShowLatAndLongSliders;
+			mySettings.GlobeLongLatFacingLineColour = toC.ConvertToString(GlobeLongLatFacingLineColour);
+			mySettings.GlobeLongLatHiddenLineColour = toC.ConvertToString(GlobeLongLatHiddenLineColour);
+			mySettings.GlobeLongLatFacingLineWidth = GlobeLongLatFacingLineWidth;
+			mySettings.GlobeLongLatHiddenLineWidth = GlobeLongLatHiddenLineWidth;
+			mySettings.GlobeCountryFacingColour = toC.ConvertToString(GlobeCountryFacingColour);
+			mySettings.GlobeCountryHiddenColour = toC.ConvertToString(GlobeCountryHiddenColour);
+			mySettings.GlobeCountryBorderColour = toC.ConvertToString(GlobeCountryBorderColour);
+			mySettings.GlobeDefaultLongitudeOrigin = GlobeDefaultLongitudeOrigin;
+			mySettings.GlobeDefaultTilt = GlobeDefaultTilt;
+			mySettings.GlobeObserverPlaneFillColour = toC.ConvertToString(GlobeObserverPlaneFillColour);
+			mySettings.GlobeObserverPlaneDefaultTilt = GlobeObserverPlaneDefaultTilt;
+			mySettings.GlobeObserverPlaneDoNotFill = GlobeObserverPlaneDoNotFill;
+			mySettings.GlobeObserverPlaneLineColour = toC.ConvertToString(GlobeObserverPlaneLineColour);
+			mySettings.GlobeObserverAltAzLineColour = toC.ConvertToString(GlobeObserverAltAzLineColour);
+			mySettings.GlobeObserverAltAzLineWidth = GlobeObserverAltAzLineWidth;
+			mySettings.GlobeObserverPlaneLineWidth = GlobeObserverPlaneLineWidth;
+			mySettings.GlobeLabelFont = ComponentModel.TypeDescriptor.GetConverter(typeof(Font)).ConvertToString(GlobeLabelFont);
+			mySettings.GlobeLabelTextColour = toC.ConvertToString(GlobeLabelTextColour);
+			mySettings.GlobeEarthCircleColour = toC.ConvertToString(GlobeEarthCircleColour);
+			mySettings.GlobeEarthCircleLineWidth = GlobeEarthCircleLineWidth;
+			mySettings.GlobeShowLongitudeLabels = GlobeShowLongitudeLabels;
+			mySettings.GlobeShowLatitudeLabels = GlobeShowLatitudeLabels;
+			mySettings.GlobeShowEarthAxisTilt = GlobeShowEarthAxisTilt;
+			mySettings.Save(globalConsts.MySettingsFile);
+		}
+		catch (Exception ex)
+		{
+			AwbMsg.MsgFatal(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name);
+		}
+	}
 }
