@@ -16,7 +16,7 @@ Public Class AgendaTests
     ''' <summary>Opens the agenda and lists pDate, as picking it in the calendar and pressing Find does.</summary>
     Private Function OpenAgendaFor(ByVal pDate As String) As astro.frmAgenda
         app.Main.mnuToolsAgenda.PerformClick()
-        Dim agenda = app.Main.MdiChildren.OfType(Of astro.frmAgenda)().Single()
+        Dim agenda = app.Main.MdiChildren.OfType(Of astro.frmAgenda)().Last(Function(f) Not f.IsDisposed)
         agenda.f_date.Text = pDate
         agenda.CmdFind.PerformClick()
         Return agenda

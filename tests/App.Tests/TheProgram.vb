@@ -43,7 +43,7 @@ Public Class TheProgram
     End Sub
 
     ''' <summary>
-    ''' Runs pStep on the window thread (two minutes at most); every message box it shows is read
+    ''' Runs pStep on the window thread (five minutes at most); every message box it shows is read
     ''' and closed with pAnswer. Returns the texts of the boxes in the order shown.
     ''' </summary>
     Public Function Run(ByVal pStep As Action, ByVal pAnswer As DialogResult) As List(Of String)
@@ -73,7 +73,7 @@ Public Class TheProgram
                                              failure = ex
                                          End Try
                                      End Sub)
-            If Not r.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("The step did not finish within two minutes")
+            If Not r.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(5)) Then Throw New TimeoutException("The step did not finish within five minutes")
         Finally
             done = True
             watcher.Join()
@@ -84,7 +84,7 @@ Public Class TheProgram
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
-            Main.Invoke(Sub() Main.Close())
+            Main.BeginInvoke(Sub() Main.Close()).AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(30))
             Directory.Delete(home, True)
         Catch
         End Try

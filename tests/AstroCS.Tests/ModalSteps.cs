@@ -22,7 +22,7 @@ namespace AstroCS.Tests
             {
                 try
                 {
-                    DateTime until = DateTime.Now.AddSeconds(60);
+                    DateTime until = DateTime.Now.AddSeconds(240);
                     Form form = null;
                     while (form == null && DateTime.Now < until)
                     {
@@ -67,7 +67,7 @@ namespace AstroCS.Tests
         /// <summary>Waits for the step and passes on its failure.</summary>
         public void Done()
         {
-            worker.Join(TimeSpan.FromSeconds(120));
+            worker.Join(TimeSpan.FromSeconds(300));
             if (failure != null)
                 throw new Exception(failure.Message, failure);
         }

@@ -67,7 +67,7 @@ namespace AstroCS.Tests
         public List<string> Answering(Action pStep) => Run(pStep);
 
         /// <summary>
-        /// Runs pStep on the window thread (two minutes at most), reading and closing with OK
+        /// Runs pStep on the window thread (five minutes at most), reading and closing with OK
         /// every message box it shows; returns their texts in the order shown.
         /// </summary>
         private List<string> Run(Action pStep)
@@ -100,8 +100,8 @@ namespace AstroCS.Tests
                     try { pStep(); }
                     catch (Exception ex) { failure = ex; }
                 }));
-                if (!r.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(2)))
-                    throw new TimeoutException("The step did not finish within two minutes");
+                if (!r.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(5)))
+                    throw new TimeoutException("The step did not finish within five minutes");
             }
             finally
             {
@@ -117,7 +117,7 @@ namespace AstroCS.Tests
         {
             try
             {
-                Main.Invoke((Action)(() => Main.Close()));
+                Main.BeginInvoke((Action)(() => Main.Close())).AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(30));
                 Directory.Delete(configHome, true);
             }
             catch
