@@ -16,7 +16,7 @@ namespace AstroCS.Tests
         private readonly Thread worker;
         private Exception failure;
 
-        private ModalSteps(Func<Form, bool> pMatch, Action<Form> pStep)
+        private ModalSteps(Func<Form, bool> pMatch, Action<Form> pStep, bool pUntilClosed = false)
         {
             worker = new Thread(() =>
             {
@@ -34,6 +34,14 @@ namespace AstroCS.Tests
                     if (form == null)
                         throw new TimeoutException("the program did not open the expected window");
                     form.Invoke((Action)(() => pStep(form)));
+                    // Mono's file chooser may still be filling its list when first answered, and
+                    // then stays open: answer it again until it closes.
+                    for (int i = 0; pUntilClosed && i < 10 && !form.IsDisposed && form.Visible; i++)
+                    {
+                        Thread.Sleep(3000);
+                        if (!form.IsDisposed && form.Visible)
+                            form.Invoke((Action)(() => pStep(form)));
+                    }
                 }
                 catch (Exception ex)
                 {
@@ -61,7 +69,7 @@ namespace AstroCS.Tests
                 var open = (Button)type.GetField("openSaveButton", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(chooser);
                 name.Text = pPath;
                 open.PerformClick();
-            });
+            }, true);
         }
 
         /// <summary>Waits for the step and passes on its failure.</summary>
