@@ -39,8 +39,15 @@ namespace AstroCS.Tests
                     for (int i = 0; pUntilClosed && i < 10 && !form.IsDisposed && form.Visible; i++)
                     {
                         Thread.Sleep(3000);
-                        if (!form.IsDisposed && form.Visible)
-                            form.Invoke((Action)(() => pStep(form)));
+                        try
+                        {
+                            if (!form.IsDisposed && form.Visible)
+                                form.Invoke((Action)(() => pStep(form)));
+                        }
+                        catch (Exception ex) when (ex is ObjectDisposedException || ex is InvalidOperationException)
+                        {
+                            // It closed meanwhile.
+                        }
                     }
                 }
                 catch (Exception ex)
