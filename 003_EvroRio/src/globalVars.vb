@@ -230,6 +230,7 @@ Public Class globalVars
         Dim lx200_keypad As String
         Dim MagPrimary As String
         Dim MagSecondary As String
+        Dim MagTertiary As String
         Dim Separation As String
         Dim Typ As String
         Dim Ra As Single

@@ -632,7 +632,7 @@ Public Class FrmChartStereoGraphicView
                 End If
             End If
             fieldValidation.utlChangeCursor(0)
-            basSQLGetAllTableData.GetAllStarsToMagLimit(CByte(Convert.ToInt32(starsToMag.Text)))
+            basSQLGetAllTableData.GetAllStarsToMagLimit(CByte(Math.Max(0, Convert.ToInt32(starsToMag.Text))))
 
             DrawAll()
 

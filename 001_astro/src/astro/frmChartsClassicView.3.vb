@@ -40,13 +40,13 @@ Partial Public Class frmChartsClassicView
             Dim mapObjPos, chartObjPos As EvroRio.globalVars.gAllChartObjectPositions
 
             lLeft = 50
-            lRight = scBmp.Width - 100
+            lRight = scBmp.Width - 50
             tyTop = 50
-            bBottom = scBmp.Height - 100
+            bBottom = scBmp.Height - 50
 
             ' This is pixels per RA minute across the plot area. Example: a width of 1000 gives
-            ' 50..900, and MinRA 2h to MaxRA 4h spans 120 minutes, so the scale is about 7.08 px
-            ' per minute. If MaxRA equals MinRA this divides by zero, the CInt below then throws,
+            ' 50..950, and MinRA 2h to MaxRA 4h spans 120 minutes, so the scale is 7.5 px per
+            ' minute. If MaxRA equals MinRA this divides by zero, the CInt below then throws,
             ' and the catch reports it.
             RAScale = (lRight - lLeft) / ((gCurrChartParams.MaxRA - gCurrChartParams.MinRA) * 60)
             decScale = (bBottom - tyTop) / ((gCurrChartParams.MaxDec - gCurrChartParams.MinDec) * 60)
@@ -56,11 +56,11 @@ Partial Public Class frmChartsClassicView
             If gConstChartParams(gCurrChartSelect).flat_perspective = True Then
                 For i = 1 To EvroRio.globalVars.bestObjectsTotal
                     ' RA grows leftwards: MinRA sits at lRight and MaxRA at lLeft. With the
-                    ' numbers above, RA 3h gives 900 − 60 × 7.08 ≈ 475.
+                    ' numbers above, RA 3h gives 950 − 60 × 7.5 = 500.
                     nX = CInt(lLeft + (lRight - lLeft) - ((EvroRio.globalVars.bestObjects(i).Ra - gCurrChartParams.MinRA) * 60 * RAScale))
                     ' MaxDec is at the top margin and declination falls downwards.
                     nY = CInt(tyTop + ((gCurrChartParams.MaxDec - EvroRio.globalVars.bestObjects(i).Dec) * 60 * decScale))
-                    drg.drawgSkyObject(EvroRio.globalVars.bestObjects(i).Typ, _
+                    dco.drawgSkyObject(EvroRio.globalVars.bestObjects(i).Typ, _
                             nX, nY, EvroRio.globalVars.bestObjects(i).MagPrimary, EvroRio.globalVars.bestObjects(i).MagSecondary, EvroRio.globalVars.bestObjects(i).MagTertiary)
 
                     mapObjPos = New EvroRio.globalVars.gAllChartObjectPositions
@@ -92,7 +92,7 @@ Partial Public Class frmChartsClassicView
                     End If
 
                     If pN = True Then
-                        drg.drawgSkyObject(EvroRio.globalVars.bestObjects(i).Typ, _
+                        dco.drawgSkyObject(EvroRio.globalVars.bestObjects(i).Typ, _
                             nX, nY, EvroRio.globalVars.bestObjects(i).MagPrimary, EvroRio.globalVars.bestObjects(i).MagSecondary, EvroRio.globalVars.bestObjects(i).MagTertiary)
                         chartObjPos = New EvroRio.globalVars.gAllChartObjectPositions
                         chartObjPos.Xpos = nX
@@ -136,9 +136,9 @@ Partial Public Class frmChartsClassicView
             Dim objObjectDesc As New ObjectDescription
 
             lLeft = 50
-            lRight = scBmp.Width - 100
+            lRight = scBmp.Width - 50
             tyTop = 50
-            bBottom = scBmp.Height - 100
+            bBottom = scBmp.Height - 50
 
             RAScale = (lRight - lLeft) / ((gCurrChartParams.MaxRA - gCurrChartParams.MinRA) * 60)
             decScale = (bBottom - tyTop) / ((gCurrChartParams.MaxDec - gCurrChartParams.MinDec) * 60)
@@ -148,7 +148,7 @@ Partial Public Class frmChartsClassicView
                     nX = CInt(lLeft + (lRight - lLeft) - ((EvroRio.globalVars.caldwell(i).Ra - gCurrChartParams.MinRA) * 60 * RAScale))
                     nY = CInt(tyTop + ((gCurrChartParams.MaxDec - EvroRio.globalVars.caldwell(i).Dec) * 60 * decScale))
                     Dim objPositions As New EvroRio.globalVars.gAllChartObjectPositions
-                    drg.drawgSkyObject(EvroRio.globalVars.caldwell(i).Typ, _
+                    dco.drawgSkyObject(EvroRio.globalVars.caldwell(i).Typ, _
                             nX, nY, EvroRio.globalVars.caldwell(i).Mag, "", "")
                     objPositions.Xpos = nX
                     objPositions.YPos = nY
@@ -174,7 +174,7 @@ Partial Public Class frmChartsClassicView
                     If pn = True Then  ' if object withing area of star chart, draw it
                         Dim objPositions As New EvroRio.globalVars.gAllChartObjectPositions
 
-                        drg.drawgSkyObject(EvroRio.globalVars.caldwell(i).Typ, _
+                        dco.drawgSkyObject(EvroRio.globalVars.caldwell(i).Typ, _
                             nX, nY, EvroRio.globalVars.caldwell(i).Mag, "", "")
                         objPositions.Xpos = nX
                         objPositions.YPos = nY
@@ -280,9 +280,9 @@ Partial Public Class frmChartsClassicView
 
 
             lLeft = 50
-            lRight = scBmp.Width - 100
+            lRight = scBmp.Width - 50
             tyTop = 50
-            bBottom = scBmp.Height - 100
+            bBottom = scBmp.Height - 50
 
             RAScale = (lRight - lLeft) / ((gCurrChartParams.MaxRA - gCurrChartParams.MinRA) * 60)
             decScale = (bBottom - tyTop) / ((gCurrChartParams.MaxDec - gCurrChartParams.MinDec) * 60)
@@ -296,7 +296,7 @@ My.Settings.NGCShowStars, My.Settings.NGCShowGlobs, My.Settings.NGCShowGalaxies,
 My.Settings.NGCShowPnebs, My.Settings.NGCShowRemarkable, My.Settings.NGCShowVRemarkable, My.Settings.NGCShowMagnificent) = True Then
                         nX = CInt(lLeft + (lRight - lLeft) - ((EvroRio.globalVars.NGC.pos(i).Ra - gCurrChartParams.MinRA) * 60 * RAScale))
                         nY = CInt(tyTop + ((gCurrChartParams.MaxDec - EvroRio.globalVars.NGC.pos(i).Dec) * 60 * decScale))
-                        drg.drawgSkyObject("NGC", _
+                        dco.drawgSkyObject("NGC", _
                                 nX, nY, EvroRio.globalVars.NGC.pos(i).Magnitude, EvroRio.globalVars.NGC.pos(i).Typ, "")
                         mapObjPos = New EvroRio.globalVars.gAllChartObjectPositions
                         mapObjPos.Xpos = nX
@@ -336,7 +336,7 @@ My.Settings.NGCShowPnebs, My.Settings.NGCShowRemarkable, My.Settings.NGCShowVRem
                             chartObjPos.RA = ObjectDesc.ra
                             chartObjPos.Dec = ObjectDesc.dec
                             gChartObjPos.Add(chartObjPos)
-                            drg.drawgSkyObject("NGC", _
+                            dco.drawgSkyObject("NGC", _
                                 nX, nY, EvroRio.globalVars.NGC.pos(i).Magnitude, EvroRio.globalVars.NGC.pos(i).Typ, "")
                             ' put text in
                             drg.AWBCurrentX = nX + TEXT_OFF
@@ -454,7 +454,7 @@ My.Settings.NGCShowPnebs, My.Settings.NGCShowRemarkable, My.Settings.NGCShowVRem
                     End If
                 Else
                     If (pRA <= gChart2to7.RARight(i) And pRA >= gChart2to7.RARight(i + 1)) Then
-                        degs = (i) + ((Math.Round(pRA + 0.5) - pRA))
+                        degs = (i) + (gChart2to7.RARight(i) - pRA)
                         CalcXYChart2to7 = True
                     End If
                 End If
@@ -465,12 +465,12 @@ My.Settings.NGCShowPnebs, My.Settings.NGCShowRemarkable, My.Settings.NGCShowVRem
             For i As Integer = 0 To 4
                 If gChart2to7.RALeft(i + 1) = 0 Then
                     If (pRA >= gChart2to7.RALeft(i) And pRA <= 24) Then
-                        degs = (i) + (pRA - Int(pRA))
+                        degs = (i) + (pRA - gChart2to7.RALeft(i))
                         CalcXYChart2to7 = True
                     End If
                 Else
                     If (pRA >= gChart2to7.RALeft(i) And pRA <= gChart2to7.RALeft(i + 1)) Then
-                        degs = (i) + (pRA - Int(pRA))
+                        degs = (i) + (pRA - gChart2to7.RALeft(i))
                         CalcXYChart2to7 = True
                     End If
                 End If

@@ -16,6 +16,8 @@ Partial Class frmMDI
     Friend WithEvents mnuFileExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetup As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuStarCharts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStarChartsAllSky As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStarChartsClassic As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjects As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
@@ -77,6 +79,8 @@ Partial Class frmMDI
         Me.mnuFileExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetup = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuStarCharts = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStarChartsAllSky = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStarChartsClassic = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjects = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystem = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuTools = New System.Windows.Forms.ToolStripMenuItem()
@@ -156,8 +160,19 @@ Partial Class frmMDI
         '
         'mnuStarCharts
         '
+        Me.mnuStarCharts.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuStarChartsAllSky, Me.mnuStarChartsClassic})
         Me.mnuStarCharts.Name = "mnuStarCharts"
         Me.mnuStarCharts.Text = "Star &Charts"
+        '
+        'mnuStarChartsAllSky
+        '
+        Me.mnuStarChartsAllSky.Name = "mnuStarChartsAllSky"
+        Me.mnuStarChartsAllSky.Text = "&All Sky View"
+        '
+        'mnuStarChartsClassic
+        '
+        Me.mnuStarChartsClassic.Name = "mnuStarChartsClassic"
+        Me.mnuStarChartsClassic.Text = "&Classic Star Charts"
         '
         'mnuObjects
         '

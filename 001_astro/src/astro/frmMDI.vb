@@ -298,6 +298,14 @@ Public Class frmMDI
         ShowChild(New frmBestObjects)
     End Sub
 
+    Private Sub mnuStarChartsAllSky_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarChartsAllSky.Click
+        ShowChild(New FrmChartStereoGraphicView)
+    End Sub
+
+    Private Sub mnuStarChartsClassic_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarChartsClassic.Click
+        ShowChild(New frmChartsClassicView)
+    End Sub
+
     Private Sub mnuSolarSystemPlanets_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemPlanets.Click
         ShowChild(New frmPlanets)
     End Sub
