@@ -71,7 +71,7 @@ namespace astro
         {
             try
             {
-                ASCOMscopeCtl.syncCoordinates(ASCOMscopeCtl.scopeTargetObject.LastObjectSelected, true);
+                ASCOMscopeCtl.syncCoordinates(scopeTargetObject.LastObjectSelected, true);
             }
             catch (Exception ex)
             {
@@ -459,7 +459,7 @@ namespace astro
             {
                 // If the slew fails, the last slewed-to object is marked Unknown so a stale target
                 // is not treated as current.
-                ASCOMscopeCtl.scopeTargetObject.LastObjectSlewedTo.objType = ChartObjectsDataSets.CatalogueType.Unknown;
+                scopeTargetObject.LastObjectSlewedTo.objType = ChartObjectsDataSets.CatalogueType.Unknown;
                 AwbMsg.MsgFatal(ex.Message, MethodBase.GetCurrentMethod().Name);
             }
         }

@@ -17,6 +17,7 @@ Partial Class frmMDI
     Friend WithEvents mnuSetup As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuStarCharts As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjects As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStarChartsPlanisphere As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuTelescope As System.Windows.Forms.ToolStripMenuItem
@@ -83,6 +84,7 @@ Partial Class frmMDI
         Me.mnuSetup = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuStarCharts = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjects = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStarChartsPlanisphere = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystem = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuTools = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuTelescope = New System.Windows.Forms.ToolStripMenuItem()
@@ -166,9 +168,14 @@ Partial Class frmMDI
         '
         'mnuStarCharts
         '
-        Me.mnuStarCharts.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuStarChartsUCAC4})
+        Me.mnuStarCharts.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuStarChartsPlanisphere, Me.mnuStarChartsUCAC4})
         Me.mnuStarCharts.Name = "mnuStarCharts"
         Me.mnuStarCharts.Text = "Star &Charts"
+        '
+        'mnuStarChartsPlanisphere
+        '
+        Me.mnuStarChartsPlanisphere.Name = "mnuStarChartsPlanisphere"
+        Me.mnuStarChartsPlanisphere.Text = "&Planisphere"
         '
         'mnuObjects
         '

@@ -407,6 +407,13 @@ Public Class frmMDI
         ShowChild(New AWBSolarSystem.frmSolarSystemPlanets)
     End Sub
 
+    ''' <summary>The planisphere opens maximised when the settings say so (Preferences, start-up).</summary>
+    Private Sub mnuStarChartsPlanisphere_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarChartsPlanisphere.Click
+        Dim f As New frmPlanisphere
+        ShowChild(f)
+        If globalSettings.StartupPlanisphereMaximised Then f.WindowState = FormWindowState.Maximized
+    End Sub
+
 #End Region
 
 End Class

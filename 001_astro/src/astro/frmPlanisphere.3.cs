@@ -549,7 +549,7 @@ namespace astro
         /// On failure it reports the error and returns (0, 0), so callers then draw at the top-left
         /// corner.
         /// </summary>
-        public (int Item1, int Item2) calcPlanesphereXYfromAltAZ(double pAlt, double pAz)
+        public (int x, int y) calcPlanesphereXYfromAltAZ(double pAlt, double pAz)
         {
             try
             {

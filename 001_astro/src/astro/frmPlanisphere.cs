@@ -103,6 +103,11 @@ namespace astro
                     // centre. Otherwise the top and bottom lines would not join into one shape.
                     mwr.getMilkyWayRegionLinePoints(ref milkyWayTopLineOuterRegionXYposA, ref milkyWayTopLineOuterRegionXYposANbrCoords, milyWayDrawingUtils.pointsType.OuterTopLine, dtpDateLocal.Value, dtpTimeLocal.Value, gRotationDegrees, gPlanesphereRadius, gPlanesphereCp.X, gPlanesphereCp.Y);
                     mwr.getMilkyWayRegionLinePoints(ref milkyWayTopLineOuterRegionXYposB, ref milkyWayTopLineOuterRegionXYposBNbrCoords, milyWayDrawingUtils.pointsType.OuterBottomLine, dtpDateLocal.Value, dtpTimeLocal.Value, gRotationDegrees, gPlanesphereRadius, gPlanesphereCp.X, gPlanesphereCp.Y);
+                }
+                // An edge wholly below the horizon (a galactic pole near the zenith) leaves no ends
+                // to join: the band lies along the horizon and is not drawn.
+                if (globalSettings.MilkyWayShowOuterRegion && milkyWayTopLineOuterRegionXYposANbrCoords > 1 && milkyWayTopLineOuterRegionXYposBNbrCoords > 1)
+                {
 
                     // Repeated horizon points at either end are trimmed before reordering.
                     // Otherwise the polygon would contain degenerate runs along the horizon.
@@ -131,6 +136,11 @@ namespace astro
                 {
                     mwr.getMilkyWayRegionLinePoints(ref milkyWayTopLineInnerRegionXYposA, ref milkyWayTopLineInnerRegionXYposANbrCoords, milyWayDrawingUtils.pointsType.InnerTopLine, dtpDateLocal.Value, dtpTimeLocal.Value, gRotationDegrees, gPlanesphereRadius, gPlanesphereCp.X, gPlanesphereCp.Y);
                     mwr.getMilkyWayRegionLinePoints(ref milkyWayTopLineInnerRegionXYposB, ref milkyWayTopLineInnerRegionXYposBNbrCoords, milyWayDrawingUtils.pointsType.InnerBottomLine, dtpDateLocal.Value, dtpTimeLocal.Value, gRotationDegrees, gPlanesphereRadius, gPlanesphereCp.X, gPlanesphereCp.Y);
+                }
+                // An edge wholly below the horizon (a galactic pole near the zenith) leaves no ends
+                // to join: the band lies along the horizon and is not drawn.
+                if (globalSettings.MilkyWayShowInnerRegion && milkyWayTopLineInnerRegionXYposANbrCoords > 1 && milkyWayTopLineInnerRegionXYposBNbrCoords > 1)
+                {
 
                     mwr.removeMultipleLeadingAndTrailingAltZero(ref milkyWayTopLineInnerRegionXYposA, ref milkyWayTopLineInnerRegionXYposANbrCoords);
                     mwr.removeMultipleLeadingAndTrailingAltZero(ref milkyWayTopLineInnerRegionXYposB, ref milkyWayTopLineInnerRegionXYposBNbrCoords);

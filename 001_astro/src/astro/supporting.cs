@@ -370,9 +370,9 @@ namespace astro
 
                 // Keeps moving the last point to the front while the two ends are closer than the
                 // tolerance, so the open gap of the line falls between the last and first points.
-                // The loop only ends once the ends are at least the tolerance apart; if every
-                // point is near the others, it never ends.
-                while (Math.Abs(grphcs.DistanceBetweenPoints(pPoints[0].PointXY, pPoints[pPtCount - 1].PointXY)) < tolerance)
+                // A line wholly above the horizon has no gap: it stops after one full turn.
+                int turns = 0;
+                while (turns++ < pPtCount && Math.Abs(grphcs.DistanceBetweenPoints(pPoints[0].PointXY, pPoints[pPtCount - 1].PointXY)) < tolerance)
                 {
                     z = pPoints[pPtCount - 1];
                     for (int i = pPtCount - 1; i >= 1; i += -1)
