@@ -16,13 +16,13 @@ namespace AstroCS.Tests
         private readonly Thread worker;
         private Exception failure;
 
-        private ModalSteps(Func<Form, bool> pMatch, Action<Form> pStep)
+        private ModalSteps(Func<Form, bool> pMatch, Action<Form> pStep, bool pUntilClosed = false)
         {
             worker = new Thread(() =>
             {
                 try
                 {
-                    DateTime until = DateTime.Now.AddSeconds(60);
+                    DateTime until = DateTime.Now.AddSeconds(240);
                     Form form = null;
                     while (form == null && DateTime.Now < until)
                     {
@@ -34,6 +34,21 @@ namespace AstroCS.Tests
                     if (form == null)
                         throw new TimeoutException("the program did not open the expected window");
                     form.Invoke((Action)(() => pStep(form)));
+                    // Mono's file chooser may still be filling its list when first answered, and
+                    // then stays open: answer it again until it closes.
+                    for (int i = 0; pUntilClosed && i < 10 && !form.IsDisposed && form.Visible; i++)
+                    {
+                        Thread.Sleep(3000);
+                        try
+                        {
+                            if (!form.IsDisposed && form.Visible)
+                                form.Invoke((Action)(() => pStep(form)));
+                        }
+                        catch (Exception ex) when (ex is ObjectDisposedException || ex is InvalidOperationException)
+                        {
+                            // It closed meanwhile.
+                        }
+                    }
                 }
                 catch (Exception ex)
                 {
@@ -61,13 +76,13 @@ namespace AstroCS.Tests
                 var open = (Button)type.GetField("openSaveButton", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(chooser);
                 name.Text = pPath;
                 open.PerformClick();
-            });
+            }, true);
         }
 
         /// <summary>Waits for the step and passes on its failure.</summary>
         public void Done()
         {
-            worker.Join(TimeSpan.FromSeconds(120));
+            worker.Join(TimeSpan.FromSeconds(300));
             if (failure != null)
                 throw new Exception(failure.Message, failure);
         }
