@@ -1,3 +1,6 @@
+using System;
+using System.Drawing;
+using System.Windows.Forms;
 using AWBDALLib;
 using ObneFen;
 using EvroRio;
@@ -373,7 +376,7 @@ public partial class FrmChartAltAzView : Form
                 calc.DegreesToRads(gObserversLatitude);
 
                 hroff = (int)Math.Round(lAlt);
-                calcXYfromRADec(ChartObjectsDataSets.planetData.RA[i], ChartObjectsDataSets.planetData.Dec[i], ref x, ref y, ref lAz, ref hroff);
+                calcXYfromRADec(ChartObjectsDataSets.planetData.RA[i], ChartObjectsDataSets.planetData.Dec[i], ref x, ref y, ref lAz, ref lAlt);
 
                 if (isAltAzInProectionView((int)Math.Round(lAlt), (int)Math.Round(lAz)))
                 {
@@ -403,7 +406,7 @@ public partial class FrmChartAltAzView : Form
         var x = 0;
         var y = 0;
 
-        var tempObject = new currentDSOobject();
+        var tempObject = new DSODataForPlotting.CurrentObject();
 
         double lAz = 0;
         double lAlt = 0;

@@ -50,8 +50,6 @@ namespace astro
                 // currently drawn.
                 gChartObjects.Clear();
 
-                gGraphics.AwbClear(globalSettings.ColourChartBackground);
-
 
                 if (chkDisplayObjectImage.Checked)
                 {
@@ -69,6 +67,8 @@ namespace astro
                     gdco.SetBlackOnWhiteColours();
                 }
                 globalSettings.setBWOrCurrentColours(chkDisplayBlackOnWhite.Checked);
+                // The background is cleared in the colours just chosen.
+                gGraphics.AwbClear(globalSettings.ColourChartBackground);
 
 
                 // The horizon is drawn first so that the grid and objects are painted on top of

@@ -34,6 +34,7 @@ Partial Class frmMDI
     Friend WithEvents mnuObjectsVisibility As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemSun As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemMoon As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStarChartsAltAz As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemJupiter As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemSaturn As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsTimer As System.Windows.Forms.ToolStripMenuItem
@@ -94,6 +95,7 @@ Partial Class frmMDI
         Me.mnuObjectsVisibility = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemSun = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemMoon = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStarChartsAltAz = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemJupiter = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemSaturn = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsTimer = New System.Windows.Forms.ToolStripMenuItem()
@@ -154,6 +156,7 @@ Partial Class frmMDI
         '
         'mnuStarCharts
         '
+        Me.mnuStarCharts.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuStarChartsAltAz})
         Me.mnuStarCharts.Name = "mnuStarCharts"
         Me.mnuStarCharts.Text = "Star &Charts"
         '
@@ -283,6 +286,11 @@ Partial Class frmMDI
         '
         Me.mnuSolarSystemSun.Name = "mnuSolarSystemSun"
         Me.mnuSolarSystemSun.Text = "Sun &Rise && Set"
+        '
+        'mnuStarChartsAltAz
+        '
+        Me.mnuStarChartsAltAz.Name = "mnuStarChartsAltAz"
+        Me.mnuStarChartsAltAz.Text = "&Altitude && Azimuth"
         '
         'mnuSolarSystemMoon
         '

@@ -19,6 +19,12 @@ Public Class frmMDI
             SetTelescopeMenu()
             ShowMDITodaysSunAndMoon(Today)
             RestablishMDILogo()
+            ' The start options of Preferences: the Altitude & Azimuth chart opens with the program.
+            If globalSettings.StartupShowAltitudeAzimuthScreen Then
+                Dim altAz As New FrmChartAltAzView
+                If globalSettings.StartupAltAzMaximised Then altAz.WindowState = FormWindowState.Maximized
+                ShowChild(altAz)
+            End If
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
         End Try
@@ -232,6 +238,10 @@ Public Class frmMDI
 
     Private Sub mnuSolarSystemSun_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemSun.Click
         ShowChild(New frmSolar)
+    End Sub
+
+    Private Sub mnuStarChartsAltAz_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarChartsAltAz.Click
+        ShowChild(New FrmChartAltAzView)
     End Sub
 
     Private Sub mnuSolarSystemMoon_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemMoon.Click

@@ -12,6 +12,11 @@ namespace astro
 		/// </summary>
 		public static readonly string gDeg = "°";
 		/// <summary>
+		/// Degrees to radians and back.
+		/// </summary>
+		public const double DEGTORAD = Math.PI / 180.0;
+		public const double RADTODEG = 180.0 / Math.PI;
+		/// <summary>
 		/// Year range bounds held as whole years.
 		/// </summary>
 		public const int MINDATE = 1900;
