@@ -60,7 +60,7 @@ namespace astro
             btnShowNGC = new ToolStripButton();
             btnShowNGCBest = new ToolStripButton();
             btnShowMyObjects = new ToolStripButton();
-            toolStripSeparatorScope = new ToolStripSeparator();
+            toolStripScope = new ToolStrip();
             btnGotoSelectedObject = new ToolStripButton();
             btnSlewToRAdec = new ToolStripButton();
             BtnPlateSolveScopePos = new ToolStripButton();
@@ -81,6 +81,7 @@ namespace astro
             tmrNow = new Timer(components);
             panelTop.SuspendLayout();
             toolStripLayers.SuspendLayout();
+            toolStripScope.SuspendLayout();
             ((System.ComponentModel.ISupportInitialize)picAltAzChart).BeginInit();
             _RightClickMenu.SuspendLayout();
             SuspendLayout();
@@ -207,8 +208,7 @@ namespace astro
             toolStripLayers.Items.AddRange(new ToolStripItem[] {
             showStars, showStarNames, showConstShape, showConstBorder, showAltAzGrid, showRADecGrid, showPlanets,
             btnShowSun, btnShowMoon, btnShowEcliptic, btnShowMessier, btnShowCaldwell, btnShowNGC, btnShowNGCBest,
-            btnShowMyObjects, toolStripSeparatorScope, btnGotoSelectedObject, btnSlewToRAdec, BtnPlateSolveScopePos,
-            lblLastObjectSelected});
+            btnShowMyObjects});
             toolStripLayers.Name = "toolStripLayers";
             toolStripLayers.TabIndex = 1;
             // 
@@ -325,9 +325,11 @@ namespace astro
             btnShowMyObjects.Text = "My Objects";
             btnShowMyObjects.CheckedChanged += displayOption_Changed;
             // 
-            // toolStripSeparatorScope
+            // toolStripScope
             // 
-            toolStripSeparatorScope.Name = "toolStripSeparatorScope";
+            toolStripScope.Items.AddRange(new ToolStripItem[] { btnGotoSelectedObject, btnSlewToRAdec, BtnPlateSolveScopePos, lblLastObjectSelected });
+            toolStripScope.Name = "toolStripScope";
+            toolStripScope.TabIndex = 2;
             // 
             // btnGotoSelectedObject
             // 
@@ -357,7 +359,7 @@ namespace astro
             picAltAzChart.ContextMenuStrip = _RightClickMenu;
             picAltAzChart.Dock = DockStyle.Fill;
             picAltAzChart.Name = "picAltAzChart";
-            picAltAzChart.TabIndex = 2;
+            picAltAzChart.TabIndex = 3;
             picAltAzChart.TabStop = false;
             picAltAzChart.MouseMove += picAltAzChart_MouseMove;
             // 
@@ -464,6 +466,7 @@ namespace astro
             ClientSize = new Size(1000, 700);
             Controls.Add(gbObjectImage);
             Controls.Add(picAltAzChart);
+            Controls.Add(toolStripScope);
             Controls.Add(toolStripLayers);
             Controls.Add(panelTop);
             Name = "FrmChartAltAzView";
@@ -474,6 +477,8 @@ namespace astro
             panelTop.PerformLayout();
             toolStripLayers.ResumeLayout(false);
             toolStripLayers.PerformLayout();
+            toolStripScope.ResumeLayout(false);
+            toolStripScope.PerformLayout();
             ((System.ComponentModel.ISupportInitialize)picAltAzChart).EndInit();
             _RightClickMenu.ResumeLayout(false);
             ResumeLayout(false);
@@ -510,7 +515,7 @@ namespace astro
         private ToolStripButton btnShowNGC;
         private ToolStripButton btnShowNGCBest;
         private ToolStripButton btnShowMyObjects;
-        private ToolStripSeparator toolStripSeparatorScope;
+        private ToolStrip toolStripScope;
         private ToolStripButton btnGotoSelectedObject;
         private ToolStripButton btnSlewToRAdec;
         private ToolStripButton BtnPlateSolveScopePos;

@@ -78,10 +78,7 @@ namespace astro
             {
                 FieldValidation.UtlChangeCursor(0);
                 // The mount's buttons are for a mount driven through ASCOM only.
-                foreach (ToolStripItem item in new ToolStripItem[] { toolStripSeparatorScope, btnGotoSelectedObject, btnSlewToRAdec, BtnPlateSolveScopePos, lblLastObjectSelected })
-                {
-                    item.Visible = globalSettings.ASCOMEnabled;
-                }
+                toolStripScope.Visible = globalSettings.ASCOMEnabled;
                 dtpDateLocal.Value = DateTime.Now.Date;
                 dtpTimeLocal.Value = DateTime.Now;
                 dal.GetAllChartDataExceptGCVSandWDS();

@@ -173,15 +173,16 @@ namespace astro
                             tCatType = ChartObjectsDataSets.CatalogueType.Caldwell;
                             nObjFound = true;
                             break;
-                        // NGC and IC both map to NGC_IC, but NGCorIC is not set here.
-                        // GetCurrObjectName will therefore label the object using whatever NGCorIC
-                        // value is left over from an earlier object.
+                        // NGC and IC both map to NGC_IC; NGCorIC tells GetCurrObjectName which
+                        // name to give.
                         case "NGC":
                             tCatType = ChartObjectsDataSets.CatalogueType.NGC_IC;
+                            currentDSOobject.NGCorIC = "N";
                             nObjFound = true;
                             break;
                         case "IC":
                             tCatType = ChartObjectsDataSets.CatalogueType.NGC_IC;
+                            currentDSOobject.NGCorIC = "I";
                             nObjFound = true;
                             break;
                         case "Star Name":
