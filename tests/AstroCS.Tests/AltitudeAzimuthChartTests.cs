@@ -70,14 +70,6 @@ namespace AstroCS.Tests
             {
                 foreach (FrmChartAltAzView left in app.Main.MdiChildren.OfType<FrmChartAltAzView>().ToList())
                     left.Close();
-                // The per-user files the chart reads, from the shipped defaults beside the program.
-                string defaults = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DAL", "AstroWorkBench");
-                foreach (string file in Directory.GetFiles(defaults))
-                {
-                    string target = Path.Combine(app.UserFolder, Path.GetFileName(file));
-                    if (!File.Exists(target))
-                        File.Copy(file, target);
-                }
                 string rows = string.Concat(Enumerable.Range(0, 36).Select(i => "<row><X>" + i * 10 + "</X><Y>" + (i >= 16 && i <= 21 ? 30 : 2) + "</Y></row>"));
                 File.WriteAllText(Path.Combine(app.UserFolder, "ChartHorizonPoints.xml"), "<?xml version=\"1.0\" standalone=\"yes\"?><table>" + rows + "</table>");
                 ChartObjectsDataSets.UserHorizonPointsLoaded = false;

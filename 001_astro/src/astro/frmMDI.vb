@@ -12,11 +12,14 @@ Public Class frmMDI
         Try
             ' The developer tools are on the Tools menu only when the program's switch allows them.
             If Not globalConsts.gDisableDevFeatures Then mnuTools.DropDownItems.AddRange(New ToolStripItem() {mnuToolsImageLoad, mnuToolsPopulateNGC})
+            ' The UCAC4 stars screen is on the menu only while the preference includes it.
+            mnuStarChartsUCAC4.Visible = globalSettings.UCAC4Enabled
             ' A menu shows once a screen of its group is in the program.
             For Each m As ToolStripMenuItem In MenuStrip1.Items
                 m.Visible = m.HasDropDownItems
             Next
             SetTelescopeMenu()
+            If globalSettings.StartupMDIMaximised Then WindowState = FormWindowState.Maximized
             ShowMDITodaysSunAndMoon(Today)
             RestablishMDILogo()
             ' The start options of Preferences: the Altitude & Azimuth chart opens with the program.
@@ -67,12 +70,13 @@ Public Class frmMDI
             Dim bmp As New Bitmap(client.ClientSize.Width, client.ClientSize.Height)
             Using g As Graphics = Graphics.FromImage(bmp)
                 Dim area As New Rectangle(0, 0, bmp.Width, bmp.Height)
-                If My.Settings.MDIGradient = "Y" Then
-                    Using br As New Drawing2D.LinearGradientBrush(area, My.Settings.MDISolidColour, Color.Black, Drawing2D.LinearGradientMode.Vertical)
+                ' The colours Preferences edits (its Startup tab).
+                If globalSettings.StartupMDIGradient Then
+                    Using br As New Drawing2D.LinearGradientBrush(area, globalSettings.StartupColourMDIGradientStart, globalSettings.StartupColourMDIGradientEnd, Drawing2D.LinearGradientMode.Vertical)
                         g.FillRectangle(br, area)
                     End Using
                 Else
-                    g.Clear(My.Settings.MDISolidColour)
+                    g.Clear(globalSettings.StartupMDISolidColour)
                 End If
                 Dim logo As Image = My.Resources.splash
                 g.DrawImage(logo, (bmp.Width - logo.Width) \ 2, (bmp.Height - logo.Height) \ 2, logo.Width, logo.Height)
@@ -272,6 +276,24 @@ Public Class frmMDI
         ShowChild(New AWBTime.AWBTimeFrmMain)
     End Sub
 
+    ''' <summary>
+    ''' The settings dialog. The VB screens read the place and time zone from My.Settings, so the
+    ''' ones saved there are copied over when it closes; the Telescope menu (ASCOM enabled) and the
+    ''' status bar's sun and moon follow.
+    ''' </summary>
+    Private Sub mnuSetupPreferences_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupPreferences.Click
+        Try
+            Using f As New frmPreferences
+                f.ShowDialog(Me)
+            End Using
+            StartUp.CopyPlaceToMySettings()
+            SetTelescopeMenu()
+            ShowMDITodaysSunAndMoon(Today)
+        Catch ex As Exception
+            UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
+    End Sub
+
     Private Sub mnuSetupTelescopes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupTelescopes.Click
         ShowChild(New AWBScopeCalculations.frmMaintainTelescopes)
     End Sub
@@ -336,6 +358,50 @@ Public Class frmMDI
 
     Private Sub mnuSolarSystemSunMoonPresence_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemSunMoonPresence.Click
         ShowChild(New FrmSunMoonPresence)
+    End Sub
+
+    Private Sub mnuFileImportMyObjects_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFileImportMyObjects.Click
+        Try
+            If New XMLHelper().importMyObjects() Then
+                ' The charts' copy of the list is read again from the file the import wrote.
+                Dim dal As New DataAccessLayer
+                dal.getAllObservationList(True)
+                AWBMsg("Successfully loaded data from export file", "", msgType.Info)
+            End If
+        Catch ex As Exception
+            UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
+    End Sub
+
+    Private Sub mnuFileImportMeteorShowers_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFileImportMeteorShowers.Click
+        Try
+            If New XMLHelper().importMeteorShowers() Then
+                Dim dal As New DataAccessLayer
+                dal.getAllMeteorShowerRadiantsAsChartData(True)
+                AWBMsg("Successfully loaded data from export file", "", msgType.Info)
+            End If
+        Catch ex As Exception
+            UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
+    End Sub
+
+    Private Sub mnuSetupNGCBest_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupNGCBest.Click
+        ShowChild(New frmNGCBestMaintain)
+    End Sub
+
+    Private Sub mnuSetupChartHorizon_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupChartHorizon.Click
+        ShowChild(New PL.StarCharts.frmDefineChartHorizon)
+    End Sub
+
+    ''' <summary>
+    ''' The preference can change while the program runs, so it is read each time the menu opens.
+    ''' </summary>
+    Private Sub mnuStarCharts_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarCharts.DropDownOpening
+        mnuStarChartsUCAC4.Visible = globalSettings.UCAC4Enabled
+    End Sub
+
+    Private Sub mnuStarChartsUCAC4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarChartsUCAC4.Click
+        UCAC4Utils.showUCAC4Form(CSng(globalSettings.UCAC4mainMenuRA), CSng(globalSettings.UCAC4mainMenuDec), Now, Now, False, UCAC4Utils.invokeFrom.mainMenu)
     End Sub
 
     Private Sub mnuTelescopeMountConnection_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTelescopeMountConnection.Click
