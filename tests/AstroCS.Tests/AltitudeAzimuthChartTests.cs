@@ -70,8 +70,10 @@ namespace AstroCS.Tests
             {
                 foreach (FrmChartAltAzView left in app.Main.MdiChildren.OfType<FrmChartAltAzView>().ToList())
                     left.Close();
+                string horizon = Path.Combine(app.UserFolder, "ChartHorizonPoints.xml");
+                string userHorizon = File.ReadAllText(horizon);
                 string rows = string.Concat(Enumerable.Range(0, 36).Select(i => "<row><X>" + i * 10 + "</X><Y>" + (i >= 16 && i <= 21 ? 30 : 2) + "</Y></row>"));
-                File.WriteAllText(Path.Combine(app.UserFolder, "ChartHorizonPoints.xml"), "<?xml version=\"1.0\" standalone=\"yes\"?><table>" + rows + "</table>");
+                File.WriteAllText(horizon, "<?xml version=\"1.0\" standalone=\"yes\"?><table>" + rows + "</table>");
                 ChartObjectsDataSets.UserHorizonPointsLoaded = false;
                 MyAppSettings settings = MyAppSettings.Load(globalConsts.MySettingsFile);
                 settings.UserTZID = "Europe/London";
@@ -85,6 +87,9 @@ namespace AstroCS.Tests
                 Item<CheckBox>(chart, "_chkSyncTimeToNow").Checked = false;
                 Item<DateTimePicker>(chart, "dtpDateLocal").Value = pLocal.Date;
                 Item<DateTimePicker>(chart, "dtpTimeLocal").Value = pLocal;
+                // The user's own profile again for what follows (the chart has drawn this one).
+                File.WriteAllText(horizon, userHorizon);
+                ChartObjectsDataSets.UserHorizonPointsLoaded = false;
             });
             return chart;
         }
@@ -158,15 +163,15 @@ namespace AstroCS.Tests
             FrmChartAltAzView chart = Open(new DateTime(2024, 1, 15, 21, 0, 0));
             app.OnUI(() =>
             {
-                byte[] first = Image(chart);
-                Assert.True(Count(chart, ChartObjectsDataSets.CatalogueType.Star) > 100);
-                Assert.True(Count(chart, ChartObjectsDataSets.CatalogueType.Messier) > 0);
                 // Toolbar buttons.
                 Item<ToolStripButton>(chart, "showStars").PerformClick();
                 Assert.Equal(0, Count(chart, ChartObjectsDataSets.CatalogueType.Star));
+                Item<ToolStripButton>(chart, "showStars").PerformClick();
+                Assert.True(Count(chart, ChartObjectsDataSets.CatalogueType.Star) > 100);
+                Assert.True(Count(chart, ChartObjectsDataSets.CatalogueType.Messier) > 0);
+                byte[] first = Image(chart);
                 Item<ToolStripButton>(chart, "btnShowMessier").PerformClick();
                 Assert.Equal(0, Count(chart, ChartObjectsDataSets.CatalogueType.Messier));
-                Item<ToolStripButton>(chart, "showStars").PerformClick();
                 Item<ToolStripButton>(chart, "btnShowMessier").PerformClick();
                 Assert.Equal(first, Image(chart));
                 // An item of the right-click menu: constellation names.
@@ -368,6 +373,7 @@ namespace AstroCS.Tests
                     Assert.Equal(30.0, (double)back[3], 1);
                     Assert.Equal(120.0, (double)back[4], 1);
 
+                    string userSettings = File.ReadAllText(globalConsts.MySettingsFile);
                     MyAppSettings settings = MyAppSettings.Load(globalConsts.MySettingsFile);
                     settings.UserTZID = "UTC";
                     settings.Save(globalConsts.MySettingsFile);
@@ -386,6 +392,8 @@ namespace AstroCS.Tests
                         Assert.False(double.IsNaN(poleAz), "NaN azimuth at minute " + minutes);
                         Assert.Equal(38.9214, poleAlt, 2);
                     }
+                    File.WriteAllText(globalConsts.MySettingsFile, userSettings);
+                    globalSettings.InitGlobals();
                 }
             });
         }
