@@ -335,7 +335,7 @@ Public Class Coordinates
       ' floored to keep the division finite.
       If l_n < 1.0E-10 Then l_n = 1.0E-10
       l_z = (l_sy - l_sg * l_m) / l_n
-      ' Rounding can take the cosine a hair past 1 at the celestial poles, where Acos gives NaN.
+      ' For an object at a celestial pole rounding can put l_z a hair beyond 1, where InvCos has no value.
       l_z = Math.Max(-1.0, Math.Min(1.0, l_z))
       p_p = l_math.InvCos(l_z)
       ' Arccos cannot tell east from west. A positive sine of the hour angle means the object is
