@@ -38,6 +38,7 @@ Partial Class frmMDI
     Friend WithEvents mnuObjectsWhatsVisible As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemSun As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemMoon As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStarChartsAltAz As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemJupiter As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemSaturn As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsTimer As System.Windows.Forms.ToolStripMenuItem
@@ -109,6 +110,7 @@ Partial Class frmMDI
         Me.mnuObjectsWhatsVisible = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemSun = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemMoon = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStarChartsAltAz = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemJupiter = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemSaturn = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsTimer = New System.Windows.Forms.ToolStripMenuItem()
@@ -176,7 +178,7 @@ Partial Class frmMDI
         '
         'mnuStarCharts
         '
-        Me.mnuStarCharts.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuStarChartsPlanisphere, Me.mnuStarChartsAllSky, Me.mnuStarChartsClassic, Me.mnuStarChartsUCAC4, Me.mnuStarChartsCelestialSphere})
+        Me.mnuStarCharts.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuStarChartsPlanisphere, Me.mnuStarChartsAltAz, Me.mnuStarChartsAllSky, Me.mnuStarChartsClassic, Me.mnuStarChartsUCAC4, Me.mnuStarChartsCelestialSphere})
         Me.mnuStarCharts.Name = "mnuStarCharts"
         Me.mnuStarCharts.Text = "Star &Charts"
         '
@@ -336,6 +338,11 @@ Partial Class frmMDI
         '
         Me.mnuSolarSystemSun.Name = "mnuSolarSystemSun"
         Me.mnuSolarSystemSun.Text = "Sun &Rise && Set"
+        '
+        'mnuStarChartsAltAz
+        '
+        Me.mnuStarChartsAltAz.Name = "mnuStarChartsAltAz"
+        Me.mnuStarChartsAltAz.Text = "&Altitude && Azimuth"
         '
         'mnuSolarSystemMoon
         '
