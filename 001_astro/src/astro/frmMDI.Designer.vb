@@ -19,6 +19,7 @@ Partial Class frmMDI
     Friend WithEvents mnuStarChartsAllSky As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuStarChartsClassic As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjects As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStarChartsPlanisphere As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuTelescope As System.Windows.Forms.ToolStripMenuItem
@@ -37,6 +38,7 @@ Partial Class frmMDI
     Friend WithEvents mnuObjectsWhatsVisible As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemSun As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemMoon As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStarChartsAltAz As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemJupiter As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemSaturn As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsTimer As System.Windows.Forms.ToolStripMenuItem
@@ -92,6 +94,7 @@ Partial Class frmMDI
         Me.mnuStarChartsAllSky = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuStarChartsClassic = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjects = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStarChartsPlanisphere = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystem = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuTools = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuTelescope = New System.Windows.Forms.ToolStripMenuItem()
@@ -110,6 +113,7 @@ Partial Class frmMDI
         Me.mnuObjectsWhatsVisible = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemSun = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemMoon = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStarChartsAltAz = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemJupiter = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemSaturn = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsTimer = New System.Windows.Forms.ToolStripMenuItem()
@@ -180,9 +184,14 @@ Partial Class frmMDI
         '
         'mnuStarCharts
         '
-        Me.mnuStarCharts.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuStarChartsAllSky, Me.mnuStarChartsClassic, Me.mnuStarChartsUCAC4, Me.mnuStarChartsCelestialSphere})
+        Me.mnuStarCharts.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuStarChartsPlanisphere, Me.mnuStarChartsAltAz, Me.mnuStarChartsAllSky, Me.mnuStarChartsClassic, Me.mnuStarChartsUCAC4, Me.mnuStarChartsCelestialSphere})
         Me.mnuStarCharts.Name = "mnuStarCharts"
         Me.mnuStarCharts.Text = "Star &Charts"
+        '
+        'mnuStarChartsPlanisphere
+        '
+        Me.mnuStarChartsPlanisphere.Name = "mnuStarChartsPlanisphere"
+        Me.mnuStarChartsPlanisphere.Text = "&Planisphere"
         '
         'mnuStarChartsAllSky
         '
@@ -350,6 +359,11 @@ Partial Class frmMDI
         '
         Me.mnuSolarSystemSun.Name = "mnuSolarSystemSun"
         Me.mnuSolarSystemSun.Text = "Sun &Rise && Set"
+        '
+        'mnuStarChartsAltAz
+        '
+        Me.mnuStarChartsAltAz.Name = "mnuStarChartsAltAz"
+        Me.mnuStarChartsAltAz.Text = "&Altitude && Azimuth"
         '
         'mnuSolarSystemMoon
         '

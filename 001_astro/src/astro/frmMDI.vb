@@ -22,6 +22,12 @@ Public Class frmMDI
             If globalSettings.StartupMDIMaximised Then WindowState = FormWindowState.Maximized
             ShowMDITodaysSunAndMoon(Today)
             RestablishMDILogo()
+            ' The start options of Preferences: the Altitude & Azimuth chart opens with the program.
+            If globalSettings.StartupShowAltitudeAzimuthScreen Then
+                Dim altAz As New FrmChartAltAzView
+                If globalSettings.StartupAltAzMaximised Then altAz.WindowState = FormWindowState.Maximized
+                ShowChild(altAz)
+            End If
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
         End Try
@@ -242,6 +248,10 @@ Public Class frmMDI
         ShowChild(New frmSolar)
     End Sub
 
+    Private Sub mnuStarChartsAltAz_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarChartsAltAz.Click
+        ShowChild(New FrmChartAltAzView)
+    End Sub
+
     Private Sub mnuSolarSystemMoon_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemMoon.Click
         ShowChild(New frmMoon)
     End Sub
@@ -429,6 +439,13 @@ Public Class frmMDI
 
     Private Sub mnuSolarSystemPlanetaryLunarData_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemPlanetaryLunarData.Click
         ShowChild(New AWBSolarSystem.frmSolarSystemPlanets)
+    End Sub
+
+    ''' <summary>The planisphere opens maximised when the settings say so (Preferences, start-up).</summary>
+    Private Sub mnuStarChartsPlanisphere_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarChartsPlanisphere.Click
+        Dim f As New frmPlanisphere
+        ShowChild(f)
+        If globalSettings.StartupPlanisphereMaximised Then f.WindowState = FormWindowState.Maximized
     End Sub
 
     Private Sub mnuStarChartsCelestialSphere_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarChartsCelestialSphere.Click
