@@ -40,7 +40,7 @@ namespace AWB_Plate_Solver
                 Process.Start(processInfo).WaitForExit();
                 // The log file is only written when "-log" is among the parameters, so without it
                 // a placeholder message is reported instead.
-                if (pAstapParams.Contains("-log", StringComparison.InvariantCulture))
+                if (pAstapParams.Contains("-log"))
                     this.debugOutput = this.ReadLogFile(pFITSfileLocation);
                 else
                     this.debugOutput = "-log option was not specified\r\n";
