@@ -688,6 +688,9 @@ namespace astro.PL.Utils
             // 
             AutoScaleDimensions = new SizeF(7F, 15F);
             AutoScaleMode = AutoScaleMode.Font;
+            // The default font of .NET since Core 3.0, which the 7 x 15 above was measured with; net48's smaller
+            // default scales the form down, and Mono then draws its buttons without their text.
+            Font = new Font("Segoe UI", 9F);
             ClientSize = new Size(908, 588);
             Controls.Add(groupBox4);
             Controls.Add(groupBox3);
