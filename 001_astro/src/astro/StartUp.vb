@@ -13,6 +13,7 @@ Module StartUp
             Application.SetCompatibleTextRenderingDefault(False)
             ResourceGlobals.InitGlobals()
             LoadUserSettings()
+            CopyShippedUserFiles()
             Application.Run(frmMDI)
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
@@ -32,12 +33,42 @@ Module StartUp
         Else
             globalSettings.ResetAllToDefaultValues()
         End If
+        CopyPlaceToMySettings()
         If Not IO.File.Exists(folder & "\telescopes.xml") Then
             Using telescopes As New DataSet("NewDataSet")
                 telescopes.Tables.Add("row").Columns.AddRange({New DataColumn("make"), New DataColumn("model"), New DataColumn("aperture"), New DataColumn("fratio")})
                 telescopes.WriteXml(folder & "\telescopes.xml", XmlWriteMode.WriteSchema)
             End Using
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The VB screens read the observing place from My.Settings, the C# screens and Preferences
+    ''' from globalSettings (MySettings.config): this gives the VB side the saved place. Both hold
+    ''' degrees north and east positive; My.Settings.TimeZone is the zone's standard offset in hours
+    ''' east of UT (an Integer, as the EvroRio routines take it) and DayLightSaving 1 while the zone
+    ''' keeps summer time today (those routines take local time = UT + TimeZone + DayLightSaving).
+    ''' </summary>
+    Friend Sub CopyPlaceToMySettings()
+        My.Settings.latitude = CSng(globalSettings.UserLatitude)
+        My.Settings.longitude = CSng(globalSettings.UserLongitude)
+        If globalSettings.UserTZInfo IsNot Nothing Then
+            My.Settings.TimeZone = CInt(globalSettings.UserTZInfo.BaseUtcOffset.TotalHours)
+            My.Settings.DayLightSaving = If(globalSettings.UserTZInfo.IsDaylightSavingTime(DateTime.UtcNow), 1, 0)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The per-user data files the C# screens read from the user's AstroWorkBench folder: each one
+    ''' missing there (a clean machine) is copied from the defaults shipped in DAL\AstroWorkBench
+    ''' beside the exe.
+    ''' </summary>
+    Private Sub CopyShippedUserFiles()
+        Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\AstroWorkBench\"
+        Dim shipped As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DAL", "AstroWorkBench")
+        For Each name As String In {"MyObjects.xml", "NGC_finest.xml", "meteorShowers.xml", "ChartHorizonPoints.xml", "CometEls.txt"}
+            If Not IO.File.Exists(folder & name) Then IO.File.Copy(IO.Path.Combine(shipped, name), folder & name)
+        Next
     End Sub
 
 End Module
