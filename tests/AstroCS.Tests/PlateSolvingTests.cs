@@ -23,7 +23,7 @@ namespace AstroCS.Tests
     /// site is London (51.5074 N, 0.1278 W).
     /// </summary>
     [Collection("The program")]
-    public class PlateSolvingTests
+    public class PlateSolvingTests : IDisposable
     {
         private readonly TheProgram app;
         private readonly string folder = Path.Combine(Path.GetTempPath(), "PlateSolvingTests." + Guid.NewGuid().ToString("N"));
@@ -32,6 +32,16 @@ namespace AstroCS.Tests
         {
             app = pApp;
             Directory.CreateDirectory(folder);
+        }
+
+        /// <summary>
+        /// The files go; the empty folder stays, as Mono's file dialogs (of every program and test)
+        /// open next in the last folder used, and one that is gone leaves them unable to open a file.
+        /// </summary>
+        public void Dispose()
+        {
+            foreach (string file in Directory.GetFiles(folder))
+                File.Delete(file);
         }
 
         /// <summary>A FITS file written by the program's own writer from a grey bitmap, with extra header cards put before END.</summary>
