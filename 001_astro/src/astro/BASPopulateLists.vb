@@ -225,6 +225,8 @@ Module BASPopulateLists
                 If alt > pMinAltitude Then
                     Call calc.decimalToHMS(EvroRio.globalVars.planetData.Ra(x), RaHrs, RaMin, RaSec)
                     Call calc.decimalToHMS(EvroRio.globalVars.planetData.Dec(x), DecDegs, DecMins, DecSecs)
+                    ' decimalToHMS signs only the degrees; signed minutes keep a Dec of -0 d 38 m south.
+                    If EvroRio.globalVars.planetData.Dec(x) < 0 Then DecMins = -DecMins
                     Obj = New ConstObjectList("Planet", "", EvroRio.globalVars.planetData.pname(x), EvroRio.globalVars.planetData.Mag(x).ToString("0.0"),
                                        RaHrs, RaMin, DecDegs, DecMins, EvroRio.globalVars.planetData.pname(x) & ", size: " & EvroRio.globalVars.planetData.Size(x).ToString("0.0"))
                     GetAllVisibleObjects.Add(Obj)
@@ -281,12 +283,13 @@ Module BASPopulateLists
             myDT = GetAllBestObjectsAsDataTable()
             For Each dr As DataRow In myDT.Rows
                 ' This table names its columns ra_hours and dec_degrees, unlike the other
-                ' catalogues.
+                ' catalogues, and keeps the declination unsigned with its sign in dec_sign.
+                Dim decSign As Integer = If(dr.Item("dec_sign") = "-", -1, 1)
                 Call calc.HMStoDecimal(dr.Item("ra_hours"), dr.Item("ra_mins"), 0, dRA)
-                Call calc.HMStoDecimal(dr.Item("dec_degrees"), dr.Item("dec_mins"), 0, dDEC)
+                Call calc.HMStoDecimal(decSign * dr.Item("dec_degrees"), decSign * dr.Item("dec_mins"), 0, dDEC)
                 Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dCoHa, dCoAlt, dCoAz, dRA, dDEC, alt, az)
                 If alt > pMinAltitude Then
-                    Obj = New ConstObjectList("Best", dr.Item("nbr"), dr.Item("type"), dr.Item("primary_mag"), dr.Item("ra_hours"), dr.Item("ra_mins"), dr.Item("dec_degrees"), dr.Item("dec_mins"), dr.Item("Description"))
+                    Obj = New ConstObjectList("Best", dr.Item("nbr"), dr.Item("type"), dr.Item("primary_mag"), dr.Item("ra_hours"), dr.Item("ra_mins"), decSign * dr.Item("dec_degrees"), decSign * dr.Item("dec_mins"), dr.Item("Description"))
                     GetAllVisibleObjects.Add(Obj)
                 End If
             Next

@@ -16,6 +16,8 @@ Partial Class frmMDI
     Friend WithEvents mnuFileExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetup As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuStarCharts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStarChartsAllSky As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStarChartsClassic As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjects As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
@@ -32,6 +34,7 @@ Partial Class frmMDI
     Friend WithEvents mnuHelpDonation As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelpTimeZones As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsVisibility As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjectsWhatsVisible As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemSun As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemMoon As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemJupiter As System.Windows.Forms.ToolStripMenuItem
@@ -65,6 +68,7 @@ Partial Class frmMDI
     Friend WithEvents mnuTelescopeMountConnection As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuTelescopeSpiralSearch As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemPlanetaryLunarData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStarChartsCelestialSphere As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblSunToday As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lblMoonToday As System.Windows.Forms.ToolStripStatusLabel
@@ -82,6 +86,8 @@ Partial Class frmMDI
         Me.mnuFileExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetup = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuStarCharts = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStarChartsAllSky = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStarChartsClassic = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjects = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystem = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuTools = New System.Windows.Forms.ToolStripMenuItem()
@@ -98,6 +104,7 @@ Partial Class frmMDI
         Me.mnuHelpDonation = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHelpTimeZones = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsVisibility = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjectsWhatsVisible = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemSun = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemMoon = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemJupiter = New System.Windows.Forms.ToolStripMenuItem()
@@ -131,6 +138,7 @@ Partial Class frmMDI
         Me.mnuTelescopeMountConnection = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuTelescopeSpiralSearch = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemPlanetaryLunarData = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStarChartsCelestialSphere = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblSunToday = New System.Windows.Forms.ToolStripStatusLabel()
         Me.lblMoonToday = New System.Windows.Forms.ToolStripStatusLabel()
@@ -166,13 +174,23 @@ Partial Class frmMDI
         '
         'mnuStarCharts
         '
-        Me.mnuStarCharts.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuStarChartsUCAC4})
+        Me.mnuStarCharts.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuStarChartsAllSky, Me.mnuStarChartsClassic, Me.mnuStarChartsUCAC4, Me.mnuStarChartsCelestialSphere})
         Me.mnuStarCharts.Name = "mnuStarCharts"
         Me.mnuStarCharts.Text = "Star &Charts"
         '
+        'mnuStarChartsAllSky
+        '
+        Me.mnuStarChartsAllSky.Name = "mnuStarChartsAllSky"
+        Me.mnuStarChartsAllSky.Text = "&All Sky View"
+        '
+        'mnuStarChartsClassic
+        '
+        Me.mnuStarChartsClassic.Name = "mnuStarChartsClassic"
+        Me.mnuStarChartsClassic.Text = "&Classic Star Charts"
+        '
         'mnuObjects
         '
-        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsVisibility, Me.mnuObjectsBestObjects, Me.mnuObjectsBestDoubleStars, Me.mnuObjectsGCVSStars, Me.mnuObjectsUGC, Me.mnuObjectsLX200AlignStars})
+        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsWhatsVisible, Me.mnuObjectsVisibility, Me.mnuObjectsBestObjects, Me.mnuObjectsBestDoubleStars, Me.mnuObjectsGCVSStars, Me.mnuObjectsUGC, Me.mnuObjectsLX200AlignStars})
         Me.mnuObjects.Name = "mnuObjects"
         Me.mnuObjects.Text = "&Objects"
         '
@@ -282,6 +300,11 @@ Partial Class frmMDI
         Me.mnuSolarSystemPlanetaryLunarData.Name = "mnuSolarSystemPlanetaryLunarData"
         Me.mnuSolarSystemPlanetaryLunarData.Text = "Planetary && Lunar &Data"
         '
+        'mnuStarChartsCelestialSphere
+        '
+        Me.mnuStarChartsCelestialSphere.Name = "mnuStarChartsCelestialSphere"
+        Me.mnuStarChartsCelestialSphere.Text = "Celestial Sphere / &Globe"
+        '
         'mnuHelpDonation
         '
         Me.mnuHelpDonation.Name = "mnuHelpDonation"
@@ -296,6 +319,11 @@ Partial Class frmMDI
         '
         Me.mnuObjectsVisibility.Name = "mnuObjectsVisibility"
         Me.mnuObjectsVisibility.Text = "Object &Visibility"
+        '
+        'mnuObjectsWhatsVisible
+        '
+        Me.mnuObjectsWhatsVisible.Name = "mnuObjectsWhatsVisible"
+        Me.mnuObjectsWhatsVisible.Text = "&What's Visible"
         '
         'mnuSolarSystemSun
         '

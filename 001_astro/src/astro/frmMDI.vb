@@ -234,6 +234,10 @@ Public Class frmMDI
         ShowChild(New frmVisibility)
     End Sub
 
+    Private Sub mnuObjectsWhatsVisible_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsWhatsVisible.Click
+        ShowChild(New frmWhatsVisible)
+    End Sub
+
     Private Sub mnuSolarSystemSun_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemSun.Click
         ShowChild(New frmSolar)
     End Sub
@@ -298,6 +302,14 @@ Public Class frmMDI
 
     Private Sub mnuObjectsBestObjects_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsBestObjects.Click
         ShowChild(New frmBestObjects)
+    End Sub
+
+    Private Sub mnuStarChartsAllSky_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarChartsAllSky.Click
+        ShowChild(New FrmChartStereoGraphicView)
+    End Sub
+
+    Private Sub mnuStarChartsClassic_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarChartsClassic.Click
+        ShowChild(New frmChartsClassicView)
     End Sub
 
     Private Sub mnuSolarSystemPlanets_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemPlanets.Click
@@ -405,6 +417,10 @@ Public Class frmMDI
 
     Private Sub mnuSolarSystemPlanetaryLunarData_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemPlanetaryLunarData.Click
         ShowChild(New AWBSolarSystem.frmSolarSystemPlanets)
+    End Sub
+
+    Private Sub mnuStarChartsCelestialSphere_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStarChartsCelestialSphere.Click
+        ShowChild(New AWBCelestialSphere.frmGlobeMain)
     End Sub
 
 #End Region
