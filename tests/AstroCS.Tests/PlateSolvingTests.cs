@@ -150,7 +150,7 @@ namespace AstroCS.Tests
             DateTime until = DateTime.Now.AddSeconds(60);
             while (DateTime.Now < until)
             {
-                T form = Application.OpenForms.OfType<T>().FirstOrDefault(f => f.Visible && f.IsHandleCreated);
+                T form = Application.OpenForms.OfType<T>().FirstOrDefault(f => f.Visible && f.IsHandleCreated && f.InvokeRequired);
                 if (form != null)
                 {
                     Thread.Sleep(300);
