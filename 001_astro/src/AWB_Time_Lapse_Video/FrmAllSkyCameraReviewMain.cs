@@ -139,7 +139,8 @@ namespace AWB_Time_Lapse_Video
             {
                 txtOriginalFrameWidthHeight.Text = "";
 
-                openImageFileDialog.Filter = "Images (*.JPG)|*.JPG;";
+                // File names match case by case on Linux: both spellings of the extension are listed.
+                openImageFileDialog.Filter = "Images (*.JPG)|*.JPG;*.jpg";
                 openImageFileDialog.Multiselect = true;
                 openImageFileDialog.Title = "Select Images";
                 
@@ -227,9 +228,10 @@ namespace AWB_Time_Lapse_Video
                     }
                 }
 
-                // Add the folder as a filepath to the list
+                // Add the folder as a filepath to the list. Linux lists a folder in no set order and
+                // tells case apart, so the names are taken in name order whatever their case.
                 Directory
-                    .EnumerateFiles(pSourceFolder, "*.jpg")
+                    .EnumerateFiles(pSourceFolder).Where(f => f.EndsWith(".jpg", StringComparison.OrdinalIgnoreCase)).OrderBy(f => f, StringComparer.OrdinalIgnoreCase)
                     .ToList()
                     .ForEach(file => {
 

@@ -41,6 +41,8 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsClocks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsFrmClocks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsNISTTime As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsAllSkyCamera As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsCollimationAid As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupPreferences As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupTelescopes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupMyLocations As System.Windows.Forms.ToolStripMenuItem
@@ -109,6 +111,8 @@ Partial Class frmMDI
         Me.mnuToolsClocks = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsFrmClocks = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsNISTTime = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsAllSkyCamera = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsCollimationAid = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupPreferences = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupTelescopes = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupMyLocations = New System.Windows.Forms.ToolStripMenuItem()
@@ -188,7 +192,7 @@ Partial Class frmMDI
         '
         'mnuTools
         '
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsTimer, Me.mnuToolsClocks, Me.mnuToolsFrmClocks, Me.mnuToolsNISTTime, Me.mnuToolsAgenda, Me.mnuToolsNotes})
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsTimer, Me.mnuToolsClocks, Me.mnuToolsFrmClocks, Me.mnuToolsNISTTime, Me.mnuToolsAgenda, Me.mnuToolsNotes, Me.mnuToolsAllSkyCamera, Me.mnuToolsCollimationAid})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "&Tools"
         '
@@ -265,6 +269,16 @@ Partial Class frmMDI
         '
         Me.mnuToolsNISTTime.Name = "mnuToolsNISTTime"
         Me.mnuToolsNISTTime.Text = "&NIST Time"
+        '
+        'mnuToolsAllSkyCamera
+        '
+        Me.mnuToolsAllSkyCamera.Name = "mnuToolsAllSkyCamera"
+        Me.mnuToolsAllSkyCamera.Text = "&All Sky Camera Images Review"
+        '
+        'mnuToolsCollimationAid
+        '
+        Me.mnuToolsCollimationAid.Name = "mnuToolsCollimationAid"
+        Me.mnuToolsCollimationAid.Text = "C&ollimation Aid"
         '
         'mnuSetupPreferences
         '

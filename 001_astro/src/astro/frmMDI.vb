@@ -270,6 +270,23 @@ Public Class frmMDI
         ShowChild(New AWBTime.AWBTimeFrmMain)
     End Sub
 
+    Private Sub mnuToolsAllSkyCamera_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsAllSkyCamera.Click
+        ShowChild(New AWB_Time_Lapse_Video.FrmAllSkyCameraReviewMain)
+    End Sub
+
+    ''' <summary>
+    ''' The collimation reticle is a window of its own, not a child of this one: its background is
+    ''' see-through so that it can lie over the camera program's live image.
+    ''' </summary>
+    Private Sub mnuToolsCollimationAid_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsCollimationAid.Click
+        Try
+            Dim f As New AWB_Collimation_Aid.AWBCollimationFrmMain
+            f.Show()
+        Catch ex As Exception
+            UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name())
+        End Try
+    End Sub
+
     ''' <summary>
     ''' The settings dialog. The VB screens read the place and time zone from My.Settings, so the
     ''' ones saved there are copied over when it closes; the Telescope menu (ASCOM enabled) and the
