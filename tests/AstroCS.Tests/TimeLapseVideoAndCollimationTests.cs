@@ -296,6 +296,34 @@ namespace AstroCS.Tests
             app.OnUI(() => screen.Close());
         }
 
+        /// <summary>
+        /// Moving from an image to a file that is not one marks the preview window and empties it;
+        /// the window keeps painting.
+        /// </summary>
+        [Fact]
+        public void AFileThatIsNotAnImageIsMarkedInThePreview()
+        {
+            string[] files = MakeImages(Path.Combine(folder, "mixed"));
+            File.WriteAllText(files[1], "cloudy");
+            FrmAllSkyCameraReviewMain screen = Open();
+            Assert.Empty(Browse(screen, files.Take(2)));
+            app.OnUI(() =>
+            {
+                Field<ToolStripMenuItem>(screen, "menuShowFileImagePreviewWindow").PerformClick();
+                FrmImagePreview preview = app.Main.MdiChildren.OfType<FrmImagePreview>().Single();
+                DataGridView grid = Field<DataGridView>(screen, "dgvImageFiles");
+                grid.CurrentCell = grid.Rows[1].Cells[3];
+                grid.CurrentCell = grid.Rows[0].Cells[3];
+                Assert.Equal("Image Preview - " + files[0], preview.Text);
+                grid.CurrentCell = grid.Rows[1].Cells[3];
+                Assert.Equal("Image Preview - " + files[1] + " INVALID IMAGE FORMAT", preview.Text);
+                preview.Refresh();
+                Assert.Null(Field<PictureBox>(preview, "picPreview").Image);
+                preview.Close();
+                screen.Close();
+            });
+        }
+
         /// <summary>The pixels of the reticle's colour: their leftmost, topmost, rightmost and lowest.</summary>
         private static Rectangle Reticle(AWBCollimationFrmMain pAid)
         {

@@ -629,6 +629,8 @@ namespace AWB_Time_Lapse_Video
                             // instead of a message box, so moving through rows continues without a
                             // prompt.
                             frmImgPreview.Text = "Image Preview - " + lFileName + " INVALID IMAGE FORMAT";
+                            // The window still held the image disposed above; painting it would fail.
+                            frmImgPreview.DisplayImage(null);
                             return;
                         }
                     }

@@ -29,7 +29,7 @@ namespace AWB_Time_Lapse_Video.PL
             // 
             // FrmImagePreview
             // 
-            this.ClientSize = new System.Drawing.Size(400, 300);
+            this.ClientSize = new System.Drawing.Size(360, 270);
             this.Location = new System.Drawing.Point(870, 0);
             this.Controls.Add(this.picPreview);
             this.Name = "FrmImagePreview";
