@@ -45,6 +45,8 @@ Partial Class frmMDI
     Friend WithEvents mnuToolsClocks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsFrmClocks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsNISTTime As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsAllSkyCamera As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsCollimationAid As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupPreferences As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupTelescopes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupMyLocations As System.Windows.Forms.ToolStripMenuItem
@@ -120,6 +122,8 @@ Partial Class frmMDI
         Me.mnuToolsClocks = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsFrmClocks = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsNISTTime = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsAllSkyCamera = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuToolsCollimationAid = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupPreferences = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupTelescopes = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupMyLocations = New System.Windows.Forms.ToolStripMenuItem()
@@ -217,7 +221,7 @@ Partial Class frmMDI
         '
         'mnuTools
         '
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsTimer, Me.mnuToolsClocks, Me.mnuToolsFrmClocks, Me.mnuToolsNISTTime, Me.mnuToolsAgenda, Me.mnuToolsNotes})
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsTimer, Me.mnuToolsClocks, Me.mnuToolsFrmClocks, Me.mnuToolsNISTTime, Me.mnuToolsAgenda, Me.mnuToolsNotes, Me.mnuToolsAllSkyCamera, Me.mnuToolsCollimationAid})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "&Tools"
         '
@@ -309,6 +313,16 @@ Partial Class frmMDI
         '
         Me.mnuToolsNISTTime.Name = "mnuToolsNISTTime"
         Me.mnuToolsNISTTime.Text = "&NIST Time"
+        '
+        'mnuToolsAllSkyCamera
+        '
+        Me.mnuToolsAllSkyCamera.Name = "mnuToolsAllSkyCamera"
+        Me.mnuToolsAllSkyCamera.Text = "&All Sky Camera Images Review"
+        '
+        'mnuToolsCollimationAid
+        '
+        Me.mnuToolsCollimationAid.Name = "mnuToolsCollimationAid"
+        Me.mnuToolsCollimationAid.Text = "C&ollimation Aid"
         '
         'mnuSetupPreferences
         '
