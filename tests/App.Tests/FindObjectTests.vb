@@ -1,5 +1,5 @@
 ''' <summary>
-''' The Find Object dialog as a caller uses it: pick a type, take the designation from the list of
+''' The Find Object screen, opened from the Objects menu: pick a type, take the designation from the list of
 ''' values, OK, then read FindObjectNbr and FindObjectConst. Each type reads the list's values from
 ''' its own places (a star's constellation comes second, a best object's sixth).
 ''' </summary>
@@ -26,8 +26,8 @@ Public Class FindObjectTests
     Public Sub TheDesignationPickedForEachTypeIsReturnedWithItsConstellation()
         Dim find As astro.frmFindConstObj = Nothing
         app.OnUI(Sub()
-                     find = New astro.frmFindConstObj
-                     find.Show(app.Main)
+                     app.Main.mnuObjectsFind.PerformClick()
+                     find = app.Main.MdiChildren.OfType(Of astro.frmFindConstObj)().Single()
                  End Sub)
         Try
             Dim said = Dialogs.Answering(app, Sub() find.cmdOK.PerformClick())

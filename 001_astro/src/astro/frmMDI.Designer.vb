@@ -35,6 +35,7 @@ Partial Class frmMDI
     Friend WithEvents mnuHelpDonation As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelpTimeZones As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsVisibility As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuObjectsFind As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsWhatsVisible As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemSun As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemMoon As System.Windows.Forms.ToolStripMenuItem
@@ -112,6 +113,7 @@ Partial Class frmMDI
         Me.mnuHelpDonation = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHelpTimeZones = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsVisibility = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuObjectsFind = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsWhatsVisible = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemSun = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemMoon = New System.Windows.Forms.ToolStripMenuItem()
@@ -209,7 +211,7 @@ Partial Class frmMDI
         '
         'mnuObjects
         '
-        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsWhatsVisible, Me.mnuObjectsVisibility, Me.mnuObjectsBestObjects, Me.mnuObjectsBestDoubleStars, Me.mnuObjectsGCVSStars, Me.mnuObjectsUGC, Me.mnuObjectsLX200AlignStars})
+        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsWhatsVisible, Me.mnuObjectsVisibility, Me.mnuObjectsFind, Me.mnuObjectsBestObjects, Me.mnuObjectsBestDoubleStars, Me.mnuObjectsGCVSStars, Me.mnuObjectsUGC, Me.mnuObjectsLX200AlignStars})
         Me.mnuObjects.Name = "mnuObjects"
         Me.mnuObjects.Text = "&Objects"
         '
@@ -363,6 +365,11 @@ Partial Class frmMDI
         '
         Me.mnuObjectsVisibility.Name = "mnuObjectsVisibility"
         Me.mnuObjectsVisibility.Text = "Object &Visibility"
+        '
+        'mnuObjectsFind
+        '
+        Me.mnuObjectsFind.Name = "mnuObjectsFind"
+        Me.mnuObjectsFind.Text = "&Find Object"
         '
         'mnuObjectsWhatsVisible
         '

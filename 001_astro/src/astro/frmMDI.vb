@@ -240,6 +240,10 @@ Public Class frmMDI
         ShowChild(New frmVisibility)
     End Sub
 
+    Private Sub mnuObjectsFind_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsFind.Click
+        ShowChild(New frmFindConstObj)
+    End Sub
+
     Private Sub mnuObjectsWhatsVisible_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsWhatsVisible.Click
         ShowChild(New frmWhatsVisible)
     End Sub
