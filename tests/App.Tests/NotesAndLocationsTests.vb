@@ -101,17 +101,17 @@ Public Class NotesAndLocationsTests
 
     <Fact>
     Public Sub ACityIsPickedByCountryFromTheLocationList()
-        Dim lov As New astro.frmLocationLOV
-        lov.LOVParams.Initialize()
-        ModalForms.Answering(app, Sub() lov.ShowDialog(app.Main),
-                             Function(f) f Is lov,
-                             Sub(f)
-                                 Assert.Equal({"My Locations", "Australia", "Ireland", "United Kingdom", "United States"}, lov.LstLocations.Items.Cast(Of String)())
-                                 lov.LstLocations.SelectedIndex = 3
-                                 Assert.Equal({"Edinburgh", "London", "Manchester"}, Column(lov.grdPlaces2, "name"))
-                                 ModalForms.SelectRow(lov.grdPlaces2, "name", "London")
-                                 lov.cmdOk.PerformClick()
-                             End Sub)
+        Dim lov As astro.frmLocationLOV = Nothing
+        app.OnUI(Sub()
+                     app.Main.mnuSetupLocationLOV.PerformClick()
+                     lov = app.Main.MdiChildren.OfType(Of astro.frmLocationLOV)().Single()
+                     Assert.Equal({"My Locations", "Australia", "Ireland", "United Kingdom", "United States"}, lov.LstLocations.Items.Cast(Of String)())
+                     lov.LstLocations.SelectedIndex = 3
+                     Assert.Equal({"Edinburgh", "London", "Manchester"}, Column(lov.grdPlaces2, "name"))
+                     ModalForms.SelectRow(lov.grdPlaces2, "name", "London")
+                     lov.cmdOk.PerformClick()
+                     Assert.True(lov.IsDisposed)
+                 End Sub)
         Assert.Equal("-0.13", lov.LOVParams.OutParams(0))
         Assert.Equal("51.51", lov.LOVParams.OutParams(1))
     End Sub

@@ -51,6 +51,7 @@ Partial Class frmMDI
     Friend WithEvents mnuSetupPreferences As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupTelescopes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupMyLocations As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetupLocationLOV As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsBestDoubleStars As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsBestObjects As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemPlanets As System.Windows.Forms.ToolStripMenuItem
@@ -129,6 +130,7 @@ Partial Class frmMDI
         Me.mnuSetupPreferences = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupTelescopes = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupMyLocations = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSetupLocationLOV = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsBestDoubleStars = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsBestObjects = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemPlanets = New System.Windows.Forms.ToolStripMenuItem()
@@ -184,7 +186,7 @@ Partial Class frmMDI
         '
         'mnuSetup
         '
-        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupPreferences, Me.mnuSetupTelescopes, Me.mnuSetupMyLocations, Me.mnuSetupNGCBest, Me.mnuSetupChartHorizon})
+        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupPreferences, Me.mnuSetupTelescopes, Me.mnuSetupMyLocations, Me.mnuSetupLocationLOV, Me.mnuSetupNGCBest, Me.mnuSetupChartHorizon})
         Me.mnuSetup.Name = "mnuSetup"
         Me.mnuSetup.Text = "&Setup"
         '
@@ -415,6 +417,11 @@ Partial Class frmMDI
         '
         Me.mnuSetupMyLocations.Name = "mnuSetupMyLocations"
         Me.mnuSetupMyLocations.Text = "&My Observation Locations"
+        '
+        'mnuSetupLocationLOV
+        '
+        Me.mnuSetupLocationLOV.Name = "mnuSetupLocationLOV"
+        Me.mnuSetupLocationLOV.Text = "&Location List Of Values"
         '
         'mnuObjectsBestDoubleStars
         '

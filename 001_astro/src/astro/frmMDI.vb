@@ -327,6 +327,12 @@ Public Class frmMDI
         ShowChild(New frmMyLocations)
     End Sub
 
+    Private Sub mnuSetupLocationLOV_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupLocationLOV.Click
+        Dim objFrm As New frmLocationLOV
+        objFrm.LOVParams.Initialize()
+        ShowChild(objFrm)
+    End Sub
+
     Private Sub mnuObjectsBestDoubleStars_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsBestDoubleStars.Click
         ShowChild(New frmBestDoubleStars)
     End Sub
