@@ -10,29 +10,12 @@ namespace AWB_ASCOM_Focuser;
 /// ASCOMfocuserFrmMain's "ASCOM Properties": what the connected focuser's driver reports about
 /// itself and the focuser (its range, position and temperature), shown modally.
 /// </summary>
-public class ASCOMfocuserFrmSetup : Form
+public class ASCOMfocuserFrmSetup : astroSharedLibrary.FrmASCOMProperties
 {
 
-	// Form overrides dispose to clean up the component list.
-	[System.Diagnostics.DebuggerNonUserCode()]
-	protected override void Dispose(bool disposing)
+	public ASCOMfocuserFrmSetup() : base("ASCOM Focuser Properties", 240)
 	{
-		try
-		{
-			if (disposing && components != null)
-			{
-				components.Dispose();
-			}
-		}
-		finally
-		{
-			base.Dispose(disposing);
-		}
-	}
-
-	public ASCOMfocuserFrmSetup()
-	{
-		InitializeComponent();
+		Load += ASCOMfocuserFrmSetup_Load;
 	}
 
 	private void ASCOMfocuserFrmSetup_Load(object sender, EventArgs e)
@@ -60,77 +43,5 @@ public class ASCOMfocuserFrmSetup : Form
 		{
 			AwbMsg.MsgFatal(ex.Message, MethodBase.GetCurrentMethod().Name);
 		}
-	}
-
-	/// <summary>One row; a property the driver does not give shows its error.</summary>
-	private void Add(string pProperty, Func<object> pRead)
-	{
-		string value;
-		try
-		{
-			value = Convert.ToString(pRead(), CultureInfo.InvariantCulture);
-		}
-		catch (Exception ex)
-		{
-			value = "Not available: " + ex.Message;
-		}
-		lvProperties.Items.Add(new ListViewItem(new[] { pProperty, value }));
-	}
-
-	// Required by the Windows Form Designer
-	private System.ComponentModel.IContainer components;
-
-	internal ListView lvProperties;
-	internal Button btnClose;
-
-	[System.Diagnostics.DebuggerStepThrough()]
-	private void InitializeComponent()
-	{
-		components = new System.ComponentModel.Container();
-		lvProperties = new ListView();
-		btnClose = new Button();
-		SuspendLayout();
-		// 
-		// lvProperties
-		// 
-		lvProperties.Columns.Add("Property", 160);
-		lvProperties.Columns.Add("Value", 260);
-		lvProperties.FullRowSelect = true;
-		lvProperties.HeaderStyle = ColumnHeaderStyle.Nonclickable;
-		lvProperties.Location = new System.Drawing.Point(12, 12);
-		lvProperties.Name = "lvProperties";
-		lvProperties.Size = new System.Drawing.Size(438, 240);
-		lvProperties.TabIndex = 1;
-		lvProperties.View = View.Details;
-		// 
-		// btnClose
-		// 
-		btnClose.Location = new System.Drawing.Point(350, 262);
-		btnClose.Name = "btnClose";
-		btnClose.Size = new System.Drawing.Size(100, 28);
-		btnClose.TabIndex = 0;
-		btnClose.Text = "Close";
-		btnClose.UseVisualStyleBackColor = true;
-		// 
-		// ASCOMfocuserFrmSetup
-		// 
-		AcceptButton = btnClose;
-		CancelButton = btnClose;
-		AutoScaleDimensions = new System.Drawing.SizeF(8f, 16f);
-		AutoScaleMode = AutoScaleMode.Font;
-		ClientSize = new System.Drawing.Size(462, 302);
-		Controls.Add(lvProperties);
-		Controls.Add(btnClose);
-		Font = new System.Drawing.Font("Microsoft Sans Serif", 9.75f, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, (byte)0);
-		FormBorderStyle = FormBorderStyle.FixedDialog;
-		MaximizeBox = false;
-		MinimizeBox = false;
-		Name = "ASCOMfocuserFrmSetup";
-		ShowIcon = false;
-		ShowInTaskbar = false;
-		StartPosition = FormStartPosition.CenterParent;
-		Text = "ASCOM Focuser Properties";
-		Load += ASCOMfocuserFrmSetup_Load;
-		ResumeLayout(false);
 	}
 }
