@@ -80,38 +80,9 @@ namespace AstroCS.Tests
         /// </summary>
         private void WithDialog<T>(Action pStep, Action<T> pAnswer) where T : Form
         {
-            bool done = false;
-            var watcher = new Thread(() =>
-            {
-                while (!done)
-                {
-                    Thread.Sleep(100);
-                    try
-                    {
-                        T f = Application.OpenForms.OfType<T>().FirstOrDefault(x => x.Visible && x.InvokeRequired);
-                        if (f != null)
-                        {
-                            f.Invoke((Action)(() => pAnswer(f)));
-                            return;
-                        }
-                    }
-                    catch (InvalidOperationException)
-                    {
-                        // The list of open forms changed while it was read.
-                    }
-                }
-            });
-            watcher.IsBackground = true;
-            watcher.Start();
-            try
-            {
-                app.OnUI(pStep);
-            }
-            finally
-            {
-                done = true;
-                watcher.Join();
-            }
+            ModalSteps dialog = ModalSteps.When(pAnswer);
+            app.OnUI(pStep);
+            dialog.Done();
         }
 
         [Fact]

@@ -33,7 +33,12 @@ namespace AstroCS.Tests
                     }
                     if (form == null)
                         throw new TimeoutException("the program did not open the expected window");
-                    form.Invoke((Action)(() => pStep(form)));
+                    // A step that fails closes its form, so that the step waiting in ShowDialog returns.
+                    form.Invoke((Action)(() =>
+                    {
+                        try { pStep(form); }
+                        catch (Exception ex) { failure = ex; form.Close(); }
+                    }));
                     // Mono's file chooser may still be filling its list when first answered, and
                     // then stays open: answer it again until it closes.
                     for (int i = 0; pUntilClosed && i < 10 && !form.IsDisposed && form.Visible; i++)

@@ -184,27 +184,9 @@ namespace AstroCS.Tests
         /// <summary>Runs pStep on the window thread; pAnswer runs on the dialog of type T that it shows.</summary>
         private void Answering<T>(Action pStep, Action<T> pAnswer) where T : Form
         {
-            Exception failure = null;
-            bool answered = false;
-            var watcher = new Thread(() =>
-            {
-                T f = WaitFor<T>();
-                if (f == null)
-                    return;
-                f.Invoke((Action)(() =>
-                {
-                    try { pAnswer(f); }
-                    catch (Exception ex) { failure = ex; f.Close(); }
-                }));
-                answered = true;
-            });
-            watcher.IsBackground = true;
-            watcher.Start();
+            ModalSteps dialog = ModalSteps.When(pAnswer);
             app.OnUI(pStep);
-            watcher.Join();
-            if (failure != null)
-                throw new Exception(failure.Message, failure);
-            Assert.True(answered, typeof(T).Name + " did not show");
+            dialog.Done();
         }
 
         private static object VBSettings() => typeof(frmMDI).Assembly.GetType("My.MySettings").GetProperty("Default").GetValue(null);
