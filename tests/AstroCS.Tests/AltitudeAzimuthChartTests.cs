@@ -190,69 +190,11 @@ namespace AstroCS.Tests
         }
 
         /// <summary>
-        /// Runs pStep on the window thread while a watcher answers what it opens: message boxes
-        /// are read and closed with OK, any other dialog is handed to pAnswer on the window thread.
-        /// Returns the boxes' texts and the dialogs' type names in the order shown.
+        /// Runs pStep on the window thread: message boxes are closed with OK, any other dialog is
+        /// handed to pAnswer. Returns the boxes' texts and the dialogs' type names in the order shown.
         /// </summary>
-        private (List<string> Said, List<string> Shown) Driving(Action pStep, Action<Form> pAnswer)
-        {
-            var said = new List<string>();
-            var shown = new List<string>();
-            var seen = new HashSet<Form>();
-            Exception failure = null;
-            bool done = false;
-            var watcher = new Thread(() =>
-            {
-                while (!done)
-                {
-                    Thread.Sleep(100);
-                    foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f.Visible && f != app.Main && !f.IsMdiChild).ToList())
-                    {
-                        try
-                        {
-                            if (f.GetType().Name == "MessageBoxForm")
-                            {
-                                FieldInfo text = f.GetType().GetField("msgbox_text", Private);
-                                said.Add(text == null ? f.Text : (string)text.GetValue(f));
-                                f.Invoke((Action)(() => f.DialogResult = DialogResult.OK));
-                            }
-                            else if (seen.Add(f))
-                            {
-                                shown.Add(f.GetType().Name);
-                                f.BeginInvoke((Action)(() =>
-                                {
-                                    try { pAnswer(f); }
-                                    catch (Exception ex) { failure = failure ?? ex; }
-                                }));
-                            }
-                        }
-                        catch (Exception)
-                        {
-                            // The form closed while it was being read.
-                        }
-                    }
-                }
-            });
-            watcher.IsBackground = true;
-            watcher.Start();
-            try
-            {
-                IAsyncResult r = app.Main.BeginInvoke((Action)(() =>
-                {
-                    try { pStep(); }
-                    catch (Exception ex) { failure = failure ?? ex; }
-                }));
-                Assert.True(r.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(2)), "The step did not finish within two minutes");
-            }
-            finally
-            {
-                done = true;
-                watcher.Join();
-            }
-            if (failure != null)
-                throw new Exception(failure.Message, failure);
-            return (said, shown);
-        }
+        private (List<string> Said, List<string> Shown) Driving(Action pStep, Action<Form> pAnswer) =>
+            app.Driving(pStep, f => { pAnswer(f); return true; }, pMinutes: 2);
 
         private static Control Find(Form pForm, string pName) => pForm.Controls.Find(pName, true).Single();
 

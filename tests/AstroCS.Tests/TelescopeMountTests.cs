@@ -66,94 +66,11 @@ namespace AstroCS.Tests
         private ToolStripItem TelescopeMenu => app.Main.Controls.OfType<MenuStrip>().Single().Items["mnuTelescope"];
 
         /// <summary>
-        /// Runs pStep on the window thread while a watcher deals with what it shows: message boxes
-        /// are read and answered with pBoxAnswer, any other form is handed to pAnswer (posted to
-        /// the window thread, since it may open a box of its own) until it returns true. Returns
-        /// the boxes' texts in order.
+        /// Runs pStep on the window thread: message boxes are answered with pBoxAnswer, any other
+        /// form is handed to pAnswer until it returns true. Returns the boxes' texts in order.
         /// </summary>
-        private List<string> Driving(Action pStep, Func<Form, bool> pAnswer, DialogResult pBoxAnswer = DialogResult.OK)
-        {
-            var texts = new List<string>();
-            var handled = new HashSet<Form>();
-            var pending = new HashSet<Form>();
-            Exception failure = null;
-            bool done = false;
-            var watcher = new Thread(() =>
-            {
-                while (!done)
-                {
-                    Thread.Sleep(100);
-                    List<Form> open = Application.OpenForms.Cast<Form>().Where(f => f.Visible).ToList();
-                    Form box = open.FirstOrDefault(f => f.GetType().Name == "MessageBoxForm");
-                    try
-                    {
-                        if (box != null)
-                        {
-                            FieldInfo field = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance);
-                            string text = field == null ? box.Text : (string)field.GetValue(box);
-                            box.Invoke((Action)(() => box.DialogResult = pBoxAnswer));
-                            texts.Add(text);
-                            continue;
-                        }
-                        lock (handled)
-                        {
-                            foreach (Form f in open.Where(f => !handled.Contains(f) && !pending.Contains(f) && f != app.Main && !f.IsMdiChild))
-                            {
-                                pending.Add(f);
-                                f.BeginInvoke((Action)(() =>
-                                {
-                                    bool answered = true;
-                                    try
-                                    {
-                                        answered = pAnswer(f);
-                                    }
-                                    catch (Exception ex)
-                                    {
-                                        failure = failure ?? ex;
-                                    }
-                                    lock (handled)
-                                    {
-                                        pending.Remove(f);
-                                        if (answered)
-                                            handled.Add(f);
-                                    }
-                                }));
-                            }
-                        }
-                    }
-                    catch (Exception)
-                    {
-                        // The form closed while it was being read.
-                    }
-                }
-            });
-            watcher.IsBackground = true;
-            watcher.Start();
-            try
-            {
-                IAsyncResult r = app.Main.BeginInvoke((Action)(() =>
-                {
-                    try
-                    {
-                        pStep();
-                    }
-                    catch (Exception ex)
-                    {
-                        failure = failure ?? ex;
-                    }
-                }));
-                if (!r.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(2)))
-                    throw new TimeoutException("The step did not finish within two minutes");
-            }
-            finally
-            {
-                done = true;
-                watcher.Join();
-            }
-            if (failure != null)
-                throw new Exception(failure.Message, failure);
-            return texts;
-        }
+        private List<string> Driving(Action pStep, Func<Form, bool> pAnswer, DialogResult pBoxAnswer = DialogResult.OK) =>
+            app.Driving(pStep, pAnswer, pBoxAnswer, 2).Said;
 
         private static Control Find(Form pForm, string pName) => pForm.Controls.Find(pName, true).Single();
 

@@ -47,7 +47,7 @@ namespace AstroCS.Tests
         /// </summary>
         public void OnUI(Action pStep)
         {
-            List<string> said = Run(pStep);
+            List<string> said = Driving(pStep).Said;
             if (said.Count > 0)
                 throw new Exception("Unexpected message: " + string.Join(" | ", said));
         }
@@ -64,44 +64,88 @@ namespace AstroCS.Tests
         /// Runs pStep on the window thread; every message box it shows is read and closed with OK.
         /// Returns the boxes' texts in the order shown.
         /// </summary>
-        public List<string> Answering(Action pStep) => Run(pStep);
+        public List<string> Answering(Action pStep) => Driving(pStep).Said;
 
         /// <summary>
-        /// Runs pStep on the window thread (five minutes at most), reading and closing with OK
-        /// every message box it shows; returns their texts in the order shown.
+        /// Runs pStep on the window thread (pMinutes at most) while a watcher deals with what it
+        /// shows: message boxes are read and answered with pBoxAnswer; any other form (not the main
+        /// window or one of its children) is handed to pAnswer, posted to the window thread since
+        /// it may open a box of its own, until pAnswer returns true. Returns the boxes' texts and
+        /// the other forms' type names in the order shown.
         /// </summary>
-        private List<string> Run(Action pStep)
+        public (List<string> Said, List<string> Shown) Driving(Action pStep, Func<Form, bool> pAnswer = null, DialogResult pBoxAnswer = DialogResult.OK, int pMinutes = 5)
         {
             var texts = new List<string>();
+            var shown = new List<string>();
+            var seen = new HashSet<Form>();
+            var handled = new HashSet<Form>();
+            var pending = new HashSet<Form>();
+            Exception failure = null;
             bool done = false;
             var watcher = new Thread(() =>
             {
                 while (!done)
                 {
                     Thread.Sleep(100);
-                    foreach (Form f in Application.OpenForms.Cast<Form>().ToList())
+                    try
                     {
-                        if (f.GetType().Name == "MessageBoxForm" && f.Visible)
+                        List<Form> open = Application.OpenForms.Cast<Form>().Where(f => f.Visible).ToList();
+                        Form box = open.FirstOrDefault(f => f.GetType().Name == "MessageBoxForm");
+                        if (box != null)
                         {
-                            FieldInfo field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance);
-                            texts.Add(field == null ? f.Text : (string)field.GetValue(f));
-                            f.Invoke((Action)(() => f.DialogResult = DialogResult.OK));
+                            FieldInfo field = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance);
+                            string text = field == null ? box.Text : (string)field.GetValue(box);
+                            box.Invoke((Action)(() => box.DialogResult = pBoxAnswer));
+                            texts.Add(text);
+                            continue;
                         }
+                        if (pAnswer == null)
+                            continue;
+                        lock (handled)
+                        {
+                            foreach (Form f in open.Where(f => !handled.Contains(f) && !pending.Contains(f) && f != Main && !f.IsMdiChild))
+                            {
+                                if (seen.Add(f))
+                                    shown.Add(f.GetType().Name);
+                                pending.Add(f);
+                                f.BeginInvoke((Action)(() =>
+                                {
+                                    bool answered = true;
+                                    try
+                                    {
+                                        answered = pAnswer(f);
+                                    }
+                                    catch (Exception ex)
+                                    {
+                                        failure = failure ?? ex;
+                                    }
+                                    lock (handled)
+                                    {
+                                        pending.Remove(f);
+                                        if (answered)
+                                            handled.Add(f);
+                                    }
+                                }));
+                            }
+                        }
+                    }
+                    catch (Exception)
+                    {
+                        // A form closed while it was being read.
                     }
                 }
             });
             watcher.IsBackground = true;
             watcher.Start();
-            Exception failure = null;
             try
             {
                 IAsyncResult r = Main.BeginInvoke((Action)(() =>
                 {
                     try { pStep(); }
-                    catch (Exception ex) { failure = ex; }
+                    catch (Exception ex) { failure = failure ?? ex; }
                 }));
-                if (!r.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(5)))
-                    throw new TimeoutException("The step did not finish within five minutes");
+                if (!r.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(pMinutes)))
+                    throw new TimeoutException($"The step did not finish within {pMinutes} minutes");
             }
             finally
             {
@@ -110,7 +154,7 @@ namespace AstroCS.Tests
             }
             if (failure != null)
                 throw new Exception(failure.Message, failure);
-            return texts;
+            return (texts, shown);
         }
 
         public void Dispose()
