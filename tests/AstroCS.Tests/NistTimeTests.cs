@@ -164,29 +164,14 @@ namespace AstroCS.Tests
         private Dictionary<string, string> Details(AWBTimeFrmMain pTime)
         {
             var texts = new Dictionary<string, string>();
-            var watcher = new Thread(() =>
+            ModalSteps pop = ModalSteps.When<frmNISTRawDataReturn>(f =>
             {
-                DateTime until = DateTime.Now.AddSeconds(30);
-                while (DateTime.Now < until)
-                {
-                    Form pop = Application.OpenForms.OfType<frmNISTRawDataReturn>().FirstOrDefault(f => f.Visible);
-                    if (pop != null)
-                    {
-                        pop.Invoke((Action)(() =>
-                        {
-                            foreach (TextBox box in pop.Controls.OfType<TextBox>())
-                                texts[box.Name] = box.Text;
-                            pop.DialogResult = DialogResult.OK;
-                        }));
-                        return;
-                    }
-                    Thread.Sleep(100);
-                }
+                foreach (TextBox box in f.Controls.OfType<TextBox>())
+                    texts[box.Name] = box.Text;
+                f.DialogResult = DialogResult.OK;
             });
-            watcher.IsBackground = true;
-            watcher.Start();
             app.OnUI(() => Click(pTime, "btnShowNISTDetails"));
-            watcher.Join();
+            pop.Done();
             return texts;
         }
 
