@@ -7,6 +7,9 @@ Namespace astro
 ''' </summary>
 Module StartUp
 
+    ''' <summary>The user's AstroWorkBench folder, where the C# screens keep their settings and data files.</summary>
+    Private ReadOnly UserFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\AstroWorkBench\"
+
     Public Sub Main()
         Try
             Application.EnableVisualStyles()
@@ -26,18 +29,17 @@ Module StartUp
     ''' telescope list (make, model, aperture, f-ratio) set out for Setup - Telescopes.
     ''' </summary>
     Private Sub LoadUserSettings()
-        Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\AstroWorkBench"
-        IO.Directory.CreateDirectory(folder)
+        IO.Directory.CreateDirectory(UserFolder)
         If IO.File.Exists(globalConsts.MySettingsFile) Then
             globalSettings.InitGlobals()
         Else
             globalSettings.ResetAllToDefaultValues()
         End If
         CopyPlaceToMySettings()
-        If Not IO.File.Exists(folder & "\telescopes.xml") Then
+        If Not IO.File.Exists(UserFolder & "telescopes.xml") Then
             Using telescopes As New DataSet("NewDataSet")
                 telescopes.Tables.Add("row").Columns.AddRange({New DataColumn("make"), New DataColumn("model"), New DataColumn("aperture"), New DataColumn("fratio")})
-                telescopes.WriteXml(folder & "\telescopes.xml", XmlWriteMode.WriteSchema)
+                telescopes.WriteXml(UserFolder & "telescopes.xml", XmlWriteMode.WriteSchema)
             End Using
         End If
     End Sub
@@ -64,10 +66,9 @@ Module StartUp
     ''' beside the exe.
     ''' </summary>
     Private Sub CopyShippedUserFiles()
-        Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\AstroWorkBench\"
         Dim shipped As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DAL", "AstroWorkBench")
         For Each name As String In {"MyObjects.xml", "NGC_finest.xml", "meteorShowers.xml", "ChartHorizonPoints.xml", "CometEls.txt"}
-            If Not IO.File.Exists(folder & name) Then IO.File.Copy(IO.Path.Combine(shipped, name), folder & name)
+            If Not IO.File.Exists(UserFolder & name) Then IO.File.Copy(IO.Path.Combine(shipped, name), UserFolder & name)
         Next
     End Sub
 
