@@ -58,35 +58,12 @@ namespace astro
         }
     }
 
-    /// <summary>A row of the Messier catalogue (the same shape as CaldwellList).</summary>
-    public class MessierList : CataloguePosition
+    /// <summary>A row of the Messier catalogue: the same columns, and the same reading of them, as a Caldwell row.</summary>
+    public class MessierList : CaldwellList
     {
-        public int nbr { get; set; }
-        public string type { get; set; }
-        public string name { get; set; }
-        public string constCode { get; set; }
-        public double magV { get; set; }
-        public string dist { get; set; }
-        public string size { get; set; }
-        public string notes { get; set; }
-        public int ngcICnbr { get; set; }
-        public string ngcIc { get; set; }
-        public string ngcStr { get; set; }
-
         public MessierList(int pNbr, string pType, string pName, string pConstCode, double pMagnitude, int pRAHrs, int pRAMins, double pRASecs, string pDecSign, int pDecDegs, int pDecMins, double pDecSecs, string pDist, string pHowBig, string pDescription, int pNgcICnbr, string pNgcIc)
+            : base(pNbr, pType, pName, pConstCode, pMagnitude, pRAHrs, pRAMins, pRASecs, pDecSign, pDecDegs, pDecMins, pDecSecs, pDist, pHowBig, pDescription, pNgcICnbr, pNgcIc)
         {
-            nbr = pNbr;
-            type = pType;
-            name = pName;
-            constCode = pConstCode;
-            magV = Math.Round(pMagnitude, 1);
-            dist = pDist;
-            size = pHowBig;
-            notes = pDescription;
-            ngcICnbr = pNgcICnbr;
-            ngcIc = pNgcIc;
-            ngcStr = pNgcIc + pNgcICnbr.ToString(CultureInfo.InvariantCulture);
-            SetPosition(pRAHrs, pRAMins, pRASecs, pDecSign, pDecDegs, pDecMins, pDecSecs);
         }
     }
 

@@ -1,39 +1,13 @@
 Namespace astro
-''' <summary>One row of the Messier table (declination signed).</summary>
+''' <summary>One row of the Messier table: the same columns as a row of the Caldwell table.</summary>
 Public Class MessierList
-    Public Property nbr As Integer
-    Public Property type As String
-    Public Property constCode As String
-    Public Property magnitude As Double
-    Public Property raHrs As Integer
-    Public Property raMins As Double
-    Public Property decDegs As Integer
-    Public Property decMins As Integer
-    Public Property dist As String
-    Public Property howBig As String
-    Public Property comments As String
-    Public Property notes As String
-    Public Property ngcIcNbr As Integer
-    Public Property ngcIc As String
+    Inherits CaldwellList
 
     Sub New(ByVal pnbr As Integer, ByVal ptype As String, ByVal pconstCode As String, ByVal pmagnitude As Double,
             ByVal praHrs As Integer, ByVal praMins As Double, ByVal pdecDegs As Integer, ByVal pdecMins As Integer,
             ByVal pdist As String, ByVal phowBig As String, ByVal pcomments As String, ByVal pnotes As String,
             ByVal pngcIcNbr As Integer, ByVal pngcIc As String)
-        nbr = pnbr
-        type = ptype
-        constCode = pconstCode
-        magnitude = pmagnitude
-        raHrs = praHrs
-        raMins = praMins
-        decDegs = pdecDegs
-        decMins = pdecMins
-        dist = pdist
-        howBig = phowBig
-        comments = pcomments
-        notes = pnotes
-        ngcIcNbr = pngcIcNbr
-        ngcIc = pngcIc
+        MyBase.New(pnbr, ptype, pconstCode, pmagnitude, praHrs, praMins, pdecDegs, pdecMins, pdist, phowBig, pcomments, pnotes, pngcIcNbr, pngcIc)
     End Sub
 End Class
 End Namespace
