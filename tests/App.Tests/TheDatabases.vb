@@ -45,28 +45,14 @@ End Class
 Public Class ModalForms
 
     Public Shared Sub Answering(ByVal app As TheProgram, ByVal pStep As Action, ByVal pFind As Func(Of Form, Boolean), ByVal pAnswer As Action(Of Form))
-        Dim done As Boolean = False
         Dim answered As Boolean = False
-        Dim watcher As New Thread(Sub()
-                                      Do Until done OrElse answered
-                                          Thread.Sleep(100)
-                                          For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                              ' Under Mono a form is Visible, and Invoke from this thread runs at once on this thread, while its Load still runs; InvokeRequired is True once the form is ready.
-                                              If Not answered AndAlso f.Visible AndAlso f.InvokeRequired AndAlso pFind(f) Then
-                                                  answered = True
-                                                  f.Invoke(Sub() pAnswer(f))
-                                              End If
-                                          Next
-                                      Loop
-                                  End Sub)
-        watcher.IsBackground = True
-        watcher.Start()
-        Try
-            app.OnUI(pStep)
-        Finally
-            done = True
-            watcher.Join()
-        End Try
+        TheProgram.Watching(Sub() app.OnUI(pStep),
+                            Sub(f)
+                                If Not answered AndAlso pFind(f) Then
+                                    answered = True
+                                    f.Invoke(Sub() pAnswer(f))
+                                End If
+                            End Sub)
         Assert.True(answered, "the modal form did not show")
     End Sub
 

@@ -48,39 +48,53 @@ Public Class TheProgram
     ''' </summary>
     Public Function Run(ByVal pStep As Action, ByVal pAnswer As DialogResult) As List(Of String)
         Dim texts As New List(Of String)
+        Dim failure As Exception = Nothing
+        Watching(Sub()
+                     Dim r = Main.BeginInvoke(Sub()
+                                                  Try
+                                                      pStep()
+                                                  Catch ex As Exception
+                                                      failure = ex
+                                                  End Try
+                                              End Sub)
+                     If Not r.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(5)) Then Throw New TimeoutException("The step did not finish within five minutes")
+                 End Sub,
+                 Sub(f)
+                     If f.GetType().Name = "MessageBoxForm" Then
+                         Dim field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                         texts.Add(If(field Is Nothing, f.Text, CStr(field.GetValue(f))))
+                         f.Invoke(Sub() f.DialogResult = pAnswer)
+                     End If
+                 End Sub)
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        Return texts
+    End Function
+
+    ''' <summary>
+    ''' Runs pWait on this thread while a watcher thread hands each open form that is visible and
+    ''' ready to pSee, every 100 ms until pWait ends. Under Mono a form is Visible, and Invoke from the
+    ''' watcher runs at once on the watcher, while its Load still runs; InvokeRequired is True once
+    ''' the form is ready.
+    ''' </summary>
+    Public Shared Sub Watching(ByVal pWait As Action, ByVal pSee As Action(Of Form))
         Dim done As Boolean = False
         Dim watcher As New Thread(Sub()
                                       Do Until done
                                           Thread.Sleep(100)
                                           For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                              ' Under Mono a form is Visible, and Invoke from this thread runs at once on this thread, while its Load still runs; InvokeRequired is True once the form is ready.
-                                              If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.InvokeRequired Then
-                                                  Dim field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                                  texts.Add(If(field Is Nothing, f.Text, CStr(field.GetValue(f))))
-                                                  f.Invoke(Sub() f.DialogResult = pAnswer)
-                                              End If
+                                              If f.Visible AndAlso f.InvokeRequired Then pSee(f)
                                           Next
                                       Loop
                                   End Sub)
         watcher.IsBackground = True
         watcher.Start()
-        Dim failure As Exception = Nothing
         Try
-            Dim r = Main.BeginInvoke(Sub()
-                                         Try
-                                             pStep()
-                                         Catch ex As Exception
-                                             failure = ex
-                                         End Try
-                                     End Sub)
-            If Not r.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(5)) Then Throw New TimeoutException("The step did not finish within five minutes")
+            pWait()
         Finally
             done = True
             watcher.Join()
         End Try
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
-        Return texts
-    End Function
+    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
