@@ -99,23 +99,6 @@ Public Class NotesAndLocationsTests
                  End Sub)
     End Sub
 
-    <Fact>
-    Public Sub ACityIsPickedByCountryFromTheLocationList()
-        Dim lov As astro.frmLocationLOV = Nothing
-        app.OnUI(Sub()
-                     app.Main.mnuSetupLocationLOV.PerformClick()
-                     lov = app.Main.MdiChildren.OfType(Of astro.frmLocationLOV)().Single()
-                     Assert.Equal({"My Locations", "Australia", "Ireland", "United Kingdom", "United States"}, lov.LstLocations.Items.Cast(Of String)())
-                     lov.LstLocations.SelectedIndex = 3
-                     Assert.Equal({"Edinburgh", "London", "Manchester"}, Column(lov.grdPlaces2, "name"))
-                     ModalForms.SelectRow(lov.grdPlaces2, "name", "London")
-                     lov.cmdOk.PerformClick()
-                     Assert.True(lov.IsDisposed)
-                 End Sub)
-        Assert.Equal("-0.13", lov.LOVParams.OutParams(0))
-        Assert.Equal("51.51", lov.LOVParams.OutParams(1))
-    End Sub
-
     ''' <summary>
     ''' The code binds its values with SqlDbType (Float, NVarChar, Int); they must reach the
     ''' database as numbers and text, not as the DbType of the same number.

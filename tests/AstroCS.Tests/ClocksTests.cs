@@ -8,7 +8,7 @@ using Xunit;
 
 namespace AstroCS.Tests
 {
-    /// <summary>Tools - Clocks shows local, universal and sidereal time and the Julian date for the settings' place.</summary>
+    /// <summary>The star charts' clocks (frmClocks in the planisphere) show local, universal and sidereal time and the Julian date for the settings' place.</summary>
     [Collection("The program")]
     public class ClocksTests
     {
@@ -29,12 +29,15 @@ namespace AstroCS.Tests
                 settings.UserTZID = TimeZoneInfo.Local.Id;
                 settings.Save(globalConsts.MySettingsFile);
                 globalSettings.setUsersLocation(40.0, -105.0);
+                globalSettings.StarChartsShowClocks = true;
 
-                app.ClickMenu("mnuToolsFrmClocks");
-                Form clocks = app.Main.MdiChildren.OfType<frmClocks>().Single();
+                app.ClickMenu("mnuStarChartsPlanisphere");
+                Form chart = app.Main.MdiChildren.OfType<frmPlanisphere>().Single();
+                Form clocks = chart.Controls.Find("UCclocks", true).Single().Controls.OfType<frmClocks>().Single();
                 DateTime utc = DateTime.UtcNow;
                 string ut = Text(clocks, "txtUT"), lst = Text(clocks, "txtLST"), jd = Text(clocks, "txtJD");
-                clocks.Close();
+                chart.Close();
+                globalSettings.StarChartsShowClocks = false;
 
                 Assert.InRange(Math.Abs(Seconds(ut) - Seconds(utc.ToString("HH:mm:ss", CultureInfo.InvariantCulture))), 0, 2);
                 // Mean sidereal time by the U.S. Naval Observatory's formula:

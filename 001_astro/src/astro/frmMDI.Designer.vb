@@ -35,7 +35,6 @@ Partial Class frmMDI
     Friend WithEvents mnuHelpDonation As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelpTimeZones As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsVisibility As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuObjectsFind As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsWhatsVisible As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemSun As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemMoon As System.Windows.Forms.ToolStripMenuItem
@@ -44,14 +43,12 @@ Partial Class frmMDI
     Friend WithEvents mnuSolarSystemSaturn As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsTimer As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsClocks As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuToolsFrmClocks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsNISTTime As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsAllSkyCamera As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuToolsCollimationAid As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupPreferences As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupTelescopes As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetupMyLocations As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuSetupLocationLOV As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsBestDoubleStars As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuObjectsBestObjects As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSolarSystemPlanets As System.Windows.Forms.ToolStripMenuItem
@@ -114,7 +111,6 @@ Partial Class frmMDI
         Me.mnuHelpDonation = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHelpTimeZones = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsVisibility = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuObjectsFind = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsWhatsVisible = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemSun = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemMoon = New System.Windows.Forms.ToolStripMenuItem()
@@ -123,14 +119,12 @@ Partial Class frmMDI
         Me.mnuSolarSystemSaturn = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsTimer = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsClocks = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuToolsFrmClocks = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsNISTTime = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsAllSkyCamera = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuToolsCollimationAid = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupPreferences = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupTelescopes = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSetupMyLocations = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuSetupLocationLOV = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsBestDoubleStars = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuObjectsBestObjects = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSolarSystemPlanets = New System.Windows.Forms.ToolStripMenuItem()
@@ -186,7 +180,7 @@ Partial Class frmMDI
         '
         'mnuSetup
         '
-        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupPreferences, Me.mnuSetupTelescopes, Me.mnuSetupMyLocations, Me.mnuSetupLocationLOV, Me.mnuSetupNGCBest, Me.mnuSetupChartHorizon})
+        Me.mnuSetup.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSetupPreferences, Me.mnuSetupTelescopes, Me.mnuSetupMyLocations, Me.mnuSetupNGCBest, Me.mnuSetupChartHorizon})
         Me.mnuSetup.Name = "mnuSetup"
         Me.mnuSetup.Text = "&Setup"
         '
@@ -213,7 +207,7 @@ Partial Class frmMDI
         '
         'mnuObjects
         '
-        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsWhatsVisible, Me.mnuObjectsVisibility, Me.mnuObjectsFind, Me.mnuObjectsBestObjects, Me.mnuObjectsBestDoubleStars, Me.mnuObjectsGCVSStars, Me.mnuObjectsUGC, Me.mnuObjectsLX200AlignStars})
+        Me.mnuObjects.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuObjectsWhatsVisible, Me.mnuObjectsVisibility, Me.mnuObjectsBestObjects, Me.mnuObjectsBestDoubleStars, Me.mnuObjectsGCVSStars, Me.mnuObjectsUGC, Me.mnuObjectsLX200AlignStars})
         Me.mnuObjects.Name = "mnuObjects"
         Me.mnuObjects.Text = "&Objects"
         '
@@ -225,7 +219,7 @@ Partial Class frmMDI
         '
         'mnuTools
         '
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsTimer, Me.mnuToolsClocks, Me.mnuToolsFrmClocks, Me.mnuToolsNISTTime, Me.mnuToolsAgenda, Me.mnuToolsNotes, Me.mnuToolsAllSkyCamera, Me.mnuToolsCollimationAid})
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuToolsImageBrowser, Me.mnuToolsTimer, Me.mnuToolsClocks, Me.mnuToolsNISTTime, Me.mnuToolsAgenda, Me.mnuToolsNotes, Me.mnuToolsAllSkyCamera, Me.mnuToolsCollimationAid})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "&Tools"
         '
@@ -308,11 +302,6 @@ Partial Class frmMDI
         Me.mnuToolsImageBrowser.Name = "mnuToolsImageBrowser"
         Me.mnuToolsImageBrowser.Text = "&Image Browser"
         '
-        'mnuToolsFrmClocks
-        '
-        Me.mnuToolsFrmClocks.Name = "mnuToolsFrmClocks"
-        Me.mnuToolsFrmClocks.Text = "&Clocks"
-        '
         'mnuToolsNISTTime
         '
         Me.mnuToolsNISTTime.Name = "mnuToolsNISTTime"
@@ -368,11 +357,6 @@ Partial Class frmMDI
         Me.mnuObjectsVisibility.Name = "mnuObjectsVisibility"
         Me.mnuObjectsVisibility.Text = "Object &Visibility"
         '
-        'mnuObjectsFind
-        '
-        Me.mnuObjectsFind.Name = "mnuObjectsFind"
-        Me.mnuObjectsFind.Text = "&Find Object"
-        '
         'mnuObjectsWhatsVisible
         '
         Me.mnuObjectsWhatsVisible.Name = "mnuObjectsWhatsVisible"
@@ -417,11 +401,6 @@ Partial Class frmMDI
         '
         Me.mnuSetupMyLocations.Name = "mnuSetupMyLocations"
         Me.mnuSetupMyLocations.Text = "&My Observation Locations"
-        '
-        'mnuSetupLocationLOV
-        '
-        Me.mnuSetupLocationLOV.Name = "mnuSetupLocationLOV"
-        Me.mnuSetupLocationLOV.Text = "&Location List Of Values"
         '
         'mnuObjectsBestDoubleStars
         '

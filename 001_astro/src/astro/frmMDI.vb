@@ -240,10 +240,6 @@ Public Class frmMDI
         ShowChild(New frmVisibility)
     End Sub
 
-    Private Sub mnuObjectsFind_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsFind.Click
-        ShowChild(New frmFindConstObj)
-    End Sub
-
     Private Sub mnuObjectsWhatsVisible_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsWhatsVisible.Click
         ShowChild(New frmWhatsVisible)
     End Sub
@@ -274,10 +270,6 @@ Public Class frmMDI
 
     Private Sub mnuToolsClocks_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsClocks.Click
         ShowChild(New FrmAstroClocks)
-    End Sub
-
-    Private Sub mnuToolsFrmClocks_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsFrmClocks.Click
-        ShowChild(New frmClocks)
     End Sub
 
     Private Sub mnuToolsNISTTime_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsNISTTime.Click
@@ -325,12 +317,6 @@ Public Class frmMDI
 
     Private Sub mnuSetupMyLocations_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupMyLocations.Click
         ShowChild(New frmMyLocations)
-    End Sub
-
-    Private Sub mnuSetupLocationLOV_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetupLocationLOV.Click
-        Dim objFrm As New frmLocationLOV
-        objFrm.LOVParams.Initialize()
-        ShowChild(objFrm)
     End Sub
 
     Private Sub mnuObjectsBestDoubleStars_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuObjectsBestDoubleStars.Click
