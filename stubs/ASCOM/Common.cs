@@ -18,21 +18,13 @@ namespace ASCOM.Common.DeviceInterfaces
     public enum CameraState
     {
         Idle,
-        Waiting,
         Exposing,
-        Reading,
         Download,
-        Error,
     }
 
     public enum SensorType
     {
         Monochrome = 0,
-        Color,
-        RGGB,
-        CMYG,
-        CMYG2,
-        LRGB,
     }
 }
 

@@ -91,7 +91,7 @@ Public Class AgendaTests
     Public Sub EntriesAddedForTonightAreNumberedWithinTodayAndTakeTheNextSequenceIDs()
         Dim before As Integer = CInt(TheDatabases.Scalar("SELECT sequence_id FROM sequences"))
         Dim today As String = Date.Today.ToShortDateString()
-        Dim todaysCount As Integer = CInt(TheDatabases.Scalar("SELECT COUNT(*) FROM observation_agenda WHERE obs_date = '" & today & "'"))
+        Dim todaysCount As Integer = astro.BASPopulateLists.GetAllObservationAgendaByDate(today).Count()
         app.OnUI(Sub()
                      Assert.True(astro.SQLRoutines.insertAgenda("M13", "HER", 16.695, 36.4667, 5.8, "Great Hercules Cluster", EvroRio.globalVars.enumAgendaType.microstar))
                      Assert.True(astro.SQLRoutines.insertAgenda("BO30", "ORI", 5.59, -5.45, 4.0, "Orion Nebula", EvroRio.globalVars.enumAgendaType.occurring))

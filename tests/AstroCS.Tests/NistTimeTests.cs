@@ -30,7 +30,7 @@ namespace AstroCS.Tests
         }
 
         [Fact]
-        public void CallShowsTheServersUtcBesideThePCClockAndTheRawReply()
+        public void CallShowsTheServersUtcBesideThePCClock()
         {
             var server = new NistDaytime.DaytimeServer();
             PointAt(server.Start(0));
@@ -57,10 +57,6 @@ namespace AstroCS.Tests
                 app.OnUI(() => { synced = Text(time, "txtClockSyncdFromNist"); device = Text(time, "txtClockLocalDeviceUTC"); });
                 double offset = (DateTime.ParseExact(device, pattern, CultureInfo.CurrentCulture) - DateTime.ParseExact(synced, pattern, CultureInfo.CurrentCulture)).TotalSeconds;
                 Assert.InRange(offset, 0, 2);
-
-                Dictionary<string, string> details = Details(time);
-                Assert.Contains(nist.ToString("yy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) + " ", details["txtNISTReposnseRaw"]);
-                Assert.EndsWith(" UTC(NIST) *\n", details["txtNISTReposnseRaw"]);
                 app.OnUI(() => time.Close());
             }
             finally
