@@ -210,6 +210,42 @@ namespace AstroCS.Tests
         }
 
         /// <summary>
+        /// Comets ticked: each comet of the user's file is drawn where its orbit puts it. 2P/Encke
+        /// on 2023 August 15, 00:30 BST (August 14, 23:30 UT, low in the north-east), against its
+        /// place worked here from the file's elements: Kepler's equation, the orbit's P and Q
+        /// vectors, and the Sun by the Astronomical Almanac's low-precision formula.
+        /// </summary>
+        [Fact]
+        public void TickedCometsAreDrawnWhereTheirOrbitsPutThem()
+        {
+            DateTime ut = new DateTime(2023, 8, 14, 23, 30, 0);
+            double rad = Math.PI / 180, e = 0.848339, a = 0.335950 / (1 - e), eps = 23.4392911 * rad;
+            double w = 186.5473 * rad, n = 334.5678 * rad, i = 11.7814 * rad, d = (ut - new DateTime(2000, 1, 1, 12, 0, 0)).TotalDays;
+            double m = 0.01720209895 / Math.Pow(a, 1.5) * (ut - new DateTime(2017, 3, 10).AddDays(0.0367)).TotalDays % (2 * Math.PI), ea = Math.PI;
+            for (int k = 0; k < 50; k++) ea -= (ea - e * Math.Sin(ea) - m) / (1 - e * Math.Cos(ea));
+            double x = a * (Math.Cos(ea) - e), y = a * Math.Sqrt(1 - e * e) * Math.Sin(ea);
+            double g = (357.528 + 0.9856003 * d) * rad, sunR = 1.00014 - 0.01671 * Math.Cos(g) - 0.00014 * Math.Cos(2 * g);
+            double lambda = (280.460 + 0.9856474 * d + 1.915 * Math.Sin(g) + 0.020 * Math.Sin(2 * g) - 1.397 * d / 36525) * rad;
+            double ex = x * (Math.Cos(w) * Math.Cos(n) - Math.Sin(w) * Math.Sin(n) * Math.Cos(i)) - y * (Math.Sin(w) * Math.Cos(n) + Math.Cos(w) * Math.Sin(n) * Math.Cos(i)) + sunR * Math.Cos(lambda);
+            double ey = x * (Math.Cos(w) * Math.Sin(n) + Math.Sin(w) * Math.Cos(n) * Math.Cos(i)) - y * (Math.Sin(w) * Math.Sin(n) - Math.Cos(w) * Math.Cos(n) * Math.Cos(i)) + sunR * Math.Sin(lambda);
+            double ez = (x * Math.Sin(w) + y * Math.Cos(w)) * Math.Sin(i);
+            double ra = (Math.Atan2(ey * Math.Cos(eps) - ez * Math.Sin(eps), ex) / rad + 360) % 360 / 15;
+            double dec = Math.Asin((ey * Math.Sin(eps) + ez * Math.Cos(eps)) / Math.Sqrt(ex * ex + ey * ey + ez * ez)) / rad;
+            app.OnUI(() =>
+            {
+                frmPlanisphere chart = Open();
+                ((CheckBox)Find(chart, "chkDisplayComets")).Checked = true;
+                ((DateTimePicker)Find(chart, "dtpTimeLocal")).Value = ut.AddHours(1);
+                ((DateTimePicker)Find(chart, "dtpDateLocal")).Value = ut.AddHours(1).Date;
+                Hover(chart, Where(chart, ra, dec, ut));
+                Assert.StartsWith("2P/Encke", Text(chart, "txtItemDescription"));
+                Assert.InRange((DSODataForPlotting.currentDSOobject.raDouble - ra) * 15, -0.1, 0.1);
+                Assert.InRange(DSODataForPlotting.currentDSOobject.decDouble - dec, -0.1, 0.1);
+                chart.Close();
+            });
+        }
+
+        /// <summary>
         /// Opens the planisphere from the menu for the night at Greenwich (or another latitude),
         /// stars to magnitude 2, in a window large enough to tell stars apart.
         /// </summary>

@@ -178,8 +178,8 @@ namespace astro
         public string EpochYear { get; set; }
         public string DesignationAndName { get; set; }
         public string Reference { get; set; }
-        /// <summary>Ticked by the user to have the comet drawn on the charts.</summary>
-        public bool DisplayOnCharts { get; set; }
+        /// <summary>Drawn on the charts: the user's file is the list of comets to show, so each is.</summary>
+        public bool DisplayOnCharts { get; set; } = true;
 
         public MPCcometList(int pNo, string pPack, string pYear, string pHalfMon, string pOrbit1, string pOrbit2, string pPerih, string pTime, string pDist, string pPeri, string pArgPeri, string pNode, string pIncl, string pEcc, string pTrans, string pOpp, string pTransDist, string pOppDist, string pMotion, string pName)
         {

@@ -266,10 +266,10 @@ namespace astro
                                 periAU = Convert.ToDouble(cometRow.PerihelionDistanceAU, CultureInfo.InvariantCulture);
 
                                 // eccentricity
-                                eccentricity = Convert.ToDouble(0.5);
+                                eccentricity = Convert.ToDouble(cometRow.Eccentricity, CultureInfo.InvariantCulture);
 
                                 // starting equinox
-                                startingequinox = Convert.ToInt32(1);
+                                startingequinox = Convert.ToInt32(2000);
 
                                 //  ending equinox
                                 endingequinox = Convert.ToInt32(2000);
@@ -280,10 +280,10 @@ namespace astro
                                 // daylight saving flag before the dates fed to the comet
                                 // calculation are taken from it.
                                 DateTime selectedUtcDateTime = calc.LocalToUTC(selectedLocalDateTime, Convert.ToDouble(localDTLL.timeZoneHrs), localDTLL.daylightSaving);
-                                earthJD = selectedUtcDateTime.Day + ((localDTLL.localHr * gPlanesphereMargin) + localDTLL.localMin) / 1440.0;
+                                earthJD = selectedUtcDateTime.Day + ((selectedUtcDateTime.Hour * gPlanesphereMargin) + selectedUtcDateTime.Minute) / 1440.0;
                                 earthM = selectedUtcDateTime.Month;
                                 earthY = selectedUtcDateTime.Year;
-                                secondJD = selectedUtcDateTime.Day + ((localDTLL.localHr * gPlanesphereMargin) + localDTLL.localMin) / 1440.0;
+                                secondJD = selectedUtcDateTime.Day + ((selectedUtcDateTime.Hour * gPlanesphereMargin) + selectedUtcDateTime.Minute) / 1440.0;
                                 secondM = selectedUtcDateTime.Month;
                                 secondY = selectedUtcDateTime.Year;
 
