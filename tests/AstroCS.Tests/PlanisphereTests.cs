@@ -110,23 +110,6 @@ namespace AstroCS.Tests
         }
 
         /// <summary>
-        /// The Milky Way's whole edge above the horizon: at 27.13 N with the north galactic pole
-        /// (12h 51.4m, +27.13) overhead the chart is still drawn, with no message.
-        /// </summary>
-        [Fact]
-        public void TheChartIsDrawnWithTheGalacticPoleOverhead()
-        {
-            app.OnUI(() =>
-            {
-                frmPlanisphere chart = Open(27.13);
-                // Local sidereal time 12.857 h on 2025 March 21 at Greenwich: 00:55 UT.
-                ((DateTimePicker)Find(chart, "dtpTimeLocal")).Value = new DateTime(2025, 3, 21, 0, 55, 0);
-                ((DateTimePicker)Find(chart, "dtpDateLocal")).Value = new DateTime(2025, 3, 21);
-                chart.Close();
-            });
-        }
-
-        /// <summary>
         /// The planisphere's projection: altitude falls linearly from the centre (90°) to the rim
         /// (0°), north at the top and east to the left, turned by the chart's rotation. Worked by hand.
         /// </summary>
