@@ -107,6 +107,34 @@ Public Class StarChartsTests
     End Sub
 
     ''' <summary>
+    ''' ESC saves the settings (KeyExit) and the next opening reloads them: the border colour and
+    ''' the figures are what they were, and Messier switched off before the Save stays off.
+    ''' </summary>
+    <Fact>
+    Public Sub AllSkyViewKeepsItsSettingsThroughEscapeAndReopening()
+        Dim s = Global.My.MySettings.Default
+        Dim border = s.Colour_ChartConstBordersColour
+        Dim sky = Open(Of astro.FrmChartStereoGraphicView)(app.Main.mnuStarChartsAllSky)
+        app.OnUI(Sub()
+                     s.chartAllSkyMessier = False
+                     sky.KeyExit()
+                 End Sub)
+        sky = Open(Of astro.FrmChartStereoGraphicView)(app.Main.mnuStarChartsAllSky)
+        Try
+            app.OnUI(Sub()
+                         Assert.Equal(border, s.Colour_ChartConstBordersColour)
+                         Assert.True(sky.showConstShape.Checked)
+                         Assert.False(sky.showMessier.Checked)
+                     End Sub)
+        Finally
+            app.OnUI(Sub()
+                         s.chartAllSkyMessier = True
+                         sky.KeyExit()
+                     End Sub)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Chart 1 is polar: the pole in the middle, RA 0h straight up and turning clockwise, DecPtsMin
     ''' pixels for each arcminute from the pole. Dubhe (RA 11.0621h = 165.932°, Dec +61.751°) is
     ''' 1694.94 arcminutes from the pole, at sin 165.932° = 0.24307 right and -cos 165.932° = 0.97001

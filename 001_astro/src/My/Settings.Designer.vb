@@ -39,6 +39,18 @@ Namespace My
             End Get
         End Property
         
+        ''' <summary>
+        ''' Mono's SettingsPropertyValue gives no serialized value for a setting still at its default,
+        ''' so Save wrote every such setting empty and Reload read them back empty. Each value held is
+        ''' set again first, which makes it serialize as a value of its own.
+        ''' </summary>
+        Public Overrides Sub Save()
+            For Each v As Global.System.Configuration.SettingsPropertyValue In Me.PropertyValues
+                v.PropertyValue = v.PropertyValue
+            Next
+            MyBase.Save()
+        End Sub
+        
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
