@@ -115,6 +115,8 @@ Public Class planetsCalc
             ' seconds for RiseSet.
             calculatiions.decimalToHMS(globalVars.planetData.Ra(planet), cRaHh, cRaMm, cRaSs) ' radecimal
             calculatiions.decimalToHMS(globalVars.planetData.Dec(planet), cDecHh, cDecMm, cDecSs)
+            ' decimalToHMS signs only the degrees; signed minutes keep a Dec of -0 d 38 m south.
+            If globalVars.planetData.Dec(planet) < 0 Then cDecMm = -cDecMm
             pdt.RiseSet(pLongitude, "S", gh, pLatitude, pTZ, "N", cRaHh, cRaMm, cRaSs, cDecHh, cDecMm, cDecSs, pDS, set_utpTime, riseUTpTime, set_UTr)
             globalVars.planetData.RiseUT(planet) = riseUTpTime
             globalVars.planetData.Set_UT(planet) = set_UTr
@@ -245,7 +247,7 @@ Public Class planetsCalc
                 xd = xd + 1
             End If
 
-            HLatitude = Str(xd) & Chr(176) & Str(xm) & "'" & Str(xs) & Chr(34)
+            HLatitude = If(X < 0 And xd = 0, "-0", Str(xd)) & Chr(176) & Str(xm) & "'" & Str(xs) & Chr(34)
 
             ' Format returns a string that is converted back to Double, so the value is rounded to
             ' five decimals.
@@ -278,7 +280,7 @@ Public Class planetsCalc
                 xd = xd + 1
             End If
 
-            GLatitude = Str(xd) & Chr(176) & Str(xm) & "'" & Str(xs) & Chr(34)
+            GLatitude = If(X < 0 And xd = 0, "-0", Str(xd)) & Chr(176) & Str(xm) & "'" & Str(xs) & Chr(34)
 
             DisEarth = Format(rho0, "###.#####")
             Call gosub2700()

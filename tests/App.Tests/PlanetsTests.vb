@@ -90,6 +90,34 @@ Public Class PlanetsTests
     End Sub
 
     ''' <summary>
+    ''' Neptune on 2026 December 14 at 0h UT stands 38' south of the equator (-0.63 degrees). An
+    ''' almanac for 52 N, 0 E (apparent place, 34' refraction) sets it at 00:37.7 and rises it at
+    ''' 12:34.9 UT. Its whole degrees are 0, yet the list, rise/set and Visibility must keep the sign.
+    ''' </summary>
+    <Fact>
+    Public Sub ADeclinationJustSouthOfTheEquatorKeepsItsSign()
+        Dim planets = OpenPlanets()
+        Try
+            SolarSystemScreensTests.WithPlace(app, 52, 0, 0, 0,
+                Sub()
+                    planets.f_date.Text = New Date(2026, 12, 14).ToShortDateString()
+                    planets.b_calculate.PerformClick()
+                    Dim neptune = Row(planets.grdPlanets2, "Neptune")
+                    Assert.Equal("-00:38", neptune.Cells("decstr").Value)
+                    Assert.InRange(TimeSpan.Parse(neptune.Cells("setTimeStr").Value).TotalMinutes, 37.7 - 2, 37.7 + 2)
+                    Assert.InRange(TimeSpan.Parse(neptune.Cells("riseTimeStr").Value).TotalMinutes, 754.9 - 2, 754.9 + 2)
+                    ModalForms.SelectRow(planets.grdPlanets2, "name", "Neptune")
+                    planets.b_call_graph.PerformClick()
+                    Dim graph = app.Main.MdiChildren.OfType(Of astro.frmVisibility)().Single()
+                    Assert.Equal({"0", "-38"}, {graph.f_decDegs.Text, graph.f_decMins.Text})
+                    graph.Close()
+                End Sub)
+        Finally
+            app.OnUI(Sub() planets.Close())
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' All Planets opens the quick view on today's date with every planet on one graph and its
     ''' colour key; Show Daily Motion steps the date a day at a time until stopped.
     ''' </summary>

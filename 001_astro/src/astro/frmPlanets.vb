@@ -72,6 +72,8 @@ Public Class frmPlanets
             ' Declination goes through the same hours/minutes split, so lHrs here holds whole
             ' degrees. The seconds part is not passed on.
             decimalToHMS(lDec, lHrs, lMins, lSecs)
+            ' decimalToHMS signs only the degrees; between 0 and -1 degree the minutes carry the sign.
+            If lDec < 0 And lHrs = 0 Then lMins = -lMins
             f_visibility.p_decDegs = lHrs
             f_visibility.p_decMins = lMins
 
@@ -447,7 +449,7 @@ Public Class frmPlanets
 
                 decimalToHMS(planetData.Dec(lPla), vHrs, vMins, vSecs)
                 lPlanet.dec = planetData.Dec(lPla)
-                If vHrs >= 0 Then
+                If planetData.Dec(lPla) >= 0 Then
                     lSign = "+"
                 Else
                     lSign = "-"
