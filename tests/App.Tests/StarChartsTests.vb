@@ -202,6 +202,9 @@ Public Class StarChartsTests
                          Assert.True(classic.rgChart1_8.Checked)
                          Hover(classic.picStarChart, 50 + 0.52012 * W, 50 + 0.25186 * H)
                          Assert.StartsWith("Star: Betelgeuse", classic.statusStripMouseObject.Text)
+                         ' Mintaka (5.5334h, -0.299 degrees): a Dec between 0 and -1 is read back with its minus sign.
+                         Hover(classic.picStarChart, 50 + 0.61665 * W, 50 + 0.40598 * H)
+                         Assert.Contains("  -00:1", classic.statusStripRADec.Text)
 
                          classic.lookRight.PerformClick()
                          classic.lookRight.PerformClick()

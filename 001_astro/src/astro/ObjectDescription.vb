@@ -66,10 +66,10 @@ Public Class ObjectDescription
                     decimalToHMS(bestObjects(i).Ra, deg, min, sec)
                     pra = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(bestObjects(i).Dec, deg, min, sec)
-                    ' A negative deg already formats with its own minus sign, e.g. -5 gives "-05",
-                    ' so only the plus sign is added here.
-                    If deg < 0 Then
-                        dSign = ""
+                    ' A negative deg formats with its own minus sign, e.g. -5 gives "-05"; between 0 and
+                    ' -1 degree deg is 0, so the minus is added here, as is the plus sign.
+                    If pDecDouble < 0 Then
+                        dSign = If(deg = 0, "-", "")
                     Else
                         dSign = "+"
                     End If
@@ -83,8 +83,8 @@ Public Class ObjectDescription
                     decimalToHMS(caldwell(i).Ra, deg, min, sec)
                     pra = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(caldwell(i).Dec, deg, min, sec)
-                    If deg < 0 Then
-                        dSign = ""
+                    If pDecDouble < 0 Then
+                        dSign = If(deg = 0, "-", "")
                     Else
                         dSign = "+"
                     End If
@@ -132,8 +132,8 @@ Public Class ObjectDescription
                     decimalToHMS(LX200Stars(i).Ra, deg, min, sec)
                     pra = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(LX200Stars(i).Dec, deg, min, sec)
-                    If deg < 0 Then
-                        dSign = ""
+                    If pDecDouble < 0 Then
+                        dSign = If(deg = 0, "-", "")
                     Else
                         dSign = "+"
                     End If
@@ -148,8 +148,8 @@ Public Class ObjectDescription
                     decimalToHMS(messier(i).Ra, deg, min, sec)
                     pra = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(messier(i).Dec, deg, min, sec)
-                    If deg < 0 Then
-                        dSign = ""
+                    If pDecDouble < 0 Then
+                        dSign = If(deg = 0, "-", "")
                     Else
                         dSign = "+"
                     End If
@@ -180,8 +180,8 @@ Public Class ObjectDescription
                     decimalToHMS(globalVars.NGC.pos(i).Ra, deg, min, sec)
                     pra = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(globalVars.NGC.pos(i).Dec, deg, min, sec)
-                    If deg < 0 Then
-                        dSign = ""
+                    If pDecDouble < 0 Then
+                        dSign = If(deg = 0, "-", "")
                     Else
                         dSign = "+"
                     End If
@@ -199,8 +199,8 @@ Public Class ObjectDescription
                     decimalToHMS(planetData.Ra(i), deg, min, sec)
                     pra = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(planetData.Dec(i), deg, min, sec)
-                    If deg < 0 Then
-                        dSign = ""
+                    If pDecDouble < 0 Then
+                        dSign = If(deg = 0, "-", "")
                     Else
                         dSign = "+"
                     End If

@@ -188,7 +188,7 @@ Public Class frmAllPlanetVisibility
 
                 decimalToHMS(planetData.Dec(idx), hour, minute, second)
                 pl.dec = planetData.Dec(idx)
-                If hour >= 0 Then decSign = "+" Else decSign = "-"
+                If planetData.Dec(idx) >= 0 Then decSign = "+" Else decSign = "-"
                 pl.decStr = decSign + (System.Math.Abs(hour).ToString("00")) + ":" + minute.ToString("00")
 
                 decimalToHMS(planetData.RiseUT(idx), hour, minute, second)

@@ -230,7 +230,7 @@ Partial Public Class frmChartsClassicView
                         ' "RA/Dec:".
                         dec = 90 - dec / gChart1.DecPtsMin / 60
                         EvroRio.calculatiions.decimalToHMS(dec, h1, m1, dgc180less)
-                        sRADec = h1.ToString("#00") & ":" & m1.ToString("00")
+                        sRADec = If(dec < 0 And h1 = 0, "-", "") & h1.ToString("#00") & ":" & m1.ToString("00")
 
                         EvroRio.calculatiions.decimalToHMS(ra, h1, m1, dgc180less)
                         statusStripRADec.Text = "RA/Dec: " & h1.ToString("#00") & ":" & m1.ToString("00") & "  " & sRADec
@@ -278,7 +278,7 @@ Partial Public Class frmChartsClassicView
                 dec = dec / gChart2to7.DecPtsMin / 60
 
                 EvroRio.calculatiions.decimalToHMS(dec, h1, m1, dgc180less)
-                sRADec = h1.ToString("#00") & ":" & m1.ToString("00")
+                sRADec = If(dec < 0 And h1 = 0, "-", "") & h1.ToString("#00") & ":" & m1.ToString("00")
                 EvroRio.calculatiions.decimalToHMS(ra, h1, m1, dgc180less)
                 statusStripRADec.Text = "RA/Dec: " & h1.ToString("#00") & ":" & m1.ToString("00") & "  " & sRADec
 
@@ -302,7 +302,7 @@ Partial Public Class frmChartsClassicView
 
                 dec = gCurrChartParams.MaxDec - (e.Y - DecShift) / NoYPts / 60
                 EvroRio.calculatiions.decimalToHMS(dec, h1, m1, dgc180less)
-                sRADec = h1.ToString("#00") & ":" & m1.ToString("00")
+                sRADec = If(dec < 0 And h1 = 0, "-", "") & h1.ToString("#00") & ":" & m1.ToString("00")
 
                 ra = gCurrChartParams.MaxRA - (e.X - RAShift) / NoXPts / 60
                 EvroRio.calculatiions.decimalToHMS(ra, h1, m1, dgc180less)
