@@ -35,6 +35,26 @@ Public Class ToolsClockAndTimerTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ClocksNeverShowSixtySeconds()
+        ' Longitudes stepping LST down a quarter second at a time over a minute bring its seconds
+        ' through 59.5 to 59.99; a tick of the clock meanwhile only moves them back over shown values.
+        SolarSystemScreensTests.WithPlace(app, 51.5, 0, 0, 0,
+            Sub()
+                app.Main.mnuToolsClocks.PerformClick()
+                Dim f = app.Main.MdiChildren.OfType(Of astro.FrmAstroClocks)().Single()
+                Try
+                    For k = 244 To 0 Step -1
+                        Global.My.MySettings.Default.longitude = k / 960
+                        GetType(astro.FrmAstroClocks).GetMethod("DisplayTimes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+                        Assert.False(SamePicture(f.ImageList1.Images(6), f.LSTTime_5.Image))
+                    Next
+                Finally
+                    f.Close()
+                End Try
+            End Sub)
+    End Sub
+
     Private Shared Function SamePicture(ByVal a As Image, ByVal b As Image) As Boolean
         Dim x = CType(a, Bitmap), y = CType(b, Bitmap)
         For i = 0 To x.Width - 1

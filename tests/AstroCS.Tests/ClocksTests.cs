@@ -1,6 +1,7 @@
 using System;
 using System.Globalization;
 using System.Linq;
+using System.Reflection;
 using System.Windows.Forms;
 using astro;
 using astro.BAL;
@@ -45,6 +46,34 @@ namespace AstroCS.Tests
                 double gap = Math.Abs(Seconds(lst) - expectedLST * 3600.0);
                 Assert.InRange(Math.Min(gap, 86400 - gap), 0, 3);
                 Assert.InRange(double.Parse(jd, CultureInfo.InvariantCulture), julian - 0.0002, julian + 0.0002);
+            });
+        }
+
+        [Fact]
+        public void ClocksNeverShowSixtySeconds()
+        {
+            app.OnUI(() =>
+            {
+                // As the star charts make them (UCclocks).
+                Form clocks = new UCclocks().Controls.OfType<frmClocks>().Single();
+                MethodInfo display = typeof(frmClocks).GetMethod("DisplayTimes", BindingFlags.NonPublic | BindingFlags.Instance);
+                double saved = globalSettings.UserLongitude;
+                try
+                {
+                    // Longitudes stepping LST down a quarter second at a time over a minute bring its seconds
+                    // through 59.5 to 59.99; a tick of the clock meanwhile only moves them back over shown values.
+                    for (int k = 244; k >= 0; k--)
+                    {
+                        globalSettings.UserLongitude = k / 960.0;
+                        display.Invoke(clocks, null);
+                        Assert.InRange(int.Parse(Text(clocks, "txtLST").Substring(6), CultureInfo.InvariantCulture), 0, 59);
+                    }
+                }
+                finally
+                {
+                    globalSettings.UserLongitude = saved;
+                    clocks.Dispose();
+                }
             });
         }
 

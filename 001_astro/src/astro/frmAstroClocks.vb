@@ -129,14 +129,14 @@ Public Class FrmAstroClocks
 
             'Convert Hours to H, M, S
             decimalToHMS(gstHours, lclH, lclM, lclS)
-            strUT = lclH.ToString("00") + ":" + lclM.ToString("00") + ":" + lclS.ToString("00")
+            strUT = lclH.ToString("00") + ":" + lclM.ToString("00") + ":" + Int(lclS).ToString("00")
 
             ' Each string is built before the next call reuses lclH, lclM and lclS.
             decimalToHMS(utHours, lclH, lclM, lclS)
-            strLST = lclH.ToString("00") + ":" + lclM.ToString("00") + ":" + lclS.ToString("00")
+            strLST = lclH.ToString("00") + ":" + lclM.ToString("00") + ":" + Int(lclS).ToString("00")
 
             decimalToHMS(lstHours, lclH, lclM, lclS)
-            strGST = lclH.ToString("00") + ":" + lclM.ToString("00") + ":" + lclS.ToString("00")
+            strGST = lclH.ToString("00") + ":" + lclM.ToString("00") + ":" + Int(lclS).ToString("00")
 
             'Local Time
             PopulateImageTime(strLocalTime, ctlArrayLocalTime)

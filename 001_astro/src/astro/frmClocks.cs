@@ -83,14 +83,14 @@ namespace astro
                 // already be stored in LocalTime.
                 calc.DecimalToHMS(UT, ref hour, ref minute, ref second);
                 // Two-digit invariant padding keeps the layout fixed, e.g. 7, 5, 3 gives
-                // "07:05:03".
-                stUT = hour.ToString("00", CultureInfo.InvariantCulture) + ":" + minute.ToString("00", CultureInfo.InvariantCulture) + ":" + second.ToString("00", CultureInfo.InvariantCulture);
+                // "07:05:03"; the seconds are cut to whole ones, so 59.7 shows 59, not 60.
+                stUT = hour.ToString("00", CultureInfo.InvariantCulture) + ":" + minute.ToString("00", CultureInfo.InvariantCulture) + ":" + ((int)second).ToString("00", CultureInfo.InvariantCulture);
 
                 calc.DecimalToHMS(GST, ref hour, ref minute, ref second);
-                stGST = hour.ToString("00", CultureInfo.InvariantCulture) + ":" + minute.ToString("00", CultureInfo.InvariantCulture) + ":" + second.ToString("00", CultureInfo.InvariantCulture);
+                stGST = hour.ToString("00", CultureInfo.InvariantCulture) + ":" + minute.ToString("00", CultureInfo.InvariantCulture) + ":" + ((int)second).ToString("00", CultureInfo.InvariantCulture);
 
                 calc.DecimalToHMS(LST, ref hour, ref minute, ref second);
-                stLST = hour.ToString("00", CultureInfo.InvariantCulture) + ":" + minute.ToString("00", CultureInfo.InvariantCulture) + ":" + second.ToString("00", CultureInfo.InvariantCulture);
+                stLST = hour.ToString("00", CultureInfo.InvariantCulture) + ":" + minute.ToString("00", CultureInfo.InvariantCulture) + ":" + ((int)second).ToString("00", CultureInfo.InvariantCulture);
 
                 // Local time is read from the clock again, since hour, minute and second no longer
                 // hold it.

@@ -549,6 +549,8 @@ public partial class FrmASCOMCameraMain : Form
   this.rbSaveAsFITS.CheckedChanged += new System.EventHandler(rbSaveAsFITS_CheckedChanged);
   this.AutoScaleDimensions = new System.Drawing.SizeF(7.0f, 15.0f);
   this.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font;
+  // The font the 7 x 15 above was measured with; with net48's smaller default Mono draws the buttons without text.
+  this.Font = new System.Drawing.Font("Segoe UI", 9f);
   this.ClientSize = new System.Drawing.Size(923, 599);
   this.Controls.Add(this.gbSave);
   this.Controls.Add(this.txtASCOMStatus);
