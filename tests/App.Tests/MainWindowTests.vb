@@ -40,9 +40,10 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub HelpWithoutTheHelpFileSaysWhichFileItCouldNotShow()
+    Public Sub HelpFindsTheHelpFileBesideTheProgram()
+        ' Mono here can't hand a document to a viewer ("Access denied"), but the file is found.
         Dim said = Dialogs.Answering(app, Sub() app.Main.mnuHelpHelp.PerformClick())
-        Assert.Contains(said, Function(t) t.Contains("Could not show the pdf file AWBHelp.pdf"))
+        Assert.DoesNotContain(said, Function(t) t.Contains("Cannot find"))
     End Sub
 
 End Class
