@@ -33,4 +33,34 @@ Public Class ObjectVisibilityTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub BadRaHoursGivesOneMessageAndTheCorrectedValueDrawsVega()
+        ' Under Mono each re-activation after the message box left the field again, for ever.
+        Dim highest As Double
+        Dim inside = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim said = app.Run(Sub()
+                               app.Main.mnuObjectsVisibility.PerformClick()
+                               Dim f = app.Main.MdiChildren.OfType(Of astro.frmVisibility)().Single()
+                               Try
+                                   f.f_ra_hrs.Focus()
+                                   f.f_ra_hrs.Text = "25"
+                                   f.SelectNextControl(f.f_ra_hrs, True, True, True, True)
+                                   ' A window manager activates the main window again once the box has closed.
+                                   GetType(astro.frmMDI).GetMethod("WndProc", inside).Invoke(app.Main, {Message.Create(app.Main.Handle, 6, New IntPtr(1), IntPtr.Zero)})
+                                   Assert.Same(f.f_ra_hrs, f.ActiveControl)
+                                   f.f_ra_hrs.Text = "18" : f.f_ra_mins.Text = "36" : f.f_ra_secs.Text = "56"
+                                   f.f_decDegs.Text = "38" : f.f_decMins.Text = "47"
+                                   f.b_draw_graph.PerformClick()
+                                   Dim points As Array = CObj(GetType(astro.frmVisibility).GetField("_drawAltAzGraph", inside).GetValue(f)).plotXYPoints
+                                   highest = Enumerable.Range(0, points.GetLength(0)).Max(Function(i) CDbl(points.GetValue(i, 2)))
+                               Finally
+                                   f.Close()
+                               End Try
+                           End Sub, DialogResult.OK)
+        Assert.Equal({"RA Hours must be between  0 and  23"}, said)
+        ' Vega culminates at 90 - latitude + 38.78 degrees; the graph samples whole hours.
+        Dim top = 90 - Global.My.MySettings.Default.latitude + 38.78
+        Assert.InRange(highest, top - 1.5, top)
+    End Sub
+
 End Class

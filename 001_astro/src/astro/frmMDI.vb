@@ -36,8 +36,9 @@ Public Class frmMDI
     ''' <summary>
     ''' Under Mono, each time the main window is activated again (for instance when a message box
     ''' closes) the active screen's field is validated once more though it never lost the focus, so a
-    ''' field that refuses its value with a message would show that message without end. The field
-    ''' is not validated for that activation; moving away from it still validates it.
+    ''' field that refuses its value with a message would show that message without end (Validating, and
+    ''' the Leave that comes first). The field is not validated for that activation: CausesValidation is
+    ''' off meanwhile, which the screens' Leave checks heed too; moving away from it still validates it.
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As Message)
         Const WM_ACTIVATE As Integer = 6

@@ -193,12 +193,13 @@ Public Class frmVisibility
     Private Sub f_decDegs_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles f_decDegs.Leave
         Try
             ' The empty case becomes "0" first, so val_nbr_range never sees an empty string. On
-            ' failure, focus returns to the field.
+            ' failure, focus returns to the field. While CausesValidation is off (frmMDI's
+            ' re-activation guard) these Leave checks are skipped, so each message shows once.
             If f_decDegs.Text = "" Then
                 f_decDegs.Text = "0"
             End If
             ' The degrees limit alone still allows 90 plus minutes, which drawAll checks later.
-            If Not EvroRio.fieldValidation.val_nbr_range("Dec degrees", -90, 90, f_decDegs.Text) Then
+            If f_decDegs.CausesValidation AndAlso Not EvroRio.fieldValidation.val_nbr_range("Dec degrees", -90, 90, f_decDegs.Text) Then
                 f_decDegs.Focus()
             End If
         Catch ex As Exception
@@ -230,7 +231,7 @@ Public Class frmVisibility
             If f_decMins.Text = "" Then
                 f_decMins.Text = "0"
             End If
-            If Not EvroRio.fieldValidation.val_nbr_range("Dec minutes", 0, 59, f_decMins.Text) Then
+            If f_decMins.CausesValidation AndAlso Not EvroRio.fieldValidation.val_nbr_range("Dec minutes", 0, 59, f_decMins.Text) Then
                 f_decMins.Focus()
             End If
         Catch ex As Exception
@@ -263,7 +264,7 @@ Public Class frmVisibility
             End If
             ' RA hours must stay within 0 to 23, unlike minutes and seconds, which run from 0 to
             ' 59.
-            If Not EvroRio.fieldValidation.val_nbr_range("RA Hours", 0, 23, f_ra_hrs.Text) Then
+            If f_ra_hrs.CausesValidation AndAlso Not EvroRio.fieldValidation.val_nbr_range("RA Hours", 0, 23, f_ra_hrs.Text) Then
                 f_ra_hrs.Focus()
             End If
         Catch ex As Exception
@@ -296,7 +297,7 @@ Public Class frmVisibility
             If f_ra_mins.Text = "" Then
                 f_ra_mins.Text = "0"
             End If
-            If Not EvroRio.fieldValidation.val_nbr_range("RA Mins", 0, 59, f_ra_mins.Text) Then
+            If f_ra_mins.CausesValidation AndAlso Not EvroRio.fieldValidation.val_nbr_range("RA Mins", 0, 59, f_ra_mins.Text) Then
                 f_ra_mins.Focus()
             End If
         Catch ex As Exception
@@ -328,7 +329,7 @@ Public Class frmVisibility
             If f_ra_secs.Text = "" Then
                 f_ra_secs.Text = "0"
             End If
-            If Not EvroRio.fieldValidation.val_nbr_range("RA seconds", 0, 59, f_ra_secs.Text) Then
+            If f_ra_secs.CausesValidation AndAlso Not EvroRio.fieldValidation.val_nbr_range("RA seconds", 0, 59, f_ra_secs.Text) Then
                 f_ra_secs.Focus()
             End If
         Catch ex As Exception
