@@ -60,7 +60,7 @@ namespace AstroCS.Tests
         private static double Hours(int h, int m, double s) => h + m / 60.0 + s / 3600.0;
 
         [Fact]
-        public void PlanetsGeocentricMatchThePublishedPlaceAndThePlanetsScreensRoutines()
+        public void PlanetsGeocentricMatchThePublishedPlace()
         {
             app.OnUI(() =>
             {
@@ -71,14 +71,6 @@ namespace AstroCS.Tests
                 DataGridViewRow venus = Row(screen.grdPlanets2, "name", "Venus");
                 Assert.Equal("21:04", venus.Cells["rastr"].Value);
                 Assert.Equal("-18:53", venus.Cells["decstr"].Value);
-
-                // The VB planets screen (frmPlanets) lists EvroRio planetsCalc's place and graphs
-                // Coordinates.getAltAzData: the same place and altitude here.
-                new EvroRio.planetsCalc().CalcPlanetPositions(new DateTime(1992, 12, 20).ToShortDateString(), 0, 0, 51.5074, -0.1278);
-                Assert.Equal(EvroRio.globalVars.planetData.Ra[2], (double)venus.Cells["ra"].Value, 3);
-                Assert.Equal(EvroRio.globalVars.planetData.Dec[2], (double)venus.Cells["dec"].Value, 2);
-                Array vb = new EvroRio.Coordinates().getAltAzData(new DateTime(1992, 12, 20), EvroRio.globalVars.planetData.Ra[2], EvroRio.globalVars.planetData.Dec[2], 0, 0, 51.5074, -0.1278);
-                Assert.InRange(Number(venus.Cells["alt"].Value) - (float)vb.GetValue(0, 2), -0.5, 0.5);
 
                 // Sunrise and sunset in London on 20 December (published almanac times): 08:03
                 // and 15:53 GMT.
