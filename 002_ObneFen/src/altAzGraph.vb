@@ -376,8 +376,9 @@ Public Class AltAzGraph
         Dim pointsHeight() As Point
 
         ' CInt rounds to the nearest hour with banker's rounding, so the shading edges fall on
-        ' hour ticks, for example 18.5 becomes 18.
-        mySunSet = CInt(pSunSet)
+        ' hour ticks, for example 18.5 becomes 18. A set at or after midnight (24 or more) is the
+        ' next morning's hour.
+        mySunSet = CInt(pSunSet) Mod 24
         mySunRise = CInt(pSunRise)
 
         m_graphics = Graphics.FromImage(m_img)

@@ -1,4 +1,34 @@
 Public Class Calculatiions
+    ' The C# screens' members. HmsToDecimal comes before the Shared HMStoDecimal because VB gives
+    ' overloads the spelling of the first one, and C# calls it HmsToDecimal.
+    Public ReadOnly Property Deg2Rad As Double = Math.PI / 180
+    Public ReadOnly Property Rad2Deg As Double = 180 / Math.PI
+
+    Public Function HmsToDecimal(ByVal pHr As Integer, ByVal pMin As Integer, ByVal pSec As Double) As Double
+        Dim dec As Double
+        HMStoDecimal(pHr, pMin, pSec, dec)
+        Return dec
+    End Function
+
+    ''' <summary>The fraction of a minutes value as seconds: 12.5 minutes gives 30 seconds.</summary>
+    Public Function GetFractionalAsSeconds(ByVal pMinutes As Double) As Double
+        Return (pMinutes - Math.Truncate(pMinutes)) * 60
+    End Function
+
+    ''' <summary>
+    ''' True when the azimuth lies in the window from pFrom to pTo (both included), going
+    ''' clockwise; a window such as 300 to 60 passes through north.
+    ''' </summary>
+    Public Function IsAngleBetween(ByVal pAngle As Integer, ByVal pFrom As Integer, ByVal pTo As Integer) As Boolean
+        If pFrom <= pTo Then Return pAngle >= pFrom AndAlso pAngle <= pTo
+        Return pAngle >= pFrom OrElse pAngle <= pTo
+    End Function
+
+    ''' <summary>Local clock time to UTC for a zone of pTZ hours east and a daylight saving hour pDS.</summary>
+    Public Function LocalToUTC(ByVal pLocal As Date, ByVal pTZ As Double, ByVal pDS As Integer) As Date
+        Return pLocal.AddHours(-(pTZ + pDS))
+    End Function
+
     Public Function CalcDegrees(ByVal W As Double) As Double
         Return 57.29578F * W
 

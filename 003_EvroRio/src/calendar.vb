@@ -38,6 +38,16 @@ Public Class Calendar
 
     End Function
 
+    ''' <summary>
+    ''' CalcJulian as a function: days from the 1900 January 0.5 epoch for a date whose day carries
+    ''' the time of day as a fraction; add 2415020 for the Julian date.
+    ''' </summary>
+    Public Function JulianIAUDate(ByVal pDay As Double, ByVal pMonth As Integer, ByVal pYear As Integer) As Double
+        Dim djd As Double
+        CalcJulian(pDay, pMonth, pYear, djd, "Y")
+        Return djd
+    End Function
+
     ' **************************************************************************
     Sub CalcJulian(pJday As Double, pjmonth As Integer, pjyear As Integer,
                     ByRef pDJD As Double, ByRef pClearFlag As String)

@@ -47,6 +47,23 @@ Public Class Coordinates
       p_alt = l_math.RadsToDegrees(l_altr)
 
    End Sub
+
+   ''' <summary>
+   ''' The inverse of RADecToAltaz: altitude and azimuth (degrees, azimuth from north through east)
+   ''' seen from latitude pLatitude (degrees) at local sidereal time pLST (hours) back to right
+   ''' ascension (hours) and declination (degrees).
+   ''' </summary>
+   Public Sub AltAzToRaDec(ByVal pAlt As Double, ByVal pAz As Double, ByVal pLatitude As Double, ByVal pLST As Double, _
+                           ByRef pRA As Double, ByRef pDec As Double)
+      Dim rad As Double = PI / 180
+      Dim alt As Double = pAlt * rad, az As Double = pAz * rad, lat As Double = pLatitude * rad
+      Dim sinDec As Double = Sin(alt) * Sin(lat) + Cos(alt) * Cos(lat) * Cos(az)
+      ' Hour angle (radians): negative east of the meridian, positive west.
+      Dim ha As Double = Atan2(-Sin(az) * Cos(alt) * Cos(lat), Sin(alt) - Sin(lat) * sinDec)
+      pRA = pLST - ha / rad / 15
+      pRA -= 24 * Floor(pRA / 24)
+      pDec = Asin(Max(-1.0, Min(1.0, sinDec))) / rad
+   End Sub
    '
    Public Function getAltAzData(ByVal pDateTime As Date, ByVal pRA As Double, ByVal pDec As Double, _
                                 ByVal pTZ As Integer, ByVal pDS As Integer, ByVal pLatitude As Double, _

@@ -64,7 +64,7 @@ Public Class saturn
                               ByVal pMimasU0 As Double, ByVal pEnceladusU0 As Double, ByVal pTethysU0 As Double,
                               ByVal pDioneU0 As Double, ByVal pRheaU0 As Double, ByVal pTitanU0 As Double,
                               ByVal pHyperionU0 As Double, ByVal pIapetusU0 As Double)
-        Dim jd As Double = JulianDay(pDay, pMonth, pYear, pHour + pMinute / 60.0)
+        Dim jd As Double = New Calendar().JulianIAUDate(pDay + (pHour + pMinute / 60.0) / 24, pMonth, pYear) + 2415020
         Dim centuries As Double = (jd - J2000) / 36525
 
         ' Geocentric direction of Saturn in equatorial J2000 coordinates.
@@ -149,19 +149,6 @@ Public Class saturn
             (Cos(w) * Cos(node) - Sin(w) * Sin(node) * Cos(incl)) * xp + (-Sin(w) * Cos(node) - Cos(w) * Sin(node) * Cos(incl)) * yp,
             (Cos(w) * Sin(node) + Sin(w) * Cos(node) * Cos(incl)) * xp + (-Sin(w) * Sin(node) + Cos(w) * Cos(node) * Cos(incl)) * yp,
             Sin(w) * Sin(incl) * xp + Cos(w) * Sin(incl) * yp}
-    End Function
-
-    ''' <summary>
-    ''' Julian Day of a UT calendar date (Gregorian) and hour.
-    ''' </summary>
-    Private Shared Function JulianDay(ByVal pDay As Integer, ByVal pMonth As Integer, ByVal pYear As Integer, ByVal pHours As Double) As Double
-        Dim y As Integer = pYear, m As Integer = pMonth
-        If m <= 2 Then
-            y -= 1
-            m += 12
-        End If
-        Dim century As Integer = y \ 100
-        Return Floor(365.25 * (y + 4716)) + Floor(30.6001 * (m + 1)) + pDay + (2 - century + century \ 4) - 1524.5 + pHours / 24
     End Function
 
     Private Shared Function EclipticToEquatorial(ByVal v() As Double) As Double()

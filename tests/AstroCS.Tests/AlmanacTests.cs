@@ -1,13 +1,13 @@
 using System;
 using AWBDALLib;
-using EvroRio;
 using Xunit;
 
 namespace AstroCS.Tests
 {
     /// <summary>
     /// The astronomy the C# screens rest on, against worked examples published in J. Meeus,
-    /// Astronomical Algorithms (2nd ed.): the examples' numbers are given in each test.
+    /// Astronomical Algorithms (2nd ed.), and the sun's rising and setting where it does not or
+    /// late: the numbers are given in each test.
     /// </summary>
     public class AlmanacTests
     {
@@ -49,32 +49,17 @@ namespace AstroCS.Tests
         }
 
         [Fact]
-        public void SiderealTimeMatchesThePublishedValue()
+        public void InPolarDayTheSunIsUpAllDayAndItSetsAfterMidnightWhereItSetsLate()
         {
-            // Example 12.b: 1987 April 10, 19h21m00s UT: mean sidereal time at Greenwich
-            // 8h34m57.0896s.
-            double ut = 0, gst = 0, lst = 0;
-            new SiderialTime().ConvertLocalTimeToLST(0, 0, 0.0, 10, 4, 1987, Hours(19, 21, 0), ref ut, ref gst, ref lst);
-            Assert.InRange(gst, Hours(8, 34, 57.09) - 2 / 3600.0, Hours(8, 34, 57.09) + 2 / 3600.0);
-        }
-
-        [Fact]
-        public void AltitudeAndAzimuthMatchThePublishedValues()
-        {
-            // Example 13.b: Venus 1987 April 10, 19h21m00s UT, seen from 38 55 17 N, 77 03 56 W:
-            // RA 23h09m16.641s, Dec -6 43 11.61 give altitude 15.1249 and azimuth 68.0337 from
-            // the south (248.0337 from the north).
-            double lat = Hours(38, 55, 17), lon = -Hours(77, 3, 56);
-            RADecToAltAzType.RADecResult r = new RADecToAltAzType().RADecToAltAz(Hours(23, 9, 16.641), -Hours(6, 43, 11.61), lon, lat * Math.PI / 180.0, 10, 4, 1987, Hours(19, 21, 0), 0, 0);
-            Assert.InRange(r.Alt, 15.1249 - 0.05, 15.1249 + 0.05);
-            Assert.InRange(r.Az, 248.0337 - 0.05, 248.0337 + 0.05);
-
-            // And back: the same altitude and azimuth at that local sidereal time
-            // (8h34m57.09s less 77 03 56 / 15) give the star's place.
-            double ra = 0, dec = 0;
-            new Coordinates().AltAzToRaDec(15.1249, 248.0337, lat, Hours(8, 34, 57.09) + lon / 15.0, ref ra, ref dec);
-            Assert.InRange(ra, Hours(23, 9, 16.641) - 0.001, Hours(23, 9, 16.641) + 0.001);
-            Assert.InRange(dec, -Hours(6, 43, 11.61) - 0.01, -Hours(6, 43, 11.61) + 0.01);
+            // 70 N 25 E at the June and December solstices: the sun neither sets nor rises.
+            var sun = new AWBSunLib.Sun();
+            sun.SunRiseSet(new DateTime(2026, 6, 21), 0, 1, 25, 70);
+            Assert.Equal((0.0, 24.0, "-"), (sun.HorizonSunRise.eventTimeDbl, sun.HorizonSunSet.eventTimeDbl, sun.HorizonSunRise.eventTimeStr));
+            sun.SunRiseSet(new DateTime(2026, 12, 21), 0, 1, 25, 70);
+            Assert.Equal(sun.HorizonSunRise.eventTimeDbl, sun.HorizonSunSet.eventTimeDbl);
+            // Almanac, Reykjavik 21 June 2026 (UTC): sunrise 02:55, sunset 00:03 the next day.
+            sun.SunRiseSet(new DateTime(2026, 6, 21), 0, 0, -21.94, 64.15);
+            Assert.InRange(sun.HorizonSunSet.eventTimeDbl, 24.05 - 0.05, 24.05 + 0.05);
         }
     }
 }

@@ -4,9 +4,9 @@ using System.Globalization;
 namespace AWBSunLib
 {
     /// <summary>
-    /// The sun's place and its rising and setting for an observer: low-precision solar
-    /// coordinates (about 0.01 degree) and horizon events for the sun's upper limb at -0.833
-    /// degrees altitude (refraction and semi-diameter), in local clock time.
+    /// The sun's place for an observer (low-precision solar coordinates, about 0.01 degree) and its
+    /// rising and setting (EvroRio's sun, for the upper limb at zenith 90.8333 degrees:
+    /// refraction and semi-diameter), in local clock time.
     /// </summary>
     public class Sun
     {
@@ -17,7 +17,7 @@ namespace AWBSunLib
             public double eventTimeDbl;
             public int eventTimeHrs;
             public int eventTimeMins;
-            /// <summary>"hh:mm".</summary>
+            /// <summary>"hh:mm", or "-" on a day the sun does not rise or set.</summary>
             public string eventTimeStr = "";
         }
 
@@ -25,19 +25,22 @@ namespace AWBSunLib
         public SunEvent HorizonSunSet = new SunEvent();
 
         private const double Rad = Math.PI / 180.0;
-        private const double HorizonAltitude = -0.8333;
 
         /// <summary>
         /// Sunrise and sunset on pDate for a zone pTimeZoneHrs east of Greenwich with
         /// pDaylightSaving hours added, at pLongitudeDeg (east positive) and pLatitudeDeg.
-        /// Where the sun stays down all day both events fall at its transit; where it stays up,
-        /// twelve hours either side of it.
+        /// A set before the rise falls after local midnight (24 added). Where the sun does not
+        /// rise or set both times are 0, and in polar day the set is 24: up all day.
         /// </summary>
         public void SunRiseSet(DateTime pDate, int pDaylightSaving, double pTimeZoneHrs, double pLongitudeDeg, double pLatitudeDeg)
         {
-            double jdLocalMidnight = JulianDay(pDate.Year, pDate.Month, pDate.Day) - (pTimeZoneHrs + pDaylightSaving) / 24.0;
-            SetEvent(HorizonSunRise, EventDayFraction(jdLocalMidnight, pLongitudeDeg, pLatitudeDeg, -1));
-            SetEvent(HorizonSunSet, EventDayFraction(jdLocalMidnight, pLongitudeDeg, pLatitudeDeg, 1));
+            string msg = "";
+            EvroRio.sun.SunRiseSet times = new EvroRio.sun().CalcSunRiseSet(pDate, 90.8333, pTimeZoneHrs, pDaylightSaving, pLatitudeDeg, pLongitudeDeg, ref msg);
+            SetEvent(HorizonSunRise, times.sunRiseLocal);
+            // "does not set" is EvroRio's word for polar day.
+            SetEvent(HorizonSunSet, msg.Contains("does not set") ? 24.0 : times.sunSetLocal < times.sunRiseLocal ? times.sunSetLocal + 24.0 : times.sunSetLocal);
+            if (msg.Length > 0)
+                HorizonSunRise.eventTimeStr = HorizonSunSet.eventTimeStr = "-";
         }
 
         /// <summary>
@@ -50,19 +53,8 @@ namespace AWBSunLib
             Position(jd, out pRAHours, out pDecDeg, out pDistanceAU);
         }
 
-        /// <summary>Julian day at 0h UT of a Gregorian calendar date.</summary>
-        internal static double JulianDay(int pYear, int pMonth, int pDay)
-        {
-            int y = pYear, m = pMonth;
-            if (m <= 2)
-            {
-                y -= 1;
-                m += 12;
-            }
-            int a = y / 100;
-            int b = 2 - a + a / 4;
-            return Math.Floor(365.25 * (y + 4716)) + Math.Floor(30.6001 * (m + 1)) + pDay + b - 1524.5;
-        }
+        /// <summary>Julian day at 0h UT of a calendar date.</summary>
+        internal static double JulianDay(int pYear, int pMonth, int pDay) => new EvroRio.Calendar().JulianIAUDate(pDay, pMonth, pYear) + 2415020.0;
 
         /// <summary>Apparent place of the sun at Julian day pJD (UT).</summary>
         internal static void Position(double pJD, out double pRAHours, out double pDecDeg, out double pDistanceAU)
@@ -85,38 +77,10 @@ namespace AWBSunLib
             return 280.46061837 + 360.98564736629 * (pJD - 2451545.0);
         }
 
-        /// <summary>
-        /// Fraction of the local day (from local midnight) at which the sun's hour angle reaches
-        /// the horizon: pSide -1 for rising, +1 for setting. Starts at local noon and corrects the
-        /// time with the sun's place at each estimate.
-        /// </summary>
-        private static double EventDayFraction(double pJDLocalMidnight, double pLongitudeDeg, double pLatitudeDeg, int pSide)
+        private static void SetEvent(SunEvent pEvent, double pHours)
         {
-            double t = 0.5;
-            double lat = pLatitudeDeg * Rad;
-            for (int i = 0; i < 5; i++)
-            {
-                Position(pJDLocalMidnight + t, out double ra, out double dec, out _);
-                double cosH = (Math.Sin(HorizonAltitude * Rad) - Math.Sin(lat) * Math.Sin(dec * Rad)) / (Math.Cos(lat) * Math.Cos(dec * Rad));
-                double h0 = Math.Acos(Math.Max(-1.0, Math.Min(1.0, cosH))) / Rad;
-                double hourAngle = Normalise180(SiderealDegrees(pJDLocalMidnight + t) + pLongitudeDeg - ra * 15.0);
-                t += Normalise180(pSide * h0 - hourAngle) / 360.98564736629;
-            }
-            return t;
-        }
-
-        private static double Normalise180(double pDegrees)
-        {
-            double d = pDegrees % 360.0;
-            if (d > 180.0) d -= 360.0;
-            if (d <= -180.0) d += 360.0;
-            return d;
-        }
-
-        private static void SetEvent(SunEvent pEvent, double pDayFraction)
-        {
-            pEvent.eventTimeDbl = pDayFraction * 24.0;
-            int minutes = (int)Math.Round(pDayFraction * 24.0 * 60.0);
+            pEvent.eventTimeDbl = pHours;
+            int minutes = (int)Math.Round(pHours * 60.0);
             pEvent.eventTimeHrs = minutes / 60;
             pEvent.eventTimeMins = minutes % 60;
             pEvent.eventTimeStr = pEvent.eventTimeHrs.ToString("00", CultureInfo.InvariantCulture) + ":" + pEvent.eventTimeMins.ToString("00", CultureInfo.InvariantCulture);

@@ -22,8 +22,8 @@ namespace EvroRio
 
         public static DialogResult MsgYesNo(string msg, string title = "")
         {
-            return messaging.AWBMsgOK(msg, Microsoft.VisualBasic.MsgBoxStyle.YesNo | Microsoft.VisualBasic.MsgBoxStyle.Question, title) == (short)Microsoft.VisualBasic.MsgBoxResult.Yes
-                ? DialogResult.Yes : DialogResult.No;
+            // MsgBoxResult and DialogResult number Yes and No alike.
+            return (DialogResult)messaging.AWBMsgOK(msg, Microsoft.VisualBasic.MsgBoxStyle.YesNo | Microsoft.VisualBasic.MsgBoxStyle.Question, title);
         }
     }
 }

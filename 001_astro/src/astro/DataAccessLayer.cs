@@ -2948,7 +2948,7 @@ public class DataAccessLayer
             foreach (var line in File.ReadLines(cometFilename))
             {
                 pTotal++;
-                if (pSearchValue.Length == 0 || (pSearchValue.Length > 0 && (line.ToUpper(CultureInfo.InvariantCulture).Contains(pSearchValue.ToUpper(CultureInfo.InvariantCulture), StringComparison.InvariantCulture))))
+                if (pSearchValue.Length == 0 || (pSearchValue.Length > 0 && (line.ToUpper(CultureInfo.InvariantCulture).IndexOf(pSearchValue.ToUpper(CultureInfo.InvariantCulture), StringComparison.InvariantCulture) >= 0)))
                 {
                     pTotalFound++;
                     // The first 9 characters must hold an integer. Later fields are read from

@@ -1,0 +1,19 @@
+''' <summary>
+''' Altitude and azimuth back to right ascension and declination, against J. Meeus, Astronomical
+''' Algorithms (2nd ed.), example 13.b.
+''' </summary>
+Public Class CoordinatesTests
+
+    <Fact>
+    Public Sub AltitudeAndAzimuthGoBackToThePublishedPlace()
+        ' Venus 1987 April 10, 19h21m00s UT, seen from 38 55 17 N, 77 03 56 W (local sidereal time
+        ' 8h34m57.09s less 77 03 56 / 15) at altitude 15.1249, azimuth 248.0337 from the north, is
+        ' at RA 23h09m16.641s, Dec -6 43 11.61.
+        Dim lat As Double = 38 + 55 / 60.0 + 17 / 3600.0, lon As Double = -(77 + 3 / 60.0 + 56 / 3600.0)
+        Dim ra, dec As Double
+        Call New Coordinates().AltAzToRaDec(15.1249, 248.0337, lat, 8 + 34 / 60.0 + 57.09 / 3600.0 + lon / 15, ra, dec)
+        Assert.InRange(ra, 23 + 9 / 60.0 + 16.641 / 3600.0 - 0.001, 23 + 9 / 60.0 + 16.641 / 3600.0 + 0.001)
+        Assert.InRange(dec, -(6 + 43 / 60.0 + 11.61 / 3600.0) - 0.01, -(6 + 43 / 60.0 + 11.61 / 3600.0) + 0.01)
+    End Sub
+
+End Class
