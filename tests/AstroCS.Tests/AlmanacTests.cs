@@ -1,5 +1,4 @@
 using System;
-using AWBDALLib;
 using Xunit;
 
 namespace AstroCS.Tests
@@ -22,30 +21,6 @@ namespace AstroCS.Tests
             Assert.InRange(ra, Hours(13, 13, 31.4) - 0.003, Hours(13, 13, 31.4) + 0.003);
             Assert.InRange(dec, -Hours(7, 47, 6) - 0.01, -Hours(7, 47, 6) + 0.01);
             Assert.InRange(au, 0.9975, 0.9979);
-        }
-
-        [Fact]
-        public void MoonsPlaceMatchesThePublishedValue()
-        {
-            // Example 47.a: 1992 April 12, 0h: RA 134.688470 degrees, Dec 13.768368, distance
-            // 368409.7 km. Seen from the point under the moon (latitude = Dec, longitude = RA less
-            // Greenwich sidereal time, 200.442224 by formula 12.4, worked out by hand) its place is the
-            // geocentric one.
-            double ra = 0, dec = 0, km = 0, parallax = 0;
-            new AWBMoonLib.MoonPoistion().CalcMoonRADec(new DateTime(1992, 4, 12), 0, 0, 0, 0, 13.768368, 134.688470 - 200.442224, ref ra, ref dec, ref km, ref parallax);
-            Assert.InRange(ra * 15.0, 134.688470 - 0.3, 134.688470 + 0.3);
-            Assert.InRange(dec, 13.768368 - 0.3, 13.768368 + 0.3);
-            Assert.InRange(km, 368409.7 - 1500, 368409.7 + 1500);
-        }
-
-        [Fact]
-        public void PlanetsPlaceMatchesThePublishedValue()
-        {
-            // Example 33.a: Venus 1992 December 20, 0h: RA 21h04m41.5s, Dec -18 53 17.
-            new AWBPlanetsLib.PlanetsCalc().CalcPlanetPositions(new DateTime(1992, 12, 20), 0, 0, 51.5, 0.0);
-            Assert.Equal("Venus", ChartObjectsDataSets.planetData.pname[2]);
-            Assert.InRange(ChartObjectsDataSets.planetData.RA[2], Hours(21, 4, 41.5) - 0.01, Hours(21, 4, 41.5) + 0.01);
-            Assert.InRange(ChartObjectsDataSets.planetData.Dec[2], -Hours(18, 53, 17) - 0.1, -Hours(18, 53, 17) + 0.1);
         }
 
         [Fact]

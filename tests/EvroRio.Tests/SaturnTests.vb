@@ -1,15 +1,14 @@
 ''' <summary>
-''' Saturn's moons and ring tilt against published events: the Earth crossed the ring plane on
-''' 23 March 2025, and Titan circles Saturn at about 20.3 Saturn radii every 15.95 days.
+''' Saturn's moons and ring tilt: the month view's day 0, and Titan circling Saturn at about 20.3
+''' Saturn radii every 15.95 days (published).
 ''' </summary>
 Public Class SaturnTests
 
     <Fact>
-    Public Sub RingsAreEdgeOnAtThe2025RingPlaneCrossing()
+    Public Sub DayZeroIsTheLastDayOfThePreviousMonth()
+        ' As the month view's first call passes it. The 2025 ring-plane crossing is read through the
+        ' Saturn screen (App tests).
         Dim s As New saturn
-        s.calcSaturnData(23, 3, 2025, 12, 0, 137, 137, 137, 137, 137, 137, 137, 137)
-        Assert.InRange(s.calculatedData.ringInclination, -0.3, 0.3)
-        ' Day 0 is the last day of the previous month, as the month view's first call passes.
         s.calcSaturnData(0, 7, 2026, 0, 0, 137, 137, 137, 137, 137, 137, 137, 137)
         Dim june30 = s.calculatedData.ringInclination
         s.calcSaturnData(30, 6, 2026, 0, 0, 137, 137, 137, 137, 137, 137, 137, 137)

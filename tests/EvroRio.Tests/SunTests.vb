@@ -1,23 +1,11 @@
 ''' <summary>
-''' Sun rise and set against published almanac times (London and Los Angeles on the 2026 June
-''' solstice), and the rules the screens rely on: twilight zeniths, no event in polar day or night,
-''' and times that wrap past midnight.
+''' Sun rise and set: the rules the screens rely on, twilight zeniths, no event in polar night, and
+''' times that wrap past midnight (Los Angeles on the 2026 June solstice, against a published almanac).
+''' London's solstice is read through the Sun screen (App tests).
 ''' </summary>
 Public Class SunTests
 
     Private Const TwoMinutes As Double = 2 / 60.0
-
-    <Fact>
-    Public Sub LondonSolsticeRiseAndSetMatchTheAlmanac()
-        ' Almanac, London 21 June 2026: sunrise 04:43 BST (03:43 UT), sunset 21:21 BST (20:21 UT).
-        Dim msg As String = "x"
-        Dim srs = New sun().CalcSunRiseSet(New Date(2026, 6, 21), 90.8333, 0, 1, 51.5, 0, msg)
-        Assert.InRange(srs.sunRiseUT, 3 + 43 / 60.0 - TwoMinutes, 3 + 43 / 60.0 + TwoMinutes)
-        Assert.InRange(srs.sunSetUT, 20 + 21 / 60.0 - TwoMinutes, 20 + 21 / 60.0 + TwoMinutes)
-        Assert.Equal(srs.sunRiseUT + 1, srs.sunRiseLocal, 6)
-        Assert.Equal(srs.sunSetUT + 1, srs.sunSetLocal, 6)
-        Assert.Equal("", msg)
-    End Sub
 
     <Fact>
     Public Sub DeeperTwilightZenithsWidenTheDayUntilAstronomicalTwilightNeverEnds()
@@ -38,11 +26,9 @@ Public Class SunTests
     End Sub
 
     <Fact>
-    Public Sub PolarDayAndPolarNightGiveNoTimesAndSaySo()
+    Public Sub PolarNightGivesNoTimesAndSaysSo()
+        ' Polar day ("does not set") is read through the main window's summary (App tests).
         Dim msg As String = ""
-        Dim summer = New sun().CalcSunRiseSet(New Date(2026, 6, 21), 90.8333, 1, 0, 70, 25, msg)
-        Assert.Contains("does not set", msg)
-        Assert.Equal(0, summer.sunSetUT)
         Dim winter = New sun().CalcSunRiseSet(New Date(2026, 12, 21), 90.8333, 1, 0, 70, 25, msg)
         Assert.Contains("does not rise", msg)
         Assert.Equal(0, winter.sunRiseUT)
