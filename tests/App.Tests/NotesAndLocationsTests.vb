@@ -52,8 +52,12 @@ Public Class NotesAndLocationsTests
         Return app.Main.MdiChildren.OfType(Of astro.frmMyLocations)().Single()
     End Function
 
+    ''' <summary>
+    ''' A row cleared in all three fields, as the rule allows, is saved blank, and the rows after it
+    ''' are saved too.
+    ''' </summary>
     <Fact>
-    Public Sub AnEditedLocationIsSavedAndShownNextTime()
+    Public Sub AnEditedAndABlankedLocationAreSavedAndShownNextTime()
         Dim locations As astro.frmMyLocations = Nothing
         app.OnUI(Sub()
                      locations = OpenMyLocations()
@@ -61,8 +65,12 @@ Public Class NotesAndLocationsTests
                      locations.txtName_9.Text = "Meudon Observatory"
                      locations.txtlatitude_9.Text = "48.81"
                      locations.txtLongitude_9.Text = "2.23"
+                     locations.txtName_6.Text = ""
+                     locations.txtlatitude_6.Text = ""
+                     locations.txtLongitude_6.Text = ""
                  End Sub)
         Assert.Equal({"All Locations saved"}, Dialogs.Answering(app, Sub() locations.cmdSave.PerformClick()))
+        Assert.Equal("|Meudon Observatory", TheDatabases.Scalar("SELECT group_concat(name, '|') FROM (SELECT name FROM cities WHERE ID IN (7, 10) ORDER BY ID)"))
         app.OnUI(Sub()
                      locations.Close()
                      locations = OpenMyLocations()
@@ -71,6 +79,7 @@ Public Class NotesAndLocationsTests
                          Assert.Equal("48.81", locations.txtlatitude_9.Text)
                          Assert.Equal("2.23", locations.txtLongitude_9.Text)
                          Assert.Equal("Royal Observatory Greenwich", locations.txtName_0.Text)
+                         Assert.Equal("||", locations.txtName_6.Text & "|" & locations.txtlatitude_6.Text & "|" & locations.txtLongitude_6.Text)
                      Finally
                          locations.Close()
                      End Try

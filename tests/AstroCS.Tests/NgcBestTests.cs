@@ -94,6 +94,27 @@ namespace AstroCS.Tests
             });
         }
 
+        /// <summary>The current row's record leaves the grid at once and the file on Save.</summary>
+        [Fact]
+        public void ADeletedRecordIsGoneFromTheGridAndFromTheFileAfterSave()
+        {
+            int before = XDocument.Load(File_).Root.Elements("row").Count();
+            var said = app.Answering(() =>
+            {
+                frmNGCBestMaintain screen = Open();
+                DataGridView grid = screen.dgvNGCBest;
+                grid.CurrentCell = grid.Rows.Cast<DataGridViewRow>().Single(r => Convert.ToString(r.Cells["nbr"].Value) == "7009").Cells["name"];
+                screen.btnDelete.PerformClick();
+                Assert.DoesNotContain(grid.Rows.Cast<DataGridViewRow>(), r => Convert.ToString(r.Cells["nbr"].Value) == "7009");
+                screen.btnSave.PerformClick();
+                screen.Close();
+            });
+            Assert.Equal(new[] { "All changes saved" }, said);
+            var saved = XDocument.Load(File_).Root.Elements("row").Select(r => (string)r.Element("nbr")).ToList();
+            Assert.DoesNotContain("7009", saved);
+            Assert.Equal(before - 1, saved.Count);
+        }
+
         /// <summary>
         /// Each rule refuses the record with its own message, one at a time, and nothing is
         /// written; the dialog stays open until cancelled.

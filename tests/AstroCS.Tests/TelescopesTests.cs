@@ -1,7 +1,8 @@
-using System.Data;
+using System.Collections.Generic;
 using System.IO;
 using System.Linq;
 using System.Windows.Forms;
+using System.Xml.Linq;
 using AWBScopeCalculations;
 using Xunit;
 
@@ -18,38 +19,66 @@ namespace AstroCS.Tests
             app = pApp;
         }
 
-        /// <summary>Opens the screen from the menu and types a telescope into the grid's new row.</summary>
-        private frmMaintainTelescopes OpenAndType(string pMake, string pModel, string pAperture, string pFRatio)
+        /// <summary>
+        /// Opens the screen from the menu and types each telescope into the grid's new row as a
+        /// user does: cell by cell, moving on after each.
+        /// </summary>
+        private frmMaintainTelescopes OpenAndType(params string[][] pTelescopes)
         {
             app.ClickMenu("mnuSetupTelescopes");
             frmMaintainTelescopes screen = app.Main.MdiChildren.OfType<frmMaintainTelescopes>().Single();
             DataGridView grid = screen.TelescopesDataGridView;
-            grid.CurrentCell = grid.Rows[grid.NewRowIndex].Cells[0];
-            DataGridViewRow row = grid.Rows.Cast<DataGridViewRow>().First(r => r.DataBoundItem is DataRowView v && v.Row.IsNull("make"));
-            row.Cells["make"].Value = pMake;
-            row.Cells["model"].Value = pModel;
-            row.Cells["aperture"].Value = pAperture;
-            row.Cells["fratio"].Value = pFRatio;
+            foreach (string[] t in pTelescopes)
+            {
+                int row = grid.NewRowIndex;
+                for (int i = 0; i < t.Length; i++)
+                {
+                    grid.CurrentCell = grid.Rows[row].Cells[i];
+                    grid.BeginEdit(true);
+                    grid.EditingControl.Text = t[i];
+                }
+                grid.CurrentCell = grid.Rows[grid.NewRowIndex].Cells[0];
+            }
             return screen;
         }
 
+        private static List<string> Makes(DataGridView pGrid) =>
+            pGrid.Rows.Cast<DataGridViewRow>().Where(r => !r.IsNewRow).Select(r => r.Cells["make"].Value as string).ToList();
+
+        private List<string> SavedMakes() =>
+            XDocument.Load(Path.Combine(app.UserFolder, "telescopes.xml")).Root.Elements("row").Select(r => (string)r.Element("make")).ToList();
+
         [Fact]
-        public void ATelescopeAddedAndSavedIsThereWhenTheScreenIsOpenedAgain()
+        public void TwoTelescopesTypedInAreSavedAndTheOneDeletedIsGone()
         {
             frmMaintainTelescopes screen = null;
+            List<string> shown = null;
             var said = app.Answering(() =>
             {
-                screen = OpenAndType("Celestron", "C8", "203", "10");
+                screen = OpenAndType(new[] { "Celestron", "C8", "203", "10" }, new[] { "Meade", "LX200", "254", "10" });
                 screen.btnSave.PerformClick();
+                shown = Makes(screen.TelescopesDataGridView);
             });
-            Assert.Contains("All changes saved", said);
+            Assert.Equal(new[] { "All changes saved" }, said);
+            // The rows written are those on screen, the two typed in among them, and no blank one.
+            Assert.Equal(shown, SavedMakes());
+            Assert.Equal(new[] { "Celestron", "Meade" }, shown.Skip(shown.Count - 2));
+            said = app.Answering(() =>
+            {
+                DataGridView grid = screen.TelescopesDataGridView;
+                grid.CurrentCell = grid.Rows.Cast<DataGridViewRow>().Single(r => (r.Cells["make"].Value as string) == "Meade").Cells["model"];
+                screen.btnDelete.PerformClick();
+                screen.btnSave.PerformClick();
+                screen.Close();
+            });
+            Assert.Equal(new[] { "All changes saved" }, said);
+            Assert.DoesNotContain("Meade", SavedMakes());
+            Assert.Contains("Celestron", SavedMakes());
             app.OnUI(() =>
             {
-                screen.Close();
                 app.ClickMenu("mnuSetupTelescopes");
                 frmMaintainTelescopes again = app.Main.MdiChildren.OfType<frmMaintainTelescopes>().Single();
-                Assert.Contains(again.TelescopesDataGridView.Rows.Cast<DataGridViewRow>(),
-                    r => (r.Cells["make"].Value as string) == "Celestron" && (r.Cells["aperture"].Value as string) == "203" && (r.Cells["fratio"].Value as string) == "10");
+                Assert.Equal(SavedMakes(), Makes(again.TelescopesDataGridView));
                 again.Close();
             });
         }
@@ -62,7 +91,7 @@ namespace AstroCS.Tests
             frmMaintainTelescopes screen = null;
             var said = app.Answering(() =>
             {
-                screen = OpenAndType("Sky-Watcher", "Explorer", "0", "5");
+                screen = OpenAndType(new[] { "Sky-Watcher", "Explorer", "0", "5" });
                 screen.btnSave.PerformClick();
             });
             Assert.Contains("Correct errors before attempting a save", said);

@@ -25,10 +25,11 @@ namespace AWBScopeCalculations {
 				// Column names come from the XML elements, so a file without make, model, aperture
 				// and fratio fails at the header lines below.
 				DataSetTelescopesList.ReadXml(s);
-				TelescopesDataGridView.DataSource = DataSetTelescopesList;
-				// "row" is the table named after the repeating XML element; binding to any other
-				// name shows no data.
-				TelescopesDataGridView.DataMember = "row";
+				// "row" is the table named after the repeating XML element. The grid holds copies of
+				// its rows, not a binding: Mono's bound grid adds a blank row beside the one typed
+				// into its new row, and a second one typed in is bound to nothing.
+				foreach (System.Data.DataColumn c in DataSetTelescopesList.Tables["row"].Columns) TelescopesDataGridView.Columns.Add(c.ColumnName, c.ColumnName);
+				foreach (System.Data.DataRow r in DataSetTelescopesList.Tables["row"].Rows) TelescopesDataGridView.Rows.Add(r.ItemArray);
 				TelescopesDataGridView.Columns["make"].HeaderText = "Make";
 				TelescopesDataGridView.Columns["model"].HeaderText = "Model";
                 TelescopesDataGridView.Columns["aperture"].HeaderText = "Aperture (mm)";
@@ -160,7 +161,7 @@ namespace AWBScopeCalculations {
 			try
 			{
 				cell.ErrorText = null;
-				if (cell.Value.ToString().Length == 0)
+				if (Convert.ToString(cell.Value).Length == 0)
 				{
 					cell.ErrorText = "Please enter a make";
 					TelescopesDataGridView.Rows[cell.RowIndex].ErrorText = "Please enter a make";
@@ -183,7 +184,7 @@ namespace AWBScopeCalculations {
 			try
 			{
 				cell.ErrorText = null;
-				if (cell.Value.ToString().Length == 0)
+				if (Convert.ToString(cell.Value).Length == 0)
 				{
 					cell.ErrorText = "Please enter a model";
 					TelescopesDataGridView.Rows[cell.RowIndex].ErrorText = "Please enter a model";
@@ -310,15 +311,17 @@ namespace AWBScopeCalculations {
 				// Validate commits the pending cell edit and raises the validating events, so
 				// error text is current before it is checked.
 				this.Validate();
-				// Mono's grid raises no RowValidating, so every row of the list gets the row checks
-				// here too (a row still being added is not in the list).
+				// Mono's grid raises no RowValidating, so every row of the grid gets the row checks
+				// here too, and is copied back into the table that is written.
+				DataSetTelescopesList.Tables["row"].Rows.Clear();
 				foreach (DataGridViewRow r in TelescopesDataGridView.Rows)
 				{
-					if (r.IsNewRow || !(r.DataBoundItem is System.Data.DataRowView view) || view.IsNew)
+					if (r.IsNewRow)
 						continue;
 					r.ErrorText = null;
 					DataGridViewCell make = r.Cells["make"], model = r.Cells["model"], aperture = r.Cells["aperture"], fratio = r.Cells["fratio"];
 					_ = IsMakeGood(ref make) && IsModelGood(ref model) && IsApertureGood(ref aperture) && IsFratioGood(ref fratio);
+					DataSetTelescopesList.Tables["row"].Rows.Add(make.Value, model.Value, aperture.Value, fratio.Value);
 				}
 
 				if (DoesGridHaveErrors())

@@ -98,7 +98,8 @@ Public Class frmMyLocations
             Do While index <= 9
                 ' The row ID comes from the read-only ID box filled at load. Note the argument
                 ' order: longitude is passed before latitude, unlike the column order on screen.
-                SQLRoutines.updateMyLocations(Convert.ToInt32(_ID(index).Text), _name(index).Text, Convert.ToSingle(_longitude(index).Text), Convert.ToSingle(_latitude(index).Text))
+                ' A blank row is stored with a blank name and 0, 0.
+                SQLRoutines.updateMyLocations(Convert.ToInt32(_ID(index).Text), _name(index).Text, If(_longitude(index).Text = "", 0, Convert.ToSingle(_longitude(index).Text)), If(_latitude(index).Text = "", 0, Convert.ToSingle(_latitude(index).Text)))
                 index = index + 1
             Loop
             ' This is shown only after all ten update calls have returned. An exception part way
@@ -142,9 +143,9 @@ Public Class frmMyLocations
                 _ID(index).Text = location.ID.ToString
                 _name(index).Text = location.name
                 ' CStr formats the value using the current culture. That text is what the save
-                ' checks later read back.
-                _latitude(index).Text = CStr(location.latitude)
-                _longitude(index).Text = CStr(location.longitude)
+                ' checks later read back. A row saved blank (no name) shows blank again.
+                _latitude(index).Text = If(location.name = "", "", CStr(location.latitude))
+                _longitude(index).Text = If(location.name = "", "", CStr(location.longitude))
                 index = index + 1
             Next
         Catch ex As Exception

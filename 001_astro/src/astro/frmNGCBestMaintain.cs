@@ -514,9 +514,9 @@ namespace astro
                     return;
                 }
 
-                // Removing a bound row removes it from the data set in memory. There is no
-                // confirmation prompt, and the file changes only on save.
-                dgvNGCBest.Rows.RemoveAt(dgvNGCBest.CurrentRow.Index);
+                // The current row's record is deleted from the data set in memory, and the grid
+                // drops its row. There is no confirmation prompt, and the file changes only on save.
+                ((DataRowView)dgvNGCBest.CurrentRow.DataBoundItem).Row.Delete();
                 DGVAnyChanges = true;
 
             }
