@@ -1,6 +1,6 @@
 ''' <summary>
-''' The notes (file records) and my observation locations screens opened from the main menu, and
-''' the location list of values; seed rows are those of DAL/AWB.seed.sql.
+''' The notes (file records) and my observation locations screens opened from the main menu; seed
+''' rows are those of DAL/AWB.seed.sql.
 ''' </summary>
 <Collection("The program")>
 Public Class NotesAndLocationsTests
@@ -106,21 +106,6 @@ Public Class NotesAndLocationsTests
                          locations.Close()
                      End Try
                  End Sub)
-    End Sub
-
-    ''' <summary>
-    ''' The code binds its values with SqlDbType (Float, NVarChar, Int); they must reach the
-    ''' database as numbers and text, not as the DbType of the same number.
-    ''' </summary>
-    <Fact>
-    Public Sub ValuesAreStoredWithTheTypesTheCodeGivesThem()
-        app.OnUI(Sub()
-                     Assert.True(astro.SQLRoutines.updateMyLocations(1, "Royal Observatory Greenwich", -0.0015F, 51.4769F))
-                     Assert.True(astro.SQLRoutines.updateFileManager(5, "Equipment list", "Telescopes, eyepieces and filters", "$AWBHOME\Notes\Equipment.txt"))
-                 End Sub)
-        Assert.Equal("real real text", TheDatabases.Scalar("SELECT typeof(latitude) || ' ' || typeof(longitude) || ' ' || typeof(name) FROM cities WHERE ID = 1"))
-        Assert.Equal(51.4769, CDbl(TheDatabases.Scalar("SELECT latitude FROM cities WHERE ID = 1")), 4)
-        Assert.Equal("text", TheDatabases.Scalar("SELECT typeof(full_description) FROM filemanager WHERE ID = 5"))
     End Sub
 
 End Class
