@@ -66,6 +66,8 @@ namespace AstroCS.Tests
         private FrmChartAltAzView Open(DateTime pLocal, bool pASCOM = false)
         {
             FrmChartAltAzView chart = null;
+            if (pASCOM)
+                app.EnableASCOM();
             app.OnUI(() =>
             {
                 foreach (FrmChartAltAzView left in app.Main.MdiChildren.OfType<FrmChartAltAzView>().ToList())
@@ -77,7 +79,7 @@ namespace AstroCS.Tests
                 ChartObjectsDataSets.UserHorizonPointsLoaded = false;
                 MyAppSettings settings = MyAppSettings.Load(globalConsts.MySettingsFile);
                 settings.UserTZID = "Europe/London";
-                settings.ASCOMEnabled = pASCOM;
+                settings.ASCOMEnabled &= pASCOM;
                 settings.ColourChartUserHorizonFill = true;
                 settings.ColourChartUserHorizonFillColour = "Lime";
                 settings.Save(globalConsts.MySettingsFile);

@@ -26,10 +26,9 @@ namespace AstroCS.Tests
         public FilterWheelFocuserCameraTests(TheProgram pApp)
         {
             app = pApp;
+            app.EnableASCOM();
             app.OnUI(() =>
             {
-                globalSettings.setASCOMenabled(true);
-                ((frmMDI)app.Main).SetTelescopeMenu();
                 // The connections outlive the screens: each test connects afresh.
                 if (AWBASCOMFilterWheelControl.FilterWheels.isConnected())
                     AWBASCOMFilterWheelControl.FilterWheels.Ftw.Connected = false;

@@ -237,15 +237,14 @@ namespace AstroCS.Tests
         public void SlewAndPlateSolveSolvesTheChosenImageShowsHowFarOffItIsAndSyncsTheMount()
         {
             string astap = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "astap.exe");
+            app.EnableASCOM();
             app.OnUI(() =>
             {
                 MyAppSettings settings = MyAppSettings.Load(globalConsts.MySettingsFile);
                 settings.UserTZID = "Europe/London";
-                settings.ASCOMEnabled = true;
                 settings.FITSPSastapExeLocation = astap;
                 settings.Save(globalConsts.MySettingsFile);
                 globalSettings.setUsersLocation(51.5074, -0.1278);
-                ((frmMDI)app.Main).SetTelescopeMenu();
                 if (ASCOMscopeCtl.isConnected())
                     ASCOMscopeCtl.DisConnect();
             });

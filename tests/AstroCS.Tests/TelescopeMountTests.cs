@@ -30,17 +30,16 @@ namespace AstroCS.Tests
         /// <summary>London, ASCOM on with the settings' own warning rules, and the mount connected through the menu's dialog.</summary>
         private void AtLondonWithASCOM(bool pConnect = true)
         {
+            app.EnableASCOM();
             app.OnUI(() =>
             {
                 MyAppSettings settings = MyAppSettings.Load(globalConsts.MySettingsFile);
                 settings.UserTZID = "Europe/London";
-                settings.ASCOMEnabled = true;
                 settings.ASCOMZeroAltStop = true;
                 settings.ASCOMAltWarning = true;
                 settings.ASCOMmountSlewAltitudeWarningDegrees = 20;
                 settings.Save(globalConsts.MySettingsFile);
                 globalSettings.setUsersLocation(51.5074, -0.1278);
-                ((frmMDI)app.Main).SetTelescopeMenu();
             });
             if (pConnect)
             {
@@ -106,15 +105,13 @@ namespace AstroCS.Tests
         [Fact]
         public void TheMountIsConnectedFromTheTelescopeMenuShownOnlyWithASCOMEnabled()
         {
-            app.OnUI(() =>
-            {
-                globalSettings.setASCOMenabled(false);
-                ((frmMDI)app.Main).SetTelescopeMenu();
-                Assert.False(TelescopeMenu.Available);
-            });
+            // Answered No, the question leaves ASCOM off.
+            app.EnableASCOM(DialogResult.No);
+            app.OnUI(() => Assert.False(globalSettings.ASCOMEnabled || TelescopeMenu.Available));
             AtLondonWithASCOM(pConnect: false);
             Disconnected();
             string status = null;
+            Form dialog = null;
             Driving(() =>
             {
                 Assert.True(TelescopeMenu.Available);
@@ -123,6 +120,7 @@ namespace AstroCS.Tests
             {
                 if (!(f is frmScopeConnection))
                     return false;
+                dialog = f;
                 Click(f, "BtnSelectScope");
                 Click(f, "BtnConnectScope");
                 status = Find(f, "txtScopeStatus").Text;
@@ -137,6 +135,17 @@ namespace AstroCS.Tests
                 Assert.Equal(51.5074, ASCOMscopeCtl.gASCOMScopeConn.SiteLatitude, 2);
                 Assert.Equal(-0.1278, ASCOMscopeCtl.gASCOMScopeConn.SiteLongitude, 2);
                 Assert.Equal(Mount, MyAppSettings.Load(globalConsts.MySettingsFile).ASCOMUserSelectedTelescope);
+            });
+            // The dialog is disposed when it closes, not later on the finalizer thread (which ended
+            // the program under Mono): after a collection the program runs and the Alt/Az chart opens.
+            Assert.True(dialog.IsDisposed);
+            dialog = null;
+            GC.Collect();
+            GC.WaitForPendingFinalizers();
+            app.OnUI(() =>
+            {
+                app.ClickMenu("mnuStarChartsAltAz");
+                Assert.IsType<FrmChartAltAzView>(app.Main.ActiveMdiChild).Close();
             });
         }
 

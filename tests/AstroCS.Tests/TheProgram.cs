@@ -157,6 +157,32 @@ namespace AstroCS.Tests
             return (texts, shown);
         }
 
+        /// <summary>
+        /// Turns ASCOM on as the user does: Setup - Preferences, tick "Enable ASCOM device control"
+        /// (unticked first if it is ticked), answer the program's question with pAnswer, Save. The
+        /// question must be asked. The dialog is filled in once its Load has run (Mono raises Shown
+        /// after Load).
+        /// </summary>
+        public void EnableASCOM(DialogResult pAnswer = DialogResult.Yes)
+        {
+            FieldInfo shown = typeof(Form).GetField("shown_raised", BindingFlags.NonPublic | BindingFlags.Instance);
+            List<string> said = Driving(() => ClickMenu("mnuSetupPreferences"), f =>
+            {
+                if (!(f is astro.frmPreferences pref) || !(bool)shown.GetValue(pref))
+                    return false;
+                pref.chkEnableMountASCOM.Checked = false;
+                pref.chkEnableMountASCOM.Checked = true;
+                // A zone the list lacks (the machine's own, Etc/UTC here, set by another test)
+                // shows as none and would be saved as none: one is picked, as the user would.
+                if (pref.cbTimeZones.SelectedValue == null)
+                    pref.cbTimeZones.SelectedValue = "Europe/London";
+                pref.btnSave.PerformClick();
+                pref.Close();
+                return true;
+            }, pAnswer).Said;
+            Assert.StartsWith("WARNING: You have requested the ASCOM based telescope connection", said[0]);
+        }
+
         public void Dispose()
         {
             try

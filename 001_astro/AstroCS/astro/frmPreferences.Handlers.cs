@@ -432,10 +432,13 @@ namespace astro
 
         /// <summary>
         /// As startup() does when it loads the setting: the mount, filter wheel and focuser panels
-        /// can be used only while ASCOM is enabled.
+        /// can be used only while ASCOM is enabled. A tick by the user asks ASCOMwarning() first; any
+        /// answer but Yes unticks the box.
         /// </summary>
         private void chkEnableMountASCOM_CheckedChanged(object sender, EventArgs e)
         {
+            if (!gStartup && chkEnableMountASCOM.Checked && ASCOMscopeCtl.ASCOMwarning() != DialogResult.Yes)
+                chkEnableMountASCOM.Checked = false;
             PanelASCOMMount.Enabled = chkEnableMountASCOM.Checked;
             PanelASCOMFilerWheel.Enabled = chkEnableMountASCOM.Checked;
             PanelASCOMFocuser.Enabled = chkEnableMountASCOM.Checked;

@@ -222,8 +222,9 @@ Public Class frmMDI
     End Sub
 
     Private Sub mnuHelpDonation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuHelpDonation.Click
-        Dim f As New frmDonation
-        f.ShowDialog(Me)
+        Using f As New frmDonation
+            f.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub mnuHelpTimeZones_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuHelpTimeZones.Click
@@ -386,13 +387,15 @@ Public Class frmMDI
     End Sub
 
     Private Sub mnuToolsImageLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsImageLoad.Click
-        Dim f As New frmImageLoad
-        f.ShowDialog(Me)
+        Using f As New frmImageLoad
+            f.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub mnuToolsPopulateNGC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToolsPopulateNGC.Click
-        Dim f As New PopulateNGC
-        f.ShowDialog(Me)
+        Using f As New PopulateNGC
+            f.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub mnuSolarSystemSunMoonPresence_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSolarSystemSunMoonPresence.Click
@@ -444,8 +447,9 @@ Public Class frmMDI
     End Sub
 
     Private Sub mnuTelescopeMountConnection_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTelescopeMountConnection.Click
-        Dim f As New frmScopeConnection
-        f.ShowDialog(Me)
+        Using f As New frmScopeConnection
+            f.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub mnuTelescopeSpiralSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTelescopeSpiralSearch.Click
