@@ -264,6 +264,8 @@ namespace AstroCS.Tests
             // image's own pointing card puts it half a degree north of the target (by hand: same RA,
             // so 0.50 degrees apart).
             double ra = Math.Round(LocalSiderealTime() * 60.0) / 60.0 % 24.0;
+            int raMinutes = (int)Math.Round(ra * 60.0);
+            string raText = (raMinutes / 60).ToString("00") + ":" + (raMinutes % 60).ToString("00") + ":00";
             string image = WriteFits("field.fit", Greys(60, 40, (x, y) => (x * y) % 7 == 0 ? 250 : 20), "1",
                 "RA      = " + (ra * 15.0).ToString("0.00", CultureInfo.InvariantCulture), "DEC     = 40.5");
             string notFits = Path.Combine(folder, "notes.fit");
@@ -283,7 +285,7 @@ namespace AstroCS.Tests
                 FrmPlateSolveTarget solve = Shown<FrmPlateSolveTarget>();
                 try
                 {
-                    Assert.Equal(ASCOM.Tools.Utilities.HoursToHMS(ra), Text(solve, "txtTargetRA"));
+                    Assert.Equal(raText, Text(solve, "txtTargetRA"));
 
                     // A file that is not FITS is refused with the reader's own message.
                     said.Clear();
@@ -318,7 +320,7 @@ namespace AstroCS.Tests
                 Assert.True(goTo.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(30)));
             });
             Assert.True(slewed);
-            Assert.Equal(ASCOM.Tools.Utilities.HoursToHMS(ra), solvedRA);
+            Assert.Equal(raText, solvedRA);
             Assert.Equal("40:30:00", solvedDec);
             Assert.Equal("0.50", distance);
             app.OnUI(() =>
