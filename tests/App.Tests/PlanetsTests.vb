@@ -63,36 +63,10 @@ Public Class PlanetsTests
     End Sub
 
     ''' <summary>
-    ''' Visibility opens the altitude graph of the selected planet, at its place, for the date shown.
-    ''' </summary>
-    <Fact>
-    Public Sub VisibilityGraphsTheSelectedPlanetOnTheDateShown()
-        Dim planets = OpenPlanets()
-        Try
-            app.OnUI(Sub()
-                         Dim day As String = New Date(1992, 12, 20).ToShortDateString()
-                         planets.f_date.Text = day
-                         planets.b_calculate.PerformClick()
-                         ModalForms.SelectRow(planets.grdPlanets2, "name", "Venus")
-                         planets.b_call_graph.PerformClick()
-                         Dim graph = app.Main.MdiChildren.OfType(Of astro.frmVisibility)().Single()
-                         Try
-                             Assert.Equal("Co-ordinates for Venus", graph.f_object.Text)
-                             Assert.Equal({"21", "4", "-18", "53"}, {graph.f_ra_hrs.Text, graph.f_ra_mins.Text, graph.f_decDegs.Text, graph.f_decMins.Text})
-                             Assert.Equal(day, graph.f_date.Text)
-                         Finally
-                             graph.Close()
-                         End Try
-                     End Sub)
-        Finally
-            app.OnUI(Sub() planets.Close())
-        End Try
-    End Sub
-
-    ''' <summary>
     ''' Neptune on 2026 December 14 at 0h UT stands 38' south of the equator (-0.63 degrees). An
     ''' almanac for 52 N, 0 E (apparent place, 34' refraction) sets it at 00:37.7 and rises it at
-    ''' 12:34.9 UT. Its whole degrees are 0, yet the list, rise/set and Visibility must keep the sign.
+    ''' 12:34.9 UT. Its whole degrees are 0, yet the list, rise/set and Visibility (opened on the planet,
+    ''' its place and the date shown) must keep the sign.
     ''' </summary>
     <Fact>
     Public Sub ADeclinationJustSouthOfTheEquatorKeepsItsSign()
@@ -109,7 +83,9 @@ Public Class PlanetsTests
                     ModalForms.SelectRow(planets.grdPlanets2, "name", "Neptune")
                     planets.b_call_graph.PerformClick()
                     Dim graph = app.Main.MdiChildren.OfType(Of astro.frmVisibility)().Single()
-                    Assert.Equal({"0", "-38"}, {graph.f_decDegs.Text, graph.f_decMins.Text})
+                    Assert.Equal("Co-ordinates for Neptune", graph.f_object.Text)
+                    Assert.Equal({"0", "7", "0", "-38"}, {graph.f_ra_hrs.Text, graph.f_ra_mins.Text, graph.f_decDegs.Text, graph.f_decMins.Text})
+                    Assert.Equal(planets.f_date.Text, graph.f_date.Text)
                     graph.Close()
                 End Sub)
         Finally

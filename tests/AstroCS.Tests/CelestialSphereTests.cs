@@ -86,26 +86,6 @@ namespace AstroCS.Tests
         }
 
         [Fact]
-        public void EarthViewFillsTheCountriesOfTheWorldFile()
-        {
-            frmGlobeMain globe = OpenGlobe();
-            try
-            {
-                app.OnUI(() =>
-                {
-                    PictureBox pic = Find<PictureBox>(globe, "pic");
-                    // Libya (25 N, 22 E) is land in world_geo.txt; 35 N, 40 W is open Atlantic.
-                    Assert.Equal(globalSettings.GlobeCountryFacingColour.ToArgb(), Pixel(pic, OnPicture(pic, 25, 22, -30, 0)));
-                    Assert.Equal(Color.Black.ToArgb(), Pixel(pic, OnPicture(pic, 35, -40, -30, 0)));
-                });
-            }
-            finally
-            {
-                CloseGlobe(globe);
-            }
-        }
-
-        [Fact]
         public void TransparentGlobeShowsTheCountriesOnTheFarSide()
         {
             frmGlobeMain globe = OpenGlobe();

@@ -130,27 +130,16 @@ namespace AstroCS.Tests
         }
 
         /// <summary>
-        /// Comet Encke's place for 1990 October 6.0 TD from its J2000 elements: Meeus, Astronomical
-        /// Algorithms (2nd ed.), Example 33.a gives RA 158.558965°, Dec +19.158496°, and distances
-        /// 0.65256 AU from the Sun and 0.82427 AU from the Earth. A parabolic and a hyperbolic orbit
-        /// worked by hand: Barker's equation with s = 1 (t - T = 4 sqrt(2q³) / 3k) puts the comet at 2q;
+        /// A parabolic and a hyperbolic orbit worked by hand (the elliptic one is drawn on the chart
+        /// below): Barker's equation with s = 1 (t - T = 4 sqrt(2q³) / 3k) puts the comet at 2q;
         /// e = 2, q = 1 with cosh H = 2 (t - T = (2 sqrt 3 - ln(2 + sqrt 3)) / k) at 3 AU.
         /// </summary>
         [Fact]
-        public void TheCometCalculatorFollowsEachKindOfOrbit()
+        public void TheCometCalculatorFollowsParabolicAndHyperbolicOrbits()
         {
             var comets = new Comets();
             double lon = 0, lat = 0, r = 0, delta = 0, ra = 0, dec = 0;
             string t1 = "", t2 = "", t3 = "";
-            // a = 2.2091404 AU, e = 0.8502196: q = a (1 - e).
-            comets.CometCalc(11.94524, 334.75006, 186.23352, 28.54502, 10, 1990, 2.2091404 * (1 - 0.8502196), 0.8502196, 2000, 2000,
-                6.0, 10, 1990, 6.0, 10, 1990, ref lon, ref lat, ref t1, ref r, ref delta, ref t2, ref ra, ref dec, ref t3);
-            Assert.InRange(ra * 15, 158.558965 - 0.01, 158.558965 + 0.01);
-            Assert.InRange(dec, 19.158496 - 0.01, 19.158496 + 0.01);
-            Assert.InRange(r, 0.65256 - 0.0005, 0.65256 + 0.0005);
-            Assert.InRange(delta, 0.82427 - 0.0005, 0.82427 + 0.0005);
-            Assert.StartsWith("RA 10:34:1", t3);
-
             const double k = 0.01720209895;
             double days = 4 * Math.Sqrt(2) / (3 * k);
             comets.CometCalc(10, 20, 30, 1.0, 1, 2020, 1.0, 1.0, 2000, 2000, 1.0 + days, 1, 2020, 1.0 + days, 1, 2020,

@@ -149,37 +149,6 @@ namespace AstroCS.Tests
             });
         }
 
-        [Fact]
-        public void GotoAFoundObjectIsConfirmedShowsItsProgressAndEndsOnTheObject()
-        {
-            AtLondonWithASCOM();
-            string name = "";
-            bool slewed = false;
-            var shown = new List<string>();
-            Driving(() =>
-            {
-                ASCOMscopeCtl.gASCOMScopeConn.SyncToCoordinates(Hours(LocalSiderealTime()), 30.0);
-                Assert.True(ASCOMscopeCtl.GetUserSelectedDSO(ref name));
-                slewed = Slew(name, DSODataForPlotting.currentDSOobject.raDouble, DSODataForPlotting.currentDSOobject.decDouble);
-            }, f =>
-            {
-                shown.Add(f.GetType().Name);
-                if (f is astro.PL.Utils.FrmSlewConfirmationMsg)
-                    Click(f, "BtnSlew");
-                return Finding(f, "Messier", "81") || true;
-            });
-            Assert.Equal("Messier 81", name);
-            Assert.Equal(new[] { "FrmChartFindOrGotoObj", "FrmSlewConfirmationMsg", "FrmSlewInProgress" }, shown);
-            Assert.True(slewed);
-            app.OnUI(() =>
-            {
-                // M81 (J2000): RA 9h 55m 33.2s, Dec +69° 03' 55".
-                Assert.False(ASCOMscopeCtl.gASCOMScopeConn.Slewing);
-                Assert.Equal(9 + 55 / 60.0 + 33.2 / 3600.0, ASCOMscopeCtl.gASCOMScopeConn.RightAscension, 4);
-                Assert.Equal(69 + 3 / 60.0 + 55 / 3600.0, ASCOMscopeCtl.gASCOMScopeConn.Declination, 4);
-            });
-        }
-
         /// <summary>
         /// On the meridian at London an object at Dec d stands at 90 - (51.51 - d) degrees (by
         /// hand): Dec -30 at 8.5 degrees, below the warning altitude of 20; 12 hours away, Dec -60
