@@ -167,11 +167,11 @@ Public Class BestObjectsTests
     End Sub
 
     ''' <summary>
-    ''' The lists of values on the screen: the type list fills the type box, and a list closed with
-    ''' Cancel leaves the code already in the box.
+    ''' A list of values closed with Cancel leaves the code already in the box (OK fills it, as in
+    ''' the add-and-amend test).
     ''' </summary>
     <Fact>
-    Public Sub TheListsOfValuesFillTheirBoxesAndCancelKeepsWhatWasThere()
+    Public Sub AListOfValuesClosedWithCancelKeepsWhatWasThere()
         Dim bo = OpenBestObjects()
         Try
             app.OnUI(Sub() bo.txtFindConstCode.Text = "LYR")
@@ -184,18 +184,6 @@ Public Class BestObjectsTests
                                  End Sub)
             app.OnUI(Sub()
                          Assert.Equal("LYR", bo.txtFindConstCode.Text)
-                         bo.cmdAdd.PerformClick()
-                     End Sub)
-            ModalForms.Answering(app, Sub() bo.cmdTypeLOV.PerformClick(),
-                                 Function(f) TypeOf f Is astro.FrmLOV,
-                                 Sub(f)
-                                     Dim lov = CType(f, astro.FrmLOV)
-                                     ModalForms.SelectRow(lov.grdLOV2, "description", "PLANETARY NEBULA")
-                                     lov.cmdOk.PerformClick()
-                                 End Sub)
-            app.OnUI(Sub()
-                         Assert.Equal("PN", bo.txtAddNewType.Text)
-                         bo.CmdAddRecCancel.PerformClick()
                          bo.txtFindConstCode.Text = ""
                      End Sub)
         Finally

@@ -52,16 +52,9 @@ Public Class SolarSystemScreensTests
     End Sub
 
     <Fact>
-    Public Sub MainWindowSummaryShowsTheDaysSunriseAndSunset()
-        ' Almanac, London 21 June 2026: sunrise 04:43 BST, sunset 21:21 BST.
-        WithPlace(app, 51.5, 0, 0, 1,
-                  Sub()
-                      app.Main.ShowMDITodaysSunAndMoon(New Date(2026, 6, 21))
-                      Dim said = app.Main.lblSunToday.Text
-                      Assert.InRange(Minutes(said.Substring(said.IndexOf("rise ") + 5)), 4 * 60 + 41, 4 * 60 + 45)
-                      Assert.InRange(Minutes(said.Substring(said.IndexOf("set ") + 4)), 21 * 60 + 19, 21 * 60 + 23)
-                  End Sub)
-        ' At 70 N the sun does not set at midsummer: the summary says so.
+    Public Sub MainWindowSummarySaysWhenTheSunDoesNotSet()
+        ' At 70 N the sun does not set at midsummer: the summary says so (the day's times are the
+        ' Sun screen's, read in the test above).
         WithPlace(app, 70, 25, 1, 0, Sub() app.Main.ShowMDITodaysSunAndMoon(New Date(2026, 6, 21)))
         app.OnUI(Sub() Assert.Contains("does not set", app.Main.lblSunToday.Text))
         app.OnUI(Sub() app.Main.ShowMDITodaysSunAndMoon(Today))

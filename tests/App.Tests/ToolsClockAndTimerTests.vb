@@ -12,7 +12,7 @@ Public Class ToolsClockAndTimerTests
     End Sub
 
     <Fact>
-    Public Sub ClocksShowUTFromTheZoneAndLSTFromTheLongitude()
+    Public Sub ClocksShowUTFromTheZoneAndLSTFromTheLongitudeInWholeSeconds()
         ' Summer time (DS 1) puts UT one hour behind local time; 15 degrees east puts LST one
         ' hour ahead of GST.
         SolarSystemScreensTests.WithPlace(app, 51.5, 15, 0, 1,
@@ -20,7 +20,8 @@ Public Class ToolsClockAndTimerTests
                 app.Main.mnuToolsClocks.PerformClick()
                 Dim f = app.Main.MdiChildren.OfType(Of astro.FrmAstroClocks)().Single()
                 Try
-                    GetType(astro.FrmAstroClocks).GetMethod("DisplayTimes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+                    Dim display = GetType(astro.FrmAstroClocks).GetMethod("DisplayTimes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    display.Invoke(f, Nothing)
                     Dim digit = Function(p As PictureBox) Enumerable.Range(0, 10).Single(Function(d) SamePicture(f.ImageList1.Images(d), p.Image))
                     Dim seconds = Function(boxes As PictureBox()) (digit(boxes(0)) * 10 + digit(boxes(1))) * 3600 + (digit(boxes(2)) * 10 + digit(boxes(3))) * 60 + digit(boxes(4)) * 10 + digit(boxes(5))
                     Dim localT = seconds({f.LocalNumber_1, f.LocalNumber_2, f.LocalNumber_3, f.LocalNumber_4, f.LocalNumber_5, f.LocalNumber_6})
@@ -29,24 +30,11 @@ Public Class ToolsClockAndTimerTests
                     Dim gst = seconds({f.GSTTime_1, f.GSTTime_2, f.GSTTime_3, f.GSTTime_4, f.GSTTime_5, f.GSTTime_6})
                     Assert.Equal((ut + 3600) Mod 86400, localT)
                     Assert.InRange(((lst - gst) + 86400) Mod 86400, 3599, 3601)
-                Finally
-                    f.Close()
-                End Try
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub ClocksNeverShowSixtySeconds()
-        ' Longitudes stepping LST down a quarter second at a time over a minute bring its seconds
-        ' through 59.5 to 59.99; a tick of the clock meanwhile only moves them back over shown values.
-        SolarSystemScreensTests.WithPlace(app, 51.5, 0, 0, 0,
-            Sub()
-                app.Main.mnuToolsClocks.PerformClick()
-                Dim f = app.Main.MdiChildren.OfType(Of astro.FrmAstroClocks)().Single()
-                Try
+                    ' Longitudes stepping LST down a quarter second at a time over a minute bring its seconds
+                    ' through 59.5 to 59.99, never shown as 60 (a tick meanwhile only goes back over them).
                     For k = 244 To 0 Step -1
                         Global.My.MySettings.Default.longitude = k / 960
-                        GetType(astro.FrmAstroClocks).GetMethod("DisplayTimes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+                        display.Invoke(f, Nothing)
                         Assert.False(SamePicture(f.ImageList1.Images(6), f.LSTTime_5.Image))
                     Next
                 Finally

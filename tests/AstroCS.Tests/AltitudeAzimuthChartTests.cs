@@ -11,6 +11,7 @@ using astro;
 using astro.BAL;
 using AWBDALLib;
 using Xunit;
+using static AstroCS.Tests.Screens;
 
 namespace AstroCS.Tests
 {
@@ -198,10 +199,6 @@ namespace AstroCS.Tests
         private (List<string> Said, List<string> Shown) Driving(Action pStep, Action<Form> pAnswer) =>
             app.Driving(pStep, f => { pAnswer(f); return true; }, pMinutes: 2);
 
-        private static Control Find(Form pForm, string pName) => pForm.Controls.Find(pName, true).Single();
-
-        private static void Click(Form pForm, string pName) => ((Button)Find(pForm, pName)).PerformClick();
-
         /// <summary>The ASCOM stand-in's mount, connected and pointing at pRA, pDec.</summary>
         private void MountAt(double pRA, double pDec) => app.OnUI(() =>
         {
@@ -262,9 +259,7 @@ namespace AstroCS.Tests
         {
             FrmChartAltAzView chart = Open(DateTime.Now, pASCOM: true);
             MountAt(3.0, 80.0);
-            double days = (DateTime.UtcNow - new DateTime(2000, 1, 1, 12, 0, 0, DateTimeKind.Utc)).TotalDays;
-            // Local mean sidereal time (Meeus, Astronomical Algorithms, 12.4, plus the longitude).
-            double lst = ((280.46061837 + 360.98564736629 * days - 0.1278) % 360.0 + 360.0) % 360.0 / 15.0;
+            double lst = LocalSiderealTime();
             var (said, shown) = Driving(() => Item<ToolStripButton>(chart, "btnSlewToRAdec").PerformClick(), f =>
             {
                 if (f is frmGetRADec)

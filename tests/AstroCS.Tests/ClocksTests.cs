@@ -6,6 +6,7 @@ using System.Windows.Forms;
 using astro;
 using astro.BAL;
 using Xunit;
+using static AstroCS.Tests.Screens;
 
 namespace AstroCS.Tests
 {
@@ -21,7 +22,7 @@ namespace AstroCS.Tests
         }
 
         [Fact]
-        public void ClocksShowUniversalAndSiderealTimeForThePlaceInTheSettings()
+        public void ClocksShowUniversalAndSiderealTimeForThePlaceInTheSettingsInWholeSeconds()
         {
             app.OnUI(() =>
             {
@@ -37,6 +38,15 @@ namespace AstroCS.Tests
                 Form clocks = chart.Controls.Find("UCclocks", true).Single().Controls.OfType<frmClocks>().Single();
                 DateTime utc = DateTime.UtcNow;
                 string ut = Text(clocks, "txtUT"), lst = Text(clocks, "txtLST"), jd = Text(clocks, "txtJD");
+                // Longitudes stepping LST down a quarter second at a time over a minute bring its seconds
+                // through 59.5 to 59.99, never shown as 60 (a tick meanwhile only goes back over them).
+                MethodInfo display = typeof(frmClocks).GetMethod("DisplayTimes", BindingFlags.NonPublic | BindingFlags.Instance);
+                for (int k = 244; k >= 0; k--)
+                {
+                    globalSettings.UserLongitude = k / 960.0;
+                    display.Invoke(clocks, null);
+                    Assert.InRange(int.Parse(Text(clocks, "txtLST").Substring(6), CultureInfo.InvariantCulture), 0, 59);
+                }
                 chart.Close();
                 globalSettings.StarChartsShowClocks = false;
 
@@ -51,36 +61,6 @@ namespace AstroCS.Tests
                 Assert.InRange(double.Parse(jd, CultureInfo.InvariantCulture), julian - 0.0002, julian + 0.0002);
             });
         }
-
-        [Fact]
-        public void ClocksNeverShowSixtySeconds()
-        {
-            app.OnUI(() =>
-            {
-                // As the star charts make them (UCclocks).
-                Form clocks = new UCclocks().Controls.OfType<frmClocks>().Single();
-                MethodInfo display = typeof(frmClocks).GetMethod("DisplayTimes", BindingFlags.NonPublic | BindingFlags.Instance);
-                double saved = globalSettings.UserLongitude;
-                try
-                {
-                    // Longitudes stepping LST down a quarter second at a time over a minute bring its seconds
-                    // through 59.5 to 59.99; a tick of the clock meanwhile only moves them back over shown values.
-                    for (int k = 244; k >= 0; k--)
-                    {
-                        globalSettings.UserLongitude = k / 960.0;
-                        display.Invoke(clocks, null);
-                        Assert.InRange(int.Parse(Text(clocks, "txtLST").Substring(6), CultureInfo.InvariantCulture), 0, 59);
-                    }
-                }
-                finally
-                {
-                    globalSettings.UserLongitude = saved;
-                    clocks.Dispose();
-                }
-            });
-        }
-
-        private static string Text(Form pForm, string pName) => pForm.Controls.Find(pName, true).Single().Text;
 
         private static double Seconds(string pHMS)
         {

@@ -11,6 +11,7 @@ using astro;
 using astro.BAL;
 using AWBTime;
 using Xunit;
+using static AstroCS.Tests.Screens;
 
 namespace AstroCS.Tests
 {
@@ -170,10 +171,6 @@ namespace AstroCS.Tests
             pop.Done();
             return texts;
         }
-
-        private static void Click(Form pForm, string pName) => ((Button)pForm.Controls.Find(pName, true).Single()).PerformClick();
-
-        private static string Text(Form pForm, string pName) => pForm.Controls.Find(pName, true).Single().Text;
 
         /// <summary>A loopback server that answers every connection with the same text and closes it.</summary>
         private sealed class OneReplyServer : IDisposable

@@ -9,6 +9,7 @@ using astro;
 using astro.BAL;
 using AWBLibCometsMP;
 using Xunit;
+using static AstroCS.Tests.Screens;
 
 namespace AstroCS.Tests
 {
@@ -152,8 +153,8 @@ namespace AstroCS.Tests
         }
 
         /// <summary>
-        /// CometEls.txt: a row with neither a year nor a designation is counted but not listed; the
-        /// good row's fields come out of their columns.
+        /// CometEls.txt: a row with neither a year nor a designation is counted but not listed (the
+        /// good rows' fields are read by the chart's comet test).
         /// </summary>
         [Fact]
         public void TheCometLoaderSkipsARowWithoutDesignation()
@@ -168,12 +169,7 @@ namespace AstroCS.Tests
                 int total = 0, found = 0;
                 var comets = new DataAccessLayer().getAllCometsAsList(ref total, ref found);
                 Assert.Equal(2, total);
-                MPCcometList row = Assert.Single(comets);
-                Assert.Equal("2017", row.YearOfPerihelionPassage);
-                Assert.Equal("10.0367", row.DayOfPerihelionPassage);
-                Assert.Equal("0.848339", row.Eccentricity);
-                Assert.Equal("11.7814", row.InclinationJ2000Degrees);
-                Assert.Equal("2P/Encke", row.DesignationAndName);
+                Assert.Equal("2P/Encke", Assert.Single(comets).DesignationAndName);
             }
             finally
             {
@@ -264,11 +260,5 @@ namespace AstroCS.Tests
         }
 
         private static T Field<T>(object pForm, string pName) => (T)pForm.GetType().GetField(pName, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(pForm);
-
-        private static Control Find(Form pForm, string pName) => pForm.Controls.Find(pName, true).Single();
-
-        private static string Text(Form pForm, string pName) => Find(pForm, pName).Text;
-
-        private static void Click(Form pForm, string pName) => ((Button)Find(pForm, pName)).PerformClick();
     }
 }

@@ -13,6 +13,7 @@ using astro.BAL;
 using astro.PL.Utils;
 using AWB_Plate_Solver;
 using Xunit;
+using static AstroCS.Tests.Screens;
 
 namespace AstroCS.Tests
 {
@@ -136,14 +137,6 @@ namespace AstroCS.Tests
             Assert.Contains("Could not find ini file: ", solver.debugOutput);
         }
 
-        /// <summary>Local sidereal time at the site, hours: the mean sidereal time at Greenwich (Meeus, Astronomical Algorithms, 12.4) plus the longitude.</summary>
-        private static double LocalSiderealTime()
-        {
-            double days = (DateTime.UtcNow - new DateTime(2000, 1, 1, 12, 0, 0, DateTimeKind.Utc)).TotalDays;
-            double degrees = (280.46061837 + 360.98564736629 * days - 0.1278) % 360.0;
-            return (degrees < 0 ? degrees + 360.0 : degrees) / 15.0;
-        }
-
         /// <summary>The visible form of type T once its window is up (under Mono, Invoke during Load runs on the caller's thread).</summary>
         private static T Shown<T>() where T : Form
         {
@@ -160,8 +153,6 @@ namespace AstroCS.Tests
             }
             throw new TimeoutException(typeof(T).Name + " was not shown");
         }
-
-        private static Control Find(Form pForm, string pName) => pForm.Controls.Find(pName, true).Single();
 
         private static void Click(Form pForm, string pName) => pForm.Invoke((Action)(() => ((Button)Find(pForm, pName)).PerformClick()));
 

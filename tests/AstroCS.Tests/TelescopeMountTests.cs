@@ -8,6 +8,7 @@ using System.Windows.Forms;
 using astro;
 using astro.BAL;
 using Xunit;
+using static AstroCS.Tests.Screens;
 
 namespace AstroCS.Tests
 {
@@ -71,10 +72,6 @@ namespace AstroCS.Tests
         private List<string> Driving(Action pStep, Func<Form, bool> pAnswer, DialogResult pBoxAnswer = DialogResult.OK) =>
             app.Driving(pStep, pAnswer, pBoxAnswer, 2).Said;
 
-        private static Control Find(Form pForm, string pName) => pForm.Controls.Find(pName, true).Single();
-
-        private static void Click(Form pForm, string pName) => ((Button)Find(pForm, pName)).PerformClick();
-
         /// <summary>Answers the find dialog with a catalogue and designation.</summary>
         private static bool Finding(Form pForm, string pType, string pNbr)
         {
@@ -84,14 +81,6 @@ namespace AstroCS.Tests
             Find(pForm, "txtObjectNbr").Text = pNbr;
             Click(pForm, "BtnOK");
             return true;
-        }
-
-        /// <summary>Local sidereal time at the site, hours: the mean sidereal time at Greenwich (Meeus, Astronomical Algorithms, 12.4) plus the longitude.</summary>
-        private static double LocalSiderealTime()
-        {
-            double days = (DateTime.UtcNow - new DateTime(2000, 1, 1, 12, 0, 0, DateTimeKind.Utc)).TotalDays;
-            double degrees = (280.46061837 + 360.98564736629 * days - 0.1278) % 360.0;
-            return (degrees < 0 ? degrees + 360.0 : degrees) / 15.0;
         }
 
         private static double Hours(double pHours) => (pHours % 24.0 + 24.0) % 24.0;

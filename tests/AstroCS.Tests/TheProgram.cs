@@ -196,6 +196,24 @@ namespace AstroCS.Tests
         }
     }
 
+    /// <summary>A form's control by name, clicked or read (on the thread the caller is on), and the local sidereal time in London.</summary>
+    internal static class Screens
+    {
+        public static Control Find(Form pForm, string pName) => pForm.Controls.Find(pName, true).Single();
+
+        public static void Click(Form pForm, string pName) => ((Button)Find(pForm, pName)).PerformClick();
+
+        public static string Text(Form pForm, string pName) => Find(pForm, pName).Text;
+
+        /// <summary>Hours: the mean sidereal time at Greenwich (Meeus, Astronomical Algorithms, 12.4) plus London's longitude, 0.1278 W.</summary>
+        public static double LocalSiderealTime()
+        {
+            double days = (DateTime.UtcNow - new DateTime(2000, 1, 1, 12, 0, 0, DateTimeKind.Utc)).TotalDays;
+            double degrees = (280.46061837 + 360.98564736629 * days - 0.1278) % 360.0;
+            return (degrees < 0 ? degrees + 360.0 : degrees) / 15.0;
+        }
+    }
+
     [CollectionDefinition("The program")]
     public class TheProgramCollection : ICollectionFixture<TheProgram>
     {
