@@ -130,6 +130,14 @@ internal class DrawEarthView
 					co.Y = co.Y * (pGlobeCircleDiameter / 2) + (pImgHeight / 2);
 					if (zVal >= 0)
 					{
+						if (invisibleArrayPointer > 0 && pTransparent)
+						{
+							if (invisibleArrayPointer > 1)
+							{
+								DrawGlobeUtils.AwbDrawCurve(invisibleCoOrdsArray, Prefs.LongLatColourHemisphereHidden, invisibleArrayPointer - 1, Prefs.LongLatHemisphereHiddenLineWidth, 0f, true);
+							}
+							invisibleArrayPointer = 0;
+						}
 						// Facing points after the first hidden point go to the second array. A
 						// parallel that passes behind the globe and comes back out is then drawn
 						// as two curves, with no chord across the hidden side.
@@ -171,7 +179,7 @@ internal class DrawEarthView
 						{
 							DrawGlobeUtils.AwbDrawCurve(viewableCoOrdsArray2, Prefs.LongLatColourHemisphereFacing, viewable2ArrayPointer - 1, Prefs.LongLatHemisphereFacingLineWidth, 0f, false);
 						}
-						// The marker is cleared only here, once the split curves are drawn.
+						// The marker is also cleared here, once the split curves are drawn.
 						discontinuities = -999999;
 					}
 					else
@@ -197,7 +205,7 @@ internal class DrawEarthView
 						}
 					}
 				}
-				// The hidden part is always one dashed curve, with no split.
+				// The last hidden run is drawn as one dashed curve.
 				if (invisibleArrayPointer > 2 && pTransparent)
 				{
 					DrawGlobeUtils.AwbDrawCurve(invisibleCoOrdsArray, Prefs.LongLatColourHemisphereHidden, invisibleArrayPointer - 1, Prefs.LongLatHemisphereHiddenLineWidth, 0f, true);
@@ -205,6 +213,7 @@ internal class DrawEarthView
 				viewableArrayPointer = 0;
 				viewable2ArrayPointer = 0;
 				invisibleArrayPointer = 0;
+				discontinuities = -999999;
 			}
 		}
 		catch (Exception ex)
