@@ -194,6 +194,9 @@ namespace AWBCelestialSphere
 
 			try
 			{
+				if (CountryGEOFileLoaded)
+					return;
+
 				CountryPolygonArray.Clear();
 				PolygonPointsArray.Clear();
 				// Minimums start high and maximums low so the first point replaces them; with no
@@ -202,9 +205,6 @@ namespace AWBCelestialSphere
 				pMaxLat = -99999f;
 				pMinLong = 9999f;
 				pMaxLong = -99999f;
-
-				if (CountryGEOFileLoaded)
-					return;
 
 				var gTextLines = File.ReadAllLines(pFile);
 				foreach (var line in gTextLines)
@@ -242,6 +242,12 @@ namespace AWBCelestialSphere
 						CountryPolygonArray.Add( PolygonPointsArray);
 						PolygonPointsArray = new ArrayList();
 					}
+				}
+
+				if (PolygonPointsArray.Count > 0)
+				{
+					CountryPolygonArray.Add( PolygonPointsArray);
+					PolygonPointsArray = new ArrayList();
 				}
 
 				CountryGEOFileLoaded = true;
