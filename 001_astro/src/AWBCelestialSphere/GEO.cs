@@ -134,21 +134,31 @@ namespace AWBCelestialSphere
         {
             try
             {
-                CountryPolygonArray.Clear();
-                PolygonPointsArray.Clear();
-
                 // Bounds start at sentinels so the first point replaces all four.
                 pMinLat = 9999f;
                 pMaxLat = -99999f;
                 pMinLong = 9999f;
                 pMaxLong = -99999f;
 
-                // A file already loaded leaves the lists just cleared and the bounds at their
-                // sentinels.
+                // A file already loaded keeps its lists and returns the bounds of the stored
+                // points.
                 if (CountryGEOFileLoaded)
                 {
+                    foreach (ArrayList polygon in CountryPolygonArray)
+                    {
+                        foreach (PointF point in polygon)
+                        {
+                            pMinLat = Math.Min(pMinLat, point.Y);
+                            pMaxLat = Math.Max(pMaxLat, point.Y);
+                            pMinLong = Math.Min(pMinLong, point.X);
+                            pMaxLong = Math.Max(pMaxLong, point.X);
+                        }
+                    }
                     return;
                 }
+
+                CountryPolygonArray.Clear();
+                PolygonPointsArray.Clear();
 
                 foreach (string line in File.ReadAllLines(pFile))
                 {
@@ -185,6 +195,12 @@ namespace AWBCelestialSphere
                         CountryPolygonArray.Add(PolygonPointsArray);
                         PolygonPointsArray = new ArrayList();
                     }
+                }
+
+                if (PolygonPointsArray.Count > 0)
+                {
+                    CountryPolygonArray.Add(PolygonPointsArray);
+                    PolygonPointsArray = new ArrayList();
                 }
 
                 CountryGEOFileLoaded = true;
