@@ -202,7 +202,7 @@ namespace AWBCelestialSphere
             txtTilt.Text = Math.Abs(GlobeTilt).ToString(CultureInfo.InvariantCulture) + GlobeStaticGlobals.DegreeChar;
 
             // Create new bitmap and a graphics object to draw into it
-            GlobeStaticGlobals.bmp = new Bitmap(Width, Height);
+            GlobeStaticGlobals.bmp = new Bitmap(pic.Width, pic.Height);
 
             GlobeStaticGlobals.mGraphics = Graphics.FromImage(GlobeStaticGlobals.bmp);
             GlobeStaticGlobals.mGraphics.Clear(Color.Black);
