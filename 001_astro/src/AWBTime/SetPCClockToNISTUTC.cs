@@ -27,7 +27,7 @@ namespace AWBTime
         };
 
         [DllImport("Kernel32.dll")]
-        private static extern bool SetLocalTime(ref SYSTEMTIME time);
+        private static extern bool SetSystemTime(ref SYSTEMTIME time);
 
         public static bool SetPCDateTimeUTC (DateTime pNISTDateTimeUTC)
             {
@@ -52,7 +52,7 @@ namespace AWBTime
 
                     // attempt to set computer clock
 
-                    bool lSetTime = SetLocalTime(ref dt);     // normally returns true ONLY if run as Administrator.
+                    bool lSetTime = SetSystemTime(ref dt);     // normally returns true ONLY if run as Administrator.
 
                     bool lRetVal;
                     // A false result means the OS refused the change, so the user is told and
