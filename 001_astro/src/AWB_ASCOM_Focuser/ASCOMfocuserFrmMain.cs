@@ -239,8 +239,8 @@ namespace AWB_ASCOM_Focuser
 				if (pDirection == moveDirection.moveSpecified)  // move to a specified position
 				{
 					// Current position minus target. For example, at 5000 with a target of 3000
-					// this gives 2000. It is the amount checked for confirmation, and the step
-					// delta sent to a relative focuser.
+					// this gives 2000. It is the amount checked for confirmation, and its
+					// negation is the step delta sent to a relative focuser.
 					var requestedPosition = Focusers.foc.Position - pAmount;		// delta needs to be reverted due to the way 
 					if (GetMoveConfirmation(requestedPosition))         // confirm large move
 					{
@@ -251,7 +251,7 @@ namespace AWB_ASCOM_Focuser
 						}
 						else
 						{
-							await Focusers.foc.MoveAsync(requestedPosition);
+							await Focusers.foc.MoveAsync(-requestedPosition);
 						}
 						// The await hands the UI thread back during the move, so a click on the
 						// cancel button can set this flag before the move completes.
