@@ -17,7 +17,8 @@ namespace AWB_Plate_Solver
             for (int i = 0; i < pImgData.Length; i++) if (pImgData[i] < minValue) minValue = pImgData[i];
 
             // Returns the span of the data divided by the bin width; an interquartile range of 0
-            // gives a bin width of 0.
+            // gives a bin width of 0, in which case the default bin count is used.
+            if (binWidth == 0) return pDefaultBins;
             return (int)Math.Ceiling((maxValue - minValue) / (decimal)binWidth);
         }
 
@@ -26,8 +27,8 @@ namespace AWB_Plate_Solver
             int iqr = IQR(pDataSet);
 
             double fractionalFullRange = Math.Pow(pDataSet.Length, 1.0/3);
-            // The width grows with the cube root of the count rather than shrinking with it.
-            return (int)(2d*iqr * fractionalFullRange);
+            // The width shrinks with the cube root of the count.
+            return (int)(2d*iqr / fractionalFullRange);
         }
 
 
