@@ -6,7 +6,7 @@
 // computed from the pointing the file's own header gives, in this order: a celestial WCS (CRVAL1/2 with
 // CRPIX1/2 and CD1_1..CD2_2 or CDELT1/2 and CROTA2, projected to the image centre), RA/DEC, OBJCTRA/OBJCTDEC.
 // As the caller's comments say, -ra/-spd are only hints and are not used when a file is given.
-// Nothing is written to standard output (the caller redirects it and never reads it). Exit code 0 when
+// Nothing is written to standard output (the caller redirects it and reads it to the end). Exit code 0 when
 // solved, 1 when not.
 using System;
 using System.Collections.Generic;

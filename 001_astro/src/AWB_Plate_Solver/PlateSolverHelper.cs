@@ -37,7 +37,11 @@ namespace AWB_Plate_Solver
                 };
                 // Blocks until the tool exits with no timeout; the result files are only read
                 // after this returns.
-                Process.Start(processInfo).WaitForExit();
+                using (Process process = Process.Start(processInfo))
+                {
+                    process.StandardOutput.ReadToEnd();
+                    process.WaitForExit();
+                }
                 // The log file is only written when "-log" is among the parameters, so without it
                 // a placeholder message is reported instead.
                 if (pAstapParams.Contains("-log"))
