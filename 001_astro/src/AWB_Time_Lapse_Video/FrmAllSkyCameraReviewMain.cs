@@ -744,6 +744,12 @@ namespace AWB_Time_Lapse_Video
 
             foreach (string fileName in InputImageFilesList)
             {
+                if (worker.CancellationPending)
+                {
+                    e.Cancel = true;
+                    return;
+                }
+
                 // Declare file info
                 string lComment = "";
                 long lFileSize = 0;
@@ -999,6 +1005,9 @@ namespace AWB_Time_Lapse_Video
 
             if (e.Cancelled)
             {
+                // Cleared here on the UI thread, after the progress texts the worker queued, which
+                // read the list's length.
+                gImageFileList = null;
                 txtFileSummary.Text = "File checking was cancelled.";
                 progressBar.Value = 0;
 
