@@ -33,6 +33,12 @@ namespace AstroCS.Tests
                 frmPreferences pref = OpenFromTheMenu();
                 Answering<frmCities>(() => pref._btnSelectLatLongByCity.PerformClick(), cities =>
                 {
+                    // Places less than a degree west of Greenwich or south of the equator keep their sign.
+                    string Shown(string pCity, string pColumn) => cities.grdCities.Rows.Cast<DataGridViewRow>().Single(r => ((cityList)r.DataBoundItem).city == pCity).Cells[pColumn].FormattedValue.ToString();
+                    cities.cbCountry.SelectedItem = "United Kingdom";
+                    Assert.StartsWith("-000", Shown("London", "longitudeStr"));
+                    cities.cbCountry.SelectedItem = "Ecuador";
+                    Assert.StartsWith("-00", Shown("Quito", "latitudeStr"));
                     cities.cbCountry.SelectedItem = "Australia";
                     DataGridViewRow row = cities.grdCities.Rows.Cast<DataGridViewRow>().Single(r => ((cityList)r.DataBoundItem).city == "Brisbane");
                     cities.grdCities.CurrentCell = row.Cells[0];

@@ -349,7 +349,7 @@ namespace astro
             int whole = 0, minutes = 0;
             double seconds = 0.0;
             gCalc.DecimalToHMS(pValue, ref whole, ref minutes, ref seconds);
-            return whole.ToString("00", CultureInfo.InvariantCulture) + ":" + minutes.ToString("00", CultureInfo.InvariantCulture);
+            return (pValue < 0 ? "-" : "") + Math.Abs(whole).ToString("00", CultureInfo.InvariantCulture) + ":" + minutes.ToString("00", CultureInfo.InvariantCulture);
         }
 
         /// <summary>

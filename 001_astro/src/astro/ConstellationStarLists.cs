@@ -315,11 +315,13 @@ namespace astro
 			calc.DecimalToHMS(ra / 15d, ref hr, ref min, ref sec);
 			calc.DecimalToHMS(dec, ref deg, ref amin, ref asec);
 			raStr = hr.ToString("00", System.Globalization.CultureInfo.InvariantCulture) + ":" + min.ToString("00", System.Globalization.CultureInfo.InvariantCulture) + ":" + sec.ToString("00", System.Globalization.CultureInfo.InvariantCulture);
-			decStr = deg.ToString("00", System.Globalization.CultureInfo.InvariantCulture) + ":" + amin.ToString("00", System.Globalization.CultureInfo.InvariantCulture) + ":" + asec.ToString("00", System.Globalization.CultureInfo.InvariantCulture);
-			// Only non-negative declinations get a plus sign added here; negative ones rely on the
-			// minus produced by the degree formatting.
+			decStr = Math.Abs(deg).ToString("00", System.Globalization.CultureInfo.InvariantCulture) + ":" + amin.ToString("00", System.Globalization.CultureInfo.InvariantCulture) + ":" + asec.ToString("00", System.Globalization.CultureInfo.InvariantCulture);
+			// The sign is taken from the declination itself, so values between -1 and 0 degrees
+			// keep their minus.
 			if (dec >= 0d) {
 				decStr = "+" + decStr;
+			} else {
+				decStr = "-" + decStr;
 			}
 			
 		}
@@ -389,9 +391,9 @@ namespace astro
 			calc.DecimalToHMS(plongitude, ref deg, ref min, ref sec);
 			// The format pads longitude to three digits and latitude to two, always with an
 			// explicit sign.
-			longitudeStr = deg.ToString("+000;-000", System.Globalization.CultureInfo.InvariantCulture) + globalConsts.gDeg + " " + min.ToString("00", System.Globalization.CultureInfo.InvariantCulture) + "\' " + sec.ToString("00", System.Globalization.CultureInfo.InvariantCulture) + "\"";
+			longitudeStr = (plongitude < 0d ? "-" : "+") + Math.Abs(deg).ToString("000", System.Globalization.CultureInfo.InvariantCulture) + globalConsts.gDeg + " " + min.ToString("00", System.Globalization.CultureInfo.InvariantCulture) + "\' " + sec.ToString("00", System.Globalization.CultureInfo.InvariantCulture) + "\"";
 			calc.DecimalToHMS(platitude, ref deg, ref min, ref sec);
-			latitudeStr = deg.ToString("+00;-00", System.Globalization.CultureInfo.InvariantCulture) + globalConsts.gDeg + " " + min.ToString("00", System.Globalization.CultureInfo.InvariantCulture) + "\' " + sec.ToString("00", System.Globalization.CultureInfo.InvariantCulture) + "\"";
+			latitudeStr = (platitude < 0d ? "-" : "+") + Math.Abs(deg).ToString("00", System.Globalization.CultureInfo.InvariantCulture) + globalConsts.gDeg + " " + min.ToString("00", System.Globalization.CultureInfo.InvariantCulture) + "\' " + sec.ToString("00", System.Globalization.CultureInfo.InvariantCulture) + "\"";
 		}
 		
 	}

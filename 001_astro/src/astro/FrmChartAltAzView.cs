@@ -942,7 +942,7 @@ namespace astro
                 // RA is split into hours and minutes for display, while declination is shown in
                 // signed degrees and minutes.
                 gCalc.DecimalToHMS(lRA, ref lHrs, ref lMins, ref lTimeAdjust);
-                txtRADec.Text = lHrs.ToString("00", CultureInfo.InvariantCulture) + ":" + lMins.ToString("00", CultureInfo.InvariantCulture) + " / " + (h).ToString("+00;-00", CultureInfo.InvariantCulture) + ":" + m.ToString("00", CultureInfo.InvariantCulture);
+                txtRADec.Text = lHrs.ToString("00", CultureInfo.InvariantCulture) + ":" + lMins.ToString("00", CultureInfo.InvariantCulture) + " / " + (lDec < 0 ? "-" : "+") + Math.Abs(h).ToString("00", CultureInfo.InvariantCulture) + ":" + m.ToString("00", CultureInfo.InvariantCulture);
             }
             catch (Exception ex)
             {

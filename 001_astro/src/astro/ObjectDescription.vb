@@ -106,10 +106,12 @@ Public Class ObjectDescription
                     pra = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(doubleStars(i).Dec, deg, min, sec)
                     pdec = deg.ToString("00") & ":" & min.ToString("00")
-                    ' Here the sign comes from the catalogue's DecSign field, not from deg. Only
-                    ' "+" is added; any minus sign has to come from deg's own formatting.
+                    ' Here the sign comes from the catalogue's DecSign field, not from deg. A minus
+                    ' comes from deg's own formatting, or is added here when deg is 0.
                     If (doubleStars(i).DecSign = "+") Then
                         pdec = "+" & pdec
+                    ElseIf deg = 0 Then
+                        pdec = "-" & pdec
                     End If
 
                     Exit Select
@@ -221,9 +223,11 @@ Public Class ObjectDescription
                     pra = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(stars.pos(i).Dec, deg, min, sec)
                     pdec = deg.ToString("00") & ":" & min.ToString("00")
-                    ' As with double stars, the sign comes from DecSign, and only "+" is added.
+                    ' As with double stars, the sign comes from DecSign.
                     If (stars.pos(i).DecSign = "+") Then
                         pdec = "+" & pdec
+                    ElseIf deg = 0 Then
+                        pdec = "-" & pdec
                     End If
 
                     Exit Select
@@ -245,6 +249,8 @@ Public Class ObjectDescription
                     pdec = deg.ToString("00") & ":" & min.ToString("00")
                     If variableStars.pos(i).DecSign = "+" Then
                         pdec = "+" & pdec
+                    ElseIf deg = 0 Then
+                        pdec = "-" & pdec
                     End If
                     Exit Select
                 ' An unknown type gets "?" for both coordinate strings, while both doubles stay 0.

@@ -163,12 +163,8 @@ Public Class PPMList
         decimalToHMS(dec, decDegs, decMins, secs)
         ' raMins is a Single, and "00" rounds it to whole minutes in the text.
         raStr = Format(raHrs, "00") & ":" & Format(raMins, "00")
-        decStr = Format(decDegs, "00") & ":" & Format(decMins, "00")
-        ' Only a non-negative dec gets a "+" here. For dec below zero the text carries whatever
-        ' sign Format gives decDegs.
-        If dec >= 0 Then
-            decStr = "+" & decStr
-        End If
+        ' The sign is taken from dec itself, so a dec between -1 and 0 keeps its minus.
+        decStr = If(dec < 0, "-", "+") & Format(Math.Abs(decDegs), "00") & ":" & Format(decMins, "00")
     End Sub
 End Class
 End Namespace

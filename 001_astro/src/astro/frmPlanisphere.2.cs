@@ -83,7 +83,7 @@ public partial class frmPlanisphere : Form
             calc.DecimalToHMS(ra, ref raHr, ref raMin, ref sec);
             txtRADec.Text = raHr.ToString("00", CultureInfo.InvariantCulture) + ":" +
                             raMin.ToString("00", CultureInfo.InvariantCulture) + " / " +
-                            decDeg.ToString("+00;-00", CultureInfo.InvariantCulture) + ":" +
+                            (dec < 0 ? "-" : "+") + Math.Abs(decDeg).ToString("00", CultureInfo.InvariantCulture) + ":" +
                             decMin.ToString("00", CultureInfo.InvariantCulture);
             // The current object is cleared before the hit test, so a stale selection never
             // survives a move onto empty sky.
@@ -712,7 +712,7 @@ public partial class frmPlanisphere : Form
             allChartObjects = currentDSOobject.setSunValues(CatalogueType.Sun, sunX, sunY, "Sun",
                 RAhr.ToString("00", CultureInfo.InvariantCulture) + ":" +
                 RAmin.ToString("00", CultureInfo.InvariantCulture),
-                DecDeg.ToString("00", CultureInfo.InvariantCulture) + ":" +
+                (Dec < 0 ? "-" : "") + Math.Abs(DecDeg).ToString("00", CultureInfo.InvariantCulture) + ":" +
                 DecMin.ToString("00", CultureInfo.InvariantCulture),
                 "Sun Rise: " + sun.HorizonSunRise.eventTimeStr + ", set: " + sun.HorizonSunSet.eventTimeStr,
                 "-26.74", "31'27 - 32'32", "", RA, Dec);

@@ -313,7 +313,7 @@ namespace astro
                                     calc.DecimalToHMS(deg, ref hr2, ref mn2, ref sec2);
                                     // The comet's name fills both name fields, and the raw RA and
                                     // declination are kept alongside the formatted text.
-                                    chartObject = currentDSOobject.setCometValues(ChartObjectsDataSets.CatalogueType.Comet, cometDispX, cometDispY, cometRow.DesignationAndName, ihr1.ToString("00") + ":" + imn1.ToString("00"), hr2.ToString("00") + ":" + mn2.ToString("00"), cometRow.DesignationAndName, "", "", "", raHr, deg);
+                                    chartObject = currentDSOobject.setCometValues(ChartObjectsDataSets.CatalogueType.Comet, cometDispX, cometDispY, cometRow.DesignationAndName, ihr1.ToString("00") + ":" + imn1.ToString("00"), (deg < 0 ? "-" : "") + Math.Abs(hr2).ToString("00") + ":" + mn2.ToString("00"), cometRow.DesignationAndName, "", "", "", raHr, deg);
                                     gChartObjects.Add(chartObject);
 
                                     // write name next to comet
@@ -535,7 +535,7 @@ namespace astro
                 // text, in the same way as for comets.
                 calc.DecimalToHMS(ra, ref hr1, ref mn1, ref sec1);
                 calc.DecimalToHMS(dec, ref hr2, ref mn2, ref sec2);
-                chartObject = currentDSOobject.setMoonValues(ChartObjectsDataSets.CatalogueType.Moon, xPos, yPos, "Moon", hr1.ToString("00") + ":" + mn1.ToString("00"), hr2.ToString("00") + ":" + mn2.ToString("00"), moonData.riseSetEvents.pMoonRiseSetMsg + "  Phase: " + System.Convert.ToInt32(moonData.phasePcnt) + "%", "", "", "", ra, dec);
+                chartObject = currentDSOobject.setMoonValues(ChartObjectsDataSets.CatalogueType.Moon, xPos, yPos, "Moon", hr1.ToString("00") + ":" + mn1.ToString("00"), (dec < 0 ? "-" : "") + Math.Abs(hr2).ToString("00") + ":" + mn2.ToString("00"), moonData.riseSetEvents.pMoonRiseSetMsg + "  Phase: " + System.Convert.ToInt32(moonData.phasePcnt) + "%", "", "", "", ra, dec);
                 gChartObjects.Add(chartObject);
             }
             catch (Exception ex)
