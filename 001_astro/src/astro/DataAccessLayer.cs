@@ -3056,7 +3056,7 @@ public class DataAccessLayer
             // come before all numbers.
             foreach (DataRow row in pDt.Rows)
             {
-                if (row[pColName].ToString().Trim().Length == 0) row[pColName] = null;
+                if (row[pColName].ToString().Trim().Length == 0) row[pColName] = DBNull.Value;
             }
             dt = pDt.Clone();
             dt.Columns[pColName].DataType = Type.GetType("System.Single");
