@@ -56,6 +56,10 @@ namespace AstroCS.Tests
                 Assert.True(times.Success, screen.txtSunRiseSet.Text);
                 Assert.InRange(Minutes(times, 1) - (4 * 60 + 43), -2, 2);
                 Assert.InRange(Minutes(times, 3) - (21 * 60 + 21), -2, 2);
+                // Day 21's bar stands 30 + 20 x 23 = 490 pixels in; just to its right is still day 21.
+                typeof(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic | BindingFlags.Instance)
+                    .Invoke(screen.picSun, new object[] { new MouseEventArgs(MouseButtons.None, 0, 498, 100, 0) });
+                Assert.StartsWith(new DateTime(2024, 6, 21).ToLongDateString(), screen.txtSunRiseSet.Text);
 
                 // Full moon was on 22 June 2024 at 01:08 UT, so the moon of 21 June is almost full
                 // and up through the short night.

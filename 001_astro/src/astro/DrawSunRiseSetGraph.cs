@@ -131,10 +131,10 @@ namespace astro
 				
 				// The x spacing is the one from the last draw, so the chart must be drawn for this
 				// month before lookups are meaningful.
-				var day = (int)Math.Round((double)pX / mSunDayXAxisSpacing);
+				var day = (int)Math.Round((double)(pX - mMargin) / mSunDayXAxisSpacing) + 1;
 			// Rounding can give day 0 near the left edge or a day past the month near the right,
 			// so the result is clamped to 1 through the last day.
-			day = Convert.ToInt32((day == 0) ? 1 : day);
+			day = Convert.ToInt32((day < 1) ? 1 : day);
 			day = Convert.ToInt32((day > mLastDay) ? mLastDay : day);
 			
 			var date = new DateTime(pDate.Year, pDate.Month, day);
