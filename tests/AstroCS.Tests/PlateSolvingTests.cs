@@ -303,6 +303,11 @@ namespace AstroCS.Tests
                     said.Clear();
                     Click(solve, "BtnSync");
                     Assert.Equal(new[] { "Sync to RA " + solvedRA + " Dec 40:30:00?", "Sync successfull." }, said);
+
+                    // A file that fails to read leaves the image shown.
+                    file[0] = notFits;
+                    Click(solve, "button1");
+                    Assert.Equal(60, (int)solve.Invoke((Func<int>)(() => ((PictureBox)Find(solve, "picImage")).Image.Width)));
                 }
                 finally
                 {

@@ -109,9 +109,8 @@ namespace AWB_Plate_Solver
                 if (fh.CheckFITSFile(pFilename))
                 {
                     Cursor.Current = Cursors.WaitCursor;
-                    // The old bitmaps are released before the new file is read, so a failed load
-                    // leaves them disposed.
-                    Imagebitmap?.Dispose();
+                    // The old histogram is released before the new file is read; the old image is
+                    // released by RenderImage once a new one is made, so a failed load leaves it intact.
                     Histogrambitmap?.Dispose();
 
                     fitsFileContents = File.ReadAllBytes(pFilename);

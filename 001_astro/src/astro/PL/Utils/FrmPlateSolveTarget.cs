@@ -156,9 +156,9 @@ namespace astro.PL.Utils
         {
             try
             {
-                // The previous bitmaps are freed before a new read, so repeated browsing does not
-                // accumulate image memory.
-                fth.Imagebitmap?.Dispose();
+                // The previous histogram is freed before a new read, and the previous image once the
+                // new one is made, so repeated browsing does not accumulate image memory and a file
+                // that fails to read leaves the shown image in place.
                 fth.Histogrambitmap?.Dispose();
                 fth.stretchMode = FitsHelper.StretchModeType.linear;
 
