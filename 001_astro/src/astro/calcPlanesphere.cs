@@ -83,11 +83,11 @@ namespace astro
         {
             try
             {
-                // The result is not normalised. A negative difference is returned as it is, and a
-                // difference above 180 is folded to 360 minus the difference with pSpan360 set.
+                // The result is not normalised. A negative difference down to -180 is returned as it is, and a
+                // difference whose size is above 180 is folded to 360 minus that size with pSpan360 set.
                 // For example, 350 and 10 gives 20 with span true.
                 int degrees = pAngle1 - pAngle2;
-                if (degrees <= 180)
+                if (degrees <= 180 && degrees >= -180)
                 {
                     pSpan360 = false;
                     return degrees;
@@ -95,7 +95,7 @@ namespace astro
                 else
                 {
                     pSpan360 = true;
-                    return 360 - degrees;
+                    return 360 - Math.Abs(degrees);
                 }
             }
             catch (Exception ex)

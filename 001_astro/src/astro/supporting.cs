@@ -437,11 +437,11 @@ namespace astro
                     increaseDecrease =- 1;
                 }
                 // When the path between the two azimuths crosses north (degreesBewteen reported a
-                // wrap), the step is forced to -1 so the walk goes down through 0 instead of the
-                // long way round.
-                if (wrappEndpoint & endAz < endBottomAz)
+                // wrap), the step is reversed so the walk goes through 0 instead of the long way
+                // round.
+                if (wrappEndpoint)
                 {
-                    increaseDecrease = -1;
+                    increaseDecrease = -increaseDecrease;
                 }
                 currentAz = endAz;
                 for ( i = 0, toBound = missingCountEnd; i <= toBound; i++)
@@ -476,9 +476,9 @@ namespace astro
                 {
                     increaseDecrease = -1;
                 }
-                if (wrappsamepoint & startBottomAz < startAz)
+                if (wrappsamepoint)
                 {
-                    increaseDecrease = -1;
+                    increaseDecrease = -increaseDecrease;
                 }
                 currentAz = startBottomAz;
                 for (i = 0, toBound = missingCount; i <= toBound; i++)
