@@ -47,6 +47,26 @@ namespace AstroCS.Tests
                     display.Invoke(clocks, null);
                     Assert.InRange(int.Parse(Text(clocks, "txtLST").Substring(6), CultureInfo.InvariantCulture), 0, 59);
                 }
+                // A zone half an hour off the whole hours (India, +05:30) shows the same universal time.
+                string machineZone = Environment.GetEnvironmentVariable("TZ");
+                Environment.SetEnvironmentVariable("TZ", "Asia/Kolkata");
+                TimeZoneInfo.ClearCachedData();
+                try
+                {
+                    settings.UserTZID = TimeZoneInfo.Local.Id;
+                    settings.Save(globalConsts.MySettingsFile);
+                    globalSettings.InitGlobals();
+                    display.Invoke(clocks, null);
+                    Assert.InRange(Math.Abs(Seconds(Text(clocks, "txtUT")) - Seconds(DateTime.UtcNow.ToString("HH:mm:ss", CultureInfo.InvariantCulture))), 0, 2);
+                }
+                finally
+                {
+                    Environment.SetEnvironmentVariable("TZ", machineZone);
+                    TimeZoneInfo.ClearCachedData();
+                    settings.UserTZID = TimeZoneInfo.Local.Id;
+                    settings.Save(globalConsts.MySettingsFile);
+                    globalSettings.InitGlobals();
+                }
                 chart.Close();
                 globalSettings.StarChartsShowClocks = false;
 

@@ -287,6 +287,8 @@ public class AWBTimeFrmMain : System.Windows.Forms.Form
 			// Calculate the LST
 			string LocalDevice_strUTC = DateTime.Now.ToUniversalTime().ToString("HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture);
 			string LocalDevice_strST = DateTime.Now.ToUniversalTime().ToString("HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture);
+			// The whole hours of the zone are passed as LocalTZ; the rest of the offset is taken off here.
+			LocalDevice_decHr -= astro.globalSettings.@UserTZ.TotalHours - LocalTZ;
 			lst.ConvertLocalTimeToLST(localDST, LocalTZ, LocalDevice_longitude, LocalDevice_T, LocalDevice_M, LocalDevice_Y, LocalDevice_decHr, ref LocalDevice_HA, ref LocalDevice_UTCH, ref LocalDevice_LST);
 			// The hour, minute and second variables are overwritten here with the LST parts. The
 			// device values are not read again.

@@ -76,6 +76,8 @@ namespace astro
                 // Get our local time as decimal.
 
                 LocalTime = calc.HmsToDecimal(hour, minute, second);
+                // The whole hours of the zone are passed as userTZ; the rest of the offset is taken off here.
+                LocalTime -= globalSettings.UserTZ.TotalHours - userTZ;
 
                 lst.ConvertLocalTimeToLST(DaylightSavings, userTZ, userLong, day, month, year, LocalTime, ref UT, ref GST, ref LST);
 
