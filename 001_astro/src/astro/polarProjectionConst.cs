@@ -69,9 +69,9 @@ namespace astro {
                         int idx;
                         double RA;
                         int D;
-                        // Declination rings step by hrs degrees from startDec. The endDec ring is
-                        // reached only when the span is a multiple of hrs.
-                        for (D = pCurrConst.startDec; D <= pCurrConst.endDec; D += hrs) { //Hr
+                        // Declination rings step by hrs degrees from startDec. The last step is
+                        // clamped to endDec, so the endDec ring is always reached.
+                        for (D = pCurrConst.startDec; D <= pCurrConst.endDec; D = (D < pCurrConst.endDec && D + hrs > pCurrConst.endDec) ? pCurrConst.endDec : D + hrs) { //Hr
                             points = new Point[columnCount + 1];
                             idx = 0;
                             RA = pCurrConst.startRA;
@@ -109,11 +109,11 @@ namespace astro {
 
                                 points[idx] = new Point(x, y);
                                 idx += 1;
-                                RA += degCoarse / 60d;
+                                RA = pCurrConst.startRA + (i + 1) * degCoarse / 60d;
                                 // Keeps RA in 0..24 after crossing 0 h, so the later equality
                                 // checks against endRA can match.
                                 if (RA >= 24d)
-                                    RA = 0;
+                                    RA -= 24d;
                             }
                             // The top and bottom rings are always drawn as the chart border,
                             // whether or not grid lines are on.
@@ -151,9 +151,9 @@ namespace astro {
                                 }
                             }
 
-                            RA_1 += degCoarse / 60d;
+                            RA_1 = pCurrConst.startRA + (i + 1) * degCoarse / 60d;
                             if (RA_1 >= 24d) {
-                                RA_1 = 0;
+                                RA_1 -= 24d;
                             }
                         }
                     }
