@@ -474,18 +474,16 @@ namespace astro
                     return;
                 }
                 double ccdFOVRa, ccdFOVDec;
-                // The X setting is used for the RA offset and the Y setting for the Dec offset,
-                // whatever the local variable names suggest.
-                int ccdFOVDecArcMins = globalSettings.UCAC4showCCDFOVX;
-                int ccdFOVRaArcMins = globalSettings.UCAC4showCCDFOVY;
-                GetDateTimeLocation.CurrDateTimeLatLong dtyyyy = default;
-                dtyyyy = GetDateTimeLocation.GetCurrentDateTimeLatLong(dtpDateLocal.Value, dtpTimeLocal.Value);
+                // The X setting is used for the RA offset and the Y setting for the Dec offset.
+                int ccdFOVRaArcMins = globalSettings.UCAC4showCCDFOVX;
+                int ccdFOVDecArcMins = globalSettings.UCAC4showCCDFOVY;
+                GetDateTimeLocation.CurrDateTimeLatLong localDTLL = GetDateTimeLocation.GetCurrentDateTimeLatLong(dtpDateLocal.Value, dtpTimeLocal.Value);
 
-                var raDecResult = radec.RADecToAltAz(gCCDFOVRA, gCCDFOVDec, dtyyyy.longitudeDegrees, dtyyyy.latitudeRads, dtyyyy.localDay, dtyyyy.localMonth, dtyyyy.localYear, dtyyyy.localTime, dtyyyy.daylightSaving, dtyyyy.timeZoneHrs);
+                var raDecResult = radec.RADecToAltAz(gCCDFOVRA, gCCDFOVDec, localDTLL.longitudeDegrees, localDTLL.latitudeRads, localDTLL.localDay, localDTLL.localMonth, localDTLL.localYear, localDTLL.localTime, localDTLL.daylightSaving, localDTLL.timeZoneHrs);
                 var calcPlanesphereXYfromAltAZResult = calcPlanesphereXYfromAltAZ(raDecResult.Alt, raDecResult.Az);
                 // The width in arcminutes is turned into hours of RA: divide by 60 for degrees and
                 // by 15 for hours, so 60 arcminutes gives 1/15 hour, or 4 minutes of RA.
-                ccdFOVRa = gCCDFOVRA + (ccdFOVDecArcMins / 60.0d / 15.0d);
+                ccdFOVRa = gCCDFOVRA + (ccdFOVRaArcMins / 60.0d / 15.0d);
                 // RA is kept inside the 0 to 24 hour range by wrapping; 23.95 h plus 0.1 h becomes
                 // 0.05 h.
                 if (ccdFOVRa > 24.0d)
@@ -493,11 +491,11 @@ namespace astro
                     ccdFOVRa -= 24.0d;
                 }
 
-                var raDecResult1 = radec.RADecToAltAz(ccdFOVRa, gCCDFOVDec, dtyyyy.longitudeDegrees, dtyyyy.latitudeRads, dtyyyy.localDay, dtyyyy.localMonth, dtyyyy.localYear, dtyyyy.localTime, dtyyyy.daylightSaving, dtyyyy.timeZoneHrs);
+                var raDecResult1 = radec.RADecToAltAz(ccdFOVRa, gCCDFOVDec, localDTLL.longitudeDegrees, localDTLL.latitudeRads, localDTLL.localDay, localDTLL.localMonth, localDTLL.localYear, localDTLL.localTime, localDTLL.daylightSaving, localDTLL.timeZoneHrs);
                 var calcPlanesphereXYfromAltAZResult1 = calcPlanesphereXYfromAltAZ(raDecResult1.Alt, raDecResult1.Az);
                 // The height in arcminutes is added to Dec directly in degrees, so 30 arcminutes
                 // adds 0.5 degrees.
-                ccdFOVDec = gCCDFOVDec + (ccdFOVRaArcMins / 60.0d);
+                ccdFOVDec = gCCDFOVDec + (ccdFOVDecArcMins / 60.0d);
                 // A declination past 90 degrees is folded back by subtracting 90, so 89.8 plus 0.5
                 // gives 0.3 degrees.
                 if (ccdFOVDec > 90.0d)
@@ -505,12 +503,12 @@ namespace astro
                     ccdFOVDec -= 90.0d;
                 }
 
-                var raDecResult2 = radec.RADecToAltAz(ccdFOVRa, ccdFOVDec, dtyyyy.longitudeDegrees, dtyyyy.latitudeRads, dtyyyy.localDay, dtyyyy.localMonth, dtyyyy.localYear, dtyyyy.localTime, dtyyyy.daylightSaving, dtyyyy.timeZoneHrs);
+                var raDecResult2 = radec.RADecToAltAz(ccdFOVRa, ccdFOVDec, localDTLL.longitudeDegrees, localDTLL.latitudeRads, localDTLL.localDay, localDTLL.localMonth, localDTLL.localYear, localDTLL.localTime, localDTLL.daylightSaving, localDTLL.timeZoneHrs);
                 var calcPlanesphereXYfromAltAZResult2 = calcPlanesphereXYfromAltAZ(raDecResult2.Alt, raDecResult2.Az);
 
                 // The fourth corner reuses the original RA with the shifted Dec, completing the
                 // rectangle in RA/Dec before it is projected.
-                var raDecResult3 = radec.RADecToAltAz(gCCDFOVRA, ccdFOVDec, dtyyyy.longitudeDegrees, dtyyyy.latitudeRads, dtyyyy.localDay, dtyyyy.localMonth, dtyyyy.localYear, dtyyyy.localTime, dtyyyy.daylightSaving, dtyyyy.timeZoneHrs);
+                var raDecResult3 = radec.RADecToAltAz(gCCDFOVRA, ccdFOVDec, localDTLL.longitudeDegrees, localDTLL.latitudeRads, localDTLL.localDay, localDTLL.localMonth, localDTLL.localYear, localDTLL.localTime, localDTLL.daylightSaving, localDTLL.timeZoneHrs);
 
                 var calcPlanesphereXYfromAltAZResult3 = calcPlanesphereXYfromAltAZ(raDecResult3.Alt, raDecResult3.Az);
                 int xD = calcPlanesphereXYfromAltAZResult3.x;
