@@ -544,8 +544,8 @@ public partial class ASCOMFilterWheelFrmMain
                 frmPreferences.BtnASCOMFilterWheel.Enabled = false;
                 // Tab indices are positional, so reordering the tabs in frmPreferences changes
                 // which page opens.
-                frmPreferences.tabPreferences.SelectedIndex = 10;
-                frmPreferences.tabControlASCOM.SelectedIndex = 1;
+                frmPreferences.tabPreferences.SelectedIndex = astro.globalConsts.gUSBASCOMTabIndex;
+                frmPreferences.tabControlASCOM.SelectedIndex = astro.globalConsts.gASCOMFilterWheelTabIndex;
                 frmPreferences.ShowDialog();
             }
             // The preferences dialog may have changed both the checkbox setting and the colours,

@@ -501,8 +501,8 @@ namespace AWB_ASCOM_Focuser
 					oPreferences.BtnASCOMFocuser.Enabled = false;	// disable this button
 					// Fixed tab indices, so reordering the tabs in frmPreferences changes which
 					// page opens.
-					oPreferences.tabPreferences.SelectedIndex = 10;
-					oPreferences.tabControlASCOM.SelectedIndex = 2; // ASCOM hardware tab
+					oPreferences.tabPreferences.SelectedIndex = globalConsts.gUSBASCOMTabIndex;
+					oPreferences.tabControlASCOM.SelectedIndex = globalConsts.gASCOMFocuserTabIndex; // ASCOM hardware tab
 					oPreferences.ShowDialog();
 				}
 			}

@@ -660,7 +660,7 @@ namespace AWB_Collimation_Aid
                 {
                     // SelectedIndex picks which tab the preferences dialog opens on. Reordering
                     // that form's tabs changes which one appears.
-                    frmPref.tabPreferences.SelectedIndex = 14;
+                    frmPref.tabPreferences.SelectedIndex = astro.globalConsts.gCollimationAidTabIndex;
                     frmPref.ShowDialog();
                     // Reloaded whatever the dialog result, so colours, labels and reticle type
                     // changed there take effect here.

@@ -1132,7 +1132,7 @@ namespace AWB_Time_Lapse_Video
                 using(astro.frmPreferences lPreferences = new())
                 {
                     // The index must stay within the number of tabs on the preferences form.
-                    lPreferences.tabPreferences.SelectedIndex = 12;
+                    lPreferences.tabPreferences.SelectedIndex = astro.globalConsts.gAllSkyCameraImageReviewTabIndex;
                     lPreferences.ShowDialog();
                 }
             }

@@ -102,9 +102,9 @@ namespace astro
             {
                 using (var f = new frmPreferences())
                 {
-                    // Tab index 7 is the preferences page this menu item opens; reordering the
-                    // tabs changes which page is shown.
-                    f.tabPreferences.SelectedIndex = 7;
+                    // The NGC best filter page is the one this menu item opens; reordering the tabs
+                    // changes which page is shown.
+                    f.tabPreferences.SelectedIndex = globalConsts.gNGCBestFilterTabIndex;
                     f.ShowDialog();
                 }
             }

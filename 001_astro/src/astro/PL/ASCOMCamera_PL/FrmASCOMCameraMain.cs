@@ -629,8 +629,8 @@ partial class FrmASCOMCameraMain : Form
           {
           // These are fixed tab indexes, so reordering the tabs in frmPreferences changes which
           // page opens here.
-          dlg.tabPreferences.SelectedIndex = 10;
-          dlg.tabControlASCOM.SelectedIndex = 3;
+          dlg.tabPreferences.SelectedIndex = globalConsts.gUSBASCOMTabIndex;
+          dlg.tabControlASCOM.SelectedIndex = globalConsts.gASCOMCameraTabIndex;
           dlg.ShowDialog();
           }
         }
