@@ -42,11 +42,11 @@ namespace AWBCelestialSphere
         private double gMouseClickGlobeLongitudeOrigin;
         private int gMouseClickGlobeTilt;
         /// <summary>
-        /// -999999 marks "no scope position". DrawAll skips the scope indicator while either value
+        /// NO_VAL marks "no scope position". DrawAll skips the scope indicator while either value
         /// holds it, and the scope timer restores it whenever ASCOM is not connected.
         /// </summary>
-        private double gASCOMalt = -999999d;
-        private double gASCOMaz = -999999d;
+        private double gASCOMalt = GlobeStaticGlobals.NO_VAL;
+        private double gASCOMaz = GlobeStaticGlobals.NO_VAL;
         private enum ModeTypes
         {
             Observer = 0,
@@ -238,7 +238,7 @@ namespace AWBCelestialSphere
                 ObsView.DrawObserverPlane(gASCOMalt, gASCOMaz, GlobeCircleDiameter, GlobeTilt, GlobeLongitudeOrigin, pic.Width, pic.Height);
 
                 // If the scope is connected and the scopes alt/az values are available then draw the directional indicator
-                if (gASCOMalt != -999999 & gASCOMaz != -999999d)
+                if (gASCOMalt != GlobeStaticGlobals.NO_VAL & gASCOMaz != GlobeStaticGlobals.NO_VAL)
                 {
                     ObsView.DrawScopeDirection(gASCOMalt, gASCOMaz, GlobeCircleDiameter, GlobeTilt, GlobeLongitudeOrigin, pic.Width, pic.Height);
                 }
@@ -528,8 +528,8 @@ namespace AWBCelestialSphere
                 {
                     tsASCOMAltAz.Text = "ASCOM not connected";
                     TsASCOMRADec.Text = "";
-                    gASCOMalt = -999999;
-                    gASCOMaz = -999999;
+                    gASCOMalt = GlobeStaticGlobals.NO_VAL;
+                    gASCOMaz = GlobeStaticGlobals.NO_VAL;
                 }
             }
             catch (Exception ex)

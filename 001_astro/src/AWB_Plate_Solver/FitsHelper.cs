@@ -792,10 +792,10 @@ namespace AWB_Plate_Solver
 
                 // The total is rounded up to a whole number of blocks; for example 100 x 100 gives
                 // 2880 + 20000 = 22880, padded to 23040.
-                int fileBytes = (int)(2880 + npixels * 2);
-                int ExtraBytes = fileBytes % 2880;
+                int fileBytes = (int)(HDUsize + npixels * 2);
+                int ExtraBytes = fileBytes % HDUsize;
                 if (ExtraBytes > 0)
-                    fileBytes = fileBytes + 2880 - (ExtraBytes);
+                    fileBytes = fileBytes + HDUsize - (ExtraBytes);
                 byte[] fitsbin = new byte[fileBytes];
 
                 string s = "SIMPLE  = T";
@@ -887,7 +887,7 @@ namespace AWB_Plate_Solver
                     }
 
                 // put the image into the fitsbin passed back to the requesting module
-                for (int i = HDUsize; i < (2880 + i2); i++)
+                for (int i = HDUsize; i < (HDUsize + i2); i++)
                     fitsbin[i] = pixelValues[i - HDUsize];
 
                 string savepath = Path.Combine(pFITSFileLocation, pFileName);

@@ -115,7 +115,7 @@ public partial class FrmChartAltAzView : Form
                     {
                         // The magnitude is rounded to a whole number before drawing, so for
                         // example a 6.6 star is drawn as a 7.
-                        gdco.DrawDSO(DrawConstObject.DSOCatalogue.dsoG2V, "G2V", false, lLocalX, lLocalY, (float)(int)Math.Round(ChartObjectsDataSets.G2VStars[i].Mag), -99, "");
+                        gdco.DrawDSO(DrawConstObject.DSOCatalogue.dsoG2V, "G2V", false, lLocalX, lLocalY, (float)(int)Math.Round(ChartObjectsDataSets.G2VStars[i].Mag), DrawConstObject.NO_MAG, "");
 
                         o = currentDSOobject.setValues(ChartObjectsDataSets.CatalogueType.catG2V, i, lLocalX, lLocalY);
                         gChartObjects.Add(o);

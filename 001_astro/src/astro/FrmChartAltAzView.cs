@@ -38,9 +38,9 @@ namespace astro
                     return;
                 }
                 // The date range is limited to the years 1900 to 2100.
-                if (dtpDateLocal.Value.Year < 1900 | dtpDateLocal.Value.Year > 2100)
+                if (dtpDateLocal.Value.Year < globalConsts.MINDATE | dtpDateLocal.Value.Year > globalConsts.MAXDATE)
                 {
-                    AwbMsg.MsgOK("Date must be between years " + 1900.ToString(CultureInfo.InvariantCulture) + " and " + 2100.ToString(CultureInfo.InvariantCulture));
+                    AwbMsg.MsgOK("Date must be between years " + globalConsts.MINDATE.ToString(CultureInfo.InvariantCulture) + " and " + globalConsts.MAXDATE.ToString(CultureInfo.InvariantCulture));
                     return;
                 }
                 FieldValidation.UtlChangeCursor(0);

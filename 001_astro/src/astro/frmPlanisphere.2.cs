@@ -207,12 +207,12 @@ public partial class frmPlanisphere : Form
         try
         {
             gGraphics.AwbClear(globalSettings.ColourChartBackground);
-            // The radius comes from the virtual size along the bitmap's shorter side, minus a 60
-            // px margin for compass and tick labels. For example, a virtual height of 1000 gives a
-            // radius of 440.
+            // The radius comes from the virtual size along the bitmap's shorter side, minus the 60
+            // px gPlanesphereMargin for compass and tick labels. For example, a virtual height of
+            // 1000 gives a radius of 440.
             gPlanesphereRadius = gBmp.Height < gBmp.Width
-                ? (int)Math.Round((double)gBitmapVirtualSize.Y / 2.0 - 60.0)
-                : (int)Math.Round((double)gBitmapVirtualSize.X / 2.0 - 60.0);
+                ? (int)Math.Round((double)gBitmapVirtualSize.Y / 2.0 - gPlanesphereMargin)
+                : (int)Math.Round((double)gBitmapVirtualSize.X / 2.0 - gPlanesphereMargin);
             gGraphics.AwbDrawCircle(gPlanesphereCp.X, gPlanesphereCp.Y, gPlanesphereRadius,
                 globalSettings.ColourChartGridAxisLines, DashStyle.Solid);
         }

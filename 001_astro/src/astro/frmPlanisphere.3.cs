@@ -280,10 +280,10 @@ namespace astro
                                 // daylight saving flag before the dates fed to the comet
                                 // calculation are taken from it.
                                 DateTime selectedUtcDateTime = calc.LocalToUTC(selectedLocalDateTime, Convert.ToDouble(localDTLL.timeZoneHrs), localDTLL.daylightSaving);
-                                earthJD = selectedUtcDateTime.Day + ((selectedUtcDateTime.Hour * gPlanesphereMargin) + selectedUtcDateTime.Minute) / 1440.0;
+                                earthJD = selectedUtcDateTime.Day + ((selectedUtcDateTime.Hour * 60) + selectedUtcDateTime.Minute) / 1440.0;
                                 earthM = selectedUtcDateTime.Month;
                                 earthY = selectedUtcDateTime.Year;
-                                secondJD = selectedUtcDateTime.Day + ((selectedUtcDateTime.Hour * gPlanesphereMargin) + selectedUtcDateTime.Minute) / 1440.0;
+                                secondJD = selectedUtcDateTime.Day + ((selectedUtcDateTime.Hour * 60) + selectedUtcDateTime.Minute) / 1440.0;
                                 secondM = selectedUtcDateTime.Month;
                                 secondY = selectedUtcDateTime.Year;
 
@@ -298,9 +298,9 @@ namespace astro
                                 if (alt_az.Alt > 0)
                                 {
                                     (cometDispX, cometDispY) = calcPlanesphereXYfromAltAZ(alt_az.Alt, alt_az.Az);
-                                    // Comets are drawn without size or magnitude. The -99 values
+                                    // Comets are drawn without size or magnitude. NO_MAG values
                                     // go in those arguments and the size/mag flag is forced off.
-                                    gdco.DrawDSO(DrawConstObject.DSOCatalogue.Comet, "CMT", false, cometDispX, cometDispY, -99, -99);
+                                    gdco.DrawDSO(DrawConstObject.DSOCatalogue.Comet, "CMT", false, cometDispX, cometDispY, DrawConstObject.NO_MAG, DrawConstObject.NO_MAG);
 
                                     // initialize variable new value will be reinitialized after this block
                                     // use values to draw on chart

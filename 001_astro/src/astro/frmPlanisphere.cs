@@ -46,7 +46,7 @@ namespace astro
                         // the horizon are drawn.
                         if (result.Alt > 0.0d)
                         {
-                            gdco.DrawDSO(ObneFen.DrawConstObject.DSOCatalogue.QSO, "QSR", chkDisplaySizeMagDSO.Checked, X, Y, Convert.ToSingle(ChartObjectsDataSets.brightQuasars[I].mag, System.Globalization.CultureInfo.InvariantCulture), -99, "");
+                            gdco.DrawDSO(ObneFen.DrawConstObject.DSOCatalogue.QSO, "QSR", chkDisplaySizeMagDSO.Checked, X, Y, Convert.ToSingle(ChartObjectsDataSets.brightQuasars[I].mag, System.Globalization.CultureInfo.InvariantCulture), ObneFen.DrawConstObject.NO_MAG, "");
                             chartObject = currentDSOobject.setValues(ChartObjectsDataSets.CatalogueType.QSO, I, X, Y);
                             gChartObjects.Add(chartObject);
                             // The label sits 10 pixels right of and 10 pixels above the symbol, so
@@ -192,9 +192,9 @@ namespace astro
                     int Y = xYpos.Item2;
                     if (result.Alt > 0.0d)
                     {
-                        // A radiant has no magnitude, so -99 is passed for the size values, and
+                        // A radiant has no magnitude, so NO_MAG is passed for the size values, and
                         // the size and magnitude option is off.
-                        gdco.DrawDSO(ObneFen.DrawConstObject.DSOCatalogue.MTS, "MTS", false, X, Y, -99f, -99, "");
+                        gdco.DrawDSO(ObneFen.DrawConstObject.DSOCatalogue.MTS, "MTS", false, X, Y, ObneFen.DrawConstObject.NO_MAG, ObneFen.DrawConstObject.NO_MAG, "");
                         chartObject = currentDSOobject.setValues(ChartObjectsDataSets.CatalogueType.MeteorShower, I, X, Y);
                         gChartObjects.Add(chartObject);
                         gGraphics.AWBCurrentX = chartObject.Xpos + 10;
@@ -237,7 +237,7 @@ namespace astro
                         {
                             // The magnitude is rounded to a whole number before it is passed as
                             // the symbol size. The label still shows the unrounded value.
-                            gdco.DrawDSO(ObneFen.DrawConstObject.DSOCatalogue.G2V, "G2V", false, X, Y, (float)(int)Math.Round(ChartObjectsDataSets.G2VStars[I].Mag), -99, "");
+                            gdco.DrawDSO(ObneFen.DrawConstObject.DSOCatalogue.G2V, "G2V", false, X, Y, (float)(int)Math.Round(ChartObjectsDataSets.G2VStars[I].Mag), ObneFen.DrawConstObject.NO_MAG, "");
                             chartObject = currentDSOobject.setValues(ChartObjectsDataSets.CatalogueType.G2V, I, X, Y);
                             gChartObjects.Add(chartObject);
                             gGraphics.AWBCurrentX = chartObject.Xpos + 10;
@@ -342,9 +342,9 @@ namespace astro
 
                 // Dates are limited to the years 1900 to 2100 inclusive. A date outside that range
                 // shows a message and draws nothing.
-                if (dtpDateLocal.Value.Year < 1900 | dtpDateLocal.Value.Year > 2100)
+                if (dtpDateLocal.Value.Year < globalConsts.MINDATE | dtpDateLocal.Value.Year > globalConsts.MAXDATE)
                 {
-                    AwbMsg.MsgOK("Date must be between years " + 1900.ToString(System.Globalization.CultureInfo.InvariantCulture) + " and " + 2100.ToString(System.Globalization.CultureInfo.InvariantCulture), "");
+                    AwbMsg.MsgOK("Date must be between years " + globalConsts.MINDATE.ToString(System.Globalization.CultureInfo.InvariantCulture) + " and " + globalConsts.MAXDATE.ToString(System.Globalization.CultureInfo.InvariantCulture), "");
                     return;
                 }
 

@@ -635,7 +635,7 @@ namespace astro
                 // The symbol is centred in the box. A 100 by 80 box gives a centre of (50,40).
                 CX = (int)Math.Round(this.picStarChartDSOSizeCircle.Width / 2.0);
                 CY = (int)Math.Round(this.picStarChartDSOSizeCircle.Height / 2.0);
-                this.dco.DrawDSO(DrawConstObject.DSOCatalogue.NGC_Galaxy, "GAL", true, CX, CY, -99F, -99);
+                this.dco.DrawDSO(DrawConstObject.DSOCatalogue.NGC_Galaxy, "GAL", true, CX, CY, DrawConstObject.NO_MAG, DrawConstObject.NO_MAG);
                 DeepSkyGraphics.SetGraphicsObject(bmpTempCanvas);
                 // The name sits 10 pixels right of and 7 above the centre, and the size and
                 // magnitude text 35 left of and 27 above it.

@@ -114,8 +114,8 @@ internal class DrawEarthView
 			int viewableArrayPointer = 0;
 			int viewable2ArrayPointer = 0;
 			int invisibleArrayPointer = 0;
-			// -999999 means no hidden point has been met yet on the current parallel.
-			int discontinuities = -999999;
+			// NO_VAL means no hidden point has been met yet on the current parallel.
+			int discontinuities = GlobeStaticGlobals.NO_VAL;
 
 			viewableCoOrdsArray = new Point[200];
 			viewableCoOrdsArray2 = new Point[200];
@@ -141,7 +141,7 @@ internal class DrawEarthView
 						// Facing points after the first hidden point go to the second array. A
 						// parallel that passes behind the globe and comes back out is then drawn
 						// as two curves, with no chord across the hidden side.
-						if (discontinuities == -999999) // first half of a great circle
+						if (discontinuities == GlobeStaticGlobals.NO_VAL) // first half of a great circle
 						{
 							viewableCoOrdsArray[viewableArrayPointer].X = (int)co.X;
 							viewableCoOrdsArray[viewableArrayPointer++].Y = (int)co.Y;
@@ -152,7 +152,7 @@ internal class DrawEarthView
 							viewableCoOrdsArray2[viewable2ArrayPointer++].Y = (int)co.Y;
 						}
 					}
-					if (zVal < 0 && discontinuities == -999999)
+					if (zVal < 0 && discontinuities == GlobeStaticGlobals.NO_VAL)
 					{
 						// Records where the first hidden point occurred. Only the fact that it was
 						// set is used afterwards.
@@ -169,7 +169,7 @@ internal class DrawEarthView
 				// draw.
 				if ((viewableArrayPointer > 2) | (viewable2ArrayPointer > 1))
 				{
-					if (discontinuities != -999999)
+					if (discontinuities != GlobeStaticGlobals.NO_VAL)
 					{
 						if (viewableArrayPointer > 1)
 						{
@@ -180,7 +180,7 @@ internal class DrawEarthView
 							DrawGlobeUtils.AwbDrawCurve(viewableCoOrdsArray2, Prefs.LongLatColourHemisphereFacing, viewable2ArrayPointer - 1, Prefs.LongLatHemisphereFacingLineWidth, 0f, false);
 						}
 						// The marker is also cleared here, once the split curves are drawn.
-						discontinuities = -999999;
+						discontinuities = GlobeStaticGlobals.NO_VAL;
 					}
 					else
 					{
@@ -213,7 +213,7 @@ internal class DrawEarthView
 				viewableArrayPointer = 0;
 				viewable2ArrayPointer = 0;
 				invisibleArrayPointer = 0;
-				discontinuities = -999999;
+				discontinuities = GlobeStaticGlobals.NO_VAL;
 			}
 		}
 		catch (Exception ex)
