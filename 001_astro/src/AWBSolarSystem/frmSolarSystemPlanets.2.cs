@@ -20,8 +20,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _btnCelestialEclipticAnimate != null;
-            if (flag)
+            if (_btnCelestialEclipticAnimate != null)
             {
                 // Detach before the field is overwritten. After the assignment the old button can
                 // no longer be reached, and its Click would keep calling into this form.
@@ -32,8 +31,7 @@ public partial class frmSolarSystemPlanets : Form
             // and is added once below, so Click never runs it twice. Assigning null leaves the
             // handler detached and the field empty.
             _btnCelestialEclipticAnimate = value;
-            bool flag2 = _btnCelestialEclipticAnimate != null;
-            if (flag2)
+            if (_btnCelestialEclipticAnimate != null)
             {
                 _btnCelestialEclipticAnimate.Click += btnCelestialEclipticAnimate_Click;
             }
@@ -51,8 +49,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _TmrAnimateCelestialEcliptic != null;
-            if (flag)
+            if (_TmrAnimateCelestialEcliptic != null)
             {
                 // Removing the handler neither stops nor disposes the old timer; only its ticks
                 // stop reaching this form. If it is enabled, it keeps running unless it is
@@ -61,8 +58,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _TmrAnimateCelestialEcliptic = value;
-            bool flag2 = _TmrAnimateCelestialEcliptic != null;
-            if (flag2)
+            if (_TmrAnimateCelestialEcliptic != null)
             {
                 _TmrAnimateCelestialEcliptic.Tick += TimerAnimateCelestialEcliptic_Tick;
             }
@@ -210,8 +206,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_30 != null;
-            if (flag)
+            if (_txtLabel_30 != null)
             {
                 // These three removals must match the three additions below one for one. An event
                 // added below but not removed here would stay attached to a replaced box and keep
@@ -224,8 +219,7 @@ public partial class frmSolarSystemPlanets : Form
             // As with the other setters, null detaches all three handlers, and reassigning the
             // same box does not double them.
             _txtLabel_30 = value;
-            bool flag2 = _txtLabel_30 != null;
-            if (flag2)
+            if (_txtLabel_30 != null)
             {
                 // Enter and GotFocus both fire when the box gains focus, with Enter first. Both
                 // handlers run on every focus change, and txtLabel_6_GotFocus sees whatever
@@ -246,8 +240,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_29 != null;
-            if (flag)
+            if (_txtLabel_29 != null)
             {
                 _txtLabel_29.Enter -= txtLabel_0_Enter;
                 _txtLabel_29.GotFocus -= txtLabel_6_GotFocus;
@@ -255,8 +248,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_29 = value;
-            bool flag2 = _txtLabel_29 != null;
-            if (flag2)
+            if (_txtLabel_29 != null)
             {
                 _txtLabel_29.Enter += txtLabel_0_Enter;
                 _txtLabel_29.GotFocus += txtLabel_6_GotFocus;
@@ -272,8 +264,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_28 != null;
-            if (flag)
+            if (_txtLabel_28 != null)
             {
                 _txtLabel_28.Enter -= txtLabel_0_Enter;
                 _txtLabel_28.GotFocus -= txtLabel_6_GotFocus;
@@ -281,8 +272,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_28 = value;
-            bool flag2 = _txtLabel_28 != null;
-            if (flag2)
+            if (_txtLabel_28 != null)
             {
                 _txtLabel_28.Enter += txtLabel_0_Enter;
                 _txtLabel_28.GotFocus += txtLabel_6_GotFocus;
@@ -298,8 +288,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_27 != null;
-            if (flag)
+            if (_txtLabel_27 != null)
             {
                 _txtLabel_27.Enter -= txtLabel_0_Enter;
                 _txtLabel_27.GotFocus -= txtLabel_6_GotFocus;
@@ -307,8 +296,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_27 = value;
-            bool flag2 = _txtLabel_27 != null;
-            if (flag2)
+            if (_txtLabel_27 != null)
             {
                 _txtLabel_27.Enter += txtLabel_0_Enter;
                 _txtLabel_27.GotFocus += txtLabel_6_GotFocus;
@@ -324,8 +312,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_26 != null;
-            if (flag)
+            if (_txtLabel_26 != null)
             {
                 _txtLabel_26.Enter -= txtLabel_0_Enter;
                 _txtLabel_26.GotFocus -= txtLabel_6_GotFocus;
@@ -333,8 +320,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_26 = value;
-            bool flag2 = _txtLabel_26 != null;
-            if (flag2)
+            if (_txtLabel_26 != null)
             {
                 _txtLabel_26.Enter += txtLabel_0_Enter;
                 _txtLabel_26.GotFocus += txtLabel_6_GotFocus;
@@ -350,8 +336,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_25 != null;
-            if (flag)
+            if (_txtLabel_25 != null)
             {
                 _txtLabel_25.Enter -= txtLabel_0_Enter;
                 _txtLabel_25.GotFocus -= txtLabel_6_GotFocus;
@@ -359,8 +344,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_25 = value;
-            bool flag2 = _txtLabel_25 != null;
-            if (flag2)
+            if (_txtLabel_25 != null)
             {
                 _txtLabel_25.Enter += txtLabel_0_Enter;
                 _txtLabel_25.GotFocus += txtLabel_6_GotFocus;
@@ -376,8 +360,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_24 != null;
-            if (flag)
+            if (_txtLabel_24 != null)
             {
                 _txtLabel_24.Enter -= txtLabel_0_Enter;
                 _txtLabel_24.GotFocus -= txtLabel_6_GotFocus;
@@ -385,8 +368,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_24 = value;
-            bool flag2 = _txtLabel_24 != null;
-            if (flag2)
+            if (_txtLabel_24 != null)
             {
                 _txtLabel_24.Enter += txtLabel_0_Enter;
                 _txtLabel_24.GotFocus += txtLabel_6_GotFocus;
@@ -402,8 +384,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_23 != null;
-            if (flag)
+            if (_txtLabel_23 != null)
             {
                 _txtLabel_23.Enter -= txtLabel_0_Enter;
                 _txtLabel_23.GotFocus -= txtLabel_6_GotFocus;
@@ -411,8 +392,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_23 = value;
-            bool flag2 = _txtLabel_23 != null;
-            if (flag2)
+            if (_txtLabel_23 != null)
             {
                 _txtLabel_23.Enter += txtLabel_0_Enter;
                 _txtLabel_23.GotFocus += txtLabel_6_GotFocus;
@@ -428,8 +408,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_22 != null;
-            if (flag)
+            if (_txtLabel_22 != null)
             {
                 _txtLabel_22.Enter -= txtLabel_0_Enter;
                 _txtLabel_22.GotFocus -= txtLabel_6_GotFocus;
@@ -437,8 +416,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_22 = value;
-            bool flag2 = _txtLabel_22 != null;
-            if (flag2)
+            if (_txtLabel_22 != null)
             {
                 _txtLabel_22.Enter += txtLabel_0_Enter;
                 _txtLabel_22.GotFocus += txtLabel_6_GotFocus;
@@ -454,8 +432,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_21 != null;
-            if (flag)
+            if (_txtLabel_21 != null)
             {
                 _txtLabel_21.Enter -= txtLabel_0_Enter;
                 _txtLabel_21.GotFocus -= txtLabel_6_GotFocus;
@@ -463,8 +440,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_21 = value;
-            bool flag2 = _txtLabel_21 != null;
-            if (flag2)
+            if (_txtLabel_21 != null)
             {
                 _txtLabel_21.Enter += txtLabel_0_Enter;
                 _txtLabel_21.GotFocus += txtLabel_6_GotFocus;
@@ -480,8 +456,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_20 != null;
-            if (flag)
+            if (_txtLabel_20 != null)
             {
                 _txtLabel_20.Enter -= txtLabel_0_Enter;
                 _txtLabel_20.GotFocus -= txtLabel_6_GotFocus;
@@ -489,8 +464,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_20 = value;
-            bool flag2 = _txtLabel_20 != null;
-            if (flag2)
+            if (_txtLabel_20 != null)
             {
                 _txtLabel_20.Enter += txtLabel_0_Enter;
                 _txtLabel_20.GotFocus += txtLabel_6_GotFocus;
@@ -506,8 +480,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_19 != null;
-            if (flag)
+            if (_txtLabel_19 != null)
             {
                 _txtLabel_19.Enter -= txtLabel_0_Enter;
                 _txtLabel_19.GotFocus -= txtLabel_6_GotFocus;
@@ -515,8 +488,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_19 = value;
-            bool flag2 = _txtLabel_19 != null;
-            if (flag2)
+            if (_txtLabel_19 != null)
             {
                 _txtLabel_19.Enter += txtLabel_0_Enter;
                 _txtLabel_19.GotFocus += txtLabel_6_GotFocus;
@@ -532,8 +504,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_18 != null;
-            if (flag)
+            if (_txtLabel_18 != null)
             {
                 _txtLabel_18.Enter -= txtLabel_0_Enter;
                 _txtLabel_18.GotFocus -= txtLabel_6_GotFocus;
@@ -541,8 +512,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_18 = value;
-            bool flag2 = _txtLabel_18 != null;
-            if (flag2)
+            if (_txtLabel_18 != null)
             {
                 _txtLabel_18.Enter += txtLabel_0_Enter;
                 _txtLabel_18.GotFocus += txtLabel_6_GotFocus;
@@ -558,8 +528,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_17 != null;
-            if (flag)
+            if (_txtLabel_17 != null)
             {
                 _txtLabel_17.Enter -= txtLabel_0_Enter;
                 _txtLabel_17.GotFocus -= txtLabel_6_GotFocus;
@@ -567,8 +536,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_17 = value;
-            bool flag2 = _txtLabel_17 != null;
-            if (flag2)
+            if (_txtLabel_17 != null)
             {
                 _txtLabel_17.Enter += txtLabel_0_Enter;
                 _txtLabel_17.GotFocus += txtLabel_6_GotFocus;
@@ -584,8 +552,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_16 != null;
-            if (flag)
+            if (_txtLabel_16 != null)
             {
                 _txtLabel_16.Enter -= txtLabel_0_Enter;
                 _txtLabel_16.GotFocus -= txtLabel_6_GotFocus;
@@ -593,8 +560,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_16 = value;
-            bool flag2 = _txtLabel_16 != null;
-            if (flag2)
+            if (_txtLabel_16 != null)
             {
                 _txtLabel_16.Enter += txtLabel_0_Enter;
                 _txtLabel_16.GotFocus += txtLabel_6_GotFocus;
@@ -610,8 +576,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_15 != null;
-            if (flag)
+            if (_txtLabel_15 != null)
             {
                 _txtLabel_15.Enter -= txtLabel_0_Enter;
                 _txtLabel_15.GotFocus -= txtLabel_6_GotFocus;
@@ -619,8 +584,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_15 = value;
-            bool flag2 = _txtLabel_15 != null;
-            if (flag2)
+            if (_txtLabel_15 != null)
             {
                 _txtLabel_15.Enter += txtLabel_0_Enter;
                 _txtLabel_15.GotFocus += txtLabel_6_GotFocus;
@@ -640,8 +604,7 @@ public partial class frmSolarSystemPlanets : Form
         [MethodImpl(MethodImplOptions.Synchronized)]
         set
         {
-            bool flag = _txtLabel_14 != null;
-            if (flag)
+            if (_txtLabel_14 != null)
             {
                 _txtLabel_14.Enter -= txtLabel_0_Enter;
                 _txtLabel_14.GotFocus -= txtLabel_6_GotFocus;
@@ -649,8 +612,7 @@ public partial class frmSolarSystemPlanets : Form
             }
 
             _txtLabel_14 = value;
-            bool flag2 = _txtLabel_14 != null;
-            if (flag2)
+            if (_txtLabel_14 != null)
             {
                 _txtLabel_14.Enter += txtLabel_0_Enter;
                 _txtLabel_14.GotFocus += txtLabel_6_GotFocus;

@@ -438,7 +438,6 @@ namespace astro
             try
             {
                 bool flag = true;
-                new XMLHelper();
                 var OpenFileDialog1 = new OpenFileDialog
                 {
                     Filter = "XML|*.xml",
