@@ -228,7 +228,7 @@ public class frmNISTRawDataReturn : System.Windows.Forms.Form
 		Controls.Add(lblUTCConfirmation);
 		Controls.Add(txtFormattedNISTUTCConfirmation);
 		Controls.Add(btnClose);
-		Font = new System.Drawing.Font("Microsoft Sans Serif", 9.75f, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, (byte)0);
+		Font = new System.Drawing.Font("Microsoft Sans Serif", 9.75f, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, 0);
 		FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog;
 		MaximizeBox = false;
 		MinimizeBox = false;

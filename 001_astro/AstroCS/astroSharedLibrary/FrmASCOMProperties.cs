@@ -93,7 +93,7 @@ public class FrmASCOMProperties : Form
 		ClientSize = new System.Drawing.Size(462, pListHeight + 62);
 		Controls.Add(lvProperties);
 		Controls.Add(btnClose);
-		Font = new System.Drawing.Font("Microsoft Sans Serif", 9.75f, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, (byte)0);
+		Font = new System.Drawing.Font("Microsoft Sans Serif", 9.75f, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, 0);
 		FormBorderStyle = FormBorderStyle.FixedDialog;
 		MaximizeBox = false;
 		MinimizeBox = false;

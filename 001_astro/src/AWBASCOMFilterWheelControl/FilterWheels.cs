@@ -173,7 +173,7 @@ namespace AWBASCOMFilterWheelControl
                     {
                         // The label starts at the circle's left edge, 10 px above its centre, and
                         // reads as "position: name".
-                        lg.DrawString(FilterMmatrix[lsolidFill].FilterPoisition.ToString(System.Globalization.CultureInfo.InvariantCulture) + ": " + FilterMmatrix[lsolidFill].FilterName, lScaleFont, fontFill, (float)(lx - lFilterCircleRadius), (float)(ly - 10));
+                        lg.DrawString(FilterMmatrix[lsolidFill].FilterPoisition.ToString(System.Globalization.CultureInfo.InvariantCulture) + ": " + FilterMmatrix[lsolidFill].FilterName, lScaleFont, fontFill, lx - lFilterCircleRadius, ly - 10);
                     }
                     lsolidFill += 1;
                     // Slot indices run from 1 to pNbrOfFilters and wrap back to 1. FilterMmatrix

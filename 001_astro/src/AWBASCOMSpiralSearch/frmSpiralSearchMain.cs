@@ -379,9 +379,9 @@ public partial class frmSpiralSearchMain : Form
                 // Step size scale bar (bottom).
                 gr.DrawLine(white,
                             offsetX + pEyepieceDiameter / 2f,
-                            (float)(pbSpiralGrid.Height - 20),
+                            pbSpiralGrid.Height - 20,
                             offsetX + pEyepieceDiameter / 2f + pEyepieceSpacing,
-                            (float)(pbSpiralGrid.Height - 20));
+                            pbSpiralGrid.Height - 20);
                 // The lower bar spans one spacing, centre to centre, and is labelled with the
                 // arc-minute step.
                 gr.DrawString(gSpiralEyepieceSlewStepSizeArcMins.ToString(CultureInfo.InvariantCulture) + "'",

@@ -17,7 +17,7 @@ namespace AWBSolarSystem
         {
             try
             {
-                if (((object)pGrd == null))
+                if ((pGrd == null))
                 {
                     throw (new System.ArgumentNullException("pGrd"));
                 }

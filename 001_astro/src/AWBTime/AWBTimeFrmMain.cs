@@ -259,7 +259,7 @@ public class AWBTimeFrmMain : System.Windows.Forms.Form
 			}
 
 			// Get local data and time settings
-			int LocalTZ = (int)astro.globalSettings.@UserTZ.Hours;
+			int LocalTZ = astro.globalSettings.@UserTZ.Hours;
 			// get local Time Zone
 			int localDST = 0;
 			// get local DST flag, 1=DST, 0=no DST
@@ -698,7 +698,7 @@ public class AWBTimeFrmMain : System.Windows.Forms.Form
 		Controls.Add(gbDeviceTime);
 		Controls.Add(gbAppClock);
 		Controls.Add(gbNistResponse);
-		Font = new System.Drawing.Font("Microsoft Sans Serif", 9.75f, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, (byte)0);
+		Font = new System.Drawing.Font("Microsoft Sans Serif", 9.75f, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, 0);
 		FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle;
 		Icon = (System.Drawing.Icon)resources.GetObject("$this.Icon");
 		Margin = new System.Windows.Forms.Padding(4);

@@ -483,12 +483,12 @@ namespace AWB_Plate_Solver
                     case 2: // 16 Bit, signed MSB to LSB
                         // Byte pair combined high first; for example bytes 0x80 0x00 give -32768,
                         // which BZERO 32768 maps to 0.
-                        Int16 s = (short)((ushort)fitsFileContents[p] << 8 | fitsFileContents[p + 1]);
+                        Int16 s = (short)(fitsFileContents[p] << 8 | fitsFileContents[p + 1]);
                         ImageData16[ImageData16ctr++] = bzero + bscale * s;
                         break;
                     case 4: // 32 Bit, twos complement integer, MSB to LSB;
-                        int ii = (int)((int)fitsFileContents[p] << 24 | (int)fitsFileContents[p + 1] << 16 |
-                                      (int)fitsFileContents[p + 2] << 8 | (int)fitsFileContents[p + 3]);
+                        int ii = fitsFileContents[p] << 24 | fitsFileContents[p + 1] << 16 |
+                                      fitsFileContents[p + 2] << 8 | fitsFileContents[p + 3];
                         ImageData16[ImageData16ctr++] = bzero + bscale * ii;
                         break;
                     case -4: // 32 Bit IEEE floating point - 4 bytes stored in reverse order in Intel CPU byte order

@@ -118,8 +118,8 @@ namespace AWB_Plate_Solver
                 {
                     // CRVAL1 is RA and CRVAL2 is Dec. Both are parsed with invariant culture, so a
                     // decimal point is expected whatever the system locale.
-                    pRA = (float)Convert.ToDouble(this.GetINIEntryValue("CRVAL1", lines), (IFormatProvider)CultureInfo.InvariantCulture);
-                    pDec = (float)Convert.ToDouble(this.GetINIEntryValue("CRVAL2", lines), (IFormatProvider)CultureInfo.InvariantCulture);
+                    pRA = (float)Convert.ToDouble(this.GetINIEntryValue("CRVAL1", lines), CultureInfo.InvariantCulture);
+                    pDec = (float)Convert.ToDouble(this.GetINIEntryValue("CRVAL2", lines), CultureInfo.InvariantCulture);
                     return true;
                 }
                 errMsg = "Plate solve failed. " + this.GetINIEntryValue("ERROR", lines);

@@ -542,7 +542,7 @@ namespace astro
                     // Inclusive comparison, so an object exactly at the warning altitude is
                     // flagged. Convert.ToInt32 rounds half to even for the display only (for
                     // example 12.5 is shown as 12).
-                    if (raDecCoordsAsAltAz.Alt <= (double)globalSettings.ASCOMmountSlewAltitudeWarningDegrees)
+                    if (raDecCoordsAsAltAz.Alt <= globalSettings.ASCOMmountSlewAltitudeWarningDegrees)
                     {
                         if (tConfirmWarnings.Length > 0)
                         {

@@ -115,7 +115,7 @@ public partial class FrmChartAltAzView : Form
                     {
                         // The magnitude is rounded to a whole number before drawing, so for
                         // example a 6.6 star is drawn as a 7.
-                        gdco.DrawDSO(DrawConstObject.DSOCatalogue.dsoG2V, "G2V", false, lLocalX, lLocalY, (float)(int)Math.Round(ChartObjectsDataSets.G2VStars[i].Mag), DrawConstObject.NO_MAG, "");
+                        gdco.DrawDSO(DrawConstObject.DSOCatalogue.dsoG2V, "G2V", false, lLocalX, lLocalY, (int)Math.Round(ChartObjectsDataSets.G2VStars[i].Mag), DrawConstObject.NO_MAG, "");
 
                         o = currentDSOobject.setValues(ChartObjectsDataSets.CatalogueType.catG2V, i, lLocalX, lLocalY);
                         gChartObjects.Add(o);
@@ -220,12 +220,12 @@ public partial class FrmChartAltAzView : Form
                     // Despite its name, hroff is the observer's latitude in radians, and
                     // RADecToAltAz takes it in that form.
                     hroff = gCalc.DegreesToRads(gObserversLatitude);
-                    D = (int)dtpDateLocal.Value.Day;
-                    Mo = (int)dtpDateLocal.Value.Month;
-                    Y = (int)dtpDateLocal.Value.Year;
-                    H = (int)dtpTimeLocal.Value.Hour;
-                    Mi = (int)dtpTimeLocal.Value.Minute;
-                    S = (int)dtpTimeLocal.Value.Second;
+                    D = dtpDateLocal.Value.Day;
+                    Mo = dtpDateLocal.Value.Month;
+                    Y = dtpDateLocal.Value.Year;
+                    H = dtpTimeLocal.Value.Hour;
+                    Mi = dtpTimeLocal.Value.Minute;
+                    S = dtpTimeLocal.Value.Second;
                     // The decimal hour is built from the local clock time. The time-zone offset
                     // and daylight-saving flag are passed alongside so the callee can relate it to
                     // the sky.
@@ -372,7 +372,7 @@ public partial class FrmChartAltAzView : Form
                 var hours = dtpTimeLocal.Value.Hour;
                 var minutes = dtpTimeLocal.Value.Minute;
                 var seconds = dtpTimeLocal.Value.Second;
-                calc.HmsToDecimal(hours, minutes, (double)seconds);
+                calc.HmsToDecimal(hours, minutes, seconds);
                 calc.DegreesToRads(gObserversLatitude);
 
                 hroff = (int)Math.Round(lAlt);
@@ -541,7 +541,7 @@ public partial class FrmChartAltAzView : Form
                     calcXYfromRADec(ChartObjectsDataSets.NGC2021.pos[i].RA, ChartObjectsDataSets.NGC2021.pos[i].Dec, ref x, ref y, ref lAz, ref lAlt);
                     if (isAltAzInProectionView(lAlt, lAz))
                     {
-                        gdco.DrawDSO(DrawConstObject.DSOCatalogue.dsoChartNGCANDIC, ChartObjectsDataSets.NGC2021.pos[i].chartObjectType, chkDisplaySizeMagDSO.Checked, x, y, (float)ChartObjectsDataSets.NGC2021.pos[i].VMAG, (int)Math.Round(ChartObjectsDataSets.NGC2021.pos[i].maxSizeArcMins), "");
+                        gdco.DrawDSO(DrawConstObject.DSOCatalogue.dsoChartNGCANDIC, ChartObjectsDataSets.NGC2021.pos[i].chartObjectType, chkDisplaySizeMagDSO.Checked, x, y, ChartObjectsDataSets.NGC2021.pos[i].VMAG, (int)Math.Round(ChartObjectsDataSets.NGC2021.pos[i].maxSizeArcMins), "");
                         gGraphics.AWBCurrentX = x + TEXT_OFF;
                         gGraphics.AWBCurrentY = y - TEXT_OFF;
                         string nbrtext;
@@ -617,12 +617,12 @@ public partial class FrmChartAltAzView : Form
             if (globalSettings.UserTZInfo.IsDaylightSavingTime(dtpDateLocal.Value)) daylightSaving = 1;
 
             var hroff = gCalc.DegreesToRads(globalSettings.UserLatitude);
-            var D = (int)dtpDateLocal.Value.Day;
-            var Mo = (int)dtpDateLocal.Value.Month;
-            var Y = (int)dtpDateLocal.Value.Year;
-            var H = (int)dtpTimeLocal.Value.Hour;
-            var Mi = (int)dtpTimeLocal.Value.Minute;
-            var S = (int)dtpTimeLocal.Value.Second;
+            var D = dtpDateLocal.Value.Day;
+            var Mo = dtpDateLocal.Value.Month;
+            var Y = dtpDateLocal.Value.Year;
+            var H = dtpTimeLocal.Value.Hour;
+            var Mi = dtpTimeLocal.Value.Minute;
+            var S = dtpTimeLocal.Value.Second;
             var LST = gCalc.HmsToDecimal(H, Mi, S);
 
             var x = 0;
@@ -689,7 +689,7 @@ public partial class FrmChartAltAzView : Form
             GetDateTimeLocation.CurrDateTimeLatLong o = GetDateTimeLocation.GetCurrentDateTimeLatLong(dtpDateLocal.Value, dtpTimeLocal.Value);
             // RA 0 and Dec +90 is the north celestial pole. Its altitude equals the observer's
             // latitude, so it is shown only from north of the equator.
-            RADecToAltAzType.RADecResult azAlt = gradec.RADecToAltAz(0, 90, (double)o.longitudeDegrees, (double)o.latitudeRads, (int)o.localDay, (int)o.localMonth, (int)o.localYear, (double)o.localTime, (int)o.daylightSaving, (int)o.timeZoneHrs);
+            RADecToAltAzType.RADecResult azAlt = gradec.RADecToAltAz(0, 90, o.longitudeDegrees, o.latitudeRads, o.localDay, o.localMonth, o.localYear, o.localTime, o.daylightSaving, o.timeZoneHrs);
             calcXYfromRADec(0.0, 90.0, ref x, ref y, ref azAlt.Az, ref azAlt.Alt);
             // Strictly above the horizon only. The azimuth window is not checked here.
             if (azAlt.Alt > 0)
@@ -698,7 +698,7 @@ public partial class FrmChartAltAzView : Form
             }
 
             // Dec −90 is the south celestial pole, visible only from south of the equator.
-            azAlt = gradec.RADecToAltAz(0, -90, (double)o.longitudeDegrees, (double)o.latitudeRads, (int)o.localDay, (int)o.localMonth, (int)o.localYear, (double)o.localTime, (int)o.daylightSaving, (int)o.timeZoneHrs);
+            azAlt = gradec.RADecToAltAz(0, -90, o.longitudeDegrees, o.latitudeRads, o.localDay, o.localMonth, o.localYear, o.localTime, o.daylightSaving, o.timeZoneHrs);
             calcXYfromRADec(0.0, -90.0, ref x, ref y, ref azAlt.Az, ref azAlt.Alt);
             if (azAlt.Alt > 0)
             {

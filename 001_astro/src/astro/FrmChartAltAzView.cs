@@ -29,7 +29,7 @@ namespace astro
             {
                 // An empty date picker or a form that is still loading means the inputs are not
                 // ready, so nothing is drawn.
-                if (((Control)dtpDateLocal).Text.Length == 0)
+                if (dtpDateLocal.Text.Length == 0)
                 {
                     return;
                 }
@@ -415,7 +415,7 @@ namespace astro
         private void correctXYForDragAndZoom(int pX, int pY, ref double lXPos, ref double lYPos)
         {
             //'  pX has centre of screen as 0
-            lXPos = (double)(gBitmapVirtualSize.X / 2d + (double)pX);
+            lXPos = (double)(gBitmapVirtualSize.X / 2d + pX);
             lYPos = g90DegreeAltYPos - (double)pY;
 
             //'  When dragging a little bigger the section g_current Ofsfset is LESS then the start dragstart offset, an artifical increase in the image Bounds
@@ -641,7 +641,7 @@ namespace astro
                             if ((Az == 0.0 | Az % (dega * 2) == 0.0))
                             {
                                 AltAzToStereoXY(Alt, Az + dega / 2d, gStereoSphereRadius, ref xpo, ref ypo);
-                                xpo = (int)Math.Round(gBitmapVirtualSize.X / 2d + (double)xpo);
+                                xpo = (int)Math.Round(gBitmapVirtualSize.X / 2d + xpo);
                                 ypo = g90DegreeAltYPos - ypo;
                                 xpo -= gImgCurrOffset.X;
                                 ypo -= gImgCurrOffset.Y;

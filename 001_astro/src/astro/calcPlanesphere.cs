@@ -137,33 +137,33 @@ namespace astro
                 // Atan2 result below. A zero on either axis skips all four branches.
                 if ((newX > 0) & (newY < 0))
                 {
-                    secW = System.Math.Abs((int)(newX));
-                    secH = System.Math.Abs((int)(newY));
-                    double radss = (double)secH / (double)secW;
+                    secW = System.Math.Abs(newX);
+                    secH = System.Math.Abs(newY);
+                    double radss = secH / (double)secW;
                     azm = 270.0 + System.Math.Atan(radss) * 180 / System.Math.PI;
                 }
 
                 if ((newX < 0) & (newY < 0))
                 {
-                    secW = System.Math.Abs((int)(newX));
-                    secH = System.Math.Abs((int)(newY));
-                    double radss = (double)secH / (double)secW;
+                    secW = System.Math.Abs(newX);
+                    secH = System.Math.Abs(newY);
+                    double radss = secH / (double)secW;
                     azm = 90.0 - System.Math.Atan(radss) * 180 / System.Math.PI;
                 }
 
                 if ((newX < 0) & (newY > 0))
                 {
-                    secW = System.Math.Abs((int)(newX));
-                    secH = System.Math.Abs((int)(newY));
-                    double radss = (double)secH / (double)secW;
+                    secW = System.Math.Abs(newX);
+                    secH = System.Math.Abs(newY);
+                    double radss = secH / (double)secW;
                     azm = 90.0 + System.Math.Atan(radss) * 180 / System.Math.PI;
                 }
 
                 if ((newX > 0) & (newY > 0))
                 {
-                    secW = System.Math.Abs((int)(newX));
-                    secH = System.Math.Abs((int)(newY));
-                    double radss = (double)secH / (double)secW;
+                    secW = System.Math.Abs(newX);
+                    secH = System.Math.Abs(newY);
+                    double radss = secH / (double)secW;
                     azm = 270.0 - System.Math.Atan(radss) * 180 / System.Math.PI;
                 }
 
@@ -175,14 +175,14 @@ namespace astro
                 // extra 360 keeps the value positive before the modulo. For example, a point
                 // straight above the centre (newX 0, newY < 0) gives theta -90 and azm 0.
                 azm = (90 - thetaDegrees + 360 + 180) % 360;
-                secW = System.Math.Abs((int)(newX));
-                secH = System.Math.Abs((int)(newY));
+                secW = System.Math.Abs(newX);
+                secH = System.Math.Abs(newY);
                 // The distance is rounded to whole steps before altitude is derived. This altitude
                 // is linear in distance, the same as the forward conversion.
                 int delta = (int)System.Math.Round(System.Math.Sqrt(secW * secW + secH * secH));
 
                 // 90 degrees is the total of the hypotenuse, so turn it into a percent
-                alt = 90.0 - (((double)delta / (double)pPlanesphereRadius) * 90);
+                alt = 90.0 - ((delta / (double)pPlanesphereRadius) * 90);
                 // Only the upper bound is clamped. A click outside the radius gives a negative
                 // altitude.
                 if (alt > 90)

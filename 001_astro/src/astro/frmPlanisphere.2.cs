@@ -211,8 +211,8 @@ public partial class frmPlanisphere : Form
             // px gPlanesphereMargin for compass and tick labels. For example, a virtual height of
             // 1000 gives a radius of 440.
             gPlanesphereRadius = gBmp.Height < gBmp.Width
-                ? (int)Math.Round((double)gBitmapVirtualSize.Y / 2.0 - gPlanesphereMargin)
-                : (int)Math.Round((double)gBitmapVirtualSize.X / 2.0 - gPlanesphereMargin);
+                ? (int)Math.Round(gBitmapVirtualSize.Y / 2.0 - gPlanesphereMargin)
+                : (int)Math.Round(gBitmapVirtualSize.X / 2.0 - gPlanesphereMargin);
             gGraphics.AwbDrawCircle(gPlanesphereCp.X, gPlanesphereCp.Y, gPlanesphereRadius,
                 globalSettings.ColourChartGridAxisLines, DashStyle.Solid);
         }
@@ -414,7 +414,7 @@ public partial class frmPlanisphere : Form
                         currentDateTimeLatLong.localDay, currentDateTimeLatLong.localMonth,
                         currentDateTimeLatLong.localYear, currentDateTimeLatLong.localTime,
                         currentDateTimeLatLong.daylightSaving, currentDateTimeLatLong.timeZoneHrs);
-                    if (result4.Alt > 0.0 & (Math.Abs(dec) <= (double)maxLabelDec))
+                    if (result4.Alt > 0.0 & (Math.Abs(dec) <= maxLabelDec))
                     {
                         (int x, int y) = calcPlanesphereXYfromAltAZ(result4.Alt, result4.Az);
                         gGraphics.AWBCurrentX = x;
@@ -565,7 +565,7 @@ public partial class frmPlanisphere : Form
             // The zenith-to-horizon span is 90° = 5400 arc-minutes. The scale therefore gives
             // pixels per arc-minute, and altitude circles are drawn at alt × 60 × scale from the
             // centre.
-            double scale = (double)gPlanesphereRadius / 5400.0;
+            double scale = gPlanesphereRadius / 5400.0;
             if (globalSettings.StarChartAutoIncreaseGridOnHighZoom && gZoomAmount > 8.0)
             {
                 altInterval = 5;
@@ -587,7 +587,7 @@ public partial class frmPlanisphere : Form
             for (int circleAlt = altInterval; altInterval >= 0 ? circleAlt <= maxCircleAlt : circleAlt >= maxCircleAlt; circleAlt += altInterval)
             {
                 gGraphics.AwbDrawCircle(gPlanesphereCp.X, gPlanesphereCp.Y,
-                    (int)Math.Round((double)circleAlt * 60.0 * scale),
+                    (int)Math.Round(circleAlt * 60.0 * scale),
                     Color.FromArgb(128, globalSettings.ColourChartGridAltAzLines), DashStyle.Solid);
             }
 
@@ -607,7 +607,7 @@ public partial class frmPlanisphere : Form
             {
                 for (int az = 0; azInterval >= 0 ? az <= 355 : az >= 355; az += azInterval)
                 {
-                    (int altLabelX, int altLabelY) = calcPlanesphereXYfromAltAZ(alt, az + (double)azInterval / 2.0);
+                    (int altLabelX, int altLabelY) = calcPlanesphereXYfromAltAZ(alt, az + azInterval / 2.0);
                     gGraphics.AWBCurrentX = altLabelX;
                     gGraphics.AWBCurrentY = altLabelY;
                     if (aZline && alt < 80)
@@ -620,7 +620,7 @@ public partial class frmPlanisphere : Form
 
                     if (altLine && aZline && alt < 80)
                     {
-                        (int azLabelX, int azLabelY) = calcPlanesphereXYfromAltAZ(alt + (double)altInterval / 2.0, az);
+                        (int azLabelX, int azLabelY) = calcPlanesphereXYfromAltAZ(alt + altInterval / 2.0, az);
                         gGraphics.AWBCurrentX = azLabelX;
                         gGraphics.AWBCurrentY = azLabelY;
                         gGraphics.AwbPrintText(
@@ -650,7 +650,7 @@ public partial class frmPlanisphere : Form
             {
                 for (int alt = 80; alt <= 85; alt += 5)
                 {
-                    (int labelX, int labelY) = calcPlanesphereXYfromAltAZ(alt, az + (double)azInterval / 2.0);
+                    (int labelX, int labelY) = calcPlanesphereXYfromAltAZ(alt, az + azInterval / 2.0);
                     gGraphics.AWBCurrentX = labelX;
                     gGraphics.AWBCurrentY = labelY;
                     gGraphics.AwbPrintText(alt.ToString("00", CultureInfo.InvariantCulture) + globalConsts.gDeg,
@@ -718,7 +718,7 @@ public partial class frmPlanisphere : Form
                 "-26.74", "31'27 - 32'32", "", RA, Dec);
             // The Sun is added to gChartObjects at its projected position, so hovering over it
             // finds it like any other object.
-            gChartObjects.Add((object)allChartObjects);
+            gChartObjects.Add(allChartObjects);
         }
         catch (Exception ex)
         {

@@ -381,7 +381,7 @@ namespace astro
                                 {
                                     (xPos, yPos) = calcPlanesphereXYfromAltAZ(alt_az.Alt, alt_az.Az);
                                     // The NGC size is rounded to a whole number before drawing.
-                                    gdco.DrawDSO(DrawConstObject.DSOCatalogue.NGC2021, ChartObjectsDataSets.NGC2021.pos[c].chartObjectType, chkDisplaySizeMagDSO.Checked, xPos, yPos, (float)ChartObjectsDataSets.NGC2021.pos[c].VMAG, (int)System.Math.Round(ChartObjectsDataSets.NGC2021.pos[c].maxSizeArcMins));                                                               //this holds all objects that can be clicked on
+                                    gdco.DrawDSO(DrawConstObject.DSOCatalogue.NGC2021, ChartObjectsDataSets.NGC2021.pos[c].chartObjectType, chkDisplaySizeMagDSO.Checked, xPos, yPos, ChartObjectsDataSets.NGC2021.pos[c].VMAG, (int)System.Math.Round(ChartObjectsDataSets.NGC2021.pos[c].maxSizeArcMins));                                                               //this holds all objects that can be clicked on
                                     chartObject = currentDSOobject.setValues(ChartObjectsDataSets.CatalogueType.NGC2021, c, xPos, yPos);
                                     gChartObjects.Add(chartObject);
                                     // write no below the drawn galaxy

@@ -237,7 +237,7 @@ namespace astro
                         {
                             // The magnitude is rounded to a whole number before it is passed as
                             // the symbol size. The label still shows the unrounded value.
-                            gdco.DrawDSO(ObneFen.DrawConstObject.DSOCatalogue.G2V, "G2V", false, X, Y, (float)(int)Math.Round(ChartObjectsDataSets.G2VStars[I].Mag), ObneFen.DrawConstObject.NO_MAG, "");
+                            gdco.DrawDSO(ObneFen.DrawConstObject.DSOCatalogue.G2V, "G2V", false, X, Y, (int)Math.Round(ChartObjectsDataSets.G2VStars[I].Mag), ObneFen.DrawConstObject.NO_MAG, "");
                             chartObject = currentDSOobject.setValues(ChartObjectsDataSets.CatalogueType.G2V, I, X, Y);
                             gChartObjects.Add(chartObject);
                             gGraphics.AWBCurrentX = chartObject.Xpos + 10;

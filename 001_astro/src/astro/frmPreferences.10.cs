@@ -76,17 +76,17 @@ public partial class frmPreferences : Form
             // Every NumericUpDown assignment throws ArgumentOutOfRangeException when the saved
             // value lies outside that control's Minimum..Maximum. That jumps to the catch block
             // and skips every later section.
-            nudStarChartsRefreshSecs.Value = (decimal)globalSettings.StarChartAutoRefreshSecs;
-            nudStarChartMinuteIncrement.Value = (decimal)globalSettings.StarChartTimeButtonMinuteIncrement;
-            nudShowQuasarToMag.Value = (decimal)globalSettings.DSOQuasarsToMag;
+            nudStarChartsRefreshSecs.Value = globalSettings.StarChartAutoRefreshSecs;
+            nudStarChartMinuteIncrement.Value = globalSettings.StarChartTimeButtonMinuteIncrement;
+            nudShowQuasarToMag.Value = globalSettings.DSOQuasarsToMag;
 
-            nudStarChartSlewAlignMinAlt.Value = (decimal)globalSettings.StarChartSlewAlignStarsMinAlt;
-            nudStarChartSlewDSOMinAlt.Value = (decimal)globalSettings.StarChartSlewDSOMinAlt;
-            nudStarChartSlewSolarSystemMinAlt.Value = (decimal)globalSettings.StarChartSlewSolarSystemMinAlt;
+            nudStarChartSlewAlignMinAlt.Value = globalSettings.StarChartSlewAlignStarsMinAlt;
+            nudStarChartSlewDSOMinAlt.Value = globalSettings.StarChartSlewDSOMinAlt;
+            nudStarChartSlewSolarSystemMinAlt.Value = globalSettings.StarChartSlewSolarSystemMinAlt;
 
             chkShowClocksOnStarCharts.Checked = globalSettings.StarChartsShowClocks;
             chkSyncToSystemStarCharts.Checked = globalSettings.SyncToSystemStarCharts;
-            nudStarChartClockRefresh.Value = (decimal)globalSettings.StarchartsShowClocksRefreshSecs;
+            nudStarChartClockRefresh.Value = globalSettings.StarchartsShowClocksRefreshSecs;
 
             chkShowStarNamesAndBayer.Checked = globalSettings.StarChartsShowStarNamesAndBayer;
 
@@ -227,7 +227,7 @@ public partial class frmPreferences : Form
             cmdGridLinesRADecColour.BackColor = globalSettings.ColourChartGridRADecLines;
 
             cmdUserHorzonLineColour.BackColor = globalSettings.UserHorizonLineColour;
-            nudUserHorizonLineThickness.Value = (decimal)globalSettings.UserHorizonLineSize;
+            nudUserHorizonLineThickness.Value = globalSettings.UserHorizonLineSize;
 
             chkUserHorizonLineFill.Checked = globalSettings.UserHorizonFill;
             cmdUserHorizonLineFillColour.BackColor = globalSettings.UserHorizonFillColour;
@@ -261,28 +261,28 @@ public partial class frmPreferences : Form
 
             // screen 3
 
-            nudGalaxySize.Value = (decimal)globalSettings.DSOGalaxySize;
-            nudGlobClusterSize.Value = (decimal)globalSettings.DSOGlobularSize;
-            nudOpenClusterSize.Value = (decimal)globalSettings.DSOOpenClusterSize;
-            nudPlanetaryNebSize.Value = (decimal)globalSettings.DSOPlanetaryNebSize;
-            nudNebulaeSize.Value = (decimal)globalSettings.DSONebulaeSize;
-            NudQuasarSize.Value = (decimal)globalSettings.DSOQuasarSize;
-            NudPlanetSize.Value = (decimal)globalSettings.SolarSystemPlanetSize;
-            nudCometSize.Value = (decimal)globalSettings.DSOCometSize;
-            nudNGCSize.Value = (decimal)globalSettings.DSONGCSize;
-            nudMeteorRadiantSize.Value = (decimal)globalSettings.DSOMeteorRadiantSize;
+            nudGalaxySize.Value = globalSettings.DSOGalaxySize;
+            nudGlobClusterSize.Value = globalSettings.DSOGlobularSize;
+            nudOpenClusterSize.Value = globalSettings.DSOOpenClusterSize;
+            nudPlanetaryNebSize.Value = globalSettings.DSOPlanetaryNebSize;
+            nudNebulaeSize.Value = globalSettings.DSONebulaeSize;
+            NudQuasarSize.Value = globalSettings.DSOQuasarSize;
+            NudPlanetSize.Value = globalSettings.SolarSystemPlanetSize;
+            nudCometSize.Value = globalSettings.DSOCometSize;
+            nudNGCSize.Value = globalSettings.DSONGCSize;
+            nudMeteorRadiantSize.Value = globalSettings.DSOMeteorRadiantSize;
 
-            nudSizeVarStarBrighterMag5.Value = (decimal)globalSettings.StarsVarStarBrighterMag5Size;
-            nudSizeVarStarDimmerMag5.Value = (decimal)globalSettings.StarsVarStarDimmerMag5Size;
-            nudSizeVarStarDimmerMag8.Value = (decimal)globalSettings.StarsVarStarDimmerMag8Size;
-            nudGCVSmaglimit.Value = (decimal)globalSettings.StarsVarMagDisplayLimit;
+            nudSizeVarStarBrighterMag5.Value = globalSettings.StarsVarStarBrighterMag5Size;
+            nudSizeVarStarDimmerMag5.Value = globalSettings.StarsVarStarDimmerMag5Size;
+            nudSizeVarStarDimmerMag8.Value = globalSettings.StarsVarStarDimmerMag8Size;
+            nudGCVSmaglimit.Value = globalSettings.StarsVarMagDisplayLimit;
             cbDelayGCVSloading.Checked = globalSettings.StarsDelayGCVSloading;
 
-            nudSizeDblStarBrighterMag3.Value = (decimal)globalSettings.StarsDblStarBrightestMag3Size;
-            nudSizeDblStarDimmerMag3.Value = (decimal)globalSettings.StarsDblStarDimmerMag3Size;
+            nudSizeDblStarBrighterMag3.Value = globalSettings.StarsDblStarBrightestMag3Size;
+            nudSizeDblStarDimmerMag3.Value = globalSettings.StarsDblStarDimmerMag3Size;
             cbDelayWDSloading.Checked = globalSettings.StarsDelayWDSloading;
 
-            nudG2StarSize.Value = (decimal)globalSettings.StarsG2StarSize;
+            nudG2StarSize.Value = globalSettings.StarsG2StarSize;
             txtChartG2StarMagLimit.Text = globalSettings.StarsG2StarMagLimit.ToString(CultureInfo.InvariantCulture);
 
             // Draws the key only after all size values above have been loaded.
@@ -311,8 +311,8 @@ public partial class frmPreferences : Form
                 gbUCAC4.Enabled = false;
 
             chkShowCCDFOVinUCAC4.Checked = globalSettings.UCAC4showCCDFOV;
-            nudCCDFOVUCAC4X.Value = (decimal)globalSettings.UCAC4showCCDFOVX;
-            nudCCDFOVUCAC4Y.Value = (decimal)globalSettings.UCAC4showCCDFOVY;
+            nudCCDFOVUCAC4X.Value = globalSettings.UCAC4showCCDFOVX;
+            nudCCDFOVUCAC4Y.Value = globalSettings.UCAC4showCCDFOVY;
 
             // mount
 
@@ -324,13 +324,13 @@ public partial class frmPreferences : Form
             chkASCOMZeroAltStop.Checked = globalSettings.ASCOMZeroAltStop;
 
             nudMountPositionRefreshSecs.Value = (decimal)globalSettings.ASCOMDisplayMountRefreshSecs;
-            nudMountSlewAltitudeWarning.Value = (decimal)globalSettings.ASCOMmountSlewAltitudeWarningDegrees;
+            nudMountSlewAltitudeWarning.Value = globalSettings.ASCOMmountSlewAltitudeWarningDegrees;
 
-            nudLargeMoveSteps.Value = (decimal)globalSettings.FocuserLargeMoveSteps;
-            nudSmallMoveSteps.Value = (decimal)globalSettings.FocuserSmallMoveSteps;
-            nudTinyMoveSteps.Value = (decimal)globalSettings.FocuserTinyMoveSteps;
+            nudLargeMoveSteps.Value = globalSettings.FocuserLargeMoveSteps;
+            nudSmallMoveSteps.Value = globalSettings.FocuserSmallMoveSteps;
+            nudTinyMoveSteps.Value = globalSettings.FocuserTinyMoveSteps;
             chkIssueMoveOK.Checked = globalSettings.FocuserMoveToWarning;
-            nudMoveToWarningAmount.Value = (decimal)globalSettings.FocuserMoveToWarningAmount;
+            nudMoveToWarningAmount.Value = globalSettings.FocuserMoveToWarningAmount;
 
             // All three ASCOM panels follow the one mount-enable setting, including the filter
             // wheel and focuser panels.
@@ -362,8 +362,8 @@ public partial class frmPreferences : Form
                     break;
             }
 
-            nudScopePosSize.Value = (decimal)globalSettings.ASCOMmountDisplaySize;
-            nudScopeLineThickness.Value = (decimal)globalSettings.ASCOMmountDisplayLineSize;
+            nudScopePosSize.Value = globalSettings.ASCOMmountDisplaySize;
+            nudScopeLineThickness.Value = globalSettings.ASCOMmountDisplayLineSize;
             btnScopePosColour.BackColor = globalSettings.ASCOMmountDisplayColour;
             // Draws the reticle preview after its type, size, thickness and colour are set.
             drawMountRecticle();
@@ -406,7 +406,7 @@ public partial class frmPreferences : Form
             // --Look for Star--
             //R = Radius
             cbFITSPSastapParamDoRadiusOfSearch.Checked = globalSettings.FITSPSastapParamDoRadiusOfSearch;
-            nudFITSPSastapParamRadiusOfSearch.Value = (decimal)globalSettings.FITSPSastapParamRadiusOfSearch;
+            nudFITSPSastapParamRadiusOfSearch.Value = globalSettings.FITSPSastapParamRadiusOfSearch;
             //RA
             cbFITSPSastapParamDoRA.Checked = globalSettings.FITSPSastapParamDoRA;
             nudFITSPSastapParamRA.Value = (decimal)globalSettings.FITSPSastapParamRA;
@@ -418,10 +418,10 @@ public partial class frmPreferences : Form
             nudFITSPSastapParamFOV.Value = (decimal)globalSettings.FITSPSastapParamFOV;
             //Binning
             cbFITSPSastapParamDoBinning.Checked = globalSettings.FITSPSastapParamDoBinning;
-            nudFITSPSastapParamBinning.Value = (decimal)globalSettings.FITSPSastapParamBinning;
+            nudFITSPSastapParamBinning.Value = globalSettings.FITSPSastapParamBinning;
             //Max_starts
             cbFITSPSastapParamDoMaxNbrStars.Checked = globalSettings.FITSPSastapParamDoMaxNbrStars;
-            nudFITSPSastapParamMaxNbrStars.Value = (decimal)globalSettings.FITSPSastapParamMaxNbrStars;
+            nudFITSPSastapParamMaxNbrStars.Value = globalSettings.FITSPSastapParamMaxNbrStars;
             //Log
             cbFITSPSastapParamDoLog.Checked = globalSettings.FITSPSastapParamDoLog;
             //Update FITS header
@@ -440,21 +440,21 @@ public partial class frmPreferences : Form
             // The font is shown through the converter's text form, the same converter used to turn
             // text back into a Font.
             txtAllSkyTitleTextFont.Text = converter.ConvertToString(globalSettings.AllSkyCameraTitleFont);
-            nudAllSkyTitleLeftMArgin.Value = (decimal)globalSettings.AllSkyCameraTitleFrameLeftMargin;
-            nudAllSkyTitleTopMargin.Value = (decimal)globalSettings.AllSkyCameraTitleFrameTopMargin;
-            nudAllSkyTitleRunTime.Value = (decimal)globalSettings.AllSkyCameraTitleSeconds;
+            nudAllSkyTitleLeftMArgin.Value = globalSettings.AllSkyCameraTitleFrameLeftMargin;
+            nudAllSkyTitleTopMargin.Value = globalSettings.AllSkyCameraTitleFrameTopMargin;
+            nudAllSkyTitleRunTime.Value = globalSettings.AllSkyCameraTitleSeconds;
 
             txtAllSkyTrailerText.Text = globalSettings.AllSkyCameraTrailerText;
             txtAllSkyTrailerFontColour.BackColor = globalSettings.AllSkyCameraTrailerFontColour;
             txtAllSkyTrailerFontBackColour.BackColor = globalSettings.AllSkyCameraTrailerBackColour;
             txtAllSkyTrailerTextFont.Text = converter.ConvertToString(globalSettings.AllSkyCameraTrailerFont);
-            nudAllSkyTrailerLeftMargin.Value = (decimal)globalSettings.AllSkyCameraTrailerFrameLeftMargin;
-            nudAllSkyTrailerTopMargin.Value = (decimal)globalSettings.AllSkyCameraTrailerFrameTopMargin;
-            nudAllSkyTrailerRunTime.Value = (decimal)globalSettings.AllSkyCameraTrailerSeconds;
+            nudAllSkyTrailerLeftMargin.Value = globalSettings.AllSkyCameraTrailerFrameLeftMargin;
+            nudAllSkyTrailerTopMargin.Value = globalSettings.AllSkyCameraTrailerFrameTopMargin;
+            nudAllSkyTrailerRunTime.Value = globalSettings.AllSkyCameraTrailerSeconds;
 
 
             nudAllSkyFramePreviewTime.Value = (decimal)globalSettings.AllSkyCameraframeByFramePreviewTime;
-            nudAllSkyFPS.Value = (decimal)globalSettings.AllSkyCameraFPS;
+            nudAllSkyFPS.Value = globalSettings.AllSkyCameraFPS;
 
             // Collimation aid
 

@@ -26,11 +26,11 @@ namespace astro
                 // Setting a NumericUpDown Value outside its Minimum..Maximum throws, which would
                 // abort the rest of this load, so the stored settings must stay within the ranges
                 // set on these controls.
-                nudCollimationAdjusterAngle.Value = (decimal)globalSettings.CollimationAdjusterAngle;
-                nudCollimationCircle1Size.Value = (decimal)globalSettings.CollimationCircle1Size;
-                nudCollimationCircle2Size.Value = (decimal)globalSettings.CollimationCircle2Size;
-                nudCollimationCircle3Size.Value = (decimal)globalSettings.CollimationCircle3Size;
-                nudCollimationLineWidth.Value = (decimal)globalSettings.CollimationLineWidth;
+                nudCollimationAdjusterAngle.Value = globalSettings.CollimationAdjusterAngle;
+                nudCollimationCircle1Size.Value = globalSettings.CollimationCircle1Size;
+                nudCollimationCircle2Size.Value = globalSettings.CollimationCircle2Size;
+                nudCollimationCircle3Size.Value = globalSettings.CollimationCircle3Size;
+                nudCollimationLineWidth.Value = globalSettings.CollimationLineWidth;
 
                 cbCollimationMultiSpacing.Checked = globalSettings.CollimationMultiSpacing;
                 cbCollimationShowAdjusters.Checked = globalSettings.CollimationShowAdjusters;

@@ -476,7 +476,7 @@ namespace astro
                 DemoDG.AwbPrintText("Celestial Equator (0 Dec)", 12, this.picColourDemo.Height - 85, this.CmdBackgroundColourObjectNames.BackColor, this.txtFontObjectNames.Font);
 
                 // display star spectral colours
-                this.picColourDemo.Image = (Image)DemoBMP;
+                this.picColourDemo.Image = DemoBMP;
                 // The band width is the box width divided by the table's upper bound, not by its
                 // row count.
                 int width = (int)Math.Round(this.picSpectralColour.Width / (double)(this.dco.starSpectralColour.GetUpperBound(0) - 0));
@@ -492,7 +492,7 @@ namespace astro
                     StarDG.AwbFillRectangle(n * width, 0, width, this.picSpectralColour.Height, color);
                     }
 
-                this.picSpectralColour.Image = (Image)starBMP;
+                this.picSpectralColour.Image = starBMP;
                 // The control is resized to band width times the upper bound, and the next redraw
                 // reads this new Width. With a 300 wide box and an upper bound of 9, the band
                 // width is 33 and the box becomes 297; after that, 297 / 9 stays 33.
@@ -641,7 +641,7 @@ namespace astro
                 // magnitude text 35 left of and 27 above it.
                 DeepSkyGraphics.AwbPrintText("M 77", CX + 10, CY - 7, globalSettings.ColourChartObjectText, globalSettings.FontChartConstellationObject);
                 DeepSkyGraphics.AwbPrintText("sz:7' m:8.8", CX - 35, CY - 27, Color.Yellow);
-                this.picStarChartDSOSizeCircle.Image = (Image)bmpTempCanvas;
+                this.picStarChartDSOSizeCircle.Image = bmpTempCanvas;
                 }
 
             catch (Exception exc)

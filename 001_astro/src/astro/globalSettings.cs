@@ -687,7 +687,7 @@ public sealed class globalSettings
 			StarChartSlewSolarSystemMinAlt = mySettings.StarChartSlewSolarSystemMinAlt;
 			// The file stores the zoom as a whole percentage. The default of 25 becomes a factor
 			// of 0.25 here.
-			StarChartsZoomFactor = (double)mySettings.StarsZoomFactor * 0.01;
+			StarChartsZoomFactor = mySettings.StarsZoomFactor * 0.01;
 			StarsVarStarBrighterMag5Size = mySettings.StarsVarStarBrighterMag5Size;
 			StarsVarStarDimmerMag5Size = mySettings.StarsVarStarDimmerMag5Size;
 			StarsVarStarDimmerMag8Size = mySettings.StarsVarStarDimmerMag8Size;

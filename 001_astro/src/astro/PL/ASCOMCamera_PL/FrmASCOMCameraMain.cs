@@ -206,18 +206,18 @@ partial class FrmASCOMCameraMain : Form
 
         // Binning is reset to 1 x 1 on every connect before the driver maximum is applied.
         nudBinX.Value = 1;
-        nudBinX.Maximum = (decimal)ASCOMcameraCtl.gASCOMCameraConn.MaxBinX;
+        nudBinX.Maximum = ASCOMcameraCtl.gASCOMCameraConn.MaxBinX;
         nudBinY.Value = 1;
-        nudBinY.Maximum = (decimal)ASCOMcameraCtl.gASCOMCameraConn.MaxBinY;
+        nudBinY.Maximum = ASCOMcameraCtl.gASCOMCameraConn.MaxBinY;
         gbBin.Text = "Bin X/Y (max " + ASCOMcameraCtl.gASCOMCameraConn.MaxBinX.ToString() + "/" + ASCOMcameraCtl.gASCOMCameraConn.MaxBinY.ToString() + ")";
         try
           {
           // The TrackBar Value setter throws if the driver's Gain lies outside GainMin to GainMax.
           // That throw, or one from any missing gain property, lands in the catch and disables the
           // slider.
-          tbGain.Maximum = (int)ASCOMcameraCtl.gASCOMCameraConn.GainMax;
-          tbGain.Minimum = (int)ASCOMcameraCtl.gASCOMCameraConn.GainMin;
-          tbGain.Value = (int)ASCOMcameraCtl.gASCOMCameraConn.Gain;
+          tbGain.Maximum = ASCOMcameraCtl.gASCOMCameraConn.GainMax;
+          tbGain.Minimum = ASCOMcameraCtl.gASCOMCameraConn.GainMin;
+          tbGain.Value = ASCOMcameraCtl.gASCOMCameraConn.Gain;
           tbGain.Enabled = true;
           lblGainValue.Text = ASCOMcameraCtl.gASCOMCameraConn.Gain.ToString();
           }
@@ -363,7 +363,7 @@ partial class FrmASCOMCameraMain : Form
           EvroRio.AwbMsg.MsgOK("Colour camera - to be implemented", "");
           }
         // (3) display image the picture box.
-        if (convertedImg != null) pbImage.Image = (Image)convertedImg;
+        if (convertedImg != null) pbImage.Image = convertedImg;
         Cursor.Current = Cursors.Default;
         return true;
         }
