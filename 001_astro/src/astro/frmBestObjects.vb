@@ -277,7 +277,7 @@ Public Class frmBestObjects
 
         Try
             'Validation of entered data
-            If (CStr(txtAddNewNbr.Text) = "") Or (CStr(txtAddNewObjectName.Text) = "") Then
+            If (txtAddNewNbr.Text = "") Or (txtAddNewObjectName.Text = "") Then
                 AWBMsg("A minimum of a unique Number and a Name must be entered")
                 txtAddNewNbr.Focus()
 
@@ -291,21 +291,21 @@ Public Class frmBestObjects
                 Exit Sub
             End If
 
-            If CStr(txtAddNewRA_hrs.Text) <> "" Then
+            If txtAddNewRA_hrs.Text <> "" Then
                 If Not val_nbr_range("RA Hours", 0, 23, txtAddNewRA_hrs.Text) Then
                     txtAddNewRA_hrs.Focus()
                     Exit Sub
                 End If
             End If
 
-            If CStr(txtAddNewRA_mins.Text) <> "" Then
+            If txtAddNewRA_mins.Text <> "" Then
                 If Not val_nbr_range("RA Mins", 0, 60, txtAddNewRA_mins.Text) Then
                     txtAddNewRA_mins.Focus()
                     Exit Sub
                 End If
             End If
 
-            If CStr(txtAddNewRA_secs.Text) <> "" Then
+            If txtAddNewRA_secs.Text <> "" Then
                 If Not val_nbr_range("RA Seconds", 0, 60, txtAddNewRA_secs.Text) Then
                     txtAddNewRA_secs.Focus()
                     Exit Sub
@@ -314,7 +314,7 @@ Public Class frmBestObjects
 
             ' The three RA parts must all be given or all be left blank. For example, hours 5,
             ' minutes 30 and blank seconds is refused.
-            If (((CStr(txtAddNewRA_hrs.Text) = "") And ((CStr(txtAddNewRA_mins.Text) <> "") Or (CStr(txtAddNewRA_secs.Text) <> ""))) Or ((CStr(txtAddNewRA_mins.Text) = "") And ((CStr(txtAddNewRA_hrs.Text) <> "") Or (CStr(txtAddNewRA_secs.Text) <> ""))) Or ((CStr(txtAddNewRA_secs.Text) = "") And ((CStr(txtAddNewRA_hrs.Text) <> "") Or (CStr(txtAddNewRA_mins.Text) <> "")))) Then
+            If (((txtAddNewRA_hrs.Text = "") And ((txtAddNewRA_mins.Text <> "") Or (txtAddNewRA_secs.Text <> ""))) Or ((txtAddNewRA_mins.Text = "") And ((txtAddNewRA_hrs.Text <> "") Or (txtAddNewRA_secs.Text <> ""))) Or ((txtAddNewRA_secs.Text = "") And ((txtAddNewRA_hrs.Text <> "") Or (txtAddNewRA_mins.Text <> "")))) Then
                 AWBMsg("Enter RA Hours, minutes and seconds or leave all blank", , msgType.infoMsg)
                 txtAddNewRA_hrs.Focus()
 
@@ -322,7 +322,7 @@ Public Class frmBestObjects
             End If
 
             ' Dec degrees and minutes must both be given or both be left blank.
-            If (((CStr(txtAddNewDecDegs.Text) = "") And (CStr(txtAddNewDecMins.Text) <> "")) Or ((CStr(txtAddNewDecMins.Text) = "") And (CStr(txtAddNewDecDegs.Text) <> ""))) Then
+            If (((txtAddNewDecDegs.Text = "") And (txtAddNewDecMins.Text <> "")) Or ((txtAddNewDecMins.Text = "") And (txtAddNewDecDegs.Text <> ""))) Then
                 AWBMsg("Enter Dec degrees and minutes or leave both blank")
                 txtAddNewDecDegs.Focus()
 
@@ -331,14 +331,14 @@ Public Class frmBestObjects
 
             ' Each part is range checked on its own; the combined degrees and minutes are checked
             ' further down.
-            If CStr(txtAddNewDecDegs.Text) <> "" Then
+            If txtAddNewDecDegs.Text <> "" Then
                 If Not val_nbr_range("Dec degrees", -90, 90, txtAddNewDecDegs.Text) Then
                     txtAddNewDecDegs.Focus()
                     Exit Sub
                 End If
             End If
 
-            If CStr(txtAddNewDecMins.Text) <> "" Then
+            If txtAddNewDecMins.Text <> "" Then
                 If Not val_nbr_range("Dec mins", 0, 59, txtAddNewDecMins.Text) Then
                     txtAddNewDecMins.Focus()
                     Exit Sub
@@ -347,16 +347,16 @@ Public Class frmBestObjects
 
             ' Constellation and type are checked again at commit as well as on leaving their
             ' boxes.
-            If CStr(txtConstCode.Text) <> "" Then
-                If Not utlCheckConstCode(CStr(txtConstCode.Text)) Then
+            If txtConstCode.Text <> "" Then
+                If Not utlCheckConstCode(txtConstCode.Text) Then
                     AWBMsg("Invalid Constellation Code", , msgType.errMsg)
                     txtConstCode.Focus()
                     Exit Sub
                 End If
             End If
 
-            If CStr(txtAddNewType.Text) <> "" Then
-                If Not utlCheckDeepSkyObjectType(CStr(txtAddNewType.Text)) Then
+            If txtAddNewType.Text <> "" Then
+                If Not utlCheckDeepSkyObjectType(txtAddNewType.Text) Then
                     AWBMsg("Invalid object type", , msgType.errMsg)
                     txtAddNewType.Focus()
                     Exit Sub
@@ -364,22 +364,22 @@ Public Class frmBestObjects
             End If
 
             'then carefully set values to zero for all values entered
-            If CStr(txtAddNewRA_hrs.Text) = "" Then
+            If txtAddNewRA_hrs.Text = "" Then
                 ' Blanks become "0" only after the all-or-nothing checks have passed, so a fully
                 ' blank RA or Dec is saved as zero. If the save then fails, the zeros stay in the
                 ' boxes.
                 txtAddNewRA_hrs.Text = "0"
             End If
-            If CStr(txtAddNewRA_mins.Text) = "" Then
+            If txtAddNewRA_mins.Text = "" Then
                 txtAddNewRA_mins.Text = "0"
             End If
-            If CStr(txtAddNewRA_secs.Text) = "" Then
+            If txtAddNewRA_secs.Text = "" Then
                 txtAddNewRA_secs.Text = "0"
             End If
-            If CStr(txtAddNewDecDegs.Text) = "" Then
+            If txtAddNewDecDegs.Text = "" Then
                 txtAddNewDecDegs.Text = "0"
             End If
-            If CStr(txtAddNewDecMins.Text) = "" Then
+            If txtAddNewDecMins.Text = "" Then
                 txtAddNewDecMins.Text = "0"
             End If
 
@@ -417,10 +417,10 @@ Public Class frmBestObjects
             ' The mode decides the call. Insert creates a new row, and update rewrites the row
             ' whose id is in txtID.
             If gAddAmendMode = gADDMODE Then
-                SQLRoutines.insertBestObjects(CShort(txtAddNewNbr.Text), CStr(txtAddNewType.Text), CStr(txtAddNewObjectName.Text), CStr(txtConstCode.Text), CStr(txtMag1.Text), CStr(txtMag2.Text), RAHours, RAMins, RASecs, strPlusMinus, DecDegs, DecMins, DecSecs, CStr(txtDescription.Text), CStr(TxtSize.Text))
+                SQLRoutines.insertBestObjects(CShort(txtAddNewNbr.Text), txtAddNewType.Text, txtAddNewObjectName.Text, txtConstCode.Text, txtMag1.Text, txtMag2.Text, RAHours, RAMins, RASecs, strPlusMinus, DecDegs, DecMins, DecSecs, txtDescription.Text, TxtSize.Text)
             Else
                 ' txtID was filled from the hidden id column when Amend was clicked.
-                SQLRoutines.updateBestObjects(CInt(txtID.Text), CShort(txtAddNewNbr.Text), CStr(txtAddNewType.Text), CStr(txtAddNewObjectName.Text), CStr(txtConstCode.Text), CStr(txtMag1.Text), CStr(txtMag2.Text), RAHours, RAMins, RASecs, strPlusMinus, DecDegs, DecMins, DecSecs, CStr(txtDescription.Text), CStr(TxtSize.Text))
+                SQLRoutines.updateBestObjects(CInt(txtID.Text), CShort(txtAddNewNbr.Text), txtAddNewType.Text, txtAddNewObjectName.Text, txtConstCode.Text, txtMag1.Text, txtMag2.Text, RAHours, RAMins, RASecs, strPlusMinus, DecDegs, DecMins, DecSecs, txtDescription.Text, TxtSize.Text)
             End If
 
             'Clear down any entries
@@ -553,9 +553,9 @@ Public Class frmBestObjects
 
         Try
             'First verify constellation code enter if any
-            If CStr(txtFindConstCode.Text) <> "" Then
+            If txtFindConstCode.Text <> "" Then
                 ' A blank find code skips the check and lists every object.
-                If Not utlCheckConstCode(CStr(txtFindConstCode.Text)) Then
+                If Not utlCheckConstCode(txtFindConstCode.Text) Then
                     AWBMsg("Invalid Constellation Code", , msgType.errMsg)
                     Exit Sub
                 End If
@@ -1211,8 +1211,8 @@ Public Class frmBestObjects
     Private Sub txtAddNewType_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtAddNewType.Validating
         Try
             'verify deep sky object type entered if any 
-            If CStr(txtAddNewType.Text) <> "" Then
-                If Not utlCheckDeepSkyObjectType(CStr(txtAddNewType.Text)) Then
+            If txtAddNewType.Text <> "" Then
+                If Not utlCheckDeepSkyObjectType(txtAddNewType.Text) Then
                     AWBMsg("Invalid deep sky object type", , msgType.errMsg)
                     e.Cancel = True
                 End If
@@ -1277,8 +1277,8 @@ Public Class frmBestObjects
     '*****************************************************************************************
     Private Sub txtConstCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtConstCode.Validating
         Try
-            If CStr(txtConstCode.Text) <> "" Then
-                If Not utlCheckConstCode(CStr(txtConstCode.Text)) Then
+            If txtConstCode.Text <> "" Then
+                If Not utlCheckConstCode(txtConstCode.Text) Then
                     AWBMsg("Invalid Constellation Code", , msgType.errMsg)
                     e.Cancel = True
                 End If
@@ -1362,8 +1362,8 @@ Public Class frmBestObjects
     '*****************************************************************************************
     Private Sub txtFindConstCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtFindConstCode.Validating
         Try
-            If CStr(txtFindConstCode.Text) <> "" Then
-                If Not utlCheckConstCode(CStr(txtFindConstCode.Text)) Then
+            If txtFindConstCode.Text <> "" Then
+                If Not utlCheckConstCode(txtFindConstCode.Text) Then
                     AWBMsg("Invalid Constellation Code", , msgType.errMsg)
                     e.Cancel = True
                 End If
@@ -1621,7 +1621,7 @@ Public Class frmBestObjects
     Private Sub txtAddNewNbr_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtAddNewNbr.Validating
 
         Try
-            If CStr(txtAddNewNbr.Text) <> "" Then
+            If txtAddNewNbr.Text <> "" Then
                 ' Setting e.Cancel keeps focus in the box until the value is corrected or cleared;
                 ' a blank value passes.
                 If Not val_nbr_range("Number", 1, 99999, txtAddNewNbr.Text) Then
@@ -1647,7 +1647,7 @@ Public Class frmBestObjects
     Private Sub txtAddNewRA_hrs_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtAddNewRA_hrs.Validating
 
         Try
-            If CStr(txtAddNewRA_hrs.Text) <> "" Then
+            If txtAddNewRA_hrs.Text <> "" Then
                 ' RA hours must be from 0 to 23.
                 If Not val_nbr_range("Number", 0, 23, txtAddNewRA_hrs.Text) Then
                     e.Cancel = True
@@ -1671,7 +1671,7 @@ Public Class frmBestObjects
     Private Sub txtAddNewRA_mins_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtAddNewRA_mins.Validating
 
         Try
-            If CStr(txtAddNewRA_mins.Text) <> "" Then
+            If txtAddNewRA_mins.Text <> "" Then
                 ' Minutes must be from 0 to 59 on leaving the box.
                 If Not val_nbr_range("Number", 0, 59, txtAddNewRA_mins.Text) Then
                     e.Cancel = True
@@ -1694,7 +1694,7 @@ Public Class frmBestObjects
     '*****************************************************************************************
     Private Sub txtAddNewRA_secs_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtAddNewRA_secs.Validating
         Try
-            If CStr(txtAddNewRA_secs.Text) <> "" Then
+            If txtAddNewRA_secs.Text <> "" Then
                 ' Seconds must be from 0 to 59 on leaving the box.
                 If Not val_nbr_range("Number", 0, 59, txtAddNewRA_secs.Text) Then
                     e.Cancel = True
@@ -1718,7 +1718,7 @@ Public Class frmBestObjects
     Private Sub txtAddNewDecDegs_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtAddNewDecDegs.Validating
 
         Try
-            If CStr(txtAddNewDecDegs.Text) <> "" Then
+            If txtAddNewDecDegs.Text <> "" Then
                 ' Degrees must be from -90 to 90, the same limits OK checks again.
                 If Not val_nbr_range("Number", -90, 90, txtAddNewDecDegs.Text) Then
                     e.Cancel = True
@@ -1742,7 +1742,7 @@ Public Class frmBestObjects
     Private Sub txtAddNewDecMins_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtAddNewDecMins.Validating
 
         Try
-            If CStr(txtAddNewDecMins.Text) <> "" Then
+            If txtAddNewDecMins.Text <> "" Then
                 ' Dec minutes must be from 0 to 59.
                 If Not val_nbr_range("Number", 0, 59, txtAddNewDecMins.Text) Then
                     e.Cancel = True
