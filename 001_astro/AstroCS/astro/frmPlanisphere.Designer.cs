@@ -426,7 +426,7 @@ namespace astro
             Name = "frmPlanisphere";
             Text = "Planisphere";
             Load += frmPlanisphere_Load;
-            Resize += frmChartPlanisphere_Resize;
+            Resize += frmPlanisphere_Resize;
             ((System.ComponentModel.ISupportInitialize)picPlanisphere).EndInit();
             ((System.ComponentModel.ISupportInitialize)picMoonPresence).EndInit();
             ((System.ComponentModel.ISupportInitialize)picObjectImage).EndInit();

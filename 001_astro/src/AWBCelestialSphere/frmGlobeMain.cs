@@ -95,7 +95,7 @@ namespace AWBCelestialSphere
         private CheckBox ChkAutoRotateEarthView;
         private Timer TmrAutoRotateEarthView;
 
-        private void Form1_Load(object sender, EventArgs e)
+        private void frmGlobeMain_Load(object sender, EventArgs e)
         {
             // This call already draws once with the pen colours and widths. The arrow cap set
             // below first appears in the DrawAll at the end of this method.
@@ -320,7 +320,7 @@ namespace AWBCelestialSphere
             DrawAll();
         }
 
-        private void Form1_Resize(object sender, EventArgs e)
+        private void frmGlobeMain_Resize(object sender, EventArgs e)
         {
             // A resize changes the picture box, so the diameter and bitmap are rebuilt.
             DrawAll();
@@ -921,8 +921,8 @@ namespace AWBCelestialSphere
             StartPosition = FormStartPosition.CenterScreen;
             Text = "AWB Celestial Sphere - Orthographic Oblique Projection";
             FormClosed += frmGlobeMain_FormClosed;
-            Load += Form1_Load;
-            Resize += Form1_Resize;
+            Load += frmGlobeMain_Load;
+            Resize += frmGlobeMain_Resize;
             ((ISupportInitialize)pic).EndInit();
             ((ISupportInitialize)tbTiltGlobe).EndInit();
             menuMain.ResumeLayout(false);

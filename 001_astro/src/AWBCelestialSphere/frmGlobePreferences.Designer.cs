@@ -749,8 +749,8 @@ namespace AWBCelestialSphere {
             this.MinimizeBox = false;
             this.Name = "frmGlobePreferences";
             this.Text = "Preferences";
-            this.FormClosing += new System.Windows.Forms.FormClosingEventHandler(this.frmPreferences_FormClosing);
-            this.Load += new System.EventHandler(this.frmPreferences_Load);
+            this.FormClosing += new System.Windows.Forms.FormClosingEventHandler(this.frmGlobePreferences_FormClosing);
+            this.Load += new System.EventHandler(this.frmGlobePreferences_Load);
             ((System.ComponentModel.ISupportInitialize)(this.pbFacingLongLatLineColour)).EndInit();
             ((System.ComponentModel.ISupportInitialize)(this.pbHiddenLongLatLineColour)).EndInit();
             ((System.ComponentModel.ISupportInitialize)(this.pbFacingCountryColour)).EndInit();

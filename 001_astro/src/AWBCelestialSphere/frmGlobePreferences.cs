@@ -31,7 +31,7 @@ namespace AWBCelestialSphere {
         /// 90, longitude origin -180 to 180. The first failure ends the try block, so the controls
         /// after it keep their designer values.
         /// </summary>
-        private void frmPreferences_Load(object sender, EventArgs e) {
+        private void frmGlobePreferences_Load(object sender, EventArgs e) {
             try {
                 chkShowLatAndLongSliders.Checked = astro.globalSettings.GlobeShowLatAndLongSliders;
                 pbFacingLongLatLineColour.BackColor = astro.globalSettings.GlobeLongLatFacingLineColour;
@@ -69,7 +69,7 @@ namespace AWBCelestialSphere {
         /// colours, boxes and font preview hold the pending values, and all of them are written
         /// back here and saved to the settings file.
         /// </summary>
-        private void frmPreferences_FormClosing(object sender, FormClosingEventArgs e) {
+        private void frmGlobePreferences_FormClosing(object sender, FormClosingEventArgs e) {
             try {
                 astro.globalSettings.GlobeShowLatAndLongSliders = chkShowLatAndLongSliders.Checked;
                 astro.globalSettings.GlobeLongLatFacingLineColour = pbFacingLongLatLineColour.BackColor;

@@ -177,7 +177,7 @@ public class AWBTimeFrmMain : System.Windows.Forms.Form
 		}
 	}
 
-	private void Form1_Load(object sender, EventArgs e)
+	private void AWBTimeFrmMain_Load(object sender, EventArgs e)
 	{
 		try
 		{
@@ -707,7 +707,7 @@ public class AWBTimeFrmMain : System.Windows.Forms.Form
 		StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen;
 		Text = "NIST Time";
 		FormClosed += new System.Windows.Forms.FormClosedEventHandler(AWBTimeFrmMain_FormClosed);
-		Load += new System.EventHandler(Form1_Load);
+		Load += new System.EventHandler(AWBTimeFrmMain_Load);
 		gbNistResponse.ResumeLayout(false);
 		gbNistResponse.PerformLayout();
 		gbAppClock.ResumeLayout(false);

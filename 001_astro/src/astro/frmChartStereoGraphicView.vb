@@ -812,7 +812,7 @@ Public Class FrmChartStereoGraphicView
 
 #Region "Form actions"
 
-    Private Sub frmConstStereoGraphic_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmChartStereoGraphicView_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Try
             frmMDI.RestablishMDILogo()
 
@@ -821,7 +821,7 @@ Public Class FrmChartStereoGraphicView
         End Try
     End Sub
 
-    Private Sub frmConstStereoGraphic_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmChartStereoGraphicView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             ' gLoading stays True until Startup has finished, so combo changes and resizes raised
             ' meanwhile are ignored.
@@ -915,7 +915,7 @@ Public Class FrmChartStereoGraphicView
     ''' rebinds dco to it, since positions mix bmp and Img sizes. Startup then also resets zoom and
     ''' scroll.
     ''' </summary>
-    Private Sub frmConstStereoGraphic_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmChartStereoGraphicView_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         Try
             If Me.gFormStarting = True Then
                 Me.gFormStarting = False

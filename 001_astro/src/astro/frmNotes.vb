@@ -257,7 +257,7 @@ Public Class frmNotes
 
     End Sub
 
-    Private Sub frmFileManager_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNotes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
 

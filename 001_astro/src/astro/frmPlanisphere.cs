@@ -673,7 +673,7 @@ namespace astro
         // Instead display the original bitmap in the midle of the new bitmap to give a border outside of the original bitmap.
         // note that when the form is maximised the old size may be less than the new size thus an
         // offset will appear, so need to subtract the offset from the gPlanesphereCp
-        private void frmChartPlanisphere_Resize(object sender, EventArgs e)
+        private void frmPlanisphere_Resize(object sender, EventArgs e)
         {
             try
             {
