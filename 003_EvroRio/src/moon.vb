@@ -173,7 +173,7 @@ Public Class moon
         Dim A1, A2 As Double
         Dim CO As Object
         Dim cal As calendar
-        Dim crdnt As calculatiions
+        Dim calc As calculatiions
         Dim xc, y, JD, E As Double
         Dim E2 As Object
         Dim K, pb, B, del, pa, V, sam As Double
@@ -187,7 +187,7 @@ Public Class moon
         Dim TPI As Object
         Dim UT As Object = 0
         Dim beta As Object = 0
-        crdnt = New calculatiions
+        calc = New calculatiions
         cal = New calendar
 
         julday(pDy, pMn, Pyr, JD)
@@ -235,12 +235,12 @@ Public Class moon
         'Mean longitude moon's ascending node
         N = 259.183275 - nd + (0.002078 + 0.0000022 * TT) * t2
         'Extra terms in lunar longitude
-        A1 = crdnt.DegreesToRads(51.2 + 20.2 * TT)
+        A1 = calc.DegreesToRads(51.2 + 20.2 * TT)
         S1 = Sin(A1)
-        s2 = Sin(crdnt.DegreesToRads(N))
+        s2 = Sin(calc.DegreesToRads(N))
         A2 = 346.56 + (132.87 - 0.0091731 * TT) * TT
-        s3 = 0.003964 * Sin(crdnt.DegreesToRads(A2))
-        CO = crdnt.DegreesToRads(N + 275.05 - 2.3 * TT)
+        s3 = 0.003964 * Sin(calc.DegreesToRads(A2))
+        CO = calc.DegreesToRads(N + 275.05 - 2.3 * TT)
         s4 = Sin(CO)
         D = D + (0.000233 * S1) + s3 + (0.001964 * s2)
         pMS = pMS - 0.001778 * S1
@@ -250,12 +250,12 @@ Public Class moon
         ' E scales the terms in the sun's anomaly, and E2 scales those in twice the anomaly.
         E = 1.0 - (0.002495 + 0.00000752 * TT) * TT
         E2 = E * E
-        D = crdnt.DegreesToRads(D)
-        pMS = crdnt.DegreesToRads(pMS)
-        N = crdnt.DegreesToRads(N)
-        K1 = crdnt.DegreesToRads(K1)
-        x = crdnt.DegreesToRads(x)
-        pMD = crdnt.DegreesToRads(pMD)
+        D = calc.DegreesToRads(D)
+        pMS = calc.DegreesToRads(pMS)
+        N = calc.DegreesToRads(N)
+        K1 = calc.DegreesToRads(K1)
+        x = calc.DegreesToRads(x)
+        pMD = calc.DegreesToRads(pMD)
         '
         'Longitude of the moon
         V = 6.28875 * Sin(pMD) + 1.274018 * Sin(2.0 * K1 - pMD)
@@ -287,7 +287,7 @@ Public Class moon
         V = V + (E * 0.000521 * Sin(4.0 * K1 - pMS)) + 0.000486 * Sin(2.0 * pMD - K1)
         V = V + (E2 * 0.000717 * Sin(pMD - 2.0 * pMS))
         ' Wrap the longitude into 0..2pi radians.
-        pMMM = D + crdnt.DegreesToRads(V)
+        pMMM = D + calc.DegreesToRads(V)
         TPI = (2.0 * Math.PI)
         While (pMMM) < 0
             pMMM = pMMM + TPI
@@ -323,7 +323,7 @@ Public Class moon
         B = B + (E2 * 0.000306 * Sin(2.0 * (K1 - pMS) - x)) - 0.000283 * Sin(pMD + 3.0 * x)
         Dim w1 As Double = 0.0004664 * Cos(N)
         Dim w2 As Object = 0.0000754 * Cos(CO)
-        pBM = crdnt.DegreesToRads(B) * (1.0 - w1 - w2)
+        pBM = calc.DegreesToRads(B) * (1.0 - w1 - w2)
         'Horizontal parallax
         pMM = 0.950724 + 0.051818 * Cos(pMD) + 0.009531 * Cos(2.0 * K1 - pMD)
         pMM = pMM + 0.007843 * Cos(2.0 * K1) + 0.002824 * Cos(2.0 * pMD)
@@ -342,7 +342,7 @@ Public Class moon
         pMM = pMM + (E2 * 0.000026 * Cos(2.0 * (K1 - pMS))) - 0.000023 * Cos(2.0 * (x - K1) + pMD)
         pMM = pMM + (E * 0.000019 * Cos(4.0 * K1 - pMS - pMD))
         'Convert pMM to radians
-        pMM = crdnt.DegreesToRads(pMM)
+        pMM = calc.DegreesToRads(pMM)
         nutat(pDy, pMn, Pyr, UTS, RET)
         'Distance from the horizontal parallax
         ps = 6378.14 / Sin(pMM)
@@ -355,11 +355,11 @@ Public Class moon
         'Phase angle and illuminated fraction
         xc = Cos(pMMM - ms) * Cos(beta)
         ' 1.570796327 is pi/2, so y is pi/2 minus InvSine of the cosine of the elongation.
-        y = 1.570796327 - crdnt.InvSine(xc)
+        y = 1.570796327 - calc.InvSine(xc)
         sy = Sin(y)
         del = (0.1468 * sy * (1.0 - 0.0549 * Sin(pMD)))
         del = del / (1.0 - 0.0167 * Sin(pMS))
-        del = PI - y - crdnt.DegreesToRads(del)
+        del = PI - y - calc.DegreesToRads(del)
         ' Illuminated fraction is 0 at new moon and 1 at full. A phase angle of pi/2 gives 0.5.
         pa = (1.0 + Cos(del)) / 2
         pb = Int(pa * 1000.0 + 0.5) / 1000.0
@@ -386,7 +386,7 @@ Public Class moon
     End Sub
 
     Private Sub sunCalc(ByVal p_dy As Long, ByVal p_mn As Long, ByVal p_yr As Long, ByVal p_ut As Double, ByRef p_sr As Double, ByRef p_rr As Double, ByRef p_am As Double, ByRef p_t As Double)
-        Dim crdnt As New calculatiions
+        Dim calc As New calculatiions
         Dim l0, l1, ea, nu, x, l2, l3, l4, ms, mR, JD As Double
         julday(p_dy, p_mn, p_yr, JD)
         ' 876600 is the number of hours in a Julian century, 24 * 36525.
@@ -404,33 +404,33 @@ Public Class moon
         'Eccentricity of earth's orbit
         ecc = 0.01675104 - 0.0000418 * p_t - 0.000000126 * t2
         'Convert mean anomaly to radians
-        p_am = crdnt.DegreesToRads(m)
+        p_am = calc.DegreesToRads(m)
         'compute E by solving Kepler's equation at t
         anomaly(p_am, ecc, nu, ea)
         'calculate major planet terms
         l0 = 62.55209472 * p_t
         x = 360 * (l0 - Int(l0))
-        l1 = crdnt.DegreesToRads(153.23 + x)
+        l1 = calc.DegreesToRads(153.23 + x)
         l0 = 125.1041894 * p_t
         x = 360 * (l0 - Int(l0))
-        l2 = crdnt.DegreesToRads(216.57 + x)
+        l2 = calc.DegreesToRads(216.57 + x)
         l0 = 91.56766028 * p_t
         x = 360 * (l0 - Int(l0))
-        l3 = crdnt.DegreesToRads(312.69 + x)
+        l3 = calc.DegreesToRads(312.69 + x)
         l0 = 1236.853095 * p_t
         x = 360 * (l0 - Int(l0))
-        l4 = crdnt.DegreesToRads(350.74 - 0.00144 * t2 + x)
+        l4 = calc.DegreesToRads(350.74 - 0.00144 * t2 + x)
         'Calculate major planet sums
-        om = crdnt.DegreesToRads(231.19 + 20.2 * p_t)
+        om = calc.DegreesToRads(231.19 + 20.2 * p_t)
         l0 = 183.1353208 * p_t
         x = 360 * (l0 - Int(l0))
-        l5 = crdnt.DegreesToRads(353.4 + x)
+        l5 = calc.DegreesToRads(353.4 + x)
         ms = (0.00134 * Cos(l1) + 0.00154 * Cos(l2) + 0.002 * Cos(l3))
         ms = ms + 0.00179 * Sin(l4) + 0.00178 * Sin(om)
         mR = (0.00000543 * Sin(l1) + 0.00001575 * Sin(l2))
         mR = mR + 0.00001627 * Sin(l3) + 0.00003076 * Cos(l4)
         mR = mR + 0.00000927 * Sin(l5)
-        p_sr = nu + crdnt.DegreesToRads(L - m + ms)
+        p_sr = nu + calc.DegreesToRads(L - m + ms)
         Dim tpi As Double = (2.0 * Math.PI)
         p_rr = 1.0000002 * (1 - ecc * Cos(ea)) + mR
         ' p_sr is returned in 0..2pi radians. p_am is left unwrapped.
@@ -680,7 +680,7 @@ Public Class moon
         End If
     End Sub
     Private Sub nutat(ByVal p_dy As Long, ByVal p_mn As Long, ByVal p_yr As Long, ByRef p_d0 As Double, ByRef p_dp As Double)
-        Dim crdnt As New calculatiions
+        Dim calc As New calculatiions
         Dim x, D1, LS, sls, JD As Double
         ' finding julian day number
         julday(p_dy, p_mn, p_yr, JD)
@@ -693,30 +693,30 @@ Public Class moon
         D1 = 360.0 * (x - Int(x))
         l1 = 279.6967 + 0.000303 * t2 + D1
         ' sun's double mean longitude
-        l2 = 2 * crdnt.DegreesToRads(l1)
+        l2 = 2 * calc.DegreesToRads(l1)
         ' moon's mean longitude
         x = 1336.855231 * t
         D1 = 360.0 * (x - Int(x))
         LS = 270.4342 - 0.001133 * t2 + D1
         ' moon's double mean longitude
-        sls = 2 * crdnt.DegreesToRads(LS)
+        sls = 2 * calc.DegreesToRads(LS)
         ' sun's mean anomaly
         x = 99.99736056 * t
         D1 = 360.0 * (x - Int(x))
         ds = 358.4758 - 0.00015 * t2 + D1
-        ds = crdnt.DegreesToRads(ds)
+        ds = calc.DegreesToRads(ds)
         ' moon's mean anomaly
         x = 1325.552359 * t
         D1 = 360.0 * (x - Int(x))
         mp = 296.1046 + 0.009192 * t2 + D1
-        mp = crdnt.DegreesToRads(mp)
+        mp = calc.DegreesToRads(mp)
         ' moon's ascending node
         x = 5.372616667 * t
         D1 = 360.0 * (x - Int(x))
         n = 259.1833 + 0.002078 * t2 - D1
-        n = crdnt.DegreesToRads(n)
+        n = calc.DegreesToRads(n)
         ' moon's double ascending node
-        s1 = 2 * crdnt.DegreesToRads(n)
+        s1 = 2 * calc.DegreesToRads(n)
         ' nutation in ecliptic longitude
         p_dp = (-17.2327 - 0.01737 * t) * Sin(n)
         p_dp = p_dp + (-1.2729 - 0.00013 * t) * Sin(l2) + (0.2088) * Sin(s1)
@@ -736,7 +736,7 @@ Public Class moon
         p_d0 = p_d0 / 3600.0
     End Sub
     Private Sub julday(ByVal p_dy As Long, ByVal p_mn As Long, ByVal p_yr As Long, ByRef p_dj As Double)
-        Dim crdnt As New calculatiions
+        Dim calc As New calculatiions
         ' Check for year zero in calendar
         If p_yr = 0 Then
             messaging.AWBMsg("Year zero passed to julday", "", messaging.msgType.Errors)
@@ -780,7 +780,7 @@ Public Class moon
         If y < 0 Then
             ' For negative years the day count goes through FNI with a -0.75 offset instead of
             ' Int.
-            c = crdnt.FNI(365.25 * y - 0.75) - 694025
+            c = calc.FNI(365.25 * y - 0.75) - 694025
         End If
         'calculate day of year
         d = Int(30.6001 * (m + 1))

@@ -208,14 +208,14 @@ namespace astro
                 {
                     // The tracking window is modeless and is not disposed here, so several can be
                     // open at once; it gets the object's name and position when it is created.
-                    var frmftid = new frmTrackCurrObjPosition();
+                    var trackForm = new frmTrackCurrObjPosition();
                     {
-                        var withBlock = frmftid;
+                        var withBlock = trackForm;
                         withBlock.objectName = ASCOMscopeCtl.GetCurrObjectName();
                         withBlock.ObjectRA = currentDSOobject.raDouble;
                         withBlock.ObjectDec = currentDSOobject.decDouble;
                     }
-                    frmftid.Show();
+                    trackForm.Show();
                 }
             }
             catch (Exception ex)
@@ -658,11 +658,11 @@ namespace astro
 
                 // The plate-solve dialog is modal and gets the mount's reported RA/Dec as its
                 // starting target; the using block disposes it after it closes.
-                using (var plsform = new FrmPlateSolveTarget())
+                using (var plateSolveForm = new FrmPlateSolveTarget())
                 {
-                    plsform.mTargetRA = ps1.RADbl;
-                    plsform.mTargetDec = ps1.DecDbl;
-                    plsform.ShowDialog();
+                    plateSolveForm.mTargetRA = ps1.RADbl;
+                    plateSolveForm.mTargetDec = ps1.DecDbl;
+                    plateSolveForm.ShowDialog();
                 }
             }
 

@@ -38,13 +38,13 @@ Public Class ObjectDescription
     ''' field instead of keeping the previous object's values.
     ''' </summary>
     Public Sub SetDescription(ByVal pObject As ObjectDescription.objectDescType, pObjSub As Integer)
-        Dim pified As String = ""
+        Dim descriptionText As String = ""
         Dim i As Integer
 
-        Dim pra As String = ""
-        Dim pdec As String = ""
-        Dim pRaDouble As Double = 0.0
-        Dim pDecDouble As Double = 0.0
+        Dim raText As String = ""
+        Dim decText As String = ""
+        Dim raDecimal As Double = 0.0
+        Dim decDecimal As Double = 0.0
         i = pObjSub
         Dim dSign As String = ""
         Dim deg As Integer
@@ -57,214 +57,214 @@ Public Class ObjectDescription
         Try
             Select Case pObject
                 Case ObjectDescription.objectDescType.BestObject
-                    pified = "Best: " & bestObjects(i).Name
-                    pified = pified & ", Desc: " & bestObjects(i).desc
-                    pRaDouble = bestObjects(i).Ra
-                    pDecDouble = bestObjects(i).Dec
+                    descriptionText = "Best: " & bestObjects(i).Name
+                    descriptionText = descriptionText & ", Desc: " & bestObjects(i).desc
+                    raDecimal = bestObjects(i).Ra
+                    decDecimal = bestObjects(i).Dec
                     ' Only hours (or degrees) and minutes are shown. sec is filled but never used.
                     ' For example, 5 and 7 format as "05:07".
                     decimalToHMS(bestObjects(i).Ra, deg, min, sec)
-                    pra = deg.ToString("00") & ":" & min.ToString("00")
+                    raText = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(bestObjects(i).Dec, deg, min, sec)
                     ' A negative deg formats with its own minus sign, e.g. -5 gives "-05"; between 0 and
                     ' -1 degree deg is 0, so the minus is added here, as is the plus sign.
-                    If pDecDouble < 0 Then
+                    If decDecimal < 0 Then
                         dSign = If(deg = 0, "-", "")
                     Else
                         dSign = "+"
                     End If
-                    pdec = dSign & deg.ToString("00") & ":" & min.ToString("00")
+                    decText = dSign & deg.ToString("00") & ":" & min.ToString("00")
                     Exit Select
                 Case ObjectDescription.objectDescType.Caldwell
-                    pified = "C" & caldwell(i).no.ToString()
-                    pified = pified & ",  " & caldwell(i).desc
-                    pRaDouble = caldwell(i).Ra
-                    pDecDouble = caldwell(i).Dec
+                    descriptionText = "C" & caldwell(i).no.ToString()
+                    descriptionText = descriptionText & ",  " & caldwell(i).desc
+                    raDecimal = caldwell(i).Ra
+                    decDecimal = caldwell(i).Dec
                     decimalToHMS(caldwell(i).Ra, deg, min, sec)
-                    pra = deg.ToString("00") & ":" & min.ToString("00")
+                    raText = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(caldwell(i).Dec, deg, min, sec)
-                    If pDecDouble < 0 Then
+                    If decDecimal < 0 Then
                         dSign = If(deg = 0, "-", "")
                     Else
                         dSign = "+"
                     End If
-                    pdec = dSign & deg.ToString("00") & ":" & min.ToString("00")
+                    decText = dSign & deg.ToString("00") & ":" & min.ToString("00")
                     Exit Select
                 Case ObjectDescription.objectDescType.DoubleStar
-                    pRaDouble = doubleStars(i).Ra
-                    pDecDouble = doubleStars(i).Dec
+                    raDecimal = doubleStars(i).Ra
+                    decDecimal = doubleStars(i).Dec
                     ' An empty Name drops the name and goes straight to the magnitudes.
                     If (doubleStars(i).Name = "") Then
                         ' Math.Round with one digit rounds halves to even by default. ToString
                         ' uses the current culture's decimal separator.
-                        pified = "Double Star Mag: " & Math.Round(doubleStars(i).MagComponent1, 1).ToString() & ", " & Math.Round(doubleStars(i).MagComponent2, 1).ToString()
+                        descriptionText = "Double Star Mag: " & Math.Round(doubleStars(i).MagComponent1, 1).ToString() & ", " & Math.Round(doubleStars(i).MagComponent2, 1).ToString()
                     Else
-                        pified = "Double Star: " & doubleStars(i).Name & ", Mag: " & Math.Round(doubleStars(i).MagComponent1, 1).ToString() & ", " & Math.Round(doubleStars(i).MagComponent2, 1).ToString()
+                        descriptionText = "Double Star: " & doubleStars(i).Name & ", Mag: " & Math.Round(doubleStars(i).MagComponent1, 1).ToString() & ", " & Math.Round(doubleStars(i).MagComponent2, 1).ToString()
                     End If
-                    pified = pified & ",  Separation: " & Math.Round(doubleStars(i).Separation, 1).ToString()
+                    descriptionText = descriptionText & ",  Separation: " & Math.Round(doubleStars(i).Separation, 1).ToString()
                     decimalToHMS(doubleStars(i).Ra, deg, min, sec)
-                    pra = deg.ToString("00") & ":" & min.ToString("00")
+                    raText = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(doubleStars(i).Dec, deg, min, sec)
-                    pdec = deg.ToString("00") & ":" & min.ToString("00")
+                    decText = deg.ToString("00") & ":" & min.ToString("00")
                     ' Here the sign comes from the catalogue's DecSign field, not from deg. A minus
                     ' comes from deg's own formatting, or is added here when deg is 0.
                     If (doubleStars(i).DecSign = "+") Then
-                        pdec = "+" & pdec
+                        decText = "+" & decText
                     ElseIf deg = 0 Then
-                        pdec = "-" & pdec
+                        decText = "-" & decText
                     End If
 
                     Exit Select
                 Case ObjectDescription.objectDescType.LX200Star
-                    pRaDouble = LX200Stars(i).Ra
-                    pDecDouble = LX200Stars(i).Dec
+                    raDecimal = LX200Stars(i).Ra
+                    decDecimal = LX200Stars(i).Dec
                     ' The align flag only changes the label at the start of the text.
                     If (LX200Stars(i).align) Then
-                        pified = "LX200 Align Star "
+                        descriptionText = "LX200 Align Star "
                     Else
-                        pified = "LX200 Star "
+                        descriptionText = "LX200 Star "
                     End If
 
                     If (LX200Stars(i).Name = "") Then
-                        pified = pified & "Mag: " & Math.Round(LX200Stars(i).Mag, 1).ToString()
+                        descriptionText = descriptionText & "Mag: " & Math.Round(LX200Stars(i).Mag, 1).ToString()
                     Else
-                        pified = pified & LX200Stars(i).Name & ",  Mag:" & Math.Round(LX200Stars(i).Mag, 1).ToString()
+                        descriptionText = descriptionText & LX200Stars(i).Name & ",  Mag:" & Math.Round(LX200Stars(i).Mag, 1).ToString()
                     End If
 
                     decimalToHMS(LX200Stars(i).Ra, deg, min, sec)
-                    pra = deg.ToString("00") & ":" & min.ToString("00")
+                    raText = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(LX200Stars(i).Dec, deg, min, sec)
-                    If pDecDouble < 0 Then
+                    If decDecimal < 0 Then
                         dSign = If(deg = 0, "-", "")
                     Else
                         dSign = "+"
                     End If
-                    pdec = dSign & deg.ToString("00") & ":" & min.ToString("00")
+                    decText = dSign & deg.ToString("00") & ":" & min.ToString("00")
 
                     Exit Select
                 Case ObjectDescription.objectDescType.Messier
-                    pRaDouble = messier(i).Ra
-                    pDecDouble = messier(i).Dec
-                    pified = "M" & messier(i).no.ToString()
-                    pified = pified & ",  " & messier(i).desc
+                    raDecimal = messier(i).Ra
+                    decDecimal = messier(i).Dec
+                    descriptionText = "M" & messier(i).no.ToString()
+                    descriptionText = descriptionText & ",  " & messier(i).desc
                     decimalToHMS(messier(i).Ra, deg, min, sec)
-                    pra = deg.ToString("00") & ":" & min.ToString("00")
+                    raText = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(messier(i).Dec, deg, min, sec)
-                    If pDecDouble < 0 Then
+                    If decDecimal < 0 Then
                         dSign = If(deg = 0, "-", "")
                     Else
                         dSign = "+"
                     End If
-                    pdec = dSign & deg.ToString("00") & ":" & min.ToString("00")
+                    decText = dSign & deg.ToString("00") & ":" & min.ToString("00")
                     Exit Select
                 Case ObjectDescription.objectDescType.NGC
-                    pRaDouble = globalVars.NGC.pos(i).Ra
-                    pDecDouble = globalVars.NGC.pos(i).Dec
-                    pified = globalVars.NGC.pos(i).no.ToString()
+                    raDecimal = globalVars.NGC.pos(i).Ra
+                    decDecimal = globalVars.NGC.pos(i).Dec
+                    descriptionText = globalVars.NGC.pos(i).no.ToString()
                     If globalVars.NGC.pos(i).Typ <> "" Then
-                        pified = pified & ", Type: " & globalVars.NGC.pos(i).Typ
+                        descriptionText = descriptionText & ", Type: " & globalVars.NGC.pos(i).Typ
                     Else
-                        pified = pified & ", Type: ? "
+                        descriptionText = descriptionText & ", Type: ? "
                     End If
                     ' A diameter or magnitude of zero is treated as unknown and shown as "?". A
                     ' listed value of exactly 0 also shows "?".
                     If globalVars.NGC.pos(i).Diam <> 0 Then
-                        pified = pified & ", Diam: " & globalVars.NGC.pos(i).Diam.ToString("#0.0")
+                        descriptionText = descriptionText & ", Diam: " & globalVars.NGC.pos(i).Diam.ToString("#0.0")
                     Else
-                        pified = pified & ", Diam: ?"
+                        descriptionText = descriptionText & ", Diam: ?"
                     End If
                     If globalVars.NGC.pos(i).Magnitude <> 0 Then
-                        pified = pified & ", Mag: " & globalVars.NGC.pos(i).Magnitude.ToString("#0.0")
+                        descriptionText = descriptionText & ", Mag: " & globalVars.NGC.pos(i).Magnitude.ToString("#0.0")
                     Else
-                        pified = pified & ", Mag: ?"
+                        descriptionText = descriptionText & ", Mag: ?"
                     End If
-                    pified = pified & ",  Desc: " & globalVars.NGC.pos(i).desc
+                    descriptionText = descriptionText & ",  Desc: " & globalVars.NGC.pos(i).desc
                     decimalToHMS(globalVars.NGC.pos(i).Ra, deg, min, sec)
-                    pra = deg.ToString("00") & ":" & min.ToString("00")
+                    raText = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(globalVars.NGC.pos(i).Dec, deg, min, sec)
-                    If pDecDouble < 0 Then
+                    If decDecimal < 0 Then
                         dSign = If(deg = 0, "-", "")
                     Else
                         dSign = "+"
                     End If
-                    pdec = dSign & deg.ToString("00") & ":" & min.ToString("00")
+                    decText = dSign & deg.ToString("00") & ":" & min.ToString("00")
                     Exit Select
                 Case ObjectDescription.objectDescType.Planet
-                    pRaDouble = planetData.Ra(i)
-                    pDecDouble = planetData.Dec(i)
-                    pified = planetData.pname(i)
+                    raDecimal = planetData.Ra(i)
+                    decDecimal = planetData.Dec(i)
+                    descriptionText = planetData.pname(i)
                     ' The "##.0" pattern drops a leading zero, so 0.5 shows as ".5". The "##0"
                     ' pattern rounds phase to a whole number, e.g. 42.6 becomes "43".
-                    pified = pified & ", Mag: " & planetData.Mag(i).ToString("##.0")
-                    pified = pified & ", Size: " & planetData.Size(i).ToString("##.0")
-                    pified = pified & ", Phase: " & planetData.Phase(i).ToString("##0")
+                    descriptionText = descriptionText & ", Mag: " & planetData.Mag(i).ToString("##.0")
+                    descriptionText = descriptionText & ", Size: " & planetData.Size(i).ToString("##.0")
+                    descriptionText = descriptionText & ", Phase: " & planetData.Phase(i).ToString("##0")
                     decimalToHMS(planetData.Ra(i), deg, min, sec)
-                    pra = deg.ToString("00") & ":" & min.ToString("00")
+                    raText = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(planetData.Dec(i), deg, min, sec)
-                    If pDecDouble < 0 Then
+                    If decDecimal < 0 Then
                         dSign = If(deg = 0, "-", "")
                     Else
                         dSign = "+"
                     End If
-                    pdec = dSign & deg.ToString("00") & ":" & min.ToString("00")
+                    decText = dSign & deg.ToString("00") & ":" & min.ToString("00")
                     Exit Select
                 Case ObjectDescription.objectDescType.Star
-                    pRaDouble = stars.pos(i).Ra
-                    pDecDouble = stars.pos(i).Dec
+                    raDecimal = stars.pos(i).Ra
+                    decDecimal = stars.pos(i).Dec
                     If (stars.pos(i).Name = "") Then
-                        pified = "Star Mag: " & Math.Round(stars.pos(i).MagVisual, 1).ToString()
+                        descriptionText = "Star Mag: " & Math.Round(stars.pos(i).MagVisual, 1).ToString()
                     Else
-                        pified = "Star: " & stars.pos(i).Name & ", Mag: " & Math.Round(stars.pos(i).MagVisual, 1).ToString()
+                        descriptionText = "Star: " & stars.pos(i).Name & ", Mag: " & Math.Round(stars.pos(i).MagVisual, 1).ToString()
                     End If
                     If (stars.pos(i).SpectralType <> "") Then
-                        pified = pified & ",  Spectral Type: " & stars.pos(i).SpectralType
+                        descriptionText = descriptionText & ",  Spectral Type: " & stars.pos(i).SpectralType
                     End If
                     decimalToHMS(stars.pos(i).Ra, deg, min, sec)
-                    pra = deg.ToString("00") & ":" & min.ToString("00")
+                    raText = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(stars.pos(i).Dec, deg, min, sec)
-                    pdec = deg.ToString("00") & ":" & min.ToString("00")
+                    decText = deg.ToString("00") & ":" & min.ToString("00")
                     ' As with double stars, the sign comes from DecSign.
                     If (stars.pos(i).DecSign = "+") Then
-                        pdec = "+" & pdec
+                        decText = "+" & decText
                     ElseIf deg = 0 Then
-                        pdec = "-" & pdec
+                        decText = "-" & decText
                     End If
 
                     Exit Select
                 Case ObjectDescription.objectDescType.VarStar
-                    pRaDouble = variableStars.pos(i).Ra
-                    pDecDouble = variableStars.pos(i).Dec
+                    raDecimal = variableStars.pos(i).Ra
+                    decDecimal = variableStars.pos(i).Dec
                     If (variableStars.pos(i).Name = "") Then
                         ' The range is printed in field order: MagVisual, then MagVisualMax.
-                        pified = "Variable Star Mag: " & Math.Round(variableStars.pos(i).MagVisual, 1).ToString() & " to " & Math.Round(variableStars.pos(i).MagVisualMax, 1).ToString()
+                        descriptionText = "Variable Star Mag: " & Math.Round(variableStars.pos(i).MagVisual, 1).ToString() & " to " & Math.Round(variableStars.pos(i).MagVisualMax, 1).ToString()
                     Else
-                        pified = "Variable Star: " & variableStars.pos(i).Name & ", Mag: " & Math.Round(variableStars.pos(i).MagVisual, 1).ToString() & " to " & Math.Round(variableStars.pos(i).MagVisualMax, 1).ToString()
+                        descriptionText = "Variable Star: " & variableStars.pos(i).Name & ", Mag: " & Math.Round(variableStars.pos(i).MagVisual, 1).ToString() & " to " & Math.Round(variableStars.pos(i).MagVisualMax, 1).ToString()
                     End If
                     If variableStars.pos(i).SpectralType <> "" Then
-                        pified = pified & ",  Spectral Type: " & variableStars.pos(i).SpectralType
+                        descriptionText = descriptionText & ",  Spectral Type: " & variableStars.pos(i).SpectralType
                     End If
                     decimalToHMS(variableStars.pos(i).Ra, deg, min, sec)
-                    pra = deg.ToString("00") & ":" & min.ToString("00")
+                    raText = deg.ToString("00") & ":" & min.ToString("00")
                     decimalToHMS(variableStars.pos(i).Dec, deg, min, sec)
-                    pdec = deg.ToString("00") & ":" & min.ToString("00")
+                    decText = deg.ToString("00") & ":" & min.ToString("00")
                     If variableStars.pos(i).DecSign = "+" Then
-                        pdec = "+" & pdec
+                        decText = "+" & decText
                     ElseIf deg = 0 Then
-                        pdec = "-" & pdec
+                        decText = "-" & decText
                     End If
                     Exit Select
                 ' An unknown type gets "?" for both coordinate strings, while both doubles stay 0.
                 Case Else
-                    pified = "No description available"
-                    pra = "?"
-                    pdec = "?"
+                    descriptionText = "No description available"
+                    raText = "?"
+                    decText = "?"
                     Exit Select
             End Select
-            _description = pified
-            _ra = pra
-            _dec = pdec
-            _decDouble = pDecDouble
-            _raDouble = pRaDouble
+            _description = descriptionText
+            _ra = raText
+            _dec = decText
+            _decDouble = decDecimal
+            _raDouble = raDecimal
         Catch ex As Exception
             _description = ""
             _ra = ""

@@ -30,20 +30,20 @@ Public Class frmImageLoad
         Dim delStmt As SqlCeCommand
         Dim rowsAffected As Integer
 
-        Dim relcmd As New SqlCeCommand
+        Dim insertCmd As New SqlCeCommand
         delStmt = New SqlCeCommand
         Try
             cnn.ConnectionString = My.Settings.AWBConnectionString
-            relcmd.CommandText = "INSERT INTO images(code,type,image) values(@ID,@Name,@Picture)"
-            relcmd.Parameters.Add("@ID", SqlDbType.VarChar, 10)
-            relcmd.Parameters.Add("@Name", SqlDbType.VarChar, 10)
-            relcmd.Parameters.Add("@Picture", SqlDbType.Image)
+            insertCmd.CommandText = "INSERT INTO images(code,type,image) values(@ID,@Name,@Picture)"
+            insertCmd.Parameters.Add("@ID", SqlDbType.VarChar, 10)
+            insertCmd.Parameters.Add("@Name", SqlDbType.VarChar, 10)
+            insertCmd.Parameters.Add("@Picture", SqlDbType.Image)
 
             delStmt.CommandText = "DELETE FROM images WHERE type = 'MESSIER'"
 
             cnn.Open()
             delStmt.Connection = cnn
-            relcmd.Connection = cnn
+            insertCmd.Connection = cnn
             ' All MESSIER rows are removed first, so a rerun replaces rather than duplicates; the
             ' type string written below must match this WHERE clause.
             rowsAffected = delStmt.ExecuteNonQuery()
@@ -60,10 +60,10 @@ Public Class frmImageLoad
                 rows = fs.Read(imgData, 0, numBytes)
                 fs.Close()
                 ' code holds the catalogue number as text, e.g. "31" for m31.jpg.
-                relcmd.Parameters("@ID").Value = ict.ToString()
-                relcmd.Parameters("@Name").Value = "MESSIER"
-                relcmd.Parameters("@Picture").Value = imgData
-                Dim i As Integer = relcmd.ExecuteNonQuery()
+                insertCmd.Parameters("@ID").Value = ict.ToString()
+                insertCmd.Parameters("@Name").Value = "MESSIER"
+                insertCmd.Parameters("@Picture").Value = imgData
+                Dim i As Integer = insertCmd.ExecuteNonQuery()
             Next
             AWBMsg("Messier images inserted", "", msgType.Info)
         Catch ex As Exception
@@ -80,20 +80,20 @@ Public Class frmImageLoad
         Dim delStmt As SqlCeCommand
         Dim rowsAffected As Integer
 
-        Dim relcmd As New SqlCeCommand
+        Dim insertCmd As New SqlCeCommand
         delStmt = New SqlCeCommand
         Try
             cnn.ConnectionString = My.Settings.AWBConnectionString
-            relcmd.CommandText = "INSERT INTO images(code,type,image) values(@ID,@Name,@Picture)"
-            relcmd.Parameters.Add("@ID", SqlDbType.VarChar, 20)
-            relcmd.Parameters.Add("@Name", SqlDbType.VarChar, 20)
-            relcmd.Parameters.Add("@Picture", SqlDbType.Image)
+            insertCmd.CommandText = "INSERT INTO images(code,type,image) values(@ID,@Name,@Picture)"
+            insertCmd.Parameters.Add("@ID", SqlDbType.VarChar, 20)
+            insertCmd.Parameters.Add("@Name", SqlDbType.VarChar, 20)
+            insertCmd.Parameters.Add("@Picture", SqlDbType.Image)
 
             delStmt.CommandText = "DELETE FROM images WHERE type = 'CALDWELL'"
 
             cnn.Open()
             delStmt.Connection = cnn
-            relcmd.Connection = cnn
+            insertCmd.Connection = cnn
             ' All CALDWELL rows are removed first; the type string written below must match this
             ' WHERE clause.
             rowsAffected = delStmt.ExecuteNonQuery()
@@ -108,10 +108,10 @@ Public Class frmImageLoad
                 Dim fs As New System.IO.FileStream(path, IO.FileMode.Open)
                 rows = fs.Read(imgData, 0, numBytes)
                 fs.Close()
-                relcmd.Parameters("@ID").Value = ict.ToString()
-                relcmd.Parameters("@Name").Value = "CALDWELL"
-                relcmd.Parameters("@Picture").Value = imgData
-                Dim i As Integer = relcmd.ExecuteNonQuery()
+                insertCmd.Parameters("@ID").Value = ict.ToString()
+                insertCmd.Parameters("@Name").Value = "CALDWELL"
+                insertCmd.Parameters("@Picture").Value = imgData
+                Dim i As Integer = insertCmd.ExecuteNonQuery()
             Next
             AWBMsg("Caldwell images inserted", "", msgType.Info)
         Catch ex As Exception
@@ -138,12 +138,12 @@ Public Class frmImageLoad
             updCmd.Parameters.Add("@NBR", SqlDbType.VarChar, 20)
             cnn.Open()
             updCmd.Connection = cnn
-            Dim purs = txtPPMFile.Text()
+            Dim ppmFilePath = txtPPMFile.Text()
             Dim delimiters As String = ","
             ' TextFieldParser splits on commas and keeps a quoted field whole, so a name
             ' containing a comma stays one field.
             Using parser As New Microsoft.VisualBasic.FileIO.TextFieldParser( _
-                purs)
+                ppmFilePath)
                 parser.SetDelimiters(delimiters)
                 Dim fields() As String
                 While Not parser.EndOfData

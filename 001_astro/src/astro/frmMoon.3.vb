@@ -10,7 +10,7 @@ Partial Public Class frmMoon
     ''' fields for that date.
     ''' </summary>
     Private Sub txtLabel_GotFocus(ByVal Index As Integer, ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim rKatage As Double
+        Dim moonAge As Double
         Dim strKa As String
         Dim dbKa As Double
         Dim dtDate As DateTime
@@ -53,7 +53,7 @@ Partial Public Class frmMoon
 
             moonCalc.CalcMoonData(inDay, inMon, inYear, My.Settings.TimeZone, _
                                   My.Settings.DayLightSaving, My.Settings.latitude, _
-                                  My.Settings.longitude, 0, dbKa, rKatage, dbDistance, _
+                                  My.Settings.longitude, 0, dbKa, moonAge, dbDistance, _
                                   strX, strX2, strR, strK, sngR, sngK, intS2)
 
             ' "U" selects the first time pair, which the frame title below calls UT. Any other
@@ -70,7 +70,7 @@ Partial Public Class frmMoon
             txtSetAz.Text = ""
             If sngR <> -999 Then txtRiseAz.Text = sngR.ToString("000")
             If sngK <> -999 Then txtSetAz.Text = sngK.ToString("000")
-            txtAge.Text = rKatage.ToString("#0")
+            txtAge.Text = moonAge.ToString("#0")
             ' The group separator follows the current culture. For example, 384400 shows as
             ' 384,400 and 56789 as 056,789 in an English culture.
             TxtDistance.Text = dbDistance.ToString("000,000")

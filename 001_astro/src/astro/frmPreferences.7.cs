@@ -110,288 +110,288 @@ namespace astro
             {
                 // Loads the existing file first. Any property not assigned below keeps its stored
                 // value instead of falling back to a default.
-                BAL.MyAppSettings myself = astro.BAL.MyAppSettings.Load(MySettingsFile);
+                BAL.MyAppSettings mySettings = astro.BAL.MyAppSettings.Load(MySettingsFile);
                 // Colours are stored as strings produced by the Color TypeConverter, so they must
                 // be read back with the same converter.
                 TypeConverter converter = TypeDescriptor.GetConverter(typeof(Color));
 
-                myself.StarChartAutoIncreaseGridOnHighZoom = chkAutoIncreaseGridOnHighZoom.Checked;
-                myself.StartupShowPlanisphereScreen = chkShowPlanisphereScreen.Checked;
-                myself.StartupShowAltitudeAzimuthScreen = chkShowAzimuthAltitudeScreen.Checked;
-                myself.StartupMDIMaximised = chkMDIMaximisedAtStartup.Checked;
-                myself.StartupMDIGradient = rgGradiant.Checked;
-                myself.StartupMDISolidColour = converter.ConvertToString(CmdMDIBackgroundColour.BackColor);
-                myself.StartupColourMDIGradientStart = converter.ConvertToString(btnColourMDIGradientStart.BackColor);
-                myself.StartupColourMDIGradientEnd = converter.ConvertToString(btnColourMDIGradientEnd.BackColor);
-                myself.StartupPlanisphereMaximised = chkPlanisphereMaximisedAtStartup.Checked;
-                myself.StartupAltAzMaximised = chkAltAzMaximisedAtStartup.Checked;
-                myself.StartupConstViewMaximised = chkConstViewMaximisedAtStartup.Checked;
-                myself.StarsDrawUsingSpectralTYpe = chkUseSpectralColour.Checked;
-                myself.SolarSystemShowPlanetsandSunBelowHorizon = chkShowSunPlanetsBelowHorizon.Checked;
+                mySettings.StarChartAutoIncreaseGridOnHighZoom = chkAutoIncreaseGridOnHighZoom.Checked;
+                mySettings.StartupShowPlanisphereScreen = chkShowPlanisphereScreen.Checked;
+                mySettings.StartupShowAltitudeAzimuthScreen = chkShowAzimuthAltitudeScreen.Checked;
+                mySettings.StartupMDIMaximised = chkMDIMaximisedAtStartup.Checked;
+                mySettings.StartupMDIGradient = rgGradiant.Checked;
+                mySettings.StartupMDISolidColour = converter.ConvertToString(CmdMDIBackgroundColour.BackColor);
+                mySettings.StartupColourMDIGradientStart = converter.ConvertToString(btnColourMDIGradientStart.BackColor);
+                mySettings.StartupColourMDIGradientEnd = converter.ConvertToString(btnColourMDIGradientEnd.BackColor);
+                mySettings.StartupPlanisphereMaximised = chkPlanisphereMaximisedAtStartup.Checked;
+                mySettings.StartupAltAzMaximised = chkAltAzMaximisedAtStartup.Checked;
+                mySettings.StartupConstViewMaximised = chkConstViewMaximisedAtStartup.Checked;
+                mySettings.StarsDrawUsingSpectralTYpe = chkUseSpectralColour.Checked;
+                mySettings.SolarSystemShowPlanetsandSunBelowHorizon = chkShowSunPlanetsBelowHorizon.Checked;
                 // Math.Round on a decimal uses banker's rounding by default, so 2.5 becomes 2 and
                 // 3.5 becomes 4. The plain (int) casts used elsewhere truncate instead.
-                myself.StarChartAutoRefreshSecs = (int)Math.Round(nudStarChartsRefreshSecs.Value);
-                myself.StarChartStarTimeButtonMinuteIncrement = (int)Math.Round(nudStarChartMinuteIncrement.Value);
-                myself.StarChartShowClocks = chkShowClocksOnStarCharts.Checked;
-                myself.SyncToSystemStarCharts = chkSyncToSystemStarCharts.Checked;
-                myself.StarChartShowClocksRefreshSecs = (int)Math.Round(nudStarChartClockRefresh.Value);
-                myself.StarChartsShowStarNamesAndBayer = chkShowStarNamesAndBayer.Checked;
+                mySettings.StarChartAutoRefreshSecs = (int)Math.Round(nudStarChartsRefreshSecs.Value);
+                mySettings.StarChartStarTimeButtonMinuteIncrement = (int)Math.Round(nudStarChartMinuteIncrement.Value);
+                mySettings.StarChartShowClocks = chkShowClocksOnStarCharts.Checked;
+                mySettings.SyncToSystemStarCharts = chkSyncToSystemStarCharts.Checked;
+                mySettings.StarChartShowClocksRefreshSecs = (int)Math.Round(nudStarChartClockRefresh.Value);
+                mySettings.StarChartsShowStarNamesAndBayer = chkShowStarNamesAndBayer.Checked;
 
-                myself.StarChartSlewAlignMinAlt = (int)Math.Round(nudStarChartSlewAlignMinAlt.Value);
-                myself.StarChartSlewDSOMinAlt = (int)Math.Round(nudStarChartSlewDSOMinAlt.Value);
-                myself.StarChartSlewSolarSystemMinAlt = (int)Math.Round(nudStarChartSlewSolarSystemMinAlt.Value);
+                mySettings.StarChartSlewAlignMinAlt = (int)Math.Round(nudStarChartSlewAlignMinAlt.Value);
+                mySettings.StarChartSlewDSOMinAlt = (int)Math.Round(nudStarChartSlewDSOMinAlt.Value);
+                mySettings.StarChartSlewSolarSystemMinAlt = (int)Math.Round(nudStarChartSlewSolarSystemMinAlt.Value);
 
-                myself.StarsZoomFactor = tbZoomStepSize.Value;
+                mySettings.StarsZoomFactor = tbZoomStepSize.Value;
 
                 // Reads the location boxes directly, without re-checking the range. If
                 // ValidateAllfields ran first, blanks are already "0". Otherwise an empty box
                 // throws, and the catch stops the save before the file is written.
-                myself.UserLongitudeDegs = Convert.ToInt32(txtLongitudeDegs.Text, CultureInfo.InvariantCulture);
-                myself.UserLongitudeMins = Convert.ToInt32(txtLongitudeMins.Text, CultureInfo.InvariantCulture);
-                myself.UserLongitudeSecs = Convert.ToInt32(txtLongitudeSecs.Text, CultureInfo.InvariantCulture);
-                myself.UserLongitudeEastWest = cbLongEastWest.Text;
-                myself.UserLatitudeDegs = Convert.ToInt32(txtLatitudeDegs.Text, CultureInfo.InvariantCulture);
-                myself.UserLatitudeMins = Convert.ToInt32(txtLatitudeMins.Text, CultureInfo.InvariantCulture);
-                myself.UserLatitudeSecs = Convert.ToInt32(txtLatitudeSecs.Text, CultureInfo.InvariantCulture);
-                myself.UserLatitudeNorthSouth = cbLatNorthSouth.Text;
+                mySettings.UserLongitudeDegs = Convert.ToInt32(txtLongitudeDegs.Text, CultureInfo.InvariantCulture);
+                mySettings.UserLongitudeMins = Convert.ToInt32(txtLongitudeMins.Text, CultureInfo.InvariantCulture);
+                mySettings.UserLongitudeSecs = Convert.ToInt32(txtLongitudeSecs.Text, CultureInfo.InvariantCulture);
+                mySettings.UserLongitudeEastWest = cbLongEastWest.Text;
+                mySettings.UserLatitudeDegs = Convert.ToInt32(txtLatitudeDegs.Text, CultureInfo.InvariantCulture);
+                mySettings.UserLatitudeMins = Convert.ToInt32(txtLatitudeMins.Text, CultureInfo.InvariantCulture);
+                mySettings.UserLatitudeSecs = Convert.ToInt32(txtLatitudeSecs.Text, CultureInfo.InvariantCulture);
+                mySettings.UserLatitudeNorthSouth = cbLatNorthSouth.Text;
                 // An empty string is stored when no time zone is selected, because SelectedValue
                 // is then null.
-                myself.UserTZID = Convert.ToString(cbTimeZones.SelectedValue, CultureInfo.InvariantCulture);
+                mySettings.UserTZID = Convert.ToString(cbTimeZones.SelectedValue, CultureInfo.InvariantCulture);
 
                 // Colours ---------------------------------
-                myself.ColourChartConstShapesColour = converter.ConvertToString(CmdBackgroundColourConstShapes.BackColor);
-                myself.ColourChartConstBorderColour = converter.ConvertToString(cmdColourConstBorder.BackColor);
-                myself.ColourChartObjectTextColour = converter.ConvertToString(CmdBackgroundColourObjectNames.BackColor);
-                myself.ColourChartConstNamesColour = converter.ConvertToString(CmdBackgroundColourConstNames.BackColor);
-                myself.ColourChartEclipticLine = converter.ConvertToString(cmdEclipticLineColour.BackColor);
-                myself.ColourChartCelestialEquator = converter.ConvertToString(cmdCelestialEquatorLineColour.BackColor);
-                myself.ColourChartGridAxisLineColour = converter.ConvertToString(cmdGridLinesAxisColour.BackColor);
-                myself.ColourChartGridRADecLineColour = converter.ConvertToString(cmdGridLinesRADecColour.BackColor);
-                myself.ColourChartGridAltAzLineColour = converter.ConvertToString(cmdGridLinesAltAzColour.BackColor);
+                mySettings.ColourChartConstShapesColour = converter.ConvertToString(CmdBackgroundColourConstShapes.BackColor);
+                mySettings.ColourChartConstBorderColour = converter.ConvertToString(cmdColourConstBorder.BackColor);
+                mySettings.ColourChartObjectTextColour = converter.ConvertToString(CmdBackgroundColourObjectNames.BackColor);
+                mySettings.ColourChartConstNamesColour = converter.ConvertToString(CmdBackgroundColourConstNames.BackColor);
+                mySettings.ColourChartEclipticLine = converter.ConvertToString(cmdEclipticLineColour.BackColor);
+                mySettings.ColourChartCelestialEquator = converter.ConvertToString(cmdCelestialEquatorLineColour.BackColor);
+                mySettings.ColourChartGridAxisLineColour = converter.ConvertToString(cmdGridLinesAxisColour.BackColor);
+                mySettings.ColourChartGridRADecLineColour = converter.ConvertToString(cmdGridLinesRADecColour.BackColor);
+                mySettings.ColourChartGridAltAzLineColour = converter.ConvertToString(cmdGridLinesAltAzColour.BackColor);
 
                 // background colours are always saved as fixed values
-                myself.ColourChartBackgroundColour = converter.ConvertToString(Color.Black);
-                myself.ColourChartBelowHorizon = converter.ConvertToString(Color.Navy);
+                mySettings.ColourChartBackgroundColour = converter.ConvertToString(Color.Black);
+                mySettings.ColourChartBelowHorizon = converter.ConvertToString(Color.Navy);
 
-                myself.ColourChartUserHorizonLineColour = converter.ConvertToString(cmdUserHorzonLineColour.BackColor);
-                myself.ColourChartUserHorizonLineSize = (int)nudUserHorizonLineThickness.Value;
-                myself.ColourChartUserHorizonFill = chkUserHorizonLineFill.Checked;
-                myself.ColourChartUserHorizonFillColour = converter.ConvertToString(cmdUserHorizonLineFillColour.BackColor);
+                mySettings.ColourChartUserHorizonLineColour = converter.ConvertToString(cmdUserHorzonLineColour.BackColor);
+                mySettings.ColourChartUserHorizonLineSize = (int)nudUserHorizonLineThickness.Value;
+                mySettings.ColourChartUserHorizonFill = chkUserHorizonLineFill.Checked;
+                mySettings.ColourChartUserHorizonFillColour = converter.ConvertToString(cmdUserHorizonLineFillColour.BackColor);
 
                 // for the Alt Az graph
-                myself.ColourAltAzGph3DBorder = converter.ConvertToString(btnAltAzColour3DBorder.BackColor);
-                myself.ColourAltAzGphBackground = converter.ConvertToString(btnAltAzColourBackground.BackColor);
-                myself.ColourAltAzGraphBorderLine = converter.ConvertToString(btnAltAzColourBorderLine.BackColor);
-                myself.ColourAltAzGraphDataLines = converter.ConvertToString(btnAltAzColourDataLines.BackColor);
-                myself.ColourAltAzGraphContainerBackgroundStart = converter.ConvertToString(btnAltAzColourGradientStart.BackColor);
-                myself.ColourAltAzGraphContainerBackgroundEnd = converter.ConvertToString(btnAltAzColourGradientEnd.BackColor);
-                myself.ColourAltAzAltGraphLabel = converter.ConvertToString(btnAltAzColourLabels.BackColor);
-                myself.ColourAltAzGraphNight = converter.ConvertToString(btnAltAzColourNight.BackColor);
+                mySettings.ColourAltAzGph3DBorder = converter.ConvertToString(btnAltAzColour3DBorder.BackColor);
+                mySettings.ColourAltAzGphBackground = converter.ConvertToString(btnAltAzColourBackground.BackColor);
+                mySettings.ColourAltAzGraphBorderLine = converter.ConvertToString(btnAltAzColourBorderLine.BackColor);
+                mySettings.ColourAltAzGraphDataLines = converter.ConvertToString(btnAltAzColourDataLines.BackColor);
+                mySettings.ColourAltAzGraphContainerBackgroundStart = converter.ConvertToString(btnAltAzColourGradientStart.BackColor);
+                mySettings.ColourAltAzGraphContainerBackgroundEnd = converter.ConvertToString(btnAltAzColourGradientEnd.BackColor);
+                mySettings.ColourAltAzAltGraphLabel = converter.ConvertToString(btnAltAzColourLabels.BackColor);
+                mySettings.ColourAltAzGraphNight = converter.ConvertToString(btnAltAzColourNight.BackColor);
 
                 // persist Milkyway settings
-                myself.MilkyWayInnerRegionColour = converter.ConvertToString(cmdMilkyWayInnerColour.BackColor);
-                myself.MilkyWayOuterRegionColour = converter.ConvertToString(cmdMilkyWayOuterColour.BackColor);
-                myself.MilkyWayDrawAsLine = rbMilkyWayDrawAsLine.Checked;
-                myself.MilkyWayShowInnerRegion = cbDrawMilkyWayInnerRegion.Checked;
-                myself.MilkyWayShowOuterRegion = cbDrawMilkyWayOuterRegion.Checked;
+                mySettings.MilkyWayInnerRegionColour = converter.ConvertToString(cmdMilkyWayInnerColour.BackColor);
+                mySettings.MilkyWayOuterRegionColour = converter.ConvertToString(cmdMilkyWayOuterColour.BackColor);
+                mySettings.MilkyWayDrawAsLine = rbMilkyWayDrawAsLine.Checked;
+                mySettings.MilkyWayShowInnerRegion = cbDrawMilkyWayInnerRegion.Checked;
+                mySettings.MilkyWayShowOuterRegion = cbDrawMilkyWayOuterRegion.Checked;
 
                 // The loaded flag is cleared before the NGC filter settings are replaced.
                 ChartObjectsDataSets.NGC2021.NGC2021Loaded = false;
                 if (RgNGCFilterOn.Checked)
-                    myself.NGCFilterActive = "Y";
+                    mySettings.NGCFilterActive = "Y";
                 else
-                    myself.NGCFilterActive = "N";
+                    mySettings.NGCFilterActive = "N";
                 // These checks are independent, so the last checked option wins. If none is
                 // checked, the value loaded from the file is kept.
                 if (rgNGCFilterShownNGCOnly.Checked)
-                    myself.NGCShowNGCorICorBoth = "NGC";
+                    mySettings.NGCShowNGCorICorBoth = "NGC";
                 if (rgNGCFilterShownICOnly.Checked)
-                    myself.NGCShowNGCorICorBoth = "IC";
+                    mySettings.NGCShowNGCorICorBoth = "IC";
                 if (rgNGCFilterShownNGCandIC.Checked)
-                    myself.NGCShowNGCorICorBoth = "BOTH";
-                myself.NGCBrightnessThreshold = sldNGCBrightness.Value;
-                myself.NGCSizeThreshold = SldNGCSize.Value;
-                myself.NGCBrightnessExclude = ChkNGCExcludeUnknownBrightness.Checked;
-                myself.NGCSizeExclude = ChkNGCExcludeUnknownSize.Checked;
-                myself.NGCShowIfDimmerThan = cbNGCExcludeIfDimmerThan.Checked;
-                myself.NGCShowIfSmallerThan = cbNGCExcludeIfSmallerThan.Checked;
-                myself.NGCShowGalaxies = chkNGCFilterShowGalaxies.Checked;
-                myself.NGCShowGlobs = chkNGCFilterShowGC.Checked;
-                myself.NGCShowOther = chkNGCFilterShowOther.Checked;
-                myself.NGCShowOpen = chkNGCFilterShowOC.Checked;
-                myself.NGCShowPnebs = chkNGCFilterShowPN.Checked;
-                myself.NGCShowNebs = chkNGCFilterShowNeb.Checked;
-                myself.NGCShowStars = chkNGCFilterShowStars.Checked;
-                myself.NGCBestDisplayMessier = chkNGCBestDisplayMessier.Checked;
-                myself.NGCBestDisplayCaldwell = chkNGCBestDisplayCaldwell.Checked;
+                    mySettings.NGCShowNGCorICorBoth = "BOTH";
+                mySettings.NGCBrightnessThreshold = sldNGCBrightness.Value;
+                mySettings.NGCSizeThreshold = SldNGCSize.Value;
+                mySettings.NGCBrightnessExclude = ChkNGCExcludeUnknownBrightness.Checked;
+                mySettings.NGCSizeExclude = ChkNGCExcludeUnknownSize.Checked;
+                mySettings.NGCShowIfDimmerThan = cbNGCExcludeIfDimmerThan.Checked;
+                mySettings.NGCShowIfSmallerThan = cbNGCExcludeIfSmallerThan.Checked;
+                mySettings.NGCShowGalaxies = chkNGCFilterShowGalaxies.Checked;
+                mySettings.NGCShowGlobs = chkNGCFilterShowGC.Checked;
+                mySettings.NGCShowOther = chkNGCFilterShowOther.Checked;
+                mySettings.NGCShowOpen = chkNGCFilterShowOC.Checked;
+                mySettings.NGCShowPnebs = chkNGCFilterShowPN.Checked;
+                mySettings.NGCShowNebs = chkNGCFilterShowNeb.Checked;
+                mySettings.NGCShowStars = chkNGCFilterShowStars.Checked;
+                mySettings.NGCBestDisplayMessier = chkNGCBestDisplayMessier.Checked;
+                mySettings.NGCBestDisplayCaldwell = chkNGCBestDisplayCaldwell.Checked;
 
-                myself.HyperLedaShowGalaxies = chkHyperLedaShowGalaxies.Checked;
-                myself.HyperLedaShowGalaxyVariations = chkHyperLedaShowGalaxyVariations.Checked;
-                myself.HyperLedaShowQuasars = chkHyperLedaShowQuasars.Checked;
-                myself.HyperLedaShowStars = chkHyperLedaShowStars.Checked;
-                myself.HyperLedaShowOtherDSO = chkHyperLedaShowOtherDSO.Checked;
-                myself.HyperLedaExcludeOther = chkHyperLedaExcludeOther.Checked;
+                mySettings.HyperLedaShowGalaxies = chkHyperLedaShowGalaxies.Checked;
+                mySettings.HyperLedaShowGalaxyVariations = chkHyperLedaShowGalaxyVariations.Checked;
+                mySettings.HyperLedaShowQuasars = chkHyperLedaShowQuasars.Checked;
+                mySettings.HyperLedaShowStars = chkHyperLedaShowStars.Checked;
+                mySettings.HyperLedaShowOtherDSO = chkHyperLedaShowOtherDSO.Checked;
+                mySettings.HyperLedaExcludeOther = chkHyperLedaExcludeOther.Checked;
 
                 TypeConverter converterFont = TypeDescriptor.GetConverter(typeof(Font));
-                myself.FontChartConstellationName = converterFont.ConvertToString(txtFontConstNames.Font);
-                myself.FontChartConstellationObject = converterFont.ConvertToString(txtFontObjectNames.Font);
-                myself.FontChartGridAxisLabels = converterFont.ConvertToString(txtFontGridLineAxisLabels.Font);
-                myself.FontChartGridRADecLabels = converterFont.ConvertToString(txtFontGridLineRADecLabels.Font);
-                myself.FontChartGridAltAzLabels = converterFont.ConvertToString(txtFontGridLineAltAzLabels.Font);
+                mySettings.FontChartConstellationName = converterFont.ConvertToString(txtFontConstNames.Font);
+                mySettings.FontChartConstellationObject = converterFont.ConvertToString(txtFontObjectNames.Font);
+                mySettings.FontChartGridAxisLabels = converterFont.ConvertToString(txtFontGridLineAxisLabels.Font);
+                mySettings.FontChartGridRADecLabels = converterFont.ConvertToString(txtFontGridLineRADecLabels.Font);
+                mySettings.FontChartGridAltAzLabels = converterFont.ConvertToString(txtFontGridLineAltAzLabels.Font);
 
                 //---- UCAC4
-                myself.UCAC4DataPath = txtUCAC4DataPath.Text;
+                mySettings.UCAC4DataPath = txtUCAC4DataPath.Text;
                 // The X and Y fields of view both take the single degree control, so the stored
                 // field is always square.
-                myself.UCAC4FOVXdegrees = (float)nudUCAC4FOVDegrees.Value;
-                myself.UCAC4FOVYdegrees = (float)nudUCAC4FOVDegrees.Value;
-                myself.UCAC4Enabled = chkUseUCAC4Stars.Checked;
-                myself.UCAC4ShowCCDFOV = chkShowCCDFOVinUCAC4.Checked;
-                myself.UCAC4CCDFOVX = (int)Math.Round(nudCCDFOVUCAC4X.Value);
-                myself.UCAC4CCDFOVY = (int)Math.Round(nudCCDFOVUCAC4Y.Value);
+                mySettings.UCAC4FOVXdegrees = (float)nudUCAC4FOVDegrees.Value;
+                mySettings.UCAC4FOVYdegrees = (float)nudUCAC4FOVDegrees.Value;
+                mySettings.UCAC4Enabled = chkUseUCAC4Stars.Checked;
+                mySettings.UCAC4ShowCCDFOV = chkShowCCDFOVinUCAC4.Checked;
+                mySettings.UCAC4CCDFOVX = (int)Math.Round(nudCCDFOVUCAC4X.Value);
+                mySettings.UCAC4CCDFOVY = (int)Math.Round(nudCCDFOVUCAC4Y.Value);
 
                 // Mount
-                myself.ASCOMEnabled = chkEnableMountASCOM.Checked;
-                myself.ASCOMShowMountPosition = chkASCOMDisplayScopePosOnCharts.Checked;
-                myself.ASCOMChartDtmComparisonWarning = chkASCOMChartDtmComparisonWarning.Checked;
-                myself.ASCOMAltWarning = chkASCOMAltWarning.Checked;
-                myself.ASCOMZeroAltStop = chkASCOMZeroAltStop.Checked;
-                myself.ASCOMmountSlewAltitudeWarningDegrees = (int)Math.Round(nudMountSlewAltitudeWarning.Value);
-                myself.ASCOMDisplayMountRefreshSecs = (int)Math.Round(nudMountPositionRefreshSecs.Value);
+                mySettings.ASCOMEnabled = chkEnableMountASCOM.Checked;
+                mySettings.ASCOMShowMountPosition = chkASCOMDisplayScopePosOnCharts.Checked;
+                mySettings.ASCOMChartDtmComparisonWarning = chkASCOMChartDtmComparisonWarning.Checked;
+                mySettings.ASCOMAltWarning = chkASCOMAltWarning.Checked;
+                mySettings.ASCOMZeroAltStop = chkASCOMZeroAltStop.Checked;
+                mySettings.ASCOMmountSlewAltitudeWarningDegrees = (int)Math.Round(nudMountSlewAltitudeWarning.Value);
+                mySettings.ASCOMDisplayMountRefreshSecs = (int)Math.Round(nudMountPositionRefreshSecs.Value);
                 // Any state other than the first two buttons, including none checked, is stored as
                 // type 3.
                 if (rbScopeCross.Checked)
-                    myself.ASCOMmountDisplayType = 1;
+                    mySettings.ASCOMmountDisplayType = 1;
                 else if (rbScopeBullsEye1.Checked)
-                    myself.ASCOMmountDisplayType = 2;
+                    mySettings.ASCOMmountDisplayType = 2;
                 else
-                    myself.ASCOMmountDisplayType = 3;
+                    mySettings.ASCOMmountDisplayType = 3;
 
-                myself.ASCOMmountDisplaySize = (int)Math.Round(nudScopePosSize.Value);
-                myself.ASCOMmountDisplayLineSize = (int)Math.Round(nudScopeLineThickness.Value);
-                myself.ASCOMmountDisplayColour = converter.ConvertToString(btnScopePosColour.BackColor);
+                mySettings.ASCOMmountDisplaySize = (int)Math.Round(nudScopePosSize.Value);
+                mySettings.ASCOMmountDisplayLineSize = (int)Math.Round(nudScopeLineThickness.Value);
+                mySettings.ASCOMmountDisplayColour = converter.ConvertToString(btnScopePosColour.BackColor);
 
                 //---- Focuser
-                myself.FocuserLargeMoveSteps = (int)nudLargeMoveSteps.Value;
-                myself.FocuserSmallMoveSteps = (int)nudSmallMoveSteps.Value;
-                myself.FocuserTinyMoveSteps = (int)nudTinyMoveSteps.Value;
-                myself.FocuserMoveToWarning = chkIssueMoveOK.Checked;
-                myself.FocuserMoveToWarningAmount = (int)nudMoveToWarningAmount.Value;
+                mySettings.FocuserLargeMoveSteps = (int)nudLargeMoveSteps.Value;
+                mySettings.FocuserSmallMoveSteps = (int)nudSmallMoveSteps.Value;
+                mySettings.FocuserTinyMoveSteps = (int)nudTinyMoveSteps.Value;
+                mySettings.FocuserMoveToWarning = chkIssueMoveOK.Checked;
+                mySettings.FocuserMoveToWarningAmount = (int)nudMoveToWarningAmount.Value;
 
                 // DSO/Solar System ---
 
-                myself.DSOQuasarsToMag = (int)Math.Round(nudShowQuasarToMag.Value);
-                myself.DSOGalaxySize = (int)Math.Round(nudGalaxySize.Value);
-                myself.DSOGlobClusterSize = (int)Math.Round(nudGlobClusterSize.Value);
-                myself.DSOOpenClutsreSize = (int)Math.Round(nudOpenClusterSize.Value);
-                myself.DSOPlanetaryNebSize = (int)Math.Round(nudPlanetaryNebSize.Value);
-                myself.DSONebulaeSize = (int)Math.Round(nudNebulaeSize.Value);
-                myself.DSOQuasarSize = (int)Math.Round(NudQuasarSize.Value);
-                myself.SolarSystemPlanetSize = (int)Math.Round(NudPlanetSize.Value);
-                myself.DSOCometSize = (int)Math.Round(nudCometSize.Value);
-                myself.DSONGCSize = (int)Math.Round(nudNGCSize.Value);
-                myself.DSOMeteorRadiantSize = (int)Math.Round(nudMeteorRadiantSize.Value);
+                mySettings.DSOQuasarsToMag = (int)Math.Round(nudShowQuasarToMag.Value);
+                mySettings.DSOGalaxySize = (int)Math.Round(nudGalaxySize.Value);
+                mySettings.DSOGlobClusterSize = (int)Math.Round(nudGlobClusterSize.Value);
+                mySettings.DSOOpenClutsreSize = (int)Math.Round(nudOpenClusterSize.Value);
+                mySettings.DSOPlanetaryNebSize = (int)Math.Round(nudPlanetaryNebSize.Value);
+                mySettings.DSONebulaeSize = (int)Math.Round(nudNebulaeSize.Value);
+                mySettings.DSOQuasarSize = (int)Math.Round(NudQuasarSize.Value);
+                mySettings.SolarSystemPlanetSize = (int)Math.Round(NudPlanetSize.Value);
+                mySettings.DSOCometSize = (int)Math.Round(nudCometSize.Value);
+                mySettings.DSONGCSize = (int)Math.Round(nudNGCSize.Value);
+                mySettings.DSOMeteorRadiantSize = (int)Math.Round(nudMeteorRadiantSize.Value);
 
                 // Stars ---
-                myself.StarsVarStarBrighterMag5Size = (int)Math.Round(nudSizeVarStarBrighterMag5.Value);
-                myself.StarsVarStarDimmerMag5Size = (int)Math.Round(nudSizeVarStarDimmerMag5.Value);
-                myself.StarsVarStarDimmerMag8Size = (int)Math.Round(nudSizeVarStarDimmerMag8.Value);
-                myself.StarsVarDisplayLimit = (int)nudGCVSmaglimit.Value;
-                myself.StarsDelayGCVSloading = cbDelayGCVSloading.Checked;
+                mySettings.StarsVarStarBrighterMag5Size = (int)Math.Round(nudSizeVarStarBrighterMag5.Value);
+                mySettings.StarsVarStarDimmerMag5Size = (int)Math.Round(nudSizeVarStarDimmerMag5.Value);
+                mySettings.StarsVarStarDimmerMag8Size = (int)Math.Round(nudSizeVarStarDimmerMag8.Value);
+                mySettings.StarsVarDisplayLimit = (int)nudGCVSmaglimit.Value;
+                mySettings.StarsDelayGCVSloading = cbDelayGCVSloading.Checked;
 
-                myself.StarsDblStarDimmerMag3Size = (int)Math.Round(nudSizeDblStarDimmerMag3.Value);
-                myself.StarsDblStarBrighterMag3Size = (int)Math.Round(nudSizeDblStarBrighterMag3.Value);
-                myself.StarsDelayWDSloading = cbDelayWDSloading.Checked;
+                mySettings.StarsDblStarDimmerMag3Size = (int)Math.Round(nudSizeDblStarDimmerMag3.Value);
+                mySettings.StarsDblStarBrighterMag3Size = (int)Math.Round(nudSizeDblStarBrighterMag3.Value);
+                mySettings.StarsDelayWDSloading = cbDelayWDSloading.Checked;
 
-                myself.StarsG2StarSize = (int)Math.Round(nudG2StarSize.Value);
+                mySettings.StarsG2StarSize = (int)Math.Round(nudG2StarSize.Value);
                 // This value is parsed from free text. A non-integer entry throws, and the catch
                 // skips everything after this point, including the file save.
-                myself.StarsG2StarMagLimit = Convert.ToInt32(txtChartG2StarMagLimit.Text, CultureInfo.InvariantCulture);
+                mySettings.StarsG2StarMagLimit = Convert.ToInt32(txtChartG2StarMagLimit.Text, CultureInfo.InvariantCulture);
 
                 // images/solving ---
-                myself.FITSPSastapExeLocation = txtASTAPexeLocation.Text;
-                myself.FITSPSPreferenceImgFlipHoriz = cbPreferenceFlipHorizontal.Checked;
-                myself.FITSPSPreferenceImgFlipVertical = cbPreferenceFlipVertical.Checked;
-                myself.FITSPSPreferenceShowAtikCaptureButton = cbPreferenceShowAtikCaptureButton.Checked;
+                mySettings.FITSPSastapExeLocation = txtASTAPexeLocation.Text;
+                mySettings.FITSPSPreferenceImgFlipHoriz = cbPreferenceFlipHorizontal.Checked;
+                mySettings.FITSPSPreferenceImgFlipVertical = cbPreferenceFlipVertical.Checked;
+                mySettings.FITSPSPreferenceShowAtikCaptureButton = cbPreferenceShowAtikCaptureButton.Checked;
 
-                myself.FITSPSastapParamDoRadiusOfSearch = cbFITSPSastapParamDoRadiusOfSearch.Checked;
-                myself.FITSPSastapParamRadiusOfSearch = (int)nudFITSPSastapParamRadiusOfSearch.Value;
-                myself.FITSPSastapParamDoRA = cbFITSPSastapParamDoRA.Checked;
-                myself.FITSPSastapParamRA = (double)nudFITSPSastapParamRA.Value;
-                myself.FITSPSastapParamDoDec = cbFITSPSastapParamDoDec.Checked;
-                myself.FITSPSastapParamDec = (double)nudFITSPSastapParamDec.Value;
-                myself.FITSPSastapParamDoFOV = cbFITSPSastapParamDoFOV.Checked;
-                myself.FITSPSastapParamFOV = (double)nudFITSPSastapParamFOV.Value;
-                myself.FITSPSastapParamDoBinning = cbFITSPSastapParamDoBinning.Checked;
-                myself.FITSPSastapParamBinning = (int)nudFITSPSastapParamBinning.Value;
-                myself.FITSPSastapParamDoMaxNbrStars = cbFITSPSastapParamDoMaxNbrStars.Checked;
-                myself.FITSPSastapParamMaxNbrStars = (int)nudFITSPSastapParamMaxNbrStars.Value;
-                myself.FITSPSastapParamDoLog = cbFITSPSastapParamDoLog.Checked;
-                myself.FITSPSastapParamDoUpdate = cbFITSPSastapParamDoUpdate.Checked;
-                myself.FITSPSastapParamDoAnnotatedJpeg = cbFITSPSastapParamDoAnnotatedJpeg.Checked;
+                mySettings.FITSPSastapParamDoRadiusOfSearch = cbFITSPSastapParamDoRadiusOfSearch.Checked;
+                mySettings.FITSPSastapParamRadiusOfSearch = (int)nudFITSPSastapParamRadiusOfSearch.Value;
+                mySettings.FITSPSastapParamDoRA = cbFITSPSastapParamDoRA.Checked;
+                mySettings.FITSPSastapParamRA = (double)nudFITSPSastapParamRA.Value;
+                mySettings.FITSPSastapParamDoDec = cbFITSPSastapParamDoDec.Checked;
+                mySettings.FITSPSastapParamDec = (double)nudFITSPSastapParamDec.Value;
+                mySettings.FITSPSastapParamDoFOV = cbFITSPSastapParamDoFOV.Checked;
+                mySettings.FITSPSastapParamFOV = (double)nudFITSPSastapParamFOV.Value;
+                mySettings.FITSPSastapParamDoBinning = cbFITSPSastapParamDoBinning.Checked;
+                mySettings.FITSPSastapParamBinning = (int)nudFITSPSastapParamBinning.Value;
+                mySettings.FITSPSastapParamDoMaxNbrStars = cbFITSPSastapParamDoMaxNbrStars.Checked;
+                mySettings.FITSPSastapParamMaxNbrStars = (int)nudFITSPSastapParamMaxNbrStars.Value;
+                mySettings.FITSPSastapParamDoLog = cbFITSPSastapParamDoLog.Checked;
+                mySettings.FITSPSastapParamDoUpdate = cbFITSPSastapParamDoUpdate.Checked;
+                mySettings.FITSPSastapParamDoAnnotatedJpeg = cbFITSPSastapParamDoAnnotatedJpeg.Checked;
 
                 // All Sky
-                myself.AllSkyCameraShowFilePathInGridView = cbAllSkyCameraShowFilepathInGridView.Checked;
-                myself.AllSkyCameraShowImagePreviewWindow = cbAllSkyCameraShowPreview.Checked;
-                myself.AllSkyCameraSkipImageValidityCheckOnLoad = cbAllSkyCameraSkipImageValidityCheckOnLoad.Checked;
+                mySettings.AllSkyCameraShowFilePathInGridView = cbAllSkyCameraShowFilepathInGridView.Checked;
+                mySettings.AllSkyCameraShowImagePreviewWindow = cbAllSkyCameraShowPreview.Checked;
+                mySettings.AllSkyCameraSkipImageValidityCheckOnLoad = cbAllSkyCameraSkipImageValidityCheckOnLoad.Checked;
 
                 // All Sky - Video Titles/Trailers
-                myself.AllSkyCameraTitleText = txtAllSkyTitleText.Text;
-                myself.AllSkyCameraTitleFontColour = converter.ConvertToString(txtAllSkyTitleFontColour.BackColor);
-                myself.AllSkyCameraTitleBackColour = converter.ConvertToString(txtAllSkyTitleFontBackColour.BackColor);
-                myself.AllSkyCameraTitleFont = txtAllSkyTitleTextFont.Text;
-                myself.AllSkyCameraTitleFrameLeftMargin = (int)nudAllSkyTitleLeftMArgin.Value;
-                myself.AllSkyCameraTitleFrameTopMargin = (int)nudAllSkyTitleTopMargin.Value;
-                myself.AllSkyCameraTitleSeconds = (int)nudAllSkyTitleRunTime.Value;
-                myself.AllSkyCameraTrailerText = txtAllSkyTrailerText.Text;
-                myself.AllSkyCameraTrailerFontColour = converter.ConvertToString(txtAllSkyTrailerFontColour.BackColor);
-                myself.AllSkyCameraTrailerBackColour = converter.ConvertToString(txtAllSkyTrailerFontBackColour.BackColor);
-                myself.AllSkyCameraTrailerFont = txtAllSkyTrailerTextFont.Text;
-                myself.AllSkyCameraTrailerFrameLeftMargin = (int)nudAllSkyTrailerLeftMargin.Value;
-                myself.AllSkyCameraTrailerFrameTopMargin = (int)nudAllSkyTrailerTopMargin.Value;
-                myself.AllSkyCameraTrailerSeconds = (int)nudAllSkyTrailerRunTime.Value;
+                mySettings.AllSkyCameraTitleText = txtAllSkyTitleText.Text;
+                mySettings.AllSkyCameraTitleFontColour = converter.ConvertToString(txtAllSkyTitleFontColour.BackColor);
+                mySettings.AllSkyCameraTitleBackColour = converter.ConvertToString(txtAllSkyTitleFontBackColour.BackColor);
+                mySettings.AllSkyCameraTitleFont = txtAllSkyTitleTextFont.Text;
+                mySettings.AllSkyCameraTitleFrameLeftMargin = (int)nudAllSkyTitleLeftMArgin.Value;
+                mySettings.AllSkyCameraTitleFrameTopMargin = (int)nudAllSkyTitleTopMargin.Value;
+                mySettings.AllSkyCameraTitleSeconds = (int)nudAllSkyTitleRunTime.Value;
+                mySettings.AllSkyCameraTrailerText = txtAllSkyTrailerText.Text;
+                mySettings.AllSkyCameraTrailerFontColour = converter.ConvertToString(txtAllSkyTrailerFontColour.BackColor);
+                mySettings.AllSkyCameraTrailerBackColour = converter.ConvertToString(txtAllSkyTrailerFontBackColour.BackColor);
+                mySettings.AllSkyCameraTrailerFont = txtAllSkyTrailerTextFont.Text;
+                mySettings.AllSkyCameraTrailerFrameLeftMargin = (int)nudAllSkyTrailerLeftMargin.Value;
+                mySettings.AllSkyCameraTrailerFrameTopMargin = (int)nudAllSkyTrailerTopMargin.Value;
+                mySettings.AllSkyCameraTrailerSeconds = (int)nudAllSkyTrailerRunTime.Value;
                 // These values are not taken from the form. Every save resets the destination file
                 // to empty and the preview window to 800 by 600.
-                myself.AllSkyCameraDestinationVideoFile = "";
-                myself.AllSkyCameraFrameByFramePreviewWindowWidth = 800;
-                myself.AllSkyCameraFrameByFramePreviewWindowHeight = 600;
-                myself.AllSkyCameraframeByFramePreviewTime = (double)nudAllSkyFramePreviewTime.Value;
-                myself.AllSkyCameraFPS = (int)nudAllSkyFPS.Value;
+                mySettings.AllSkyCameraDestinationVideoFile = "";
+                mySettings.AllSkyCameraFrameByFramePreviewWindowWidth = 800;
+                mySettings.AllSkyCameraFrameByFramePreviewWindowHeight = 600;
+                mySettings.AllSkyCameraframeByFramePreviewTime = (double)nudAllSkyFramePreviewTime.Value;
+                mySettings.AllSkyCameraFPS = (int)nudAllSkyFPS.Value;
 
                 // Collimation
-                myself.CollimationAdjuster1Label = txtAdjuster1Label.Text;
-                myself.CollimationAdjuster2Label = txtAdjuster2Label.Text;
-                myself.CollimationAdjuster3Label = txtAdjuster3Label.Text;
-                myself.CollimationDrawColour = converter.ConvertToString(btnCollimationAidDrawColur.BackColor);
+                mySettings.CollimationAdjuster1Label = txtAdjuster1Label.Text;
+                mySettings.CollimationAdjuster2Label = txtAdjuster2Label.Text;
+                mySettings.CollimationAdjuster3Label = txtAdjuster3Label.Text;
+                mySettings.CollimationDrawColour = converter.ConvertToString(btnCollimationAidDrawColur.BackColor);
                 // If no reticle button is checked, the reticle type loaded from the file is kept.
                 if (rbCollimationReticleType1.Checked)
-                    myself.CollimationRecticleType = 1;
+                    mySettings.CollimationRecticleType = 1;
                 if (rbCollimationReticleType2.Checked)
-                    myself.CollimationRecticleType = 2;
+                    mySettings.CollimationRecticleType = 2;
                 if (rbCollimationReticleType3.Checked)
-                    myself.CollimationRecticleType = 3;
-                myself.CollimationTransparentColour = converter.ConvertToString(btnCollimationAidTransparancyColour.BackColor);
+                    mySettings.CollimationRecticleType = 3;
+                mySettings.CollimationTransparentColour = converter.ConvertToString(btnCollimationAidTransparancyColour.BackColor);
 
                 // Filter wheel
-                myself.FWAutoFilterColourDisplayEnabled = chkFilterWheelUseAutoColours.Checked;
+                mySettings.FWAutoFilterColourDisplayEnabled = chkFilterWheelUseAutoColours.Checked;
 
-                myself.FWAutoFilterColourName1 = txtFilterName1.Text;
-                myself.FWAutoFilterColourName2 = txtFilterName2.Text;
-                myself.FWAutoFilterColourName3 = txtFilterName3.Text;
-                myself.FWAutoFilterColourName4 = txtFilterName4.Text;
-                myself.FWAutoFilterColourName5 = txtFilterName5.Text;
-                myself.FWAutoFilterColourName6 = txtFilterName6.Text;
-                myself.FWAutoFilterColourName7 = txtFilterName7.Text;
-                myself.FWAutoFilterColourName8 = txtFilterName8.Text;
+                mySettings.FWAutoFilterColourName1 = txtFilterName1.Text;
+                mySettings.FWAutoFilterColourName2 = txtFilterName2.Text;
+                mySettings.FWAutoFilterColourName3 = txtFilterName3.Text;
+                mySettings.FWAutoFilterColourName4 = txtFilterName4.Text;
+                mySettings.FWAutoFilterColourName5 = txtFilterName5.Text;
+                mySettings.FWAutoFilterColourName6 = txtFilterName6.Text;
+                mySettings.FWAutoFilterColourName7 = txtFilterName7.Text;
+                mySettings.FWAutoFilterColourName8 = txtFilterName8.Text;
 
-                myself.FWAutoFilterColour1 = converter.ConvertToString(txtFilterColour1.BackColor);
-                myself.FWAutoFilterColour2 = converter.ConvertToString(txtFilterColour2.BackColor);
-                myself.FWAutoFilterColour3 = converter.ConvertToString(txtFilterColour3.BackColor);
-                myself.FWAutoFilterColour4 = converter.ConvertToString(txtFilterColour4.BackColor);
-                myself.FWAutoFilterColour5 = converter.ConvertToString(txtFilterColour5.BackColor);
-                myself.FWAutoFilterColour6 = converter.ConvertToString(txtFilterColour6.BackColor);
-                myself.FWAutoFilterColour7 = converter.ConvertToString(txtFilterColour7.BackColor);
-                myself.FWAutoFilterColour8 = converter.ConvertToString(txtFilterColour8.BackColor);
+                mySettings.FWAutoFilterColour1 = converter.ConvertToString(txtFilterColour1.BackColor);
+                mySettings.FWAutoFilterColour2 = converter.ConvertToString(txtFilterColour2.BackColor);
+                mySettings.FWAutoFilterColour3 = converter.ConvertToString(txtFilterColour3.BackColor);
+                mySettings.FWAutoFilterColour4 = converter.ConvertToString(txtFilterColour4.BackColor);
+                mySettings.FWAutoFilterColour5 = converter.ConvertToString(txtFilterColour5.BackColor);
+                mySettings.FWAutoFilterColour6 = converter.ConvertToString(txtFilterColour6.BackColor);
+                mySettings.FWAutoFilterColour7 = converter.ConvertToString(txtFilterColour7.BackColor);
+                mySettings.FWAutoFilterColour8 = converter.ConvertToString(txtFilterColour8.BackColor);
 
                 // USB Relay
                 string retval = "";
@@ -434,15 +434,15 @@ namespace astro
                     retval1 = retval1 + txtOff8.Text.Trim() + ",";
                 if (retval1.Length > 0)
                     retval1 = retval1.Substring(0, retval1.Length - 1);
-                myself.USBRelayBytesOFF = retval1;
-                myself.USBRelayBytesON = retval;
+                mySettings.USBRelayBytesOFF = retval1;
+                mySettings.USBRelayBytesON = retval;
                 // This is only a warning. The empty lists are still saved and the save carries on.
                 if (retval.Length == 0 || retval1.Length == 0)
                     AwbMsg.MsgOK("There are no byte values entered for USB Relay Control On or Off", "");
 
                 // The file must be written before InitGlobals runs, because the globals are
                 // rebuilt from the file rather than copied from the form.
-                myself.Save(MySettingsFile);
+                mySettings.Save(MySettingsFile);
 
                 // Now copy into the globals file so that it takes effect
                 // We just saved to the file so init globals will pick them up

@@ -644,8 +644,8 @@ public sealed class globalSettings
 			UserTZID = mySettings.UserTZID;
 			// Degrees, minutes and seconds are saved as unsigned magnitudes. The hemisphere is
 			// kept in a separate string, and the sign is applied just below.
-			double num = calculatiions.HmsToDecimal(mySettings.UserLatitudeDegs, mySettings.UserLatitudeMins, mySettings.UserLatitudeSecs);
-			double num2 = calculatiions.HmsToDecimal(mySettings.UserLongitudeDegs, mySettings.UserLongitudeMins, mySettings.UserLongitudeSecs);
+			double latitude = calculatiions.HmsToDecimal(mySettings.UserLatitudeDegs, mySettings.UserLatitudeMins, mySettings.UserLatitudeSecs);
+			double longitude = calculatiions.HmsToDecimal(mySettings.UserLongitudeDegs, mySettings.UserLongitudeMins, mySettings.UserLongitudeSecs);
 			UserLongitudeEastWest = mySettings.UserLongitudeEastWest;
 			UserLatitudeNorthSouth = mySettings.UserLatitudeNorthSouth;
 			// Only the exact string "West" makes the longitude negative. Any other value,
@@ -653,16 +653,16 @@ public sealed class globalSettings
 			// defaults store 1°30'0" with "West", so UserLongitude becomes negative.
 			if (mySettings.UserLongitudeEastWest == "West")
 			{
-				num2 = 0.0 - num2;
+				longitude = 0.0 - longitude;
 			}
 			// South is the negative latitude in the same way, and only the exact string "South"
 			// triggers it.
 			if (mySettings.UserLatitudeNorthSouth == "South")
 			{
-				num = 0.0 - num;
+				latitude = 0.0 - latitude;
 			}
-			UserLatitude = num;
-			UserLongitude = num2;
+			UserLatitude = latitude;
+			UserLongitude = longitude;
 			StartupMDIGradient = mySettings.StartupMDIGradient;
 			// ConvertFromString throws on text the Color converter cannot parse. One bad colour
 			// entry stops the load at that point, and all later fields keep their old values.
