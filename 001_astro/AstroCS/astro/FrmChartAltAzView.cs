@@ -302,7 +302,7 @@ namespace astro
                 int x = 0, y = 0;
                 double az = 0.0, alt = 0.0;
                 calcXYfromRADec(ra, dec, ref x, ref y, ref az, ref alt);
-                if (isAltAzInProectionView(alt, az))
+                if (isAltAzInProjectionView(alt, az))
                 {
                     gdco.DrawSun(x, y);
                     gGraphics.AwbPrintText("Sun", x + 15, y - 10, globalSettings.ColourChartObjectText, globalSettings.FontChartConstellationObject);
@@ -330,7 +330,7 @@ namespace astro
                 int x = 0, y = 0;
                 double az = 0.0, alt = 0.0;
                 calcXYfromRADec(ra, dec, ref x, ref y, ref az, ref alt);
-                if (isAltAzInProectionView(alt, az))
+                if (isAltAzInProjectionView(alt, az))
                 {
                     gdco.DrawMoon(x, y, (int)Math.Round(moonData.phasePcnt), (float)moonData.ageDays, 0.5f);
                     newObject = currentDSOobject.setMoonValues(CatalogueType.Moon, x, y, "Moon", HoursMinutes(ra), HoursMinutes(dec),
@@ -370,7 +370,7 @@ namespace astro
                 {
                     ConstBoundaryPointsType p = ChartObjectsDataSets.ConstBoundaryPoints[i];
                     calcXYfromRADec(p.Ra, p.Dec, ref x, ref y, ref az, ref alt);
-                    bool inView = isAltAzInProectionView(alt, az);
+                    bool inView = isAltAzInProjectionView(alt, az);
                     if (p.const_code != constCode || closed)
                     {
                         constCode = p.const_code;

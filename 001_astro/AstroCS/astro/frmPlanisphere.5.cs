@@ -64,7 +64,7 @@ namespace astro
         private double gCCDFOVDec;
         /// <summary>True until the form has loaded: a resize before that draws nothing.</summary>
         private bool gLoading = true;
-        private bool gDeferChatDraw;
+        private bool gDeferChartDraw;
         private bool gLeftMousePressed;
         private bool gDisplayCCDFOV;
 
@@ -153,7 +153,7 @@ namespace astro
         {
             try
             {
-                gDeferChatDraw = true;
+                gDeferChartDraw = true;
                 foreach (CheckBox option in pnlDisplay.Controls.OfType<CheckBox>())
                     option.Checked = false;
                 RightClickMenuShowCCDFOV.Checked = false;
@@ -165,7 +165,7 @@ namespace astro
             }
             finally
             {
-                gDeferChatDraw = false;
+                gDeferChartDraw = false;
             }
             drawChart();
         }

@@ -35,7 +35,7 @@ public partial class FrmChartAltAzView : Form
                     // Operator precedence matters here: `|` binds tighter than `&&`, so the star
                     // must be in view in both cases. It is drawn if "show stars" is on, or if it
                     // is a SkyScan align star while the align-star menu item is checked.
-                    if (isAltAzInProectionView(lAlt, lAz) && showStars.Checked | (!showStars.Checked && menuDisplaySkyScanAlignStars.Checked && ChartObjectsDataSets.starsMag9.pos[i].skyscanAlignYN == "Y"))
+                    if (isAltAzInProjectionView(lAlt, lAz) && showStars.Checked | (!showStars.Checked && menuDisplaySkyScanAlignStars.Checked && ChartObjectsDataSets.starsMag9.pos[i].skyscanAlignYN == "Y"))
                     {
                         if (globalSettings.StarsDrawUsingSpectralColour)
                         {
@@ -109,9 +109,9 @@ public partial class FrmChartAltAzView : Form
 
                     calcXYfromRADec(lRA, lDec, ref lLocalX, ref lLocalY, ref lAz, ref lAlt);
 
-                    // Alt and Az are rounded to whole degrees here, but isAltAzInProectionView
+                    // Alt and Az are rounded to whole degrees here, but isAltAzInProjectionView
                     // rounds azimuth again itself. The result is the same as passing the doubles.
-                    if (isAltAzInProectionView((int)Math.Round(lAlt), (int)Math.Round(lAz)))
+                    if (isAltAzInProjectionView((int)Math.Round(lAlt), (int)Math.Round(lAz)))
                     {
                         // The magnitude is rounded to a whole number before drawing, so for
                         // example a 6.6 star is drawn as a 7.
@@ -141,7 +141,7 @@ public partial class FrmChartAltAzView : Form
     /// azimuth, rounded to whole degrees, lies between gAzDegreesFrom and gAzDegreesTo. For
     /// example, an azimuth of 179.6 is tested as 180.
     /// </summary>
-    private bool isAltAzInProectionView(double lAltitude, double lAzimuth)
+    private bool isAltAzInProjectionView(double pAltitude, double pAzimuth)
     {
         try
         {
@@ -149,12 +149,12 @@ public partial class FrmChartAltAzView : Form
 
             // Anything below the horizon is rejected before the azimuth test, whatever its
             // direction.
-            if (lAltitude < 0)
+            if (pAltitude < 0)
             {
                 return false;
             }
 
-            if (gCalc.IsAngleBetween((int)Math.Round(lAzimuth), gAzDegreesFrom, gAzDegreesTo))
+            if (gCalc.IsAngleBetween((int)Math.Round(pAzimuth), gAzDegreesFrom, gAzDegreesTo))
             {
                 result = true;
             }
@@ -205,7 +205,7 @@ public partial class FrmChartAltAzView : Form
             for (i = 1; i <= totalConst; i++)
             {
                 calcXYfromRADec(ChartObjectsDataSets.constellations[i].MidRA, ChartObjectsDataSets.constellations[i].MidDec, ref xlocal, ref ylocal, ref lAz, ref lAlt);
-                if (isAltAzInProectionView(lAlt, lAz))
+                if (isAltAzInProjectionView(lAlt, lAz))
                 {
                     gGraphics.AWBCurrentX = xlocal + TEXT_OFF;
                     gGraphics.AWBCurrentY = ylocal - TEXT_OFF;
@@ -266,7 +266,7 @@ public partial class FrmChartAltAzView : Form
             for (i = 1; i <= totalConstFigPts; i++)
             {
                 calcXYfromRADec(ChartObjectsDataSets.constFigure[i].Ra, ChartObjectsDataSets.constFigure[i].Dec, ref xlocal, ref ylocal, ref lAz, ref lAlt);
-                if (isAltAzInProectionView(lAlt, lAz))
+                if (isAltAzInProjectionView(lAlt, lAz))
                 {
                     // A figure point starts a new stroke when its sequence number is 1 or its
                     // constellation code differs from the last start. Null codes compare as empty
@@ -313,7 +313,7 @@ public partial class FrmChartAltAzView : Form
             for (i = 1; i <= 110; i++)
             {
                 calcXYfromRADec(ChartObjectsDataSets.messier[i].RA, ChartObjectsDataSets.messier[i].Dec, ref x, ref y, ref lAz, ref lAlt);
-                if (isAltAzInProectionView(lAlt, lAz))
+                if (isAltAzInProjectionView(lAlt, lAz))
                 {
                     gdco.DrawDSO(DrawConstObject.DSOCatalogue.dsoMessier, ChartObjectsDataSets.messier[i].chartObjectType, chkDisplaySizeMagDSO.Checked, x, y, (float)ChartObjectsDataSets.messier[i].Mag, ChartObjectsDataSets.messier[i].maxSizeArcMins, "");
 
@@ -378,7 +378,7 @@ public partial class FrmChartAltAzView : Form
                 hroff = (int)Math.Round(lAlt);
                 calcXYfromRADec(ChartObjectsDataSets.planetData.RA[i], ChartObjectsDataSets.planetData.Dec[i], ref x, ref y, ref lAz, ref lAlt);
 
-                if (isAltAzInProectionView((int)Math.Round(lAlt), (int)Math.Round(lAz)))
+                if (isAltAzInProjectionView((int)Math.Round(lAlt), (int)Math.Round(lAz)))
                 {
                     // The planet's size is rounded to a whole number before being passed as the
                     // size argument.
@@ -418,7 +418,7 @@ public partial class FrmChartAltAzView : Form
             for (i = 1; i <= CaldwellNbrLoaded; i++)
             {
                 calcXYfromRADec(ChartObjectsDataSets.caldwell[i].RA, ChartObjectsDataSets.caldwell[i].Dec, ref x, ref y, ref lAz, ref lAlt);
-                if (isAltAzInProectionView(lAlt, lAz))
+                if (isAltAzInProjectionView(lAlt, lAz))
                 {
                     gdco.DrawDSO(DrawConstObject.DSOCatalogue.dsoCaldwell, ChartObjectsDataSets.caldwell[i].chartObjectType, chkDisplaySizeMagDSO.Checked, x, y, (float)ChartObjectsDataSets.caldwell[i].Mag, ChartObjectsDataSets.caldwell[i].maxSizeArcMins, "");
                     gGraphics.AWBCurrentX = x + TEXT_OFF;
@@ -457,7 +457,7 @@ public partial class FrmChartAltAzView : Form
                     || ChartObjectsDataSets.NGCFinest.pos[i].CaldwellNbr.Length == 0 && ChartObjectsDataSets.NGCFinest.pos[i].MsrNbr.Length == 0)
                 {
                     calcXYfromRADec(ChartObjectsDataSets.NGCFinest.pos[i].RA, ChartObjectsDataSets.NGCFinest.pos[i].Dec, ref x, ref y, ref lAz, ref lAlt);
-                    if (isAltAzInProectionView(lAlt, lAz))
+                    if (isAltAzInProjectionView(lAlt, lAz))
                     {
                         gdco.DrawDSO(DrawConstObject.DSOCatalogue.dsoNGCFinest, ChartObjectsDataSets.NGCFinest.pos[i].chartObjectType, chkDisplaySizeMagDSO.Checked, x, y, (float)ChartObjectsDataSets.NGCFinest.pos[i].Magnitude, ChartObjectsDataSets.NGCFinest.pos[i].maxSizeArcMins, "");
                         gGraphics.AWBCurrentX = x + TEXT_OFF;
@@ -500,7 +500,7 @@ public partial class FrmChartAltAzView : Form
             for (i = 1; i <= obsList; i++)
             {
                 calcXYfromRADec(ChartObjectsDataSets.ObsListObjects[i].RA, ChartObjectsDataSets.ObsListObjects[i].Dec, ref xlocal, ref ylocal, ref lAz, ref lAlt);
-                if (isAltAzInProectionView(lAlt, lAz))
+                if (isAltAzInProjectionView(lAlt, lAz))
                 {
                     gdco.DrawDSO(DrawConstObject.DSOCatalogue.dsoMyOwnObject, ChartObjectsDataSets.ObsListObjects[i].chartObjectType, chkDisplaySizeMagDSO.Checked, xlocal, ylocal, (float)ChartObjectsDataSets.ObsListObjects[i].Mag, ChartObjectsDataSets.ObsListObjects[i].maxSizeArcMins, "");
                     gGraphics.AWBCurrentX = xlocal + TEXT_OFF;
@@ -539,7 +539,7 @@ public partial class FrmChartAltAzView : Form
                 if (calc.ChkNGC2021Filter(ChartObjectsDataSets.NGC2021.pos[i].VMAG, ChartObjectsDataSets.NGC2021.pos[i].Xsize, ChartObjectsDataSets.NGC2021.pos[i].Ysize, ChartObjectsDataSets.NGC2021.pos[i].chartObjectType, globalSettings.NGCFilterActive, globalSettings.NGCShowIfSmallerThan, globalSettings.NGCShowIfDimmerThan, globalSettings.NGCExcludeUnknownBrightness, globalSettings.NGCBrightThreshold, globalSettings.NGCExcludeUnknownSize, globalSettings.NGCSizeThreshold, globalSettings.NGCShowStars, globalSettings.NGCShowGC, globalSettings.NGCShowGAL, globalSettings.NGCShowNEB, globalSettings.NGCShowOC, globalSettings.NGCShowPN, globalSettings.NGCShowOther))
                 {
                     calcXYfromRADec(ChartObjectsDataSets.NGC2021.pos[i].RA, ChartObjectsDataSets.NGC2021.pos[i].Dec, ref x, ref y, ref lAz, ref lAlt);
-                    if (isAltAzInProectionView(lAlt, lAz))
+                    if (isAltAzInProjectionView(lAlt, lAz))
                     {
                         gdco.DrawDSO(DrawConstObject.DSOCatalogue.dsoChartNGCANDIC, ChartObjectsDataSets.NGC2021.pos[i].chartObjectType, chkDisplaySizeMagDSO.Checked, x, y, ChartObjectsDataSets.NGC2021.pos[i].VMAG, (int)Math.Round(ChartObjectsDataSets.NGC2021.pos[i].maxSizeArcMins), "");
                         gGraphics.AWBCurrentX = x + TEXT_OFF;

@@ -231,7 +231,7 @@ namespace astro
                         lRA = brightQuasars[StarCount].RA;
                         lDec = brightQuasars[StarCount].Dec;
                         calcXYfromRADec(lRA, lDec, ref posX, ref posY, ref lAzimuth, ref lAltitude);
-                        if (isAltAzInProectionView((int)Math.Round(lAltitude), (int)Math.Round(lAzimuth)))
+                        if (isAltAzInProjectionView((int)Math.Round(lAltitude), (int)Math.Round(lAzimuth)))
                         {
                             if (lAltitude > 0d) // Radio Sources shows many below terrain etc
                             {

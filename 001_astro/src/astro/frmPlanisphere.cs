@@ -335,7 +335,7 @@ namespace astro
             {
 
                 // exit if refresh chart has been set to defer
-                if (gLoading | gDeferChatDraw)
+                if (gLoading | gDeferChartDraw)
                     return;
                 if (dtpDateLocal.Text.Length == 0)
                     return;
