@@ -102,13 +102,13 @@ namespace astro
                 txtGST.Text = stGST.ToString(CultureInfo.InvariantCulture);
 
                 // Julian Date.
-                var gCur = GetDateTimeLocation.GetCurrentDateTimeLatLong(DateTime.Now, DateTime.Now);
-                double decDate = gCur.UTCdateTime.Day;
+                var current = GetDateTimeLocation.GetCurrentDateTimeLatLong(DateTime.Now, DateTime.Now);
+                double decDate = current.UTCdateTime.Day;
                 // Adds the UTC time of day as a fraction of a day, e.g. 18:00:00 on the 15th gives
                 // 15 + 18/24 = 15.75.
-                decDate = decDate + (gCur.UTCdateTime.Hour + ((double)gCur.UTCdateTime.Minute / 60) + ((double)gCur.UTCdateTime.Second / 3600)) / 24.0;
+                decDate = decDate + (current.UTCdateTime.Hour + ((double)current.UTCdateTime.Minute / 60) + ((double)current.UTCdateTime.Second / 3600)) / 24.0;
                 // JulianIAUDate's result is offset by 2415020.0 to give the Julian date shown.
-                double DECIMAL_JD = cal.JulianIAUDate(decDate, gCur.UTCdateTime.Month, gCur.UTCdateTime.Year) + 2415020.0;
+                double DECIMAL_JD = cal.JulianIAUDate(decDate, current.UTCdateTime.Month, current.UTCdateTime.Year) + 2415020.0;
 
                 // Four decimals is 0.0001 day, about 8.6 seconds, so this field changes only every
                 // eight or nine ticks.

@@ -125,19 +125,19 @@ namespace astro.PL.Utils
             {
                 txtFITSfilePath.Clear();
 
-                string gFITSPathAndFileName = fh.GetFITSfileName();
-                txtFITSfilePath.Text = gFITSPathAndFileName;
+                string fitsPath = fh.GetFITSfileName();
+                txtFITSfilePath.Text = fitsPath;
                 
                 // display the captured image if it exists                                           
-                if (gFITSPathAndFileName != null )
+                if (fitsPath != null )
                 {
                     // A null or empty path and a file that fails CheckFITSFile all leave the
                     // current image unchanged.
-                    if (gFITSPathAndFileName.Length > 0)
+                    if (fitsPath.Length > 0)
                     {
-                        if (fh.CheckFITSFile(gFITSPathAndFileName))
+                        if (fh.CheckFITSFile(fitsPath))
                         {
-                            ReadAndDisplayFITSFileContents(gFITSPathAndFileName);
+                            ReadAndDisplayFITSFileContents(fitsPath);
                         }
                     }
                 }
@@ -162,15 +162,15 @@ namespace astro.PL.Utils
                 fth.Histogrambitmap?.Dispose();
                 fth.stretchMode = FitsHelper.StretchModeType.linear;
 
-                int gContrast = 100;
-                int gBrightness = 0;
-                double gGamma = 1.0;
-                bool gFlipH = globalSettings.FITSPSPreferenceImgFlipHoriz;
-                bool gFlipV = globalSettings.FITSPSPreferenceImgFlipVertical;
+                int contrast = 100;
+                int brightness = 0;
+                double gamma = 1.0;
+                bool flipH = globalSettings.FITSPSPreferenceImgFlipHoriz;
+                bool flipV = globalSettings.FITSPSPreferenceImgFlipVertical;
 
                 bool ok;
 
-                ok = fth.ReadFITSfile(pFITSfilePath, false, 400, 100, gContrast, gBrightness, gGamma, gFlipH, gFlipV, false, false);
+                ok = fth.ReadFITSfile(pFITSfilePath, false, 400, 100, contrast, brightness, gamma, flipH, flipV, false, false);
                 if (ok)
                 {
                     // display the image
@@ -286,7 +286,7 @@ namespace astro.PL.Utils
             }
 
 
-            string gMessage = "";
+            string message = "";
             if (psh.plateSolveSuccess == true)
             {
                 txtSolvedRA.Text = Utilities.HoursToHMS(psh.successRADegs / 15.0);
@@ -298,17 +298,17 @@ namespace astro.PL.Utils
 
                 // Both positions are passed as RA hours and Dec degrees; the result is shown under
                 // the "Error (degs)" label.
-                double gDist = ASCOMscopeCtl.distBetweenTwoRADec(psh.successRADegs / 15.0, psh.successDec, mTargetRA, mTargetDec);
-                txtDistanceFromTarget.Text = gDist.ToString("##0.00", CultureInfo.InvariantCulture);
+                double distance = ASCOMscopeCtl.distBetweenTwoRADec(psh.successRADegs / 15.0, psh.successDec, mTargetRA, mTargetDec);
+                txtDistanceFromTarget.Text = distance.ToString("##0.00", CultureInfo.InvariantCulture);
                 this.mPlateSolveSuccessful = true;
-                gMessage = "ASTAP Sucessfully completed.";
+                message = "ASTAP Sucessfully completed.";
             }
             else
             {
-                gMessage = "ASTAP failed.";
+                message = "ASTAP failed.";
             }
 
-            AwbMsg.MsgOK(gMessage, "");
+            AwbMsg.MsgOK(message, "");
 
 
             if (chkDisplayASTAPLog.Checked == true)
