@@ -1,5 +1,5 @@
 // Stand-in for the UCAC4 star catalogue reader library that astro.UCAC4Utils (astro/supporting.cs) calls as
-// new UCAC4.Ucac4Star.Ucac4Reader(path).QueryCone(raDeg, decDeg, radiusDeg, epoch); FrmPlanisphere.4.cs
+// new UCAC4.Ucac4Star.Ucac4Reader(path).QueryCone(raDeg, decDeg, radiusDeg, epoch); frmPlanisphere.Handlers.cs
 // imports the type with "using static UCAC4". It reads the catalogue's own binary zone files: z001..z900,
 // one per 0.2 degree band of declination from the south pole, each a run of 78-byte little-endian records
 // sorted by RA, of which it uses RA and south pole distance at J2000.0 (mas), the model and aperture

@@ -7,9 +7,9 @@ using ObneFen;
 namespace astro
 {
     // What the designer parts of frmPreferences create and the code pieces use: the constructor,
-    // Dispose, the declarations of the objects that no piece declares (frmPreferences.3.Designer.cs
-    // holds the other 73) with the underscore-less names the code and the forms that open this one
-    // use, and the members the code pieces share.
+    // Dispose, the declarations of the objects that no piece declares
+    // (frmPreferences.AltAzNgcFilterTabs.Designer.cs holds the other 73) with the underscore-less
+    // names the code and the forms that open this one use, and the members the code pieces share.
     public partial class frmPreferences : Form
     {
         private readonly Calculatiions calc = new Calculatiions();
