@@ -83,8 +83,9 @@ namespace astro
         {
             try
             {
-                // The result is not normalised. A negative difference down to -180 is returned as it is, and a
-                // difference whose size is above 180 is folded to 360 minus that size with pSpan360 set.
+                // The result is not normalised. A negative difference down to -180 is returned as
+                // it is, and a difference whose size is above 180 is folded to 360 minus that size
+                // with pSpan360 set.
                 // For example, 350 and 10 gives 20 with span true.
                 int degrees = pAngle1 - pAngle2;
                 if (degrees <= 180 && degrees >= -180)
