@@ -179,8 +179,6 @@ internal class DrawEarthView
 						{
 							DrawGlobeUtils.AwbDrawCurve(viewableCoOrdsArray2, Prefs.LongLatColourHemisphereFacing, viewable2ArrayPointer - 1, Prefs.LongLatHemisphereFacingLineWidth, 0f, false);
 						}
-						// The marker is also cleared here, once the split curves are drawn.
-						discontinuities = GlobeStaticGlobals.NO_VAL;
 					}
 					else
 					{
