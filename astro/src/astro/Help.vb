@@ -17,7 +17,7 @@ Public Class Help
 
     Public Shared Sub InvokeGarvaTiaWebSite()
         On Error GoTo l0
-        Process.Start("www.vendor-site.example", AppWinStyle.NormalFocus)
+        Process.Start(New ProcessStartInfo("www.vendor-site.example") With {.WindowStyle = ProcessWindowStyle.Normal})
         ' Without this exit, a successful start would fall through into the error handler below.
         Exit Sub
 l0:     Call messaging.UtlErr(Err.Description, "InvokeGarvaTiaWebSite")
