@@ -175,13 +175,19 @@ Public Class LX200AlignmentStarsList
         Dim sdecdegs As String
         Dim sdecmins As String
         'compute/format the RA/Dec strings
-        raStr = Format(praHrs, "00") & ":" & Format(praMins, "00")
+        Dim sraHrs As Integer = praHrs
+        Dim sraMins As String = Format(praMins, "00")
+        If sraMins = "60" Then
+            sraHrs = (praHrs + 1) Mod 24
+            sraMins = "00"
+        End If
+        raStr = Format(sraHrs, "00") & ":" & sraMins
         sdecdegs = Format(pdecDegs, "00")
         sdecmins = Format(pdecMins, "00")
         decStr = sdecdegs & ":" & sdecmins
         'compute the RA and dec in decimals
-        HMStoDecimal(praHrs, praMins, 0, ra)
-        ' As with ra above, seconds are passed as 0. Declination is converted unsigned and the
+        HMStoDecimal(praHrs, 0, praMins * 60, ra)
+        ' Seconds are passed as 0 here. Declination is converted unsigned and the
         ' sign is applied afterwards from decSign, so decDegs must hold the magnitude only.
         HMStoDecimal(pdecDegs, pdecMins, 0, dec)
         'add the dec sign
