@@ -26,9 +26,9 @@ Public Class PopulateNGC
                         nbr = 2143
                     End If
                     If row("size").ToString.Length <= 7 Then
-                        ' Seven characters are read as a fixed layout, characters 1-3 and 5-7:
+                        ' Seven characters with X as the fourth are read as a fixed layout, characters 1-3 and 5-7:
                         ' "8.5x4.2" gives 8.5.
-                        If row("size").ToString.Length = 7 Then
+                        If row("size").ToString.Length = 7 AndAlso UCase(Mid(row("size"), 4, 1)) = "X" Then
                             s1 = Convert.ToSingle(Mid(row("size"), 1, 3))
                             s2 = Convert.ToSingle(Mid(row("size"), 5, 3))
                             If s1 >= s2 Then
@@ -52,8 +52,8 @@ Public Class PopulateNGC
                         End If
                         Dim sQlCmd As String = "update ngc2000 set diameter = @size where ( nbr = @nbr );"
                         ' Each update opens and closes its own connection.
-                        Dim sqlConnection8 As New System.Data.SqlServerCe.SqlCeConnection(My.Settings.AWBConnectionString)
-                        Dim sqlCmd8 As New System.Data.SqlServerCe.SqlCeCommand(sQlCmd, sqlConnection8)
+                        Using sqlConnection8 As New System.Data.SqlServerCe.SqlCeConnection(My.Settings.AWBConnectionString)
+                        Using sqlCmd8 As New System.Data.SqlServerCe.SqlCeCommand(sQlCmd, sqlConnection8)
                         sqlCmd8.Parameters.Add("@size", SqlDbType.Float)
                         sqlCmd8.Parameters.Add("@nbr", SqlDbType.Int)
                         sqlConnection8.Open()
@@ -63,6 +63,8 @@ Public Class PopulateNGC
                         Dim ict2 As Integer = sqlCmd8.ExecuteNonQuery()
 
                         sqlConnection8.Close()
+                        End Using
+                        End Using
                         ict += 1
                         txtct.Text = ict.ToString()
                         txtct.Refresh()
