@@ -23,12 +23,16 @@ Module SQLRoutines
         Dim da As New SqlCeDataAdapter
         da.SelectCommand = cmd
         Dim ds As DataSet = New DataSet()
-        sqlConnection1.Open()
-        Dim outputDataTable As String = pDataTableName
-        da.Fill(ds, outputDataTable)
-        Dim dt As DataTable = ds.Tables(outputDataTable)
-        sqlConnection1.Close()
-        sqlConnection1.Dispose()
+        Dim dt As DataTable = Nothing
+        Try
+            sqlConnection1.Open()
+            Dim outputDataTable As String = pDataTableName
+            da.Fill(ds, outputDataTable)
+            dt = ds.Tables(outputDataTable)
+        Finally
+            sqlConnection1.Close()
+            sqlConnection1.Dispose()
+        End Try
 
         Return dt
     End Function
@@ -46,12 +50,16 @@ Module SQLRoutines
         Dim da As New SqlCeDataAdapter
         da.SelectCommand = cmd
         Dim ds As DataSet = New DataSet()
-        sqlConnection1.Open()
-        Dim outputDataTable As String = pDataTableName
-        da.Fill(ds, outputDataTable)
-        Dim dt As DataTable = ds.Tables(outputDataTable)
-        sqlConnection1.Close()
-        sqlConnection1.Dispose()
+        Dim dt As DataTable = Nothing
+        Try
+            sqlConnection1.Open()
+            Dim outputDataTable As String = pDataTableName
+            da.Fill(ds, outputDataTable)
+            dt = ds.Tables(outputDataTable)
+        Finally
+            sqlConnection1.Close()
+            sqlConnection1.Dispose()
+        End Try
 
         Return dt
     End Function
@@ -234,13 +242,15 @@ Module SQLRoutines
             cmd.Parameters.Add("@completeYN", SqlDbType.Int)
 
             ' Open the connection and populate the parameters with data from the form
-            cnn.Open()
-            cmd.Parameters("@ID").Value = pID
-            cmd.Parameters("@completeYN").Value = pDone
-            ' Execute update statement
-            Dim rowsAffected As Integer = cmd.ExecuteNonQuery
-            ' Close connection
-            cnn.Close()
+            Using cnn
+                cnn.Open()
+                cmd.Parameters("@ID").Value = pID
+                cmd.Parameters("@completeYN").Value = pDone
+                ' Execute update statement
+                Dim rowsAffected As Integer = cmd.ExecuteNonQuery
+                ' Close connection
+                cnn.Close()
+            End Using
             ' True means the statement ran without error, not that a row matched. An unknown ID
             ' still returns True. The same holds for the other update and delete routines here.
             Return True
@@ -267,13 +277,15 @@ Module SQLRoutines
             cmd.Parameters.Add("@obsnotes", SqlDbType.NVarChar, 300)
 
             ' Open the connection and populate the parameters with data from the form
-            cnn.Open()
-            cmd.Parameters("@ID").Value = pID
-            cmd.Parameters("@obsnotes").Value = pObsNotes
-            ' Execute update statement
-            Dim rowsAffected As Integer = cmd.ExecuteNonQuery
-            ' Close connection
-            cnn.Close()
+            Using cnn
+                cnn.Open()
+                cmd.Parameters("@ID").Value = pID
+                cmd.Parameters("@obsnotes").Value = pObsNotes
+                ' Execute update statement
+                Dim rowsAffected As Integer = cmd.ExecuteNonQuery
+                ' Close connection
+                cnn.Close()
+            End Using
             Return True
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name)
@@ -298,13 +310,15 @@ Module SQLRoutines
             cmd.Parameters.Add("@obsdate", SqlDbType.NVarChar, 10)
 
             ' Open the connection and populate the parameters with data from the form
-            cnn.Open()
-            cmd.Parameters("@ID").Value = pID
-            cmd.Parameters("@obsdate").Value = pdate
-            ' Execute update statement
-            Dim rowsAffected As Integer = cmd.ExecuteNonQuery
-            ' Close connection
-            cnn.Close()
+            Using cnn
+                cnn.Open()
+                cmd.Parameters("@ID").Value = pID
+                cmd.Parameters("@obsdate").Value = pdate
+                ' Execute update statement
+                Dim rowsAffected As Integer = cmd.ExecuteNonQuery
+                ' Close connection
+                cnn.Close()
+            End Using
             Return True
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name)
@@ -326,12 +340,14 @@ Module SQLRoutines
             cmd.Parameters.Add("@ID", SqlDbType.Int)
 
             ' Open the connection and populate the parameters with data from the form
-            cnn.Open()
-            cmd.Parameters("@ID").Value = pID
-            ' Execute delete statement
-            Dim rowsAffected As Integer = cmd.ExecuteNonQuery
-            ' Close connection
-            cnn.Close()
+            Using cnn
+                cnn.Open()
+                cmd.Parameters("@ID").Value = pID
+                ' Execute delete statement
+                Dim rowsAffected As Integer = cmd.ExecuteNonQuery
+                ' Close connection
+                cnn.Close()
+            End Using
             Return True
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name)
@@ -362,12 +378,14 @@ Module SQLRoutines
             cmd.Parameters.Add("@obsdate", SqlDbType.NVarChar, 10)
 
             ' Open the connection and populate the parameters with data from the form
-            cnn.Open()
-            cmd.Parameters("@obsdate").Value = pDate
-            ' Execute delete statement
-            Dim rowsAffected As Integer = cmd.ExecuteNonQuery
-            ' Close connection
-            cnn.Close()
+            Using cnn
+                cnn.Open()
+                cmd.Parameters("@obsdate").Value = pDate
+                ' Execute delete statement
+                Dim rowsAffected As Integer = cmd.ExecuteNonQuery
+                ' Close connection
+                cnn.Close()
+            End Using
             Return True
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name)
@@ -392,11 +410,13 @@ Module SQLRoutines
             cmd = New SqlCeCommand(sql, cnn)
 
             ' Open the connection
-            cnn.Open()
-            ' Execute delete statement
-            Dim rowsAffected As Integer = cmd.ExecuteNonQuery
-            ' Close connection
-            cnn.Close()
+            Using cnn
+                cnn.Open()
+                ' Execute delete statement
+                Dim rowsAffected As Integer = cmd.ExecuteNonQuery
+                ' Close connection
+                cnn.Close()
+            End Using
             Return True
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name)
@@ -418,12 +438,14 @@ Module SQLRoutines
             cmd.Parameters.Add("@ID", SqlDbType.Int)
 
             ' Open the connection and populate the parameters with data from the form
-            cnn.Open()
-            cmd.Parameters("@ID").Value = pID
-            ' Execute delete statement
-            Dim rowsAffected As Integer = cmd.ExecuteNonQuery
-            ' Close connection
-            cnn.Close()
+            Using cnn
+                cnn.Open()
+                cmd.Parameters("@ID").Value = pID
+                ' Execute delete statement
+                Dim rowsAffected As Integer = cmd.ExecuteNonQuery
+                ' Close connection
+                cnn.Close()
+            End Using
             Return True
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name)
@@ -530,29 +552,31 @@ Module SQLRoutines
             cmd.Parameters.Add("@pDescrip", SqlDbType.NVarChar, 255)
 
             ' Open the connection and populate the parameters with data from the form
-            cnn.Open()
+            Using cnn
+                cnn.Open()
 
-            cmd.Parameters("@pID").Value = pID
-            cmd.Parameters("@pNbr").Value = pAddNewNbr
-            cmd.Parameters("@pName").Value = pAddNewObjectName
-            cmd.Parameters("@pConst").Value = pConstCode
-            cmd.Parameters("@pMagP").Value = pMag1
-            cmd.Parameters("@pMagS").Value = pMag2
-            ' pSize is stored in the separation column.
-            cmd.Parameters("@pSeparation").Value = pSize
-            cmd.Parameters("@pType").Value = pAddNewType
-            cmd.Parameters("@pRAHrs").Value = prahrs
-            cmd.Parameters("@pRAMins").Value = pramins
-            cmd.Parameters("@pDecSign").Value = pdecsign
-            cmd.Parameters("@pDecDegs").Value = pdecdegs
-            cmd.Parameters("@pDecMins").Value = pdecmins
-            cmd.Parameters("@pDescrip").Value = pNotes
+                cmd.Parameters("@pID").Value = pID
+                cmd.Parameters("@pNbr").Value = pAddNewNbr
+                cmd.Parameters("@pName").Value = pAddNewObjectName
+                cmd.Parameters("@pConst").Value = pConstCode
+                cmd.Parameters("@pMagP").Value = pMag1
+                cmd.Parameters("@pMagS").Value = pMag2
+                ' pSize is stored in the separation column.
+                cmd.Parameters("@pSeparation").Value = pSize
+                cmd.Parameters("@pType").Value = pAddNewType
+                cmd.Parameters("@pRAHrs").Value = prahrs
+                cmd.Parameters("@pRAMins").Value = pramins
+                cmd.Parameters("@pDecSign").Value = pdecsign
+                cmd.Parameters("@pDecDegs").Value = pdecdegs
+                cmd.Parameters("@pDecMins").Value = pdecmins
+                cmd.Parameters("@pDescrip").Value = pNotes
 
-            ' Execute query
-            Dim rowsAffected As Integer = cmd.ExecuteNonQuery
+                ' Execute query
+                Dim rowsAffected As Integer = cmd.ExecuteNonQuery
 
-            ' Close connection
-            cnn.Close()
+                ' Close connection
+                cnn.Close()
+            End Using
 
 
             Return True
@@ -579,19 +603,21 @@ Module SQLRoutines
             cmd = New SqlCeCommand(sql, cnn)
             cmd.Parameters.Add("@pID", SqlDbType.Int)
             cmd.Parameters.Add("@pNbr", SqlDbType.Int)
-            cnn.Open()
-            Dim dT As DataTable = GetAllBestObjectsAsDataTable()
-            Dim dR As DataRow
-            Dim rowsAffected As Integer
-            ' One command is reused for every row, and only the parameter values change between
-            ' executions.
-            For Each dR In dT.Rows
-                cmd.Parameters("@pID").Value = dR.Item("ID")
-                cmd.Parameters("@pNbr").Value = thisNbr
-                rowsAffected = cmd.ExecuteNonQuery
-                thisNbr = thisNbr + pIncrement
-            Next
-            cnn.Close()
+            Using cnn
+                cnn.Open()
+                Dim dT As DataTable = GetAllBestObjectsAsDataTable()
+                Dim dR As DataRow
+                Dim rowsAffected As Integer
+                ' One command is reused for every row, and only the parameter values change between
+                ' executions.
+                For Each dR In dT.Rows
+                    cmd.Parameters("@pID").Value = dR.Item("ID")
+                    cmd.Parameters("@pNbr").Value = thisNbr
+                    rowsAffected = cmd.ExecuteNonQuery
+                    thisNbr = thisNbr + pIncrement
+                Next
+                cnn.Close()
+            End Using
             Return True
 
         Catch ex As Exception
@@ -664,16 +690,18 @@ Module SQLRoutines
             cmd.Parameters.Add("@filename", SqlDbType.NVarChar, 200)
 
             ' Open the connection and populate the parameters with data from the form
-            cnn.Open()
-            cmd.Parameters("@ID").Value = pAmendID
-            cmd.Parameters("@short").Value = pAddNewShortDescription
-            cmd.Parameters("@full").Value = pAddNewFullDescription
-            cmd.Parameters("@filename").Value = pAddNewFileName
+            Using cnn
+                cnn.Open()
+                cmd.Parameters("@ID").Value = pAmendID
+                cmd.Parameters("@short").Value = pAddNewShortDescription
+                cmd.Parameters("@full").Value = pAddNewFullDescription
+                cmd.Parameters("@filename").Value = pAddNewFileName
 
-            ' Execute update statement
-            Dim rowsAffected As Integer = cmd.ExecuteNonQuery
-            ' Close connection
-            cnn.Close()
+                ' Execute update statement
+                Dim rowsAffected As Integer = cmd.ExecuteNonQuery
+                ' Close connection
+                cnn.Close()
+            End Using
             Return True
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name)
@@ -695,12 +723,14 @@ Module SQLRoutines
             cmd.Parameters.Add("@ID", SqlDbType.Int)
 
             ' Open the connection and populate the parameters with data from the form
-            cnn.Open()
-            cmd.Parameters("@ID").Value = pID
-            ' Execute delete statement
-            Dim rowsAffected As Integer = cmd.ExecuteNonQuery
-            ' Close connection
-            cnn.Close()
+            Using cnn
+                cnn.Open()
+                cmd.Parameters("@ID").Value = pID
+                ' Execute delete statement
+                Dim rowsAffected As Integer = cmd.ExecuteNonQuery
+                ' Close connection
+                cnn.Close()
+            End Using
             Return True
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name)
@@ -734,16 +764,18 @@ Module SQLRoutines
             cmd.Parameters.Add("@name", SqlDbType.NVarChar, 50)
 
             ' Open the connection and populate the parameters with data from the form
-            cnn.Open()
-            cmd.Parameters("@ID").Value = pID
-            cmd.Parameters("@latitude").Value = pLatitude
-            cmd.Parameters("@longitude").Value = pLongitude
-            cmd.Parameters("@name").Value = pName
+            Using cnn
+                cnn.Open()
+                cmd.Parameters("@ID").Value = pID
+                cmd.Parameters("@latitude").Value = pLatitude
+                cmd.Parameters("@longitude").Value = pLongitude
+                cmd.Parameters("@name").Value = pName
 
-            ' Execute update statement
-            Dim rowsAffected As Integer = cmd.ExecuteNonQuery
-            ' Close connection
-            cnn.Close()
+                ' Execute update statement
+                Dim rowsAffected As Integer = cmd.ExecuteNonQuery
+                ' Close connection
+                cnn.Close()
+            End Using
             Return True
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name)
@@ -754,7 +786,7 @@ Module SQLRoutines
     ''' <summary>
     ''' Hands out the next number of the shared sequence used by agenda, best-object and
     ''' file-manager inserts. It reads the current value, adds one and writes it back. On any error
-    ''' it reports and returns 0, and callers still insert with that 0.
+    ''' it reports and rethrows, so callers do not insert.
     ''' </summary>
     Private Function nextVal() As Integer
         Try
@@ -778,14 +810,16 @@ Module SQLRoutines
             Dim rowsAffected As Integer
             Dim cmd As SqlCeCommand
             cmd = New SqlCeCommand(sql, cnn)
-            cnn.Open()
-            rowsAffected = cmd.ExecuteNonQuery
-            cnn.Close()
+            Using cnn
+                cnn.Open()
+                rowsAffected = cmd.ExecuteNonQuery
+                cnn.Close()
+            End Using
             Return sequence_id
 
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name)
-            Return 0
+            Throw
         End Try
     End Function
 
