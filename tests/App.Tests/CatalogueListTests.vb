@@ -59,6 +59,15 @@ Public Class CatalogueListTests
                          ugc.b_find.PerformClick()
                          Assert.Equal({"178x63"}, Column(ugc.grdDataGrid2, "objsize"))
                          Assert.Equal({"+41:16"}, Column(ugc.grdDataGrid2, "decstr"))
+                         ' 23h 59.7m rounds up to the next hour, which is 0h.
+                         TheDatabases.Scalar("INSERT INTO ugc VALUES (12920, 'B', 12.5, '1x1', 23, 59.7, 10, 0, '+')")
+                         Try
+                             ugc.txtUGCNbr.Text = "12920"
+                             ugc.b_find.PerformClick()
+                             Assert.Equal({"00:00"}, Column(ugc.grdDataGrid2, "rastr"))
+                         Finally
+                             TheDatabases.Scalar("DELETE FROM ugc WHERE nbr = 12920")
+                         End Try
                      Finally
                          ugc.Close()
                      End Try

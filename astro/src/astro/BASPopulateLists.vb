@@ -238,7 +238,7 @@ Module BASPopulateLists
         If pchkMessier = True Then
             myDT = GetAllMessierAsDataTable()
             For Each dr As DataRow In myDT.Rows
-                Call calc.HMStoDecimal(dr.Item("ra_hrs"), dr.Item("ra_mins"), 0, dRA)
+                Call calc.HMStoDecimal(dr.Item("ra_hrs"), 0, dr.Item("ra_mins") * 60, dRA)
                 Call calc.HMStoDecimal(dr.Item("dec_degs"), dr.Item("dec_mins"), 0, dDEC)
                 Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dCoHa, dCoAlt, dCoAz, dRA, dDEC, alt, az)
                 If alt > pMinAltitude Then
@@ -262,7 +262,7 @@ Module BASPopulateLists
         If pchkCaldwell = True Then
             myDT = GetAllCaldwellAsDataTable()
             For Each dr As DataRow In myDT.Rows
-                Call calc.HMStoDecimal(dr.Item("ra_hrs"), dr.Item("ra_mins"), 0, dRA)
+                Call calc.HMStoDecimal(dr.Item("ra_hrs"), 0, dr.Item("ra_mins") * 60, dRA)
                 Call calc.HMStoDecimal(dr.Item("dec_degs"), dr.Item("dec_mins"), 0, dDEC)
                 Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dCoHa, dCoAlt, dCoAz, dRA, dDEC, alt, az)
                 If alt > pMinAltitude Then
@@ -300,7 +300,7 @@ Module BASPopulateLists
             Dim ngcDesc As String = ""
             myDT = GetAllNGCAsDataTable()
             For Each dr As DataRow In myDT.Rows
-                Call calc.HMStoDecimal(dr.Item("ra_hrs"), dr.Item("ra_mins"), 0, dRA)
+                Call calc.HMStoDecimal(dr.Item("ra_hrs"), 0, dr.Item("ra_mins") * 60, dRA)
                 Call calc.HMStoDecimal(dr.Item("dec_degs"), dr.Item("dec_mins"), 0, dDEC)
                 Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dCoHa, dCoAlt, dCoAz, dRA, dDEC, alt, az)
                 If alt > pMinAltitude Then

@@ -139,11 +139,11 @@ Public Class UGCList
         decDegs = pdecDegs
         decMins = pdecMins
         ' The "00" format rounds the Single minutes to a whole number, e.g. 12.6 shows as "13".
-        raStr = Format(praHrs, "00") & ":" & Format(praMins, "00")
+        Dim raRoundMins As Integer = CInt(Math.Round(praMins, MidpointRounding.AwayFromZero))
+        raStr = Format((praHrs + raRoundMins \ 60) Mod 24, "00") & ":" & Format(raRoundMins Mod 60, "00")
         decStr = Format(pdecDegs, "00") & ":" & Format(pdecMins, "00")
-        ' CLng rounds raMins to a whole number, and seconds are passed as 0. Any fraction of a
-        ' minute is therefore lost from ra.
-        HMStoDecimal(praHrs, CLng(praMins), 0.0, ra)
+        ' The whole minutes of raMins are passed as minutes, and its fraction as seconds.
+        HMStoDecimal(praHrs, CLng(Math.Floor(praMins)), (praMins - Math.Floor(praMins)) * 60.0, ra)
         HMStoDecimal(pdecDegs, pdecMins, 0.0, dec)
         ' decDegs is taken as unsigned, and the sign comes only from pDecSign. Anything other than
         ' "+", including an empty string, counts as south: decStr gets a "-" and dec is negated.

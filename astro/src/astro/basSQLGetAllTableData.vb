@@ -571,7 +571,7 @@ Module basSQLGetAllTableData
             End If
 
             ' Seconds are passed as 0, so the position is to the whole minute.
-            HMStoDecimal(row.Item("ra_hrs"), row.Item("ra_mins"), 0, caldwell(i).Ra)
+            HMStoDecimal(row.Item("ra_hrs"), 0, row.Item("ra_mins") * 60, caldwell(i).Ra)
             HMStoDecimal(row.Item("dec_degs"), row.Item("dec_mins"), 0, caldwell(i).Dec)
             ' This builds text like "Type: X,  Mag: 5,  Size: NA". A missing how_big shows as NA.
             caldwell(i).desc = "Type: " & caldwell(i).Typ & ",  Mag: " & caldwell(i).Mag.ToString & ",  Size: " & size
@@ -780,7 +780,7 @@ Module basSQLGetAllTableData
 
             comments = row.Item("comments")
 
-            HMStoDecimal(row.Item("ra_hrs"), row.Item("ra_mins"), 0, messier(i).Ra)
+            HMStoDecimal(row.Item("ra_hrs"), 0, row.Item("ra_mins") * 60, messier(i).Ra)
             HMStoDecimal(row.Item("dec_degs"), row.Item("dec_mins"), 0, messier(i).Dec)
             ' The ".0" format has no leading digit placeholder, so a magnitude below 1 loses its
             ' leading zero.
@@ -1035,7 +1035,7 @@ Module basSQLGetAllTableData
         Dim dt As DataTable
         Dim i, limit As Integer
         Dim radegrees As Long
-        Dim ramins As Long
+        Dim ramins As Double
         Dim decdegrees As Long
         Dim decmins As Long
 
@@ -1077,7 +1077,7 @@ Module basSQLGetAllTableData
 
             radegrees = row("ra_hrs")
             ramins = row("ra_mins")
-            HMStoDecimal(radegrees, ramins, 0, globalVars.NGC.pos(i).Ra)
+            HMStoDecimal(radegrees, 0, ramins * 60, globalVars.NGC.pos(i).Ra)
 
             decdegrees = row("dec_degs")
             decmins = row("dec_mins")
@@ -1142,7 +1142,7 @@ Module basSQLGetAllTableData
         ReDim LX200Stars(limit)
 
         For Each row In dt.Rows
-            HMStoDecimal(row("ra_hrs"), row("ra_mins"), 0, LX200Stars(i).Ra)
+            HMStoDecimal(row("ra_hrs"), 0, row("ra_mins") * 60, LX200Stars(i).Ra)
             HMStoDecimal(row("dec_degs"), row("dec_mins"), 0, LX200Stars(i).Dec)
             If row("dec_sign") = "-" Then LX200Stars(i).Dec = -LX200Stars(i).Dec
             LX200Stars(i).Mag = row("mag")
