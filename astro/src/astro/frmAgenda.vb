@@ -179,7 +179,7 @@ Public Class frmAgenda
             grdDataGrid2.Columns("obsnotes").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
             txtNbrRecs.Text = oaList.Count.ToString()
-            LblNbrForDate.Text = "Nbr of agenda records for " & f_date.Text & ":"
+            LblNbrForDate.Text = "Nbr of agenda records for " & If(Pdate = "", "all dates", Pdate) & ":"
 
             grdDataGrid2.Focus()
 
