@@ -87,6 +87,7 @@ Public Class frmBestObjects
             If lov.LOVParams.OutParams(1) <> "" Then
                 txtConstCode.Text = lov.LOVParams.OutParams(1)
             End If
+            lov.Dispose()
             txtConstCode.Focus()
 
         Catch ex As Exception
@@ -480,6 +481,7 @@ Public Class frmBestObjects
             If lov.LOVParams.OutParams(1) <> "" Then
                 txtFindConstCode.Text = lov.LOVParams.OutParams(1)
             End If
+            lov.Dispose()
             txtFindConstCode.Focus()
 
         Catch ex As Exception
@@ -633,6 +635,7 @@ Public Class frmBestObjects
             If lov.LOVParams.OutParams(1) <> "" Then
                 txtAddNewType.Text = lov.LOVParams.OutParams(1)
             End If
+            lov.Dispose()
             txtAddNewType.Focus()
 
         Catch ex As Exception
