@@ -107,6 +107,26 @@ Public Class StarChartsTests
     End Sub
 
     ''' <summary>
+    ''' On a chart 1000 pixels high (a maximised window) zooming out goes on until both poles are in
+    ''' view, and then stops.
+    ''' </summary>
+    <Fact>
+    Public Sub AllSkyViewZoomsOutOnATallChartUntilBothPolesShow()
+        Dim sky = Open(Of astro.FrmChartStereoGraphicView)(app.Main.mnuStarChartsAllSky)
+        Try
+            app.OnUI(Sub()
+                         sky.Height += 1000 - sky.Img.Height
+                         For k = 1 To 5
+                             sky.zoomOut.PerformClick()
+                         Next
+                         Assert.Equal(1000, sky.Img.Image.Height)
+                     End Sub)
+        Finally
+            app.OnUI(Sub() sky.Close())
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' ESC saves the settings (KeyExit) and the next opening reloads them: the border colour and
     ''' the figures are what they were, and Messier switched off before the Save stays off.
     ''' </summary>

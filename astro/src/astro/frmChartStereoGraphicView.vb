@@ -515,6 +515,9 @@ Public Class FrmChartStereoGraphicView
                     drg.AWBDrawLineTo(bmp, lx, ly, My.Settings.Colour_ChartConstBordersColour, 1, Drawing2D.DashStyle.Dash)
                 End If
             Next i
+            If const_code <> "" Then
+                drg.AWBDrawLineTo(bmp, xBegin, yBegin, My.Settings.Colour_ChartConstBordersColour, 1, Drawing2D.DashStyle.Dash)
+            End If
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name)
         End Try
@@ -604,6 +607,7 @@ Public Class FrmChartStereoGraphicView
         Try
             Dim objFrm As New FrmSpectralColour
             objFrm.ShowDialog()
+            objFrm.Dispose()
 
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name)
@@ -736,11 +740,14 @@ Public Class FrmChartStereoGraphicView
             'full stereo projection
             lWidth = Img.Height - zeroShift - gDecMidPic - lWidth
             ' When zooming out with the south pole less than 100 px below the bottom edge, the
-            ' chart first scrolls up by 100 and retries. Each retry redraws through DoScroll and
-            ' may retry again.
+            ' chart first scrolls up by 100 and retries, provided the north pole stays more than
+            ' 100 px above the top edge; otherwise the zoom out is refused. Each retry redraws
+            ' through DoScroll and may retry again.
             If CLng(lWidth - 100) <= Img.Height And Index = 1 Then
-                CmdChartScroll_Click(0, sender, e) 'scroll up
-                CmdZoom_Click(1, sender, e) 'then zoom out further
+                If CLng(Img.Height - zeroShift - gDecMidPic - g90DegreeOrigin / gStereoProjDec90 + 200) < 0 Then
+                    CmdChartScroll_Click(0, sender, e) 'scroll up
+                    CmdZoom_Click(1, sender, e) 'then zoom out further
+                End If
                 fieldValidation.utlChangeCursor(1)
                 Exit Sub
             End If
@@ -753,10 +760,12 @@ Public Class FrmChartStereoGraphicView
             'full stereo projection
             lWidth = Img.Height - zeroShift - gDecMidPic - lWidth
             ' Likewise, with the north pole less than 100 px above the top edge, the chart scrolls
-            ' down and retries.
+            ' down and retries, provided the south pole stays clear of the bottom edge.
             If CLng(lWidth + 100) >= 0 And Index = 1 Then
-                CmdChartScroll_Click(1, sender, e) 'scroll down
-                CmdZoom_Click(1, sender, e) 'then zoom out further
+                If CLng(Img.Height - zeroShift - gDecMidPic + g90DegreeOrigin / gStereoProjDec90 - 200) > Img.Height Then
+                    CmdChartScroll_Click(1, sender, e) 'scroll down
+                    CmdZoom_Click(1, sender, e) 'then zoom out further
+                End If
                 fieldValidation.utlChangeCursor(1)
                 Exit Sub
             End If
@@ -927,6 +936,9 @@ Public Class FrmChartStereoGraphicView
             End If
 
             If Me.WindowState <> FormWindowState.Minimized Then
+                Img.Image = Nothing
+                If dco.gObject IsNot Nothing Then dco.gObject.Dispose()
+                If bmp IsNot Nothing Then bmp.Dispose()
                 bmp = New Bitmap(Img.Width, Img.Height)  'Creates a bitmap the size of the PictureBox
                 dco.gObject = Graphics.FromImage(bmp)
                 Startup()
@@ -1075,6 +1087,7 @@ Public Class FrmChartStereoGraphicView
             lfrmPref.TabPreferences.SelectedIndex = globalConsts.gNGCFilterTabIndex
 
             lfrmPref.ShowDialog()
+            lfrmPref.Dispose()
 
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name)
