@@ -479,13 +479,17 @@ Partial Public Class frmChartsClassicView
                 prev_const_code = ""
                 For i = 1 To TotalBoundaryPts
 
-                    If ConstBoundaryPoints(i).span_0hr_yn = "Y" And ConstBoundaryPoints(i).Ra > 12 Then
-                        ' For boundary points flagged as spanning 0h, an RA past 12h is taken as
-                        ' negative (23.5h as -0.5h), so the line continues to the right of 0h
-                        ' instead of jumping across the chart. This offset is measured from RA 0,
-                        ' not MinRA, so it meets the right edge only on the strip that starts at
-                        ' 0h.
+                    If ConstBoundaryPoints(i).span_0hr_yn = "Y" And ConstBoundaryPoints(i).Ra > 12 And gCurrChartParams.MinRA < 12 Then
+                        ' For boundary points flagged as spanning 0h, on strips starting before
+                        ' 12h an RA past 12h is taken as negative (23.5h as -0.5h), so the line
+                        ' continues to the right of 0h instead of jumping across the chart. This
+                        ' offset is measured from RA 0, not MinRA, so it meets the right edge only
+                        ' on the strip that starts at 0h.
                         lcentreX = RAShift + xDim - ((ConstBoundaryPoints(i).Ra - 24) * 60) * NoXPts
+                    ElseIf ConstBoundaryPoints(i).span_0hr_yn = "Y" And ConstBoundaryPoints(i).Ra < 12 And gCurrChartParams.MinRA >= 12 Then
+                        ' On strips starting at 12h or later an RA before 12h is taken past 24h
+                        ' (0.5h as 24.5h), so the line continues to the left of 24h.
+                        lcentreX = RAShift + xDim - ((ConstBoundaryPoints(i).Ra + 24 - gCurrChartParams.MinRA) * 60) * NoXPts
                     Else
                         lcentreX = RAShift + xDim - ((ConstBoundaryPoints(i).Ra - gCurrChartParams.MinRA) * 60) * NoXPts
                     End If
@@ -513,6 +517,9 @@ Partial Public Class frmChartsClassicView
                         drg.AWBDrawLineTo(scBmp, lcentreX, lcentreY, My.Settings.Colour_ChartConstBordersColour, 1, Drawing.Drawing2D.DashStyle.Dash)
                     End If
                 Next
+                If prev_const_code <> "" Then
+                    drg.AWBDrawLineTo(scBmp, startX, startY, My.Settings.Colour_ChartConstBordersColour, 1, Drawing.Drawing2D.DashStyle.Dash)
+                End If
 
                 Exit Sub
 
@@ -548,6 +555,9 @@ Partial Public Class frmChartsClassicView
                     End If
                 End If
             Next
+            If prev_const_code <> "" Then
+                drg.AWBDrawLineTo(scBmp, startX, startY, My.Settings.Colour_ChartConstBordersColour, 1, Drawing.Drawing2D.DashStyle.Solid)
+            End If
 
         Catch ex As Exception
             EvroRio.messaging.UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name)
