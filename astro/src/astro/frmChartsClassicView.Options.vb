@@ -152,6 +152,7 @@ Partial Public Class frmChartsClassicView
             Dim prefs As New frmPreferences()
             prefs.TabPreferences.SelectedIndex = globalConsts.gNGCFilterTabIndex
             prefs.ShowDialog()
+            prefs.Dispose()
         Catch ex As Exception
             UtlErr(ex.Message, MethodBase.GetCurrentMethod().Name)
         End Try

@@ -129,6 +129,8 @@ Public Class frmFindConstObj
                 End If
             End If
 
+            FrmLOV.Dispose()
+
         Catch ex
             messaging.UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name)
 

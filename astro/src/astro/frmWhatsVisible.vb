@@ -143,6 +143,7 @@ Public Class frmWhatsVisible
             ' closes.
             frmNgcFilter.TabPreferences.SelectedIndex = globalConsts.gNGCFilterTabIndex
             frmNgcFilter.ShowDialog()
+            frmNgcFilter.Dispose()
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name)
         End Try
