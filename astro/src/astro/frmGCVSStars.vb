@@ -17,13 +17,14 @@ Public Class frmGCVSStars
     Private Sub b_const_lov_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles b_const_lov.Click
         Try
-            Dim frm As New FrmLOV
+            Using frm As New FrmLOV
             frm.LOVParams.InParams(1) = "CONST"
             frm.ShowDialog()
             ' An empty result from the pick list leaves whatever code is already in the box.
             If frm.LOVParams.OutParams(1) <> "" Then
                 txtConst.Text = frm.LOVParams.OutParams(1)
             End If
+            End Using
             txtConst.Focus()
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name)
