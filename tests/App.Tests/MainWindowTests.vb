@@ -46,4 +46,25 @@ Public Class MainWindowTests
         Assert.DoesNotContain(said, Function(t) t.Contains("Cannot find"))
     End Sub
 
+    <Fact>
+    Public Sub ImageBrowserFindsTheFileWrittenLast()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Try
+            IO.File.WriteAllText(IO.Path.Combine(folder, "a.jpg"), "a")
+            IO.File.WriteAllText(IO.Path.Combine(folder, "b.jpg"), "b")
+            ' In the order the screen reads them: the first written last, the second in between.
+            Dim files = New IO.DirectoryInfo(folder).GetFiles("*.*")
+            IO.File.SetLastWriteTime(files(0).FullName, Now.AddHours(1))
+            IO.File.SetLastWriteTime(files(1).FullName, Now.AddMinutes(30))
+            app.OnUI(Sub()
+                         Using f As New astro.frmImageBrowser()
+                             Assert.Equal(files(0).FullName, f.findLatestPhotoInMonitorFolder(folder))
+                         End Using
+                     End Sub)
+        Finally
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+
 End Class

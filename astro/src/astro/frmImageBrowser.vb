@@ -135,7 +135,7 @@ Public Class frmImageBrowser
                 ' Show the filename selected so the user is aware
                 ' of the exact folder (path) and filename of the 
                 ' image being displayed
-                lblFileName.Text = TreeView1.SelectedNode.Text + "\" + selected(0).SubItems(0).Text
+                lblFileName.Text = selected(0).SubItems(3).Text
                 ' Paired with the call in Finally, so the second call runs even when loading the
                 ' image throws.
                 utlChangeCursor(0)
@@ -198,15 +198,13 @@ Public Class frmImageBrowser
             ' Suppress bug in Directory
             pFolder = ""
             Try
-                ' SelectedNode is Nothing until a folder is picked; the access then throws and the
-                ' handler returns with the text box already cleared.
+                ' SelectedNode is Nothing until a folder is picked; the access then throws and
+                ' pFolder stays empty.
                 pFolder = TreeView1.SelectedNode.Text
             Catch ex As Exception
                 ' Do nothing
-                Exit Sub
             End Try
 
-            If pFolder = "" Then Exit Sub
             ' Display the folder that the user selected in a text box
             txtMonitorFolder.Text = pFolder
             ' Is the check box checked
@@ -284,18 +282,18 @@ Public Class frmImageBrowser
 
             ' e.Name is relative to the watched folder, so it is joined to a folder path here.
             If e.ChangeType = WatcherChangeTypes.Changed Then
-                lblFileName.Text = TreeView1.SelectedNode.Text + "\" + e.Name
+                lblFileName.Text = txtMonitorFolder.Text + "\" + e.Name
                 displayLastPhoto()
             End If
             If e.ChangeType = WatcherChangeTypes.Created Then
-                lblFileName.Text = TreeView1.SelectedNode.Text + "\" + e.Name
+                lblFileName.Text = txtMonitorFolder.Text + "\" + e.Name
                 displayLastPhoto()
             End If
             ' After a delete the label names the newest remaining file, but the picture is cleared
             ' instead of loaded.
             If e.ChangeType = WatcherChangeTypes.Deleted Then
                 'Display the latest photo in the destination folder being monitored
-                lblFileName.Text = findLatestPhotoInMonitorFolder(TreeView1.SelectedNode.Text)
+                lblFileName.Text = findLatestPhotoInMonitorFolder(txtMonitorFolder.Text)
                 ImgQuick.Image = Nothing
                 ImgQuick.Invalidate()
 
@@ -355,7 +353,7 @@ Public Class frmImageBrowser
             For Each infoFile In files
                 ' Search for the highest DateValue
                 If infoFile.CreationTime > dateLastPhoto Or infoFile.LastWriteTime > dateLastPhoto Then
-                    dateLastPhoto = infoFile.CreationTime
+                    dateLastPhoto = If(infoFile.CreationTime > infoFile.LastWriteTime, infoFile.CreationTime, infoFile.LastWriteTime)
                     'Located the latest photo 
                     FileName = infoFile.FullName
                 End If
