@@ -55,7 +55,7 @@ Public Class frmImageLoad
                 Dim fi As System.IO.FileInfo = New System.IO.FileInfo(path)
                 Dim numBytes As Integer = fi.Length
                 Dim imgData As Byte()
-                ReDim imgData(numBytes)
+                ReDim imgData(numBytes - 1)
                 Dim fs As New System.IO.FileStream(path, IO.FileMode.Open)
                 rows = fs.Read(imgData, 0, numBytes)
                 fs.Close()
@@ -104,7 +104,7 @@ Public Class frmImageLoad
                 Dim fi As System.IO.FileInfo = New System.IO.FileInfo(path)
                 Dim numBytes As Integer = fi.Length
                 Dim imgData As Byte()
-                ReDim imgData(numBytes)
+                ReDim imgData(numBytes - 1)
                 Dim fs As New System.IO.FileStream(path, IO.FileMode.Open)
                 rows = fs.Read(imgData, 0, numBytes)
                 fs.Close()
