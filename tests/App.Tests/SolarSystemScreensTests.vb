@@ -106,6 +106,29 @@ Public Class SolarSystemScreensTests
     End Sub
 
     <Fact>
+    Public Sub JupiterAnimationWithADateOutOfRangeCanStartAgain()
+        ' Dates are valid up to 2100; the refused start leaves the screen ready to start again.
+        Dim f As astro.frmJupiterMoons = Nothing
+        Dim said = Dialogs.Answering(app, Sub()
+                                              app.Main.mnuSolarSystemJupiter.PerformClick()
+                                              f = app.Main.MdiChildren.OfType(Of astro.frmJupiterMoons)().Single()
+                                              f.TabJupiter.SelectedTab = f.TabJupiter2
+                                              f.TxtDate.Text = New Date(2101, 1, 1).ToShortDateString()
+                                              f.cmdStartStopAnimation.PerformClick()
+                                          End Sub)
+        app.OnUI(Sub()
+                     Try
+                         Assert.NotEmpty(said)
+                         Assert.Equal("&Start", f.cmdStartStopAnimation.Text)
+                         Assert.True(f.txtAnimateStartHr.Enabled)
+                         Assert.False(f.cmdPauseStepAnimation.Enabled)
+                     Finally
+                         f.Close()
+                     End Try
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaturnRingTiltChangesSideAtThe2025RingPlaneCrossing()
         ' Published: the Earth crossed Saturn's ring plane on 23 March 2025. The screen shows the
         ' tilt at the start of the chosen month, so March's view is just north and April's just south.

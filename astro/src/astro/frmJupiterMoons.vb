@@ -105,6 +105,11 @@ Public Class frmJupiterMoons
     ''' starts.
     ''' </summary>
     Private gOrbitTwips As Double
+    ''' <summary>
+    ''' These are the date and start hour of point 0, saved when an animation starts.
+    ''' </summary>
+    Private gAnimStartDate As Date
+    Private gAnimStartHour As Integer
 
     Private cal As New EvroRio.calendar
     Private drg As New ObneFen.drawGraphics
@@ -555,6 +560,7 @@ Public Class frmJupiterMoons
                 ' pick up date eg
                 If Not utlValidDate(TxtDate.Text, mDateTime, mIntDD, mIntMM, mIntYY, mError) Then
                     AWBMsg(mError, "Date", msgType.errorMsg)
+                    ResetAnimationControls()
                     Exit Sub
                 End If
 
@@ -564,6 +570,8 @@ Public Class frmJupiterMoons
 
                 mStartDate = mDateTime
                 mStartHour = txtAnimateStartHr.Text
+                gAnimStartDate = mDateTime
+                gAnimStartHour = mStartHour
                 mStartMin = 0
 
                 ' This advances 15 minutes per point, rolling the hour at 60 minutes and the day
@@ -604,6 +612,7 @@ Public Class frmJupiterMoons
                         ' pick up NEW date
                         If Not utlValidDate(mStartDate, mDateTime, mIntDD, mIntMM, mIntYY, mError) Then
                             AWBMsg(mError, "Date", msgType.errorMsg)
+                            ResetAnimationControls()
                             Exit Sub
                         End If
 
@@ -636,8 +645,19 @@ Public Class frmJupiterMoons
 
             End If
         Catch ex As Exception
+            ResetAnimationControls()
             UtlErr(ex.Message, Reflection.MethodBase.GetCurrentMethod.Name)
         End Try
+    End Sub
+
+    Private Sub ResetAnimationControls()
+        cmdStartStopAnimation.Text = "&Start"
+        cmdPauseStepAnimation.Text = "Pa&use"
+        cmdPauseStepAnimation.Enabled = False
+        TmrAnimate.Enabled = False
+        txtAnimateStartHr.Enabled = True
+        txtAnimateForHr.Enabled = True
+        utlChangeCursor()
     End Sub
 
     Sub DrawAnimation(ByVal pMaxElong As Double, ByVal pTwips As Double)
@@ -647,7 +667,7 @@ Public Class frmJupiterMoons
             Dim mDateTime As Date
 
             ' orbit spacing in screen units same as moon movement in same screen units
-            Dim orbit As Short = pTwips
+            Dim orbit As Double = pTwips
             ' 15 mins is the step size
 
             Dim mIntDD As Integer = -1
@@ -663,18 +683,18 @@ Public Class frmJupiterMoons
             Dim mDescr As String = ""
 
             ' pick up date eg
-            If Not utlValidDate(TxtDate.Text, mDateTime, mIntDD, mIntMM, mIntYY, mError) Then
+            If Not utlValidDate(gAnimStartDate, mDateTime, mIntDD, mIntMM, mIntYY, mError) Then
                 AWBMsg(mError, "Date", msgType.errorMsg)
                 Exit Sub
             End If
 
             ' This replays the same 15-minute stepping as StartStopAnimation to recover the date
             ' and time of the current point. The two loops must stay in step.
-            mStartHour = txtAnimateStartHr.Text
+            mStartHour = gAnimStartHour
 
             ' get the date/time of the current point
             For k = 1 To gCurrAnimatePoint
-                ' The stepping starts from the current text of TxtDate and txtAnimateStartHr, so
+                ' The stepping starts from the date and hour saved when the run started, so
                 ' these give the time of point 0.
                 mStartMin = mStartMin + ANIMATIONSTEP
 
@@ -701,12 +721,15 @@ Public Class frmJupiterMoons
 
             ' The frame is drawn at the same size as picAnim, so the widths of picAnim and
             ' bmpAnimate give the same centre.
+            Dim mPrevFrame As Bitmap = bmpAnimate
             bmpAnimate = New Bitmap(picAnim.Width, picAnim.Height)
 
             Dim g As Graphics
             ' Get a Graphics object.
             Dim bmpImage As Bitmap
-            bmpImage = New Bitmap(My.Resources.Jupiter)
+            Dim mJupiterImg As Image = My.Resources.Jupiter
+            bmpImage = New Bitmap(mJupiterImg)
+            mJupiterImg.Dispose()
 
             g = Graphics.FromImage(bmpAnimate)
             ' draw the JUPITER image in the center of the control
@@ -740,10 +763,12 @@ Public Class frmJupiterMoons
             Dim mCPAnimate As Integer = gCurrAnimatePoint
 
             Dim mBMPJupiter As Bitmap
-            mBMPJupiter = New Bitmap(My.Resources.Jupiter)
+            Dim mJupiterRes As Image = My.Resources.Jupiter
+            mBMPJupiter = New Bitmap(mJupiterRes)
+            mJupiterRes.Dispose()
 
             g = Graphics.FromImage(bmpAnimate)
-            g.DrawImage(mBMPJupiter, bmpAnimate.Width \ 2 - My.Resources.Jupiter.Width \ 2, bmpAnimate.Height \ 2 - My.Resources.Jupiter.Height \ 2)
+            g.DrawImage(mBMPJupiter, bmpAnimate.Width \ 2 - mBMPJupiter.Width \ 2, bmpAnimate.Height \ 2 - mBMPJupiter.Height \ 2)
             g.Dispose()
             mBMPJupiter.Dispose()
 
@@ -761,8 +786,8 @@ Public Class frmJupiterMoons
                     End If
                 End If
 
-                ' Latitude is scaled by orbit, the rounded pixels per unit. Elongation uses the
-                ' unrounded gOrbitTwips.
+                ' Latitude is scaled by orbit, the same pixels per unit as gOrbitTwips gives the
+                ' elongation.
                 mTwipsY = picAnim.Height / 2 + IoAnim.Latitude(mCPAnimate) * orbit
 
                 mTwipsX = IoAnim.Elongation(mCPAnimate) * gOrbitTwips
@@ -915,6 +940,7 @@ Public Class frmJupiterMoons
 
             'display image
             picAnim.Image = bmpAnimate
+            If mPrevFrame IsNot Nothing Then mPrevFrame.Dispose()
 
         Catch ex As Exception
             UtlErr(ex.Message, Reflection.MethodBase.GetCurrentMethod.Name)
@@ -1246,10 +1272,10 @@ Public Class frmJupiterMoons
                 Next mmm
             Next mDD
 
-            utlChangeCursor()
-
         Catch ex As Exception
             UtlErr(ex.Message, Reflection.MethodBase.GetCurrentMethod.Name)
+        Finally
+            utlChangeCursor()
         End Try
 
     End Sub
@@ -1797,9 +1823,10 @@ Public Class frmJupiterMoons
             _picGraph(0).Image = bmp(0)
             _picGraph(1).Image = bmp(1)
 
-            utlChangeCursor()
         Catch ex As Exception
             UtlErr(ex.Message, Reflection.MethodBase.GetCurrentMethod.Name)
+        Finally
+            utlChangeCursor()
         End Try
 
     End Sub
@@ -2071,6 +2098,7 @@ Public Class frmJupiterMoons
                 ' Rows are mPxHt high. For example, Y = 130 with 25 px rows gives row 5, which is
                 ' day 6 in the first box and day 22 in the second.
                 tDate = floor(tMth / mPxHt) + 1
+                If tDate > 16 Then tDate = 16
             Else
                 tDate = 17 + floor(tMth / mPxHt)
                 If tDate > LastDate Then tDate = LastDate
