@@ -109,7 +109,7 @@ Public Class frmLocationLOV
             countries = BASPopulateLists.GetAllCountriesList()
             ' gCountryCodes(i) holds the code for LstLocations item i, so both must be filled in
             ' the same order.
-            ReDim gCountryCodes(200)
+            ReDim gCountryCodes(countries.Count)
             For Each country As countriesList In countries
                 LstLocations.Items.Insert(idx, UtlInitCap(country.name))
                 gCountryCodes(idx) = country.code
