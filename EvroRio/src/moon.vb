@@ -83,7 +83,7 @@ Public Class moon
                         dt = dy.ToString("00") + "/" + mn.ToString("00") + "/" + yr.ToString("0000")
                         ' The caller must size both arrays. There are at most 29 writes, one per
                         ' pass, and an index past the end throws.
-                        pNewFull(pTotal) = DateTime.ParseExact(dt, "dd/MM/yyyy", Nothing)
+                        pNewFull(pTotal) = DateTime.ParseExact(dt, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                         pNewFullType(pTotal) = 0
                         pTotal = pTotal + 1 'add one to total 
                     End If
@@ -93,7 +93,7 @@ Public Class moon
                         'if we are in the right year
                         'work out the date.
                         dt = dy.ToString("00") + "/" + mn.ToString("00") + "/" + yr.ToString("0000")
-                        pNewFull(pTotal) = DateTime.ParseExact(dt, "dd/MM/yyyy", Nothing)
+                        pNewFull(pTotal) = DateTime.ParseExact(dt, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                         pNewFullType(pTotal) = 1
                         pTotal = pTotal + 1 'add one to total                
                     End If

@@ -503,7 +503,7 @@ namespace astro
                         // The caller must pass a date in dd/MM/yyyy and a time in HH:mm:ss with
                         // invariant digits. A format mismatch throws here and lands in the catch
                         // below, which wrongly reports that the driver lacks UTCDate.
-                        DateTime tChartLocalDate = DateTime.ParseExact(tChartLocalDateTime, "dd/MM/yyyy HH:mm:ss", null);
+                        DateTime tChartLocalDate = DateTime.ParseExact(tChartLocalDateTime, "dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture);
                         _ = tChartTZInfo.BaseUtcOffset;
                         DateTime tChartUTCDate = TimeZoneInfo.ConvertTimeToUtc(tChartLocalDate, tChartTZInfo);
                         // A tolerance of ±5 minutes either way between the PC UTC time and the

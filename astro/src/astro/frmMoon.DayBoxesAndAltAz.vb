@@ -49,7 +49,7 @@ Partial Public Class frmMoon
             ' ParseExact throws and the Catch reports it. By then the box is already yellow, but
             ' no output field has changed. The round trip rewrites f_date in the current culture's
             ' short date form.
-            f_date.Text = Date.ParseExact(strKa, "dd/MM/yyyy", Nothing).ToShortDateString
+            f_date.Text = Date.ParseExact(strKa, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture).ToShortDateString
 
             moonCalc.CalcMoonData(inDay, inMon, inYear, My.Settings.TimeZone, _
                                   My.Settings.DayLightSaving, My.Settings.latitude, _
@@ -84,7 +84,9 @@ Partial Public Class frmMoon
                     txtSetMsg.Text = ""
                 Case 1
                     txtRiseMsg.Text = "No Moonrise"
+                    txtSetMsg.Text = ""
                 Case 2
+                    txtRiseMsg.Text = ""
                     txtSetMsg.Text = "No Moonset"
                 Case 3
                     txtRiseMsg.Text = "Down All day"
