@@ -323,6 +323,11 @@ Partial Public Class frmSaturnMoons
                 ' The date is checked against MIN_YEAR to MAX_YEAR before any positions are
                 ' computed. On failure nothing is calculated.
                 If Not utlValidDateRange(TxtDate.Text, MIN_YEAR, MAX_YEAR, d2, AnimateYear, AnimateMonth, AnimateDay, errorMsg) Then
+                    utlChangeCursor(1)
+                    cmdStartStopAnimation.Text = "&Start"
+                    cmdPauseStepAnimation.Enabled = False
+                    txtAnimateStartHr.Enabled = True
+                    txtAnimateForHr.Enabled = True
                     AWBMsg(errorMsg, "Date", msgType.Error)
                     Exit Sub
                 End If
@@ -331,6 +336,8 @@ Partial Public Class frmSaturnMoons
                 ' The text is converted to Integer implicitly, so a non-numeric entry throws and
                 ' is reported by the Catch. Minutes start at 0, so the run begins on the hour.
                 Hour = txtAnimateStartHr.Text
+                gAnimStartDate = d2
+                gAnimStartHour = Hour
                 MinuteOfDay = 0
 
                 For X = 0 To gAnimatePoints
@@ -384,6 +391,11 @@ Partial Public Class frmSaturnMoons
                         ok = utlValidDate(d1, d2, AnimateYear, AnimateMonth, AnimateDay, errorMsg)
 
                         If Not ok Then
+                            utlChangeCursor(1)
+                            cmdStartStopAnimation.Text = "&Start"
+                            cmdPauseStepAnimation.Enabled = False
+                            txtAnimateStartHr.Enabled = True
+                            txtAnimateForHr.Enabled = True
                             AWBMsg(errorMsg, "Date", msgType.Error)
                             Exit Sub
                         End If

@@ -76,6 +76,11 @@ Partial Public Class frmSaturnMoons
 
     Private gAnimatePoints As Integer, gCurrAnimatePoint As Integer
     Private gOrbitTwips As Double
+    ''' <summary>
+    ''' These are the date and start hour of point 0, saved when an animation starts.
+    ''' </summary>
+    Private gAnimStartDate As Date
+    Private gAnimStartHour As Integer
 
     ''' <summary>
     ''' A Dim at class level is Private, so each open form has its own calendar and drawGraphics
