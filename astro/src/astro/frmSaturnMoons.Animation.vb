@@ -17,20 +17,19 @@ Partial Public Class frmSaturnMoons
             Dim i As Integer
             Dim Point As String = ""
             Dim Minute As Integer
-            Dim PointTwips As Short
-            ' Converting to Short rounds gOrbitTwips to a whole number, so Y uses a whole-pixel
-            ' scale while X uses the full Double. For example, 12.6 gives 13 for Y and 12.6 for X.
-            ' A value above 32767 throws and ends in the Catch.
+            Dim PointTwips As Double
+            ' PointTwips keeps gOrbitTwips as a Double, so Y uses the same scale as X. For
+            ' example, 12.6 gives 12.6 for both Y and X.
             PointTwips = gOrbitTwips
 
             'test the date to Animate on
-            If Not utlValidDateRange(TxtDate.Text, MIN_YEAR, MAX_YEAR, TempDate, D, M, HH, whatToText) Then
+            If Not utlValidDateRange(gAnimStartDate, MIN_YEAR, MAX_YEAR, TempDate, D, M, HH, whatToText) Then
                 AWBMsg(whatToText, "Date", msgType.Info)
                 Exit Sub
             End If
 
             'set up start hour minute
-            Hour = txtAnimateStartHr.Text
+            Hour = gAnimStartHour
             Minute = 0
 
             'Clear the buffer for next Animation
@@ -84,14 +83,17 @@ Partial Public Class frmSaturnMoons
             txtAnimateDateTime.Refresh()
 
             'copy the saturn image
-            Dim b As New Bitmap(My.Resources.saturn)
+            Dim saturnImg As Image = My.Resources.saturn
+            Dim b As New Bitmap(saturnImg)
             'get the graphics context of the display buffer
             Dim g As Graphics = Graphics.FromImage(bmpAnimate)
             'copy image to buffer
-            g.DrawImage(b, CInt(bmpAnimate.Width / 2) - CInt(My.Resources.saturn.Width / 2), CInt(bmpAnimate.Height / 2) - CInt(My.Resources.saturn.Height / 2))
+            g.DrawImage(b, CInt(bmpAnimate.Width / 2) - CInt(saturnImg.Width / 2), CInt(bmpAnimate.Height / 2) - CInt(saturnImg.Height / 2))
 
-            'dispose graphics context so memory is freed
+            'dispose graphics context and images so memory is freed
             g.Dispose()
+            b.Dispose()
+            saturnImg.Dispose()
 
             If (chkDisplayMimas.Checked) Then
                 ' In view 0 X is mirrored so that a positive X lands on the left half, where that
