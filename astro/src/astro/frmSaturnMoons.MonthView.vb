@@ -125,11 +125,12 @@ Partial Public Class frmSaturnMoons
                 Next J
             Next I
 
-            utlChangeCursor(1)
         Catch ex As Exception
 
             UtlErr(ex.Message, MethodBase.GetCurrentMethod.Name)
 
+        Finally
+            utlChangeCursor(1)
         End Try
 
     End Sub
@@ -491,12 +492,12 @@ Partial Public Class frmSaturnMoons
             _picGraph(0).Image = bmp(0)                                  'show image
             _picGraph(1).Image = bmp(1)                                  'show image
 
-            utlChangeCursor(1)
-
         Catch ex As Exception
 
             UtlErr(ex.Message, MethodBase.GetCurrentMethod.Name)
 
+        Finally
+            utlChangeCursor(1)
         End Try
 
 
