@@ -45,6 +45,9 @@ Public Class SolarSystemScreensTests
                           Assert.InRange(Minutes(f.txtSunRise.Text), 4 * 60 + 43 - 2, 4 * 60 + 43 + 2)
                           Assert.InRange(Minutes(f.txtSunSet.Text), 21 * 60 + 21 - 2, 21 * 60 + 21 + 2)
                           Assert.Equal("None", f.txtAstroSet.Text)
+                          Global.My.MySettings.Default.PrefTimeDisplay = "U"
+                          f.cmdCalculate.PerformClick()
+                          Assert.Equal("None", f.txtAstroSet.Text)
                       Finally
                           f.Close()
                       End Try

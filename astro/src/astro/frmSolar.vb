@@ -103,6 +103,7 @@ Public Class frmSolar
                 ' Load calls this directly, so the date is checked here too. On failure the
                 ' previous chart image stays.
                 AWBMsg(sMessage, "Date", msgType.Warning)
+                bmp.Dispose()
                 Return
             End If
 
@@ -165,21 +166,21 @@ Public Class frmSolar
                 End Select
 
                 ' Both 0 and 24 put the end 12 intervals in, at the midnight centre. The 24 is
-                ' written back into the array, so in U display a zero set time formats as 24:00
-                ' below, not None.
-                If sunSetUT(i) = 0 Then sunSetUT(i) = 24
+                ' kept in a local copy only, so a zero set time still formats as None below.
+                Dim setTime As Double = sunSetUT(i)
+                If setTime = 0 Then setTime = 24
                 ' The chart starts at noon. Set times up to 12 fall after midnight and move right
                 ' by 12 hours; later ones move left by 12. With the 685-wide box the interval is
                 ' 645 / 24 = 26.875, so a set at 18.5 ends at 6.5 * 26.875 + 20 ≈ 195.
-                If sunSetUT(i) >= 0 And sunSetUT(i) <= 12 Then
-                    sunPosEnd = (sunSetUT(i) + 12) * interval + gBorder
+                If setTime >= 0 And setTime <= 12 Then
+                    sunPosEnd = (setTime + 12) * interval + gBorder
                 Else
                     'time is affected by day saving
-                    sunPosEnd = (sunSetUT(i) - 12) * interval + gBorder
+                    sunPosEnd = (setTime - 12) * interval + gBorder
                 End If
 
-                drg.AWBFillRectangle(bmp, sunPosStart, gBorder, sunPosEnd, gHeight, color)
-                drg.AWBEmptyRectangle(bmp, sunPosStart, gBorder, sunPosEnd, gHeight, Color.Black, 1)
+                drg.AWBFillRectangle(bmp, sunPosStart, gBorder, (sunPosEnd - sunPosStart), gHeight, color)
+                drg.AWBEmptyRectangle(bmp, sunPosStart, gBorder, (sunPosEnd - sunPosStart), gHeight, Color.Black, 1)
                 sunPosStart = sunPosEnd
             Next
 
@@ -264,7 +265,9 @@ Public Class frmSolar
             End If
 
             DrawBorder(bmp)
+            Dim oldImage As Image = PicSolar.Image
             PicSolar.Image = bmp
+            If oldImage IsNot Nothing Then oldImage.Dispose()
 
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name)
