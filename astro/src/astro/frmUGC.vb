@@ -7,7 +7,7 @@ Public Class frmUGC
     Private Sub b_const_lov_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles b_const_lov.Click
         'show pick list of all Constellation Codes
         Try
-            Dim sFrmLOV As New FrmLOV
+            Using sFrmLOV As New FrmLOV
             sFrmLOV.LOVParams.InParams(1) = "UGC RATING"
             sFrmLOV.ShowDialog()
 
@@ -17,6 +17,7 @@ Public Class frmUGC
                 'User selected row from LOV
                 txtRating.Text = UCase(sFrmLOV.LOVParams.OutParams(1))
             End If
+            End Using
 
         Catch excep As Exception
             UtlErr(excep.Message, MethodBase.GetCurrentMethod.Name)
