@@ -62,4 +62,21 @@ Public Class ObjectVisibilityTests
         Assert.True(highest > 0)
     End Sub
 
+    <Fact>
+    Public Sub MidnightSunShowsNoRiseOrSetTime()
+        ' At 78.2 N the Sun stays up all day at midsummer.
+        SolarSystemScreensTests.WithPlace(app, 78.2, 15.6, 1, 1,
+            Sub()
+                app.Main.mnuObjectsVisibility.PerformClick()
+                Dim f = app.Main.MdiChildren.OfType(Of astro.frmVisibility)().Single()
+                Try
+                    f.f_date.Text = New Date(2026, 6, 21).ToShortDateString()
+                    f.b_draw_graph.PerformClick()
+                    Assert.Equal({"None", "None"}, {f.f_sun_rise.Text, f.f_sun_set.Text})
+                Finally
+                    f.Close()
+                End Try
+            End Sub)
+    End Sub
+
 End Class

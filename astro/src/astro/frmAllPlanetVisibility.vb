@@ -319,6 +319,11 @@ Public Class frmAllPlanetVisibility
 
             ' sun rise / sun set
             srs = sun.CalcSunRiseSet(pDateTime, 90.8333, My.Settings.TimeZone, My.Settings.DayLightSaving, My.Settings.latitude, My.Settings.longitude, errText)
+            If errText <> "" Then
+                f_sun_rise.Text = "None"
+                f_sun_set.Text = "None"
+                Exit Sub
+            End If
 
             ' output local or UT
             If My.Settings.PrefTimeDisplay = "U" Then

@@ -159,6 +159,11 @@ Partial Public Class frmMoon
 
             'calculate sunrise and sunset 
             srs = sun.CalcSunRiseSet(nDate, 90.8333, My.Settings.TimeZone, My.Settings.DayLightSaving, My.Settings.latitude, My.Settings.longitude, rDoc)
+            If rDoc <> "" Then
+                f_sun_rise.Text = "None"
+                f_sun_set.Text = "None"
+                Exit Sub
+            End If
 
             'show sunrise and set
             If My.Settings.PrefTimeDisplay = "U" Then

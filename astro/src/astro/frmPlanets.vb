@@ -581,6 +581,11 @@ Public Class frmPlanets
             ' solar semi-diameter), 90 + 50/60 = 90.8333.
             srs = sun.CalcSunRiseSet(vDate, 90.8333, My.Settings.TimeZone,
                      My.Settings.DayLightSaving, CDbl(My.Settings.latitude), CDbl(My.Settings.longitude), vDisplayMsg)
+            If vDisplayMsg <> "" Then
+                f_sun_rise.Text = "None"
+                f_sun_set.Text = "None"
+                Exit Sub
+            End If
 
             ' "U" shows UT times; any other setting shows local times.
             If My.Settings.PrefTimeDisplay = "U" Then

@@ -21,6 +21,7 @@ Public Class frmVisibility
     ''' </summary>
     ''' <remarks></remarks>
     Dim srs As EvroRio.sun.SunRiseSet
+    Dim srsValid As Boolean = True
     Dim sun As New EvroRio.sun
     Private _drawAltAzGraph As ObneFen.altAzGraph
     Private _altAzarray As Array = Array.CreateInstance(GetType(System.Single), 24, 3)
@@ -87,7 +88,7 @@ Public Class frmVisibility
             'draw graph
             _drawAltAzGraph.plotXYPoints = _altAzarray
             _drawAltAzGraph.Title = "Altitude & Azimuth"
-            _drawAltAzGraph.ShowNightZone = chkNightZone.Checked
+            _drawAltAzGraph.ShowNightZone = chkNightZone.Checked AndAlso srsValid
             _drawAltAzGraph.ShowAltitudeValues = chkShowAltitudeValues.Checked
             _drawAltAzGraph.ShowAltitudeGridLines = chkShowgrid.Checked
             ' The bar chart takes precedence. Both boxes can be left unticked, and the Else branch
@@ -450,6 +451,12 @@ Public Class frmVisibility
             ' The zenith is 90.8333 degrees, which is 90 degrees 50 minutes. Changing it moves
             ' both the rise and the set times.
             srs = sun.CalcSunRiseSet(dtSelectedDate, 90.8333, My.Settings.TimeZone, My.Settings.DayLightSaving, My.Settings.latitude, My.Settings.longitude, strMsg1)
+            srsValid = (strMsg1 = "")
+            If Not srsValid Then
+                f_sun_rise.Text = "None"
+                f_sun_set.Text = "None"
+                Exit Sub
+            End If
 
             ' time displayed in preferred way & assume entered in preferred time format U or Local
             If My.Settings.PrefTimeDisplay = "U" Then

@@ -411,6 +411,11 @@ Public Class frmWhatsVisible
             ' this must run before InitChart or DrawChart. If the date check above fails, srs
             ' keeps the values for the previous date.
             srs = sun.CalcSunRiseSet(lDate, altitude, My.Settings.TimeZone, My.Settings.DayLightSaving, My.Settings.latitude, My.Settings.longitude, solarNoonAm)
+            If solarNoonAm <> "" Then
+                f_sun_rise.Text = "None"
+                f_sun_set.Text = "None"
+                Exit Sub
+            End If
             'display either UT or Local depending on the user optoin setting
 
             If My.Settings.PrefTimeDisplay = "U" Then
