@@ -105,6 +105,9 @@ Public Class AgendaTests
         Assert.Equal({"+", "-"}, rows.Select(Function(r) r.decSign))
         Assert.Equal({36, 5}, rows.Select(Function(r) r.decDegs))
         Assert.Equal(27, rows(1).decMins)
+        ' The list shows it south of the equator, as text and as a number.
+        Assert.Equal("-05:27", rows(1).decStr)
+        Assert.True(rows(1).dec < 0)
     End Sub
 
 End Class

@@ -240,19 +240,25 @@ Public Class observationAgendaList
         raStr = Format(praHrs, "00") & ":" & Format(praMins, "00")
         'make sure that the dec has leading zeroes...
         decStr = Format(pdecDegs, "00") & ":" & Format(pdecMins, "00")
-        ' The sign comes from pdecDegs, not pdecSign. A southern entry needs a negative pdecDegs
-        ' for decStr to show "-", because Format writes it, e.g. -5 and 30 give "-05:30". pdecSign
-        ' is stored but feeds no derived value.
+        ' A negative pdecDegs shows "-" because Format writes it, e.g. -5 and 30 give "-05:30".
+        ' Otherwise pdecSign decides, so a "-" with 0 degrees gives e.g. "-00:30".
         If pdecDegs >= 0 Then
-            decStr = "+" & decStr
+            If pdecSign = "-" Then
+                decStr = "-" & decStr
+            Else
+                decStr = "+" & decStr
+            End If
         End If
         'calculate the ra in units of hours
         'made public in calculations module
         HMStoDecimal(praHrs, praMins, 0, ra)
         ' Along with the ra call above, seconds are kept in raSecs and decSecs but passed as 0 and
-        ' left out of raStr and decStr, so ra and dec resolve to whole minutes. dec is not negated
-        ' afterwards, so its sign depends only on what HMStoDecimal does with pdecDegs.
+        ' left out of raStr and decStr, so ra and dec resolve to whole minutes. dec is negated
+        ' afterwards only when pdecDegs is not negative and pdecSign is "-".
         HMStoDecimal(pdecDegs, pdecMins, 0, dec)
+        If pdecDegs >= 0 And pdecSign = "-" And dec > 0 Then
+            dec = -dec
+        End If
     End Sub
 End Class
 End Namespace
