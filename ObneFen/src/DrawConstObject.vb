@@ -136,24 +136,24 @@ Public Class DrawConstObject
                 lOffSetY = starBmpMag6.Height / 2
                 gObject.DrawImage(starBmpMag6, pX - lOffSetX, pY - lOffSetY)
             Case 7
-                lOffSetX = starBmpMag6.Width / 2
-                lOffSetY = starBmpMag6.Height / 2
+                lOffSetX = starBmpMag7.Width / 2
+                lOffSetY = starBmpMag7.Height / 2
                 gObject.DrawImage(starBmpMag7, pX - lOffSetX, pY - lOffSetY)
             Case 8
-                lOffSetX = starBmpMag6.Width / 2
-                lOffSetY = starBmpMag6.Height / 2
+                lOffSetX = starBmpMag7.Width / 2
+                lOffSetY = starBmpMag7.Height / 2
                 gObject.DrawImage(starBmpMag7, pX - lOffSetX, pY - lOffSetY)
             Case 9
-                lOffSetX = starBmpMag6.Width / 2
-                lOffSetY = starBmpMag6.Height / 2
+                lOffSetX = starBmpMag7.Width / 2
+                lOffSetY = starBmpMag7.Height / 2
                 gObject.DrawImage(starBmpMag7, pX - lOffSetX, pY - lOffSetY)
             Case 10
-                lOffSetX = starBmpMag0.Width / 2
-                lOffSetY = starBmpMag0.Height / 2
+                lOffSetX = starBmpMag7.Width / 2
+                lOffSetY = starBmpMag7.Height / 2
                 gObject.DrawImage(starBmpMag7, pX - lOffSetX, pY - lOffSetY)
             Case Else
-                lOffSetX = starBmpMag6.Width / 2
-                lOffSetY = starBmpMag6.Height / 2
+                lOffSetX = starBmpMag7.Width / 2
+                lOffSetY = starBmpMag7.Height / 2
                 gObject.DrawImage(starBmpMag7, pX - lOffSetX, pY - lOffSetY)
         End Select
 
@@ -169,12 +169,12 @@ Public Class DrawConstObject
 
         Select Case pMag
             Case -2, -1, 0, 1, 2, 3
-                lOffSetX = starBmpMag0.Width / 2
-                lOffSetY = starBmpMag0.Height / 2
+                lOffSetX = doublelT3Bmp.Width / 2
+                lOffSetY = doublelT3Bmp.Height / 2
                 gObject.DrawImage(doublelT3Bmp, pX - lOffSetX, pY - lOffSetY)
             Case Else
-                lOffSetX = starBmpMag6.Width / 2
-                lOffSetY = starBmpMag6.Height / 2
+                lOffSetX = doubleGT3Bmp.Width / 2
+                lOffSetY = doubleGT3Bmp.Height / 2
                 gObject.DrawImage(doubleGT3Bmp, pX - lOffSetX, pY - lOffSetY)
         End Select
 
@@ -190,12 +190,12 @@ Public Class DrawConstObject
 
         Select Case pMag
             Case -2, -1, 0, 1, 2, 3
-                lOffSetX = starBmpMag0.Width / 2
-                lOffSetY = starBmpMag0.Height / 2
+                lOffSetX = variableLT3Bmp.Width / 2
+                lOffSetY = variableLT3Bmp.Height / 2
                 gObject.DrawImage(variableLT3Bmp, pX - lOffSetX, pY - lOffSetY)
             Case Else
-                lOffSetX = starBmpMag6.Width / 2
-                lOffSetY = starBmpMag6.Height / 2
+                lOffSetX = variableGT3Bmp.Width / 2
+                lOffSetY = variableGT3Bmp.Height / 2
                 gObject.DrawImage(variableGT3Bmp, pX - lOffSetX, pY - lOffSetY)
         End Select
 
@@ -217,7 +217,7 @@ Public Class DrawConstObject
             Case "LXS"
                 Me.drawgDeepSky(deepSkyDrawType.lx200Star, px, py)
                 ' Star Types
-            Case "BS", "RS", "SN", "Car", "CAR", "Q", "QS", "RS" ' Standered Star
+            Case "BS", "RS", "Car", "CAR", "Q", "RS" ' Standered Star
                 Me.drawgStar(pMag, px, py)
             Case "BSC"
                 drawgStar(pMag, px, py)
