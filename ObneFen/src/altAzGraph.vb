@@ -46,6 +46,7 @@ Public Class AltAzGraph
         m_pb.BorderStyle = BorderStyle.FixedSingle
         m_title = p_title
         dataLinePen = New Pen(Colour_AltAzGraphDataLines, 7)
+        m_dataLinePenColour = Colour_AltAzGraphDataLines
 
     End Sub
 
@@ -59,6 +60,8 @@ Public Class AltAzGraph
 
             ' A new bitmap is made on every call, so anything drawn before, including added plots,
             ' is discarded.
+            Dim oldImg As Bitmap = m_img
+            If m_graphics IsNot Nothing Then m_graphics.Dispose()
             m_img = New Bitmap(m_pb.Width, m_pb.Height)
             m_graphics = Graphics.FromImage(m_img)
 
@@ -74,6 +77,7 @@ Public Class AltAzGraph
             Dim rec As Rectangle = m_pb.ClientRectangle                             'Rectangle used for 3d border
             rec.Inflate(-m_border_size, -m_border_size)                             'Shrink rectangle by 3d border size
             ControlPaint.DrawBorder3D(m_graphics, rec, Border3DStyle.Raised)        'Draw container 3d border
+            If m_myBrush IsNot Nothing Then m_myBrush.Dispose()
             m_myBrush = New LinearGradientBrush(rec, Colour_AltAzGraphContainerBackgroundStart, Colour_AltAzGraphContainerBackgroundEnd, LinearGradientMode.Vertical)
             m_graphics.FillRectangle(m_myBrush, rec)                                'Fill container background
 
@@ -177,6 +181,7 @@ Public Class AltAzGraph
             m_graphics.RotateTransform(0F)
 
             m_pb.Image = m_img
+            If oldImg IsNot Nothing Then oldImg.Dispose()
         Catch ex As ApplicationException
             Throw ex
         End Try
@@ -210,6 +215,7 @@ Public Class AltAzGraph
                 'Round peak altitude plus 6 to nearest 10
                 m_max_altitude = roundToSignificant(m_max_altitude + 6, 10)
                 If m_max_altitude > 90 Then m_max_altitude = 90
+                If m_max_altitude < 10 Then m_max_altitude = 10
             Else
                 m_max_altitude = 90
             End If
@@ -224,6 +230,7 @@ Public Class AltAzGraph
 
             ' InitChart may have been skipped, so a Graphics is taken for the current bitmap. When
             ' adding a plot, that is the previous chart's image.
+            If m_graphics IsNot Nothing Then m_graphics.Dispose()
             m_graphics = Graphics.FromImage(m_img)
 
             For i = 0 To m_plotPoints.GetLength(0) - 1 'Pick up data from plot points
@@ -381,6 +388,7 @@ Public Class AltAzGraph
         mySunSet = CInt(pSunSet) Mod 24
         mySunRise = CInt(pSunRise)
 
+        If m_graphics IsNot Nothing Then m_graphics.Dispose()
         m_graphics = Graphics.FromImage(m_img)
 
         If mySunSet >= 12 And mySunSet <= 23 Then
@@ -610,6 +618,7 @@ Public Class AltAzGraph
         End Get
         Set(ByVal Value As Color)
             m_dataLinePenColour = Value
+            If dataLinePen IsNot Nothing Then dataLinePen.Dispose()
             dataLinePen = New Pen(Value, 7)
         End Set
     End Property
