@@ -169,10 +169,10 @@ myExit:
 
         ' dates after Oct. 15 1582
 
-        If pY <= 1582 Then
-            If pY < 1582 Then GoTo L3
-            If pY = 1582 And pMn < 10 Then GoTo L3
-            If pY = 1582 And pMn = 10 And pDy < 5 Then GoTo L3
+        If pYr <= 1582 Then
+            If pYr < 1582 Then GoTo L3
+            If pYr = 1582 And pMn < 10 Then GoTo L3
+            If pYr = 1582 And pMn = 10 And pDy < 5 Then GoTo L3
             ' days 5 -14 of month 10, 1582 represent impossibles
             ' between Oct. 4 and 15 1582
             If pMn > 10 Or pDy >= 15 Then GoTo L10

@@ -758,12 +758,12 @@ Public Class moon
             y = y - 1
         End If
         'Check whether we are into Gregorian calendar
-        If y <= 1582 Then
-            If y < 1582 Then
+        If p_yr <= 1582 Then
+            If p_yr < 1582 Then
                 gregorian = False
-            ElseIf y = 1582 And p_mn < 10 Then
+            ElseIf p_yr = 1582 And p_mn < 10 Then
                 gregorian = False
-            ElseIf y = 1582 And p_mn = 10 And p_dy < 5 Then
+            ElseIf p_yr = 1582 And p_mn = 10 And p_dy < 5 Then
                 gregorian = False
             ElseIf Not (p_mn > 10 Or p_dy >= 15) Then
                 'the calendar skips the days from the 5th to the 14th of October 1582
