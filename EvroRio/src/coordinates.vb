@@ -260,7 +260,7 @@ Public Class Coordinates
       Call cal.Gtime(lx, l_year, l_month, l_day, d1, lSign, y1, sgy, y2)
       ' Adjust for time zone and daylight saving
       If lTimeZone > 0 Then
-         y1 = y1 + lTimeZone
+         y1 = y1 - lTimeZone
          y1 = y1 + pDS
 
          ' A single step brings the hour back into 0 to 24 only while the added offsets total less
@@ -282,7 +282,7 @@ Public Class Coordinates
       lx = x2 - pLng
       Call cal.Gtime(lx, l_year, l_month, l_day, d1, lSign, y1, sgy, y2)
       If lTimeZone > 0 Then
-         y1 = y1 + lTimeZone
+         y1 = y1 - lTimeZone
          y1 = y1 + pDS
 
          If y1 < 0 Then y1 = y1 + 24

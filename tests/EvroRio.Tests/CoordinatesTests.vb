@@ -16,4 +16,23 @@ Public Class CoordinatesTests
         Assert.InRange(dec, -(6 + 43 / 60.0 + 11.61 / 3600.0) - 0.01, -(6 + 43 / 60.0 + 11.61 / 3600.0) + 0.01)
     End Sub
 
+    ''' <summary>
+    ''' Rise and set times are local: a zone east of Greenwich makes them later by its hours, and a
+    ''' zone west makes them earlier.
+    ''' </summary>
+    <Fact>
+    Public Sub RiseAndSetFollowTheZoneEastAndWest()
+        ' Sirius (6h45m09s, -16 42 58) from 52 N on the Greenwich meridian, 1 February 2026.
+        Dim c As New Coordinates, err As Single
+        Dim rise0, set0, riseEast, setEast, riseWest, setWest As Double
+        c.RiseSet(0, "S", "01/02/2026", 52, 0, "N", 6, 45, 9, -16, 42, 58, 0, err, rise0, set0)
+        c.RiseSet(0, "S", "01/02/2026", 52, 2, "N", 6, 45, 9, -16, 42, 58, 0, err, riseEast, setEast)
+        c.RiseSet(0, "S", "01/02/2026", 52, -5, "N", 6, 45, 9, -16, 42, 58, 0, err, riseWest, setWest)
+        Assert.Equal(0.0F, err)
+        Assert.InRange((riseEast - rise0 + 48) Mod 24, 1.98, 2.02)
+        Assert.InRange((setEast - set0 + 48) Mod 24, 1.98, 2.02)
+        Assert.InRange((rise0 - riseWest + 48) Mod 24, 4.98, 5.02)
+        Assert.InRange((set0 - setWest + 48) Mod 24, 4.98, 5.02)
+    End Sub
+
 End Class
