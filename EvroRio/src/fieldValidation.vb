@@ -41,11 +41,12 @@ Public Class FieldValidation
       ' "".
       If Len(pstr) > 0 Then tmpstr = UCase(Mid(pstr, 1, 1)) + LCase(Mid(pstr, 2))
       i = InStr(1, tmpstr, " ")
-      ' Only the word after the first space is capitalised: "mary jane smith" gives "Mary Jane
-      ' smith".
-      If i > 0 Then
+      ' The word after every space is capitalised: "mary jane smith" gives "Mary Jane
+      ' Smith".
+      Do While i > 0
          tmpstr = Mid(tmpstr, 1, i) + UCase(Mid(tmpstr, i + 1, 1)) + Mid(tmpstr, i + 2)
-      End If
+         i = InStr(i + 1, tmpstr, " ")
+      Loop
       UtlInitCap = tmpstr
       Return UtlInitCap
    End Function
@@ -187,10 +188,10 @@ Public Class FieldValidation
       ' checks whether pNumer is a valid number
       Dim intCheck As Regex
       If pNumber = "" Then Return False
-      ' Only digits and minus signs may appear, anywhere in the text: "12" and "-5" pass, "1.5"
+      ' Only digits may appear, with one optional leading minus sign: "12" and "-5" pass, "1.5"
       ' and "+3" fail.
-      intCheck = New Regex("[^0-9-]")
-      Return Not intCheck.IsMatch(pNumber)
+      intCheck = New Regex("^-?[0-9]+\z")
+      Return intCheck.IsMatch(pNumber)
    End Function
 
 
