@@ -33,10 +33,10 @@ Public Class planetsCalc
     Dim S, nu, RP, lp, om, LO, slo, clo, _
      inc, spsi, psi, cpsi, rpd, ll, sll, cll As Double
     Dim J1, J2, J3, J4 As Double
-    Dim J5, J6 As Short
+    Dim J5, J6 As Double
     Dim J7, sj3, cj3, s2j3, c2j3, sj5, cj5, s2j5, sj6, sj7, cj7, s2j7, c2j7, s3j7, c3j7, s4j7, c4j7, c5j7, DP, j8, _
     s2j8, c2j8, s3j8, c3j8, s2j9, c2j9, s3j3, c3j3, s4j3, c4j3, c2j5, s5j7 As Double
-    Dim j9 As Short
+    Dim j9 As Double
     Dim sj9, cj9, j10, j11, j12, sj11, cj11, sj4, s2j4, cj4, c2j4, s2j12, c2j12, sj8, cj8 As Double
     Dim t2, ls, ld, ms, MD, nm, tls, tnm, tld As Double
     Dim deps As Object

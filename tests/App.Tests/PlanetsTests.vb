@@ -63,7 +63,7 @@ Public Class PlanetsTests
     End Sub
 
     ''' <summary>
-    ''' Neptune on 2026 December 14 at 0h UT stands 38' south of the equator (-0.63 degrees). An
+    ''' Neptune on 2026 December 14 at 0h UT stands 37.8' south of the equator (-0.63 degrees). An
     ''' almanac for 52 N, 0 E (apparent place, 34' refraction) sets it at 00:37.7 and rises it at
     ''' 12:34.9 UT. Its whole degrees are 0, yet the list, rise/set and Visibility (opened on the planet,
     ''' its place and the date shown) must keep the sign.
@@ -77,14 +77,14 @@ Public Class PlanetsTests
                     planets.f_date.Text = New Date(2026, 12, 14).ToShortDateString()
                     planets.b_calculate.PerformClick()
                     Dim neptune = Row(planets.grdPlanets2, "Neptune")
-                    Assert.Equal("-00:38", neptune.Cells("decstr").Value)
+                    Assert.Equal("-00:37", neptune.Cells("decstr").Value)
                     Assert.InRange(TimeSpan.Parse(neptune.Cells("setTimeStr").Value).TotalMinutes, 37.7 - 2, 37.7 + 2)
                     Assert.InRange(TimeSpan.Parse(neptune.Cells("riseTimeStr").Value).TotalMinutes, 754.9 - 2, 754.9 + 2)
                     ModalForms.SelectRow(planets.grdPlanets2, "name", "Neptune")
                     planets.b_call_graph.PerformClick()
                     Dim graph = app.Main.MdiChildren.OfType(Of astro.frmVisibility)().Single()
                     Assert.Equal("Co-ordinates for Neptune", graph.f_object.Text)
-                    Assert.Equal({"0", "7", "0", "-38"}, {graph.f_ra_hrs.Text, graph.f_ra_mins.Text, graph.f_decDegs.Text, graph.f_decMins.Text})
+                    Assert.Equal({"0", "8", "0", "-37"}, {graph.f_ra_hrs.Text, graph.f_ra_mins.Text, graph.f_decDegs.Text, graph.f_decMins.Text})
                     Assert.Equal(planets.f_date.Text, graph.f_date.Text)
                     graph.Close()
                 End Sub)
