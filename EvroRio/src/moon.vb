@@ -83,7 +83,7 @@ Public Class moon
                         dt = dy.ToString("00") + "/" + mn.ToString("00") + "/" + yr.ToString("0000")
                         ' The caller must size both arrays. There are at most 29 writes, one per
                         ' pass, and an index past the end throws.
-                        pNewFull(pTotal) = DateTime.ParseExact(dt, "dd/MM/yyyy", Nothing)
+                        pNewFull(pTotal) = DateTime.ParseExact(dt, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                         pNewFullType(pTotal) = 0
                         pTotal = pTotal + 1 'add one to total 
                     End If
@@ -93,7 +93,7 @@ Public Class moon
                         'if we are in the right year
                         'work out the date.
                         dt = dy.ToString("00") + "/" + mn.ToString("00") + "/" + yr.ToString("0000")
-                        pNewFull(pTotal) = DateTime.ParseExact(dt, "dd/MM/yyyy", Nothing)
+                        pNewFull(pTotal) = DateTime.ParseExact(dt, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                         pNewFullType(pTotal) = 1
                         pTotal = pTotal + 1 'add one to total                
                     End If
@@ -758,12 +758,12 @@ Public Class moon
             y = y - 1
         End If
         'Check whether we are into Gregorian calendar
-        If y <= 1582 Then
-            If y < 1582 Then
+        If p_yr <= 1582 Then
+            If p_yr < 1582 Then
                 gregorian = False
-            ElseIf y = 1582 And p_mn < 10 Then
+            ElseIf p_yr = 1582 And p_mn < 10 Then
                 gregorian = False
-            ElseIf y = 1582 And p_mn = 10 And p_dy < 5 Then
+            ElseIf p_yr = 1582 And p_mn = 10 And p_dy < 5 Then
                 gregorian = False
             ElseIf Not (p_mn > 10 Or p_dy >= 15) Then
                 'the calendar skips the days from the 5th to the 14th of October 1582

@@ -45,6 +45,9 @@ Public Class SolarSystemScreensTests
                           Assert.InRange(Minutes(f.txtSunRise.Text), 4 * 60 + 43 - 2, 4 * 60 + 43 + 2)
                           Assert.InRange(Minutes(f.txtSunSet.Text), 21 * 60 + 21 - 2, 21 * 60 + 21 + 2)
                           Assert.Equal("None", f.txtAstroSet.Text)
+                          Global.My.MySettings.Default.PrefTimeDisplay = "U"
+                          f.cmdCalculate.PerformClick()
+                          Assert.Equal("None", f.txtAstroSet.Text)
                       Finally
                           f.Close()
                       End Try
@@ -103,6 +106,29 @@ Public Class SolarSystemScreensTests
                           f.Close()
                       End Try
                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub JupiterAnimationWithADateOutOfRangeCanStartAgain()
+        ' Dates are valid up to 2100; the refused start leaves the screen ready to start again.
+        Dim f As astro.frmJupiterMoons = Nothing
+        Dim said = Dialogs.Answering(app, Sub()
+                                              app.Main.mnuSolarSystemJupiter.PerformClick()
+                                              f = app.Main.MdiChildren.OfType(Of astro.frmJupiterMoons)().Single()
+                                              f.TabJupiter.SelectedTab = f.TabJupiter2
+                                              f.TxtDate.Text = New Date(2101, 1, 1).ToShortDateString()
+                                              f.cmdStartStopAnimation.PerformClick()
+                                          End Sub)
+        app.OnUI(Sub()
+                     Try
+                         Assert.NotEmpty(said)
+                         Assert.Equal("&Start", f.cmdStartStopAnimation.Text)
+                         Assert.True(f.txtAnimateStartHr.Enabled)
+                         Assert.False(f.cmdPauseStepAnimation.Enabled)
+                     Finally
+                         f.Close()
+                     End Try
+                 End Sub)
     End Sub
 
     <Fact>
