@@ -30,7 +30,7 @@ Public Class Calculatiions
     End Function
 
     Public Function CalcDegrees(ByVal W As Double) As Double
-        Return 57.29578F * W
+        Return globalVars.RADS * W
 
     End Function
     Function CalcRadians(ByVal X As Double) As Double
@@ -38,7 +38,7 @@ Public Class Calculatiions
 
     End Function
     Public Function RadsToDegrees(ByVal pw As Double) As Double
-        Return 57.29578F * pw
+        Return globalVars.RADS * pw
     End Function
     Public Function DegreesToRads(ByVal pw As Double) As Double
         Return 0.0174532925F * pw
@@ -66,7 +66,7 @@ Public Class Calculatiions
 
     Public Sub CalcJulian(ByVal pJday As Double, ByVal pjmonth As Integer, ByVal pjyear As Integer, ByRef pDJD As Double, ByRef pClearFlag As String)
         Dim pflag, pGreg As Integer
-        Dim pD0, pMonth, pYear, pA, pB, pC, pD, pMn, pDay, pJd0 As Object
+        Dim pD0, pMonth, pYear, pA, pB, pC, pD, pMn, pYr, pJd0 As Object
 
         pD0 = pJday
         pMonth = pjmonth
@@ -77,17 +77,17 @@ Public Class Calculatiions
         pJd0 = 0
         If pClearFlag = "N" Then Exit Sub
         pMn = pMonth
-        ' pDay holds the year being worked on, not the day of the month.
-        pDay = pYear
+        ' pYr is the working copy of the year adjusted below; pYear keeps the year as given.
+        pYr = pYear
 
         pB = 0
         pGreg = 1
         ' There is no year zero, so negative years move up by one: -1 becomes 0.
-        If pDay < 0 Then pDay += 1
+        If pYr < 0 Then pYr += 1
         ' January and February count as months 13 and 14 of the year before.
         If pMonth < 3 Then
             pMn = pMonth + 12
-            pDay -= 1
+            pYr -= 1
         End If
         ' Dates before 15 October 1582 keep pB at 0 and get no Gregorian correction.
         If (pYear < 1582) Then GoTo 1
@@ -97,18 +97,18 @@ Public Class Calculatiions
 
         If ((pYear = 1582) And (pMonth = 10) And (pD0 < 15)) Then GoTo 1
 
-        pA = Int(pDay / 100)
+        pA = Int(pYr / 100)
         pB = 2 - pA + Int(pA / 4)
 
 1:
-        If (pDay < 0) Then GoTo 2
+        If (pYr < 0) Then GoTo 2
 
         ' For example, 1 January 2000 gives pB -13, pC 36109 and pD 428, so pDJD is 36524.5.
         ' Adding 2415020 gives Julian Day 2451544.5.
-        pC = Int(365.25 * pDay) - 694025
+        pC = Int(365.25 * pYr) - 694025
         GoTo 3
 2:
-        Dim pCF As Double = (365.25 * pDay) - 0.75
+        Dim pCF As Double = (365.25 * pYr) - 0.75
         ' With pflag 0, CalcITG reduces to Int and floors the value.
         pC = CalcITG(pCF, pflag) - 694025
 

@@ -329,9 +329,10 @@ L1:
 
         Dim L_djd As Double
         Dim L_jd As Double
+        Dim lDayWrap As Double
         Dim pT As Double
         Dim S_0D As Double
-        Dim S As Double
+        Dim lGst0 As Double
         Dim SGd As Double
         Dim pwork As Double
 
@@ -352,29 +353,28 @@ L1:
         ' adjust to 0 - 24 range
 
         pwork = S_0D + SGd
-        range0to24d(pwork, L_jd)
-        S = pwork
+        range0to24d(pwork, lDayWrap)
+        lGst0 = pwork
 
         'Now convert from local civil time to universal time
         pwork = p_tm - p_ds - p_tz  'ds-daylight t-time zone
 
         'make 0-24 range
 
-        range0to24d(pwork, L_jd) ' accounting for -ve ut
+        range0to24d(pwork, lDayWrap) ' accounting for -ve ut
         p_ut = pwork
 
         'convert from ut to sidereal time
-        pT = S
 
         ' When UT wrapped past a day boundary, the daily sidereal gain of 0.0657098244 h is added
         ' or removed.
-        If L_jd = 1 Then pT = pT + 0.0657098244
-        If L_jd = -1 Then pT = pT - 0.0657098244
+        If lDayWrap = 1 Then lGst0 = lGst0 + 0.0657098244
+        If lDayWrap = -1 Then lGst0 = lGst0 - 0.0657098244
         ' 1.002737908 converts solar hours to sidereal hours.
-        pwork = p_ut * 1.002737908 + pT
+        pwork = p_ut * 1.002737908 + lGst0
 
         ' convert to 0-24 range
-        range0to24d(pwork, L_jd)
+        range0to24d(pwork, lDayWrap)
         p_sg = pwork
 
         'Convert from sidereal to longitude time
@@ -384,7 +384,7 @@ L1:
 
         'make sure within range
 
-        range0to24d(pwork, L_jd)
+        range0to24d(pwork, lDayWrap)
         p_tl = pwork
 
     End Sub

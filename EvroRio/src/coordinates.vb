@@ -39,11 +39,9 @@ Public Class Coordinates
       l_dec = l_math.DegreesToRads(p_dec)
       ' Hours times 15 gives degrees, so 2 h becomes 30 degrees before the conversion to radians.
       l_ha1 = l_math.DegreesToRads(l_ha * 15)
-      ' p_gp goes straight into Sin and Cos inside eqhor, so it must already be in radians. The
-      ' azimuth is written back into l_ha.
-      Call eqhor(l_ha1, l_dec, p_gp, l_ha, l_altr)
-      ' At this point l_ha holds the azimuth in radians from eqhor, not the hour angle.
-      p_az = l_math.RadsToDegrees(l_ha)
+      ' p_gp goes straight into Sin and Cos inside eqhor, so it must already be in radians.
+      Call eqhor(l_ha1, l_dec, p_gp, l_azir, l_altr)
+      p_az = l_math.RadsToDegrees(l_azir)
       p_alt = l_math.RadsToDegrees(l_altr)
 
    End Sub
@@ -124,15 +122,15 @@ Public Class Coordinates
       '
       ' -----------------------------------------------------------------
       Dim Cosy, ltheta, InvCosOfTheta, d, e
-      Dim lm, lPhi, Cosha, DeltTheta, Siny, Px0, H
+      Dim lm, lPhi, lCosLat, DeltTheta, lCosDec, Px0, H
       Dim l_day As Double
       Dim utok As Boolean
       Dim l_time, d1, InvCosOfDelta, y1, Pal, x1, x2
       Dim lTimeZone As Integer, l_month As Integer
       Dim sgy As Object = 0
-      Dim PalRad, Psi, Sinpsi, Sinalt
+      Dim PalRad, Psi, lSinLat, Sinalt
       Dim y2 As Object = 0
-      Dim lSign, temp2, lx, psitheta, InverseSineOfPhi
+      Dim lSign, temp2, lx, lTwoPi, lTanDec
       Dim Hzero As Object = 0
       Dim lRAdecimal, l_hr, l_min, l_sec, lDelta, temp1
       Dim l_year As Integer
@@ -195,12 +193,12 @@ Public Class Coordinates
       ' From here on, Hzero holds the right ascension in decimal hours, which is the transit time
       ' the semi-arc is measured from.
       Hzero = lRAdecimal
-      Cosha = Cos(PalRad)
-      Sinpsi = Sin(PalRad)
+      lCosLat = Cos(PalRad)
+      lSinLat = Sin(PalRad)
       ' This is 2 pi, the period used when wrapping angles in radians.
-      psitheta = 6.283185308
-      Siny = Cos(lDelta)
-      Cosy = Siny * Cosha
+      lTwoPi = 6.283185308
+      lCosDec = Cos(lDelta)
+      Cosy = lCosDec * lCosLat
 
       ' If cos(declination) * cos(latitude) is almost zero (the object or the observer at a pole),
       ' perr1 = 2 and the rise and set outputs are left unchanged.
@@ -208,7 +206,7 @@ Public Class Coordinates
          perr1 = 2
          Exit Sub
       Else    ' sensible computation so far
-         DeltTheta = Sinpsi / Siny
+         DeltTheta = lSinLat / lCosDec
          ' The ratio is clamped to -1..1 so that Acos below always gets a valid argument.
          If DeltTheta > 1 Then DeltTheta = 1
          If DeltTheta < -1 Then DeltTheta = -1
@@ -218,9 +216,9 @@ Public Class Coordinates
       Px0 = H * Sinalt
       temp1 = lDelta + H * DeltTheta
       temp2 = Sin(temp1)
-      InverseSineOfPhi = Tan(temp1)
+      lTanDec = Tan(temp1)
       ' lPhi is -tan(latitude) * tan(adjusted declination), the cosine of the rising hour angle.
-      lPhi = -1 * Sinpsi * InverseSineOfPhi / Cosha
+      lPhi = -1 * lSinLat * lTanDec / lCosLat
       ' Below -1 the object stays above the horizon all day; above 1 it never rises. In both cases
       ' the rise and set outputs are left unchanged.
       If lPhi < -1 Then perr1 = -1 : Exit Sub
@@ -233,9 +231,9 @@ Public Class Coordinates
       ' rise is before transit, set is after transit
       x1 = 24 + Hzero - InvCosOfDelta
       x2 = Hzero + InvCosOfDelta
-      lm = temp2 / Cosha
+      lm = temp2 / lCosLat
       ltheta = Acos(lm)
-      InvCosOfTheta = psitheta - ltheta
+      InvCosOfTheta = lTwoPi - ltheta
       d = x1
       e = 24
       ' CorrectB wraps each time into 0 to 24 by shifting it one period.
@@ -245,7 +243,7 @@ Public Class Coordinates
       d = CorrectB(d, e)
       x2 = d
       d = ltheta
-      e = psitheta
+      e = lTwoPi
       d = CorrectB(d, e)
       ltheta = d
       d = InvCosOfTheta

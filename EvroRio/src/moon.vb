@@ -161,10 +161,10 @@ Public Class moon
                             , ByRef pSetAz As String, ByRef pMoonMsg As Integer)
 
         Dim p1, p2 As Double
-        Dim cal As New moon
+        Dim lMoon As New moon
         Dim ms, md, mm, BM, mmm As Double
         MoonRiseSet(pDy, pMn, Pyr, pTZ, pDS, pLatitude, pLongitude, pRiseTimeUT, pSetTimeUT, pRiseTimeLocal, pSetTimeLocal, pRiseAz, pSetAz, pMoonMsg)
-        cal.MoonInfo(pDy, pMn, Pyr, pAge, pDistance, p1, p2)
+        lMoon.MoonInfo(pDy, pMn, Pyr, pAge, pDistance, p1, p2)
         ' CalcMoonParams overwrites pDistance, so MoonInfo's value in earth radii is replaced by
         ' the distance in km from the parallax. Keep this call after MoonInfo.
         CalcMoonParams(pDy, pMn, Pyr, pUTime, ms, md, mm, BM, mmm, pDistance, pPhase)

@@ -54,14 +54,14 @@ Public Class planetsCalc
                                    ByVal pDS As Integer, _
                                    ByVal pLatitude As Double, _
                                    ByVal pLongitude As Double)
-        Dim Pmonth, Pday, pYear As Integer
+        Dim Pday, Pmonth, pYear As Integer
         ' A fresh instance per call matters because the obliquity is cached through flag7. One
         ' instance serves all eight planets of this one date.
         Dim d As planetsCalc = New planetsCalc
         Dim pdt As coordinates = New coordinates
         Dim gh, HLongitude, HLatitude, GLongitude, GLatitude, mText, l, h, g, pTCD As String
-        Dim Ra, Declination, DisEarth, RadiusVector, Elongation, AngularSize, Phase, Magnitude, pTCDLng, pTCDLat, z, zd, tstTime As Double
-        Dim set_utpTime As Single
+        Dim Ra, Declination, DisEarth, RadiusVector, Elongation, AngularSize, Phase, Magnitude, lDistEarth, lDec, z, zd, tstTime As Double
+        Dim lRiseSetErr As Single
         Dim tDate As Date
         Dim bdate, edate As Boolean
         Dim [cDec], cDecHh, cDecMm, cRaHh, cRaMm As Integer
@@ -78,7 +78,7 @@ Public Class planetsCalc
 
         gh = ""
 
-        If Not fieldValidation.utlValidDate(Pdate, tDate, Pmonth, Pday, pYear, msg) Then
+        If Not fieldValidation.utlValidDate(Pdate, tDate, Pday, Pmonth, pYear, msg) Then
             messaging.AWBMsg(msg, "Date", messaging.msgType.Errors)
             Exit Sub
         End If
@@ -86,8 +86,8 @@ Public Class planetsCalc
         Call globalVars.planetData.Initialize()
         Dim planet As Short
 
-        ' The date is rebuilt as dd/mm/yyyy from the validated parts and passed on in that form.
-        gh = Format(Pday, "00") & "/" & Format(Pmonth, "00") & "/" & Format(pYear, "0000")
+        ' The date is rebuilt as mm/dd/yyyy from the validated parts and passed on in that form.
+        gh = Format(Pmonth, "00") & "/" & Format(Pday, "00") & "/" & Format(pYear, "0000")
 
         globalVars.planetData.pname(1) = "Mercury"
         globalVars.planetData.pname(2) = "Venus"
@@ -100,12 +100,11 @@ Public Class planetsCalc
 
         For planet = 1 To 8
             ' The ByRef outputs are positional. mText, l, z, h and g take the heliocentric
-            ' strings, the radius and the geocentric strings, while pTCDLng takes DisEarth and
-            ' pTCDLat the declination.
-            d.CalcPlanets(gh, "00:00", pLongitude, pTZ, pLatitude, "W", planet, mText, l, z, h, g, pTCDLng, Ra, pTCDLat, AngularSize, zd, Phase, Magnitude, False)
+            ' strings, the radius and the geocentric strings.
+            d.CalcPlanets(gh, "00:00", pLongitude, pTZ, pLatitude, "W", planet, mText, l, z, h, g, lDistEarth, Ra, lDec, AngularSize, zd, Phase, Magnitude, False)
 
-            globalVars.planetData.Dec(planet) = pTCDLat ' Declination
-            globalVars.planetData.DistAU(planet) = pTCDLng ' DistEarth
+            globalVars.planetData.Dec(planet) = lDec ' Declination
+            globalVars.planetData.DistAU(planet) = lDistEarth ' DistEarth
             globalVars.planetData.Mag(planet) = Magnitude ' Magnitude
             globalVars.planetData.Phase(planet) = Phase ' Phase
             globalVars.planetData.Ra(planet) = Ra ' Ra
@@ -117,7 +116,7 @@ Public Class planetsCalc
             calculatiions.decimalToHMS(globalVars.planetData.Dec(planet), cDecHh, cDecMm, cDecSs)
             ' decimalToHMS signs only the degrees; signed minutes keep a Dec of -0 d 38 m south.
             If globalVars.planetData.Dec(planet) < 0 Then cDecMm = -cDecMm
-            pdt.RiseSet(pLongitude, "S", gh, pLatitude, pTZ, "N", cRaHh, cRaMm, cRaSs, cDecHh, cDecMm, cDecSs, pDS, set_utpTime, riseUTpTime, set_UTr)
+            pdt.RiseSet(pLongitude, "S", gh, pLatitude, pTZ, "N", cRaHh, cRaMm, cRaSs, cDecHh, cDecMm, cDecSs, pDS, lRiseSetErr, riseUTpTime, set_UTr)
             globalVars.planetData.RiseUT(planet) = riseUTpTime
             globalVars.planetData.Set_UT(planet) = set_UTr
         Next planet

@@ -206,7 +206,7 @@ Public Class DrawConstObject
     ''' Maps a catalogue type code to a symbol. A code matching no Case draws nothing. pMag is only
     ''' read by the star, double and variable branches.
     ''' </summary>
-    Public Sub drawgSkyObject(ByVal pType As String, ByVal px As Integer, ByVal py As Integer, Optional ByVal pMag As Integer = -99, Optional ByVal pNGCSubType As String = "", Optional ByVal pSpectralType As String = "")
+    Public Sub drawgSkyObject(ByVal pType As String, ByVal px As Integer, ByVal py As Integer, Optional ByVal pMag As Integer = NO_MAG, Optional ByVal pNGCSubType As String = "", Optional ByVal pSpectralType As String = "")
 
         ' Select Case takes the first Case that matches, so a code listed in two branches only
         ' ever reaches the earlier one. To move a code to another branch, it must be removed from
