@@ -82,17 +82,17 @@ Public Class FrmAstroClocks
 
     Private Sub DisplayTimes()
         Try
-            Dim lal As New EvroRio.calendar
+            Dim cal As New EvroRio.calendar
 
             Dim strLocalTime As String = ""
             Dim strUT As String = ""
-            Dim strLST As String = ""
             Dim strGST As String = ""
+            Dim strLST As String = ""
 
             Dim dteValid As Date
-            Dim intYear As Integer
-            Dim intMonth As Integer
             Dim intDay As Integer
+            Dim intMonth As Integer
+            Dim intYear As Integer
             Dim strError As String = ""
 
             Dim dteTime = TimeOfDay
@@ -108,7 +108,7 @@ Public Class FrmAstroClocks
             End If
             ' On a failed date check the message shows and no digits change; the timer repeats
             ' this every second.
-            If Not utlValidDate(Today, dteValid, intYear, intMonth, intDay, strError) Then
+            If Not utlValidDate(Today, dteValid, intDay, intMonth, intYear, strError) Then
                 AWBMsg(strError, "Date", msgType.msgError)
                 Exit Sub
             End If
@@ -120,23 +120,23 @@ Public Class FrmAstroClocks
             Dim LctHours As Double
             HMStoDecimal(lclH, lclM, lclS, LctHours)
 
-            Dim utHours As Double
-            Dim lstHours As Double
             Dim gstHours As Double
+            Dim lstHours As Double
+            Dim utHours As Double
 
             'LocalTime to LST
-            lal.lct_to_lst(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, intYear, intMonth, intDay, LctHours, gstHours, utHours, lstHours)
+            cal.lct_to_lst(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, intDay, intMonth, intYear, LctHours, utHours, gstHours, lstHours)
 
             'Convert Hours to H, M, S
-            decimalToHMS(gstHours, lclH, lclM, lclS)
+            decimalToHMS(utHours, lclH, lclM, lclS)
             strUT = lclH.ToString("00") + ":" + lclM.ToString("00") + ":" + Int(lclS).ToString("00")
 
             ' Each string is built before the next call reuses lclH, lclM and lclS.
-            decimalToHMS(utHours, lclH, lclM, lclS)
-            strLST = lclH.ToString("00") + ":" + lclM.ToString("00") + ":" + Int(lclS).ToString("00")
+            decimalToHMS(gstHours, lclH, lclM, lclS)
+            strGST = lclH.ToString("00") + ":" + lclM.ToString("00") + ":" + Int(lclS).ToString("00")
 
             decimalToHMS(lstHours, lclH, lclM, lclS)
-            strGST = lclH.ToString("00") + ":" + lclM.ToString("00") + ":" + Int(lclS).ToString("00")
+            strLST = lclH.ToString("00") + ":" + lclM.ToString("00") + ":" + Int(lclS).ToString("00")
 
             'Local Time
             PopulateImageTime(strLocalTime, ctlArrayLocalTime)
@@ -145,10 +145,10 @@ Public Class FrmAstroClocks
             PopulateImageTime(strUT, ctlArrayUTTime)
 
             'LST Time
-            PopulateImageTime(strGST, ctlArrayLSTTime)
+            PopulateImageTime(strLST, ctlArrayLSTTime)
 
             'GST Time
-            PopulateImageTime(strLST, ctlArrayGSTTime)
+            PopulateImageTime(strGST, ctlArrayGSTTime)
 
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name)

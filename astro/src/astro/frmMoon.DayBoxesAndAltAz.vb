@@ -11,25 +11,25 @@ Partial Public Class frmMoon
     ''' </summary>
     Private Sub txtLabel_GotFocus(ByVal Index As Integer, ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim moonAge As Double
-        Dim strKa As String
-        Dim dbKa As Double
+        Dim strDate As String
+        Dim dbPhase As Double
         Dim dtDate As DateTime
         Dim inDay As Int16, inMon As Int16, inYear As Int16
         Dim msg As String
         Dim dbDistance As Double
-        Dim strX As String = ""
-        Dim strR As String
-        Dim strK As String
-        Dim strX2 As String = ""
-        Dim sngR As Single
-        Dim sngK As Single
-        Dim intS2 As Int16
+        Dim strRiseUT As String = ""
+        Dim strRiseLocal As String
+        Dim strSetLocal As String
+        Dim strSetUT As String = ""
+        Dim sngRiseAz As Single
+        Dim sngSetAz As Single
+        Dim intMoonMsg As Int16
 
-        strR = ""
-        strK = ""
+        strRiseLocal = ""
+        strSetLocal = ""
         ' -999 marks an azimuth with no value; the azimuth boxes below stay blank for it.
-        sngR = -999
-        sngK = -999
+        sngRiseAz = -999
+        sngSetAz = -999
         msg = ""
         Try
             ' This is saved as the zero-based box index before validation, so it changes even when
@@ -38,47 +38,47 @@ Partial Public Class frmMoon
             Call fieldValidation.UtlHighlight()
             _txtLabels(Index).BackColor = Color.Yellow
             If Not fieldValidation.utlValidDate(f_date.Text, dtDate, inDay, inMon, inYear, msg) Then
-                Call messaging.AWBMsg(msg, "Date", 2)
+                Call messaging.AWBMsg(msg, "Date", messaging.msgType.Errors)
                 Exit Sub
             End If
 
             ' The month and year stay as parsed from f_date; only the day comes from the box.
             inDay = Index + 1
-            strKa = Format(inDay, "00") & "/" & Format(inMon, "00") & "/" & Format(inYear, "0000")
+            strDate = Format(inDay, "00") & "/" & Format(inMon, "00") & "/" & Format(inYear, "0000")
             ' When Index + 1 is past the end of the month, such as box 30 in a 30-day month,
             ' ParseExact throws and the Catch reports it. By then the box is already yellow, but
             ' no output field has changed. The round trip rewrites f_date in the current culture's
             ' short date form.
-            f_date.Text = Date.ParseExact(strKa, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture).ToShortDateString
+            f_date.Text = Date.ParseExact(strDate, "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture).ToShortDateString
 
             moonCalc.CalcMoonData(inDay, inMon, inYear, My.Settings.TimeZone, _
                                   My.Settings.DayLightSaving, My.Settings.latitude, _
-                                  My.Settings.longitude, 0, dbKa, moonAge, dbDistance, _
-                                  strX, strX2, strR, strK, sngR, sngK, intS2)
+                                  My.Settings.longitude, 0, dbPhase, moonAge, dbDistance, _
+                                  strRiseUT, strSetUT, strRiseLocal, strSetLocal, sngRiseAz, sngSetAz, intMoonMsg)
 
             ' "U" selects the first time pair, which the frame title below calls UT. Any other
             ' setting shows the second pair, labelled local.
             If My.Settings.PrefTimeDisplay = "U" Then
-                txtRiseTime.Text = strX
-                txtSetTime.Text = strX2
+                txtRiseTime.Text = strRiseUT
+                txtSetTime.Text = strSetUT
             Else
-                txtRiseTime.Text = strR
-                txtSetTime.Text = strK
+                txtRiseTime.Text = strRiseLocal
+                txtSetTime.Text = strSetLocal
             End If
 
             txtRiseAz.Text = ""
             txtSetAz.Text = ""
-            If sngR <> -999 Then txtRiseAz.Text = sngR.ToString("000")
-            If sngK <> -999 Then txtSetAz.Text = sngK.ToString("000")
+            If sngRiseAz <> -999 Then txtRiseAz.Text = sngRiseAz.ToString("000")
+            If sngSetAz <> -999 Then txtSetAz.Text = sngSetAz.ToString("000")
             txtAge.Text = moonAge.ToString("#0")
             ' The group separator follows the current culture. For example, 384400 shows as
             ' 384,400 and 56789 as 056,789 in an English culture.
             TxtDistance.Text = dbDistance.ToString("000,000")
 
-            If dbKa > 100 Then dbKa = 100
-            txtPhase.Text = dbKa.ToString("##0")
+            If dbPhase > 100 Then dbPhase = 100
+            txtPhase.Text = dbPhase.ToString("##0")
 
-            Select Case intS2
+            Select Case intMoonMsg
                 Case 0
                     txtRiseMsg.Text = ""
                     txtSetMsg.Text = ""
@@ -381,19 +381,19 @@ Partial Public Class frmMoon
             Dim strX As String = ""
             Dim pYr As Int16, pMn As Int16, plDay As Int16
             Dim dtChkDate As Date
-            Dim dbXLocalTime As Double
-            Dim dbYLocalTime As Double
-            Dim sText As Double
-            Dim sngAz As Double
-            Dim pAltitude0 As Double
+            Dim dbUT As Double
+            Dim dbGST As Double
+            Dim dbLST As Double
+            Dim dbHour As Double
             Dim pAzimuth0 As Double
+            Dim pAltitude0 As Double
             Dim intYr As Double
             Dim intMon As Double
             Dim intDay As Double
             Dim intH As Double
             Dim intI As Integer
-            Dim dbPi As Double
             Dim dbTpi As Double
+            Dim dbPi As Double
             Dim dbRTA As Double
 
             Dim dbDTR As Double
@@ -408,22 +408,20 @@ Partial Public Class frmMoon
             Dim E, e_o, omega, Q, R, msm, mj, F, d1l, phi_J, xg, yg, zg, ecl As Double
 
             If Not fieldValidation.utlValidDate(Pdate, dtChkDate, plDay, pMn, pYr, strX) Then
-                Call messaging.AWBMsg(strX, "Date", 2)
+                Call messaging.AWBMsg(strX, "Date", messaging.msgType.Errors)
                 Exit Sub
             End If
             ' Only the year and month come from Pdate; the day is always taken from pDy.
             plDay = pDy
 
-            ' dbTpi holds pi and dbPi holds 2*pi. Every FNrange and FNatn2 call below relies on
-            ' that pairing. Example: Atan(1) is pi/4, so dbTpi is 3.14159 and dbPi is 6.28319.
-            dbTpi = 4 * System.Math.Atan(1)
-            dbPi = 2 * dbTpi
-            dbRTA = dbPi
+            dbPi = 4 * System.Math.Atan(1)
+            dbTpi = 2 * dbPi
+            dbRTA = dbTpi
 
             ' dbRAM turns radians into degrees and dbDTR turns degrees into radians. The model
             ' constants below are in degrees.
-            dbRAM = 180 / dbTpi
-            dbDTR = dbTpi / 180
+            dbRAM = 180 / dbPi
+            dbDTR = dbPi / 180
 
             ' Latitude is converted to radians, the form RADecToAltaz receives in dbCA.
             dbCA = moonAltAzCalc.DegreesToRads(CDbl(My.Settings.latitude))
@@ -437,29 +435,29 @@ Partial Public Class frmMoon
             intH = 0
             intI = 0
 
-            sngAz = 0
+            dbHour = 0
 
-            ' sngAz counts hours 0 to 23 and is passed as the hour to FNday and RADecToAltaz, so
+            ' dbHour counts hours 0 to 23 and is passed as the hour to FNday and RADecToAltaz, so
             ' the loop runs 24 times. intI tracks the same count as the array row.
             Do
                 'convert into days since 2000 Jan 0.0
-                sngAz = sngAz + intH / 60
+                dbHour = dbHour + intH / 60
 
-                ' D0 is fractional days since 2000 Jan 0.0 for hour sngAz. Each mean element below
+                ' D0 is fractional days since 2000 Jan 0.0 for hour dbHour. Each mean element below
                 ' grows linearly with it and is reduced to [0, 2*pi) by FNrange.
-                D0 = FNday(intYr, intMon, intDay, sngAz)
+                D0 = FNday(intYr, intMon, intDay, dbHour)
 
                 'i.e. now in  days & decimal hour since 2000 Jan 0.0
                 'position of the moon 
 
                 'Longitude of Ascending node
-                MoonOmega = FNrange((125.1228 - 0.0529538083 * D0) * dbDTR, dbPi)
+                MoonOmega = FNrange((125.1228 - 0.0529538083 * D0) * dbDTR, dbTpi)
 
                 'the inclination of the moon's orbit to the ecliptic
                 di = 5.1454 * dbDTR
 
                 'longitude of the Perigee
-                LonMoon = FNrange((318.0634 + 0.1643573223 * D0) * dbDTR, dbPi)
+                LonMoon = FNrange((318.0634 + 0.1643573223 * D0) * dbDTR, dbTpi)
 
                 'mean distance (semimajor axis) of the lunar ellipse
                 dbSEMIM = 60.2666
@@ -468,14 +466,14 @@ Partial Public Class frmMoon
                 E = 0.0549
 
                 'Mean Anomaly Of Orbit
-                Mmoon = FNrange((115.3654 + 13.0649929509 * D0) * dbDTR, dbPi)
+                Mmoon = FNrange((115.3654 + 13.0649929509 * D0) * dbDTR, dbTpi)
 
                 'Eccenctric Anomaly
                 omega = 0
                 Q = 0
 
                 'mean longitude of the perihelion of the Sun
-                LonSun = FNrange((282.9404 + 4.70935E-05 * D0) * dbDTR, dbPi)
+                LonSun = FNrange((282.9404 + 4.70935E-05 * D0) * dbDTR, dbTpi)
 
                 'shape of this ellipse
                 e_o = 1
@@ -483,7 +481,7 @@ Partial Public Class frmMoon
                 Obl = 0.016709 - 0.000000001151 * D0
 
                 'Mean Anomaly of the sun
-                Msun = FNrange((356.047 + 0.9856002585 * D0) * dbDTR, dbPi)
+                Msun = FNrange((356.047 + 0.9856002585 * D0) * dbDTR, dbTpi)
 
                 ' The eccentric anomaly is found from the mean anomaly in one closed-form step
                 ' rather than by iterating Kepler's equation. omega is reused to hold it.
@@ -493,7 +491,7 @@ Partial Public Class frmMoon
                 xm = dbSEMIM * (System.Math.Cos(omega) - E)
                 ym = dbSEMIM * (System.Math.Sqrt(1 - E * E) * System.Math.Sin(omega))
 
-                Q = FNatn2(ym, xm, dbPi, dbTpi)
+                Q = FNatn2(ym, xm, dbTpi, dbPi)
 
                 R = System.Math.Sqrt(xm * xm + ym * ym)
 
@@ -503,10 +501,10 @@ Partial Public Class frmMoon
                 ye = R * (System.Math.Sin(MoonOmega) * System.Math.Cos(Q + LonMoon) + System.Math.Cos(MoonOmega) * System.Math.Sin(Q + LonMoon) * System.Math.Cos(di))
                 ze = R * (System.Math.Sin(Q + LonMoon) * System.Math.Sin(di))    'For Ecliptic Latitude
 
-                Lamda = FNatn2(ye, xe, dbPi, dbTpi)
+                Lamda = FNatn2(ye, xe, dbTpi, dbPi)
                 ' X here is never negative, so FNatn2 never adds pi. A southern latitude gets 2*pi
                 ' added instead, which Sin and Cos below treat as the same angle.
-                phi = FNatn2(ze, System.Math.Sqrt(xe * xe + ye * ye), dbPi, dbTpi)
+                phi = FNatn2(ze, System.Math.Sqrt(xe * xe + ye * ye), dbTpi, dbPi)
 
                 'PERTURBATIONS
 
@@ -571,24 +569,24 @@ Partial Public Class frmMoon
 
                 ' Right ascension in radians, in [0, 2*pi). It is passed on in hours as ra * dbRAM
                 ' / 15, so pi/2 becomes 90 degrees and then 6 hours.
-                ra = FNatn2(ye, xe, dbPi, dbTpi)
+                ra = FNatn2(ye, xe, dbTpi, dbPi)
                 ' The denominator is never negative, so plain Atan covers the full declination
                 ' range of -90 to +90 degrees.
                 sDec = System.Math.Atan(ze / System.Math.Sqrt(xe * xe + ye * ye))
 
                 'Convert Ra and Dec into Alt Az
-                Call jdCords.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dbCA, CLng(intDay), CLng(intMon), CLng(intYr), sngAz, dbXLocalTime, dbYLocalTime, sText, (ra * dbRAM / 15), (sDec * dbRAM), pAzimuth0, pAltitude0)
+                Call jdCords.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dbCA, CLng(intDay), CLng(intMon), CLng(intYr), dbHour, dbUT, dbGST, dbLST, (ra * dbRAM / 15), (sDec * dbRAM), pAltitude0, pAzimuth0)
 
                 'Build chart array 
                 _altAzarray.SetValue(intI, intI, 0)
-                _altAzarray.SetValue(CSng(pAltitude0), intI, 1)
-                _altAzarray.SetValue(CSng(pAzimuth0), intI, 2)
+                _altAzarray.SetValue(CSng(pAzimuth0), intI, 1)
+                _altAzarray.SetValue(CSng(pAltitude0), intI, 2)
 
 
                 iCt = iCt + 1
                 intI += 1
-                sngAz += 1
-            Loop Until sngAz > 23
+                dbHour += 1
+            Loop Until dbHour > 23
 
             _drawAltAzGraph.plotXYPoints = _altAzarray
             _drawAltAzGraph.Title = "Lunar altitude & azimuth starting " & Pdate.ToShortDateString

@@ -50,17 +50,17 @@ Partial Public Class frmMoon
     ''' full moon grids, and the phase icons. It exits early if the date is invalid.
     ''' </summary>
     Private Sub ShowMoonData()
-        Dim x As Integer
+        Dim lDay As Integer
         Dim lDate1 As Date
-        ' 31 slots, indices 0 to 30. The count lG returned by MoonNewFullDates must not exceed 31,
+        ' 31 slots, indices 0 to 30. The count lTotal returned by MoonNewFullDates must not exceed 31,
         ' or the loop below reads past the end.
         Dim lDate() As Date = New Date(30) {}  ''prepare new and fullmoon dates for 31 days
         Dim nDateErrMsg As String = ""
-        Dim lG As Integer
-        Dim lI As Integer
+        Dim lTotal As Integer
+        Dim lMonth As Integer
         Dim Index As Integer
-        Dim lJDay As Integer
-        Dim ldElement() As Integer = New Integer(30) {}
+        Dim lYear As Integer
+        Dim lNewFullType() As Integer = New Integer(30) {}
 
         Dim flNewMoonCol As Integer
         Dim flFullMoonCol As Integer
@@ -71,19 +71,19 @@ Partial Public Class frmMoon
 
         Try
 
-            EvroRio.fieldValidation.utlChangeCursor(0)
+            EvroRio.fieldValidation.utlChangeCursor(EvroRio.fieldValidation.cursorType.cursorHourGlass)
 
             'displays the fields
             Call DisplayFields()
 
             'validates date
-            If Not EvroRio.fieldValidation.utlValidDate(f_date.Text, lDate1, x, lI, lJDay, nDateErrMsg) Then EvroRio.messaging.AWBMsg(nDateErrMsg, "Date", EvroRio.messaging.msgType.stopMessage) : Exit Sub
+            If Not EvroRio.fieldValidation.utlValidDate(f_date.Text, lDate1, lDay, lMonth, lYear, nDateErrMsg) Then EvroRio.messaging.AWBMsg(nDateErrMsg, "Date", EvroRio.messaging.msgType.stopMessage) : Exit Sub
 
             'display sunrise and sunset data
             Call ShowSunRiseSet(f_date.Text)
 
             'find out date of next new moon and full moon between two dates
-            Call IMo.MoonNewFullDates(lJDay, lDate, ldElement, lG)
+            Call IMo.MoonNewFullDates(lYear, lDate, lNewFullType, lTotal)
 
             ' Unbinds the grid before it is reset and bound to this run's lists.
             fgrdNewMoon.DataSource = Nothing
@@ -92,14 +92,14 @@ Partial Public Class frmMoon
             fGrdFullMoon.DataSource = Nothing
             Call BasDataGridUtils.initReadOnlyDataViewGrid(fGrdFullMoon, False)
 
-            For Index = 0 To lG - 1
+            For Index = 0 To lTotal - 1
                 ' Flag 0 marks a new moon date and 1 marks a full moon date. Any other flag value
                 ' is dropped.
-                If ldElement(Index) = 0 Then
+                If lNewFullType(Index) = 0 Then
                     Dim moonNewData As New newAndFullMoonList(lDate(Index))
                     moonNewList.Add(moonNewData)
                 End If
-                If ldElement(Index) = 1 Then
+                If lNewFullType(Index) = 1 Then
                     Dim moonFullData As New newAndFullMoonList(lDate(Index))
                     moonFullList.Add(moonFullData)
                 End If
@@ -133,7 +133,7 @@ Partial Public Class frmMoon
             'Load images
             Call LoadPhaseImages()
 
-            EvroRio.fieldValidation.utlChangeCursor(1)
+            EvroRio.fieldValidation.utlChangeCursor(EvroRio.fieldValidation.cursorType.cursorDefault)
 
         Catch ex As Exception
             EvroRio.messaging.UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name)
@@ -198,21 +198,21 @@ Partial Public Class frmMoon
     Public Sub LoadPhaseImages()
 
         Dim D_nDate As Date
-        Dim D_nFAI As Double
-        Dim D_nIllum As Single
-        Dim D_nFAP As Double
+        Dim D_nAge As Double
+        Dim D_nLunationPct As Single
+        Dim D_nDistance As Double
         Dim I_nMonth As Short
         Dim I_nYear As Short
         Dim I_nIntPhase As Short
         Dim I_I As Byte
-        Dim I_Offset As Short
-        Dim S_nDeclination As Single
-        Dim S_ErrorDoc As String = ""
-        Dim S_nRA As Single
-        Dim SngArc As Double
-        Dim S_Ctr As String = ""
-        Dim S_Info1 As String = ""
-        Dim S_Info2 As String = ""
+        Dim I_MoonMsg As Short
+        Dim S_nSetAz As Single
+        Dim S_SetTimeUT As String = ""
+        Dim S_nRiseAz As Single
+        Dim D_nPhase As Double
+        Dim S_RiseTimeUT As String = ""
+        Dim S_RiseTimeLocal As String = ""
+        Dim S_SetTimeLocal As String = ""
 
         Dim nDateErrMsg As String = ""
         Dim nDay As Short
@@ -232,35 +232,35 @@ Partial Public Class frmMoon
 
                 'Calculate the data for the current day
                 moonCalc.CalcMoonData(nDay, I_nMonth, I_nYear, My.Settings.TimeZone, My.Settings.DayLightSaving, My.Settings.latitude, _
-                                    My.Settings.longitude, 0.0#, SngArc, D_nFAI, D_nFAP, S_Ctr, S_ErrorDoc, S_Info1, S_Info2, S_nRA, S_nDeclination, I_Offset)
+                                    My.Settings.longitude, 0.0#, D_nPhase, D_nAge, D_nDistance, S_RiseTimeUT, S_SetTimeUT, S_RiseTimeLocal, S_SetTimeLocal, S_nRiseAz, S_nSetAz, I_MoonMsg)
 
                 'Calculate for the required day phase icon
-                D_nIllum = D_nFAI / 29.53 * 100.0#
+                D_nLunationPct = D_nAge / 29.53 * 100.0#
 
-                ' Maps SngArc to an icon step. Below 1 gives 0 and below 7.5 gives 7. After that
+                ' Maps D_nPhase to an icon step. Below 1 gives 0 and below 7.5 gives 7. After that
                 ' the bands are 10 wide and round to the nearest multiple of 10, so 12 gives 10,
                 ' 33 gives 30, and 95 or more gives 100.
-                If SngArc < 1 Then
+                If D_nPhase < 1 Then
                     I_nIntPhase = 0
-                ElseIf SngArc < 7.5 Then
+                ElseIf D_nPhase < 7.5 Then
                     I_nIntPhase = 7
-                ElseIf SngArc < 15 Then
+                ElseIf D_nPhase < 15 Then
                     I_nIntPhase = 10
-                ElseIf SngArc < 25 Then
+                ElseIf D_nPhase < 25 Then
                     I_nIntPhase = 20
-                ElseIf SngArc < 35 Then
+                ElseIf D_nPhase < 35 Then
                     I_nIntPhase = 30
-                ElseIf SngArc < 45 Then
+                ElseIf D_nPhase < 45 Then
                     I_nIntPhase = 40
-                ElseIf SngArc < 55 Then
+                ElseIf D_nPhase < 55 Then
                     I_nIntPhase = 50
-                ElseIf SngArc < 65 Then
+                ElseIf D_nPhase < 65 Then
                     I_nIntPhase = 60
-                ElseIf SngArc < 75 Then
+                ElseIf D_nPhase < 75 Then
                     I_nIntPhase = 70
-                ElseIf SngArc < 85 Then
+                ElseIf D_nPhase < 85 Then
                     I_nIntPhase = 80
-                ElseIf SngArc < 95 Then
+                ElseIf D_nPhase < 95 Then
                     I_nIntPhase = 90
                 Else
                     I_nIntPhase = 100
@@ -269,7 +269,7 @@ Partial Public Class frmMoon
                 ' Past the halfway point the icon is mirrored as 200 minus the band, so 30 becomes
                 ' 170, 100 stays 100 and 7 becomes 193. A band of 0 would give 200, which is
                 ' folded back to 0 so both ends share the moon_0 image.
-                If D_nIllum > 50 Then
+                If D_nLunationPct > 50 Then
                     I_nIntPhase = 200 - I_nIntPhase
                     If I_nIntPhase = 200 Then I_nIntPhase = 0
                 End If
