@@ -44,8 +44,8 @@ Public Class frmJupiterMoons
     Private Const gmaxElong As Single = 26.3
     ''' <summary>
     ''' These event codes also serve as indices into WhatsUpDescr and as the cases in DecodeEvent.
-    ''' PlotMonthsData and DrawAnimation test the literal values 1 and 2 directly, so the numbers
-    ''' cannot change on their own.
+    ''' WhatsUpDescr is filled with literal indices in Load, so the numbers cannot change on their
+    ''' own.
     ''' </summary>
     Const NO_EVENT As Short = 0
     Const OCCULTATION_START As Short = 1
@@ -808,7 +808,7 @@ Public Class frmJupiterMoons
 
                 ' The moon's dot is left out only while it is occulted and Hide if in Occultation
                 ' is ticked. Its stalk and label are still drawn.
-                If IoAnim.WhatsUp(mCPAnimate) <> 1 Or (IoAnim.WhatsUp(mCPAnimate) = 1 And Not chkHideIfOcc.Checked) Then
+                If IoAnim.WhatsUp(mCPAnimate) <> OCCULTATION_START Or (IoAnim.WhatsUp(mCPAnimate) = OCCULTATION_START And Not chkHideIfOcc.Checked) Then
                     drg.AWBFillCircle(bmpAnimate, mTwipsX, mTwipsY, 5, IOColour)
                 End If
 
@@ -848,7 +848,7 @@ Public Class frmJupiterMoons
                     mTwipsX = bmpAnimate.Width / 2 - mTwipsX
                 End If
 
-                If EuropaAnim.WhatsUp(mCPAnimate) <> 1 Or (EuropaAnim.WhatsUp(mCPAnimate) = 1 And Not chkHideIfOcc.Checked) Then
+                If EuropaAnim.WhatsUp(mCPAnimate) <> OCCULTATION_START Or (EuropaAnim.WhatsUp(mCPAnimate) = OCCULTATION_START And Not chkHideIfOcc.Checked) Then
                     drg.AWBFillCircle(bmpAnimate, mTwipsX, mTwipsY, 5, EuropaColour)
                 End If
 
@@ -885,7 +885,7 @@ Public Class frmJupiterMoons
                     mTwipsX = bmpAnimate.Width / 2 - mTwipsX
                 End If
 
-                If GanymedeAnim.WhatsUp(mCPAnimate) <> 1 Or (GanymedeAnim.WhatsUp(mCPAnimate) = 1 And Not chkHideIfOcc.Checked) Then
+                If GanymedeAnim.WhatsUp(mCPAnimate) <> OCCULTATION_START Or (GanymedeAnim.WhatsUp(mCPAnimate) = OCCULTATION_START And Not chkHideIfOcc.Checked) Then
                     drg.AWBFillCircle(bmpAnimate, mTwipsX, mTwipsY, 5, GanymedeColour)
                 End If
 
@@ -924,7 +924,7 @@ Public Class frmJupiterMoons
                     mTwipsX = picAnim.Width / 2 - mTwipsX
                 End If
 
-                If CallistoAnim.WhatsUp(mCPAnimate) <> 1 Or (CallistoAnim.WhatsUp(mCPAnimate) = 1 And Not chkHideIfOcc.Checked) Then
+                If CallistoAnim.WhatsUp(mCPAnimate) <> OCCULTATION_START Or (CallistoAnim.WhatsUp(mCPAnimate) = OCCULTATION_START And Not chkHideIfOcc.Checked) Then
                     drg.AWBFillCircle(bmpAnimate, mTwipsX, mTwipsY, 5, CallistoColour)
                 End If
                 drg.AWBDrawLine(bmpAnimate, mTwipsX, mTwipsY, mTwipsX, mTwipsY - 40, CallistoColour)
@@ -1001,7 +1001,7 @@ Public Class frmJupiterMoons
             DrawKey()
 
             ' draw the day boundaries for the month
-            DrawDayBounadries()
+            DrawDayBoundaries()
 
             ' plot positions for month
             CalculateMonthsData()
@@ -1212,7 +1212,7 @@ Public Class frmJupiterMoons
         Try
 
             Dim mDD As Integer  ' day number in month
-            Dim mmm As Integer  ' hour in day
+            Dim mHr As Integer  ' hour in day
             Dim mIOLat As Single, mIOElong As Single
             Dim mIOEvent As Byte
 
@@ -1254,22 +1254,22 @@ Public Class frmJupiterMoons
 
             For mDD = 1 To mLastDayInMonth
 
-                For mmm = 0 To 23
+                For mHr = 0 To 23
                     ' loop for each hour in day
-                    CalcTimePosition(mDD, mIntMM, mIntYY, mmm, 0, mIOElong, mEuropaElong, mGanElong, mCallElong, mIOLat, mEuropaLat, mGanLat, mCallLat, mIOEvent, mEuropaEvent, mGanEvent, mCallEvent)
+                    CalcTimePosition(mDD, mIntMM, mIntYY, mHr, 0, mIOElong, mEuropaElong, mGanElong, mCallElong, mIOLat, mEuropaLat, mGanLat, mCallLat, mIOEvent, mEuropaEvent, mGanEvent, mCallEvent)
 
 
                     ' Every point is taken at minute 0 of each hour.
-                    IoData.Elongation(mDD, mmm) = mIOElong
-                    EuropaData.Elongation(mDD, mmm) = mEuropaElong
-                    GanymedeData.Elongation(mDD, mmm) = mGanElong
-                    CallistoData.Elongation(mDD, mmm) = mCallElong
-                    IoData.WhatsUp(mDD, mmm) = mIOEvent
-                    EuropaData.WhatsUp(mDD, mmm) = mEuropaEvent
-                    GanymedeData.WhatsUp(mDD, mmm) = mGanEvent
-                    CallistoData.WhatsUp(mDD, mmm) = mCallEvent
+                    IoData.Elongation(mDD, mHr) = mIOElong
+                    EuropaData.Elongation(mDD, mHr) = mEuropaElong
+                    GanymedeData.Elongation(mDD, mHr) = mGanElong
+                    CallistoData.Elongation(mDD, mHr) = mCallElong
+                    IoData.WhatsUp(mDD, mHr) = mIOEvent
+                    EuropaData.WhatsUp(mDD, mHr) = mEuropaEvent
+                    GanymedeData.WhatsUp(mDD, mHr) = mGanEvent
+                    CallistoData.WhatsUp(mDD, mHr) = mCallEvent
 
-                Next mmm
+                Next mHr
             Next mDD
 
         Catch ex As Exception
@@ -1515,12 +1515,12 @@ Public Class frmJupiterMoons
     ''' <summary>
     ''' Draws month grid elements
     ''' </summary>
-    Private Sub DrawDayBounadries()
+    Private Sub DrawDayBoundaries()
         Dim mColor As Color
         Dim I As Integer
         Dim j As Integer
-        Dim mEndTime As Date
-        Dim mEndHr As Byte
+        Dim mDate As Date
+        Dim mCurrHr As Byte
         Dim mIntDD As Integer = -1
         Dim mIntMM As Integer = -1
         Dim mIntYY As Integer = -1
@@ -1529,19 +1529,19 @@ Public Class frmJupiterMoons
         Try
 
             'Step 1 get value for date Entry field
-            If Not utlValidDate(TxtDate.Text, mEndTime, mIntDD, mIntMM, mIntYY, mError) Then
+            If Not utlValidDate(TxtDate.Text, mDate, mIntDD, mIntMM, mIntYY, mError) Then
                 AWBMsg(mError, "Date", msgType.errorMsg)
                 Exit Sub
             End If
 
             ' current hour
-            mEndHr = DatePart("h", Now())
+            mCurrHr = DatePart("h", Now())
 
             Dim mHgtMthGridCell As Short = _picGraph(0).Height / 16    ' height for each day
 
             Dim mGridMthCellW As Short = _picGraph(0).Width
 
-            Dim mEndDateNxt As Boolean = True
+            Dim mColourFlip As Boolean = True
 
             Dim mDayHr As Byte = 0
             Dim mEndDay As Short = 15
@@ -1553,10 +1553,10 @@ Public Class frmJupiterMoons
                 For I = 0 To mEndDay
 
                     ' alternate colour to differentiate between days
-                    If mEndDateNxt = True Then
-                        mEndDateNxt = False : mColor = Color.Bisque
+                    If mColourFlip = True Then
+                        mColourFlip = False : mColor = Color.Bisque
                     Else
-                        mEndDateNxt = True : mColor = Color.Beige
+                        mColourFlip = True : mColor = Color.Beige
                     End If
 
                     ' the selected day is shown in white
@@ -1571,7 +1571,7 @@ Public Class frmJupiterMoons
 
                         ' The hour mark sits at hour/23 of the row height. For example, 12h in a
                         ' 25 px row falls about 13 px down.
-                        drg.AWBDrawLine(bmp(j), 0, I * mHgtMthGridCell + (mHgtMthGridCell * (mEndHr / 23)), mGridMthCellW, (I * mHgtMthGridCell) + (mHgtMthGridCell * (mEndHr / 23)), Color.Black)
+                        drg.AWBDrawLine(bmp(j), 0, I * mHgtMthGridCell + (mHgtMthGridCell * (mCurrHr / 23)), mGridMthCellW, (I * mHgtMthGridCell) + (mHgtMthGridCell * (mCurrHr / 23)), Color.Black)
 
                     End If
 
@@ -1804,7 +1804,7 @@ Public Class frmJupiterMoons
                         Else
 
                             ' no line while occulted or eclipsed
-                            If mWhatsUp = 1 Or mWhatsUp = 2 Then
+                            If mWhatsUp = OCCULTATION_START Or mWhatsUp = ECLIPSE_START Then
                                 ' Occulted or eclipsed points only move the current X/Y, which
                                 ' leaves a gap in the track.
                                 drg.AWBCurrentX = CShort(mCurrX)
@@ -1864,7 +1864,7 @@ Public Class frmJupiterMoons
             Dim lastGanymedeEvent As Byte = 0
             Dim lastCallistoEvent As Byte = 0
 
-            Dim JrFirst As Boolean
+            Dim mLoopDone As Boolean
             ' temp variable for adding to data grid
             Dim tSat As JupiterSatsEventList
 
@@ -1896,14 +1896,14 @@ Public Class frmJupiterMoons
             ' otherwise run from the first day of the month
             If Not pShowFullMonth Then
                 J = Pday
-                JrFirst = True
+                mLoopDone = True
             Else
                 J = 1
-                JrFirst = False
+                mLoopDone = False
             End If
 
             ' This steps every minute of the day, which is 1440 position calculations, or one day
-            ' after another when showing the whole month. A single day runs once because JrFirst
+            ' after another when showing the whole month. A single day runs once because mLoopDone
             ' starts True.
             Do
                 HR = 0
@@ -1953,8 +1953,8 @@ Public Class frmJupiterMoons
                 Loop While HR <= 23
                 J = J + 1
                 ' The whole-month pass stops after the month's last day.
-                If J > LastDate Then JrFirst = True
-            Loop While JrFirst = False
+                If J > LastDate Then mLoopDone = True
+            Loop While mLoopDone = False
 
             ' set up grid columns
             Dim tColIndex As Integer
@@ -2057,15 +2057,15 @@ Public Class frmJupiterMoons
         Try
             ' Codes outside 0-4 return an empty string.
             Select Case pEvent
-                Case 0
+                Case NO_EVENT
                     mDescr = ""
-                Case 1
+                Case OCCULTATION_START
                     mDescr = "(Occ)"
-                Case 2
+                Case ECLIPSE_START
                     mDescr = "(Ecl)"
-                Case 3
+                Case TRANSIT_START
                     mDescr = "(Trn)"
-                Case 4
+                Case SHADOW_START
                     mDescr = "(Shadow)"
             End Select
         Catch ex As Exception
@@ -2088,7 +2088,7 @@ Public Class frmJupiterMoons
             Dim tDate As Short
 
             ' 1 per pixel in y direction
-            Dim tMth As Short = gpicGraphMouseY
+            Dim tMouseY As Short = gpicGraphMouseY
 
             ' Only days past the 16th are clamped to the month's end, because the first box always
             ' covers real days.
@@ -2097,10 +2097,10 @@ Public Class frmJupiterMoons
             If Index = 0 Then
                 ' Rows are mPxHt high. For example, Y = 130 with 25 px rows gives row 5, which is
                 ' day 6 in the first box and day 22 in the second.
-                tDate = floor(tMth / mPxHt) + 1
+                tDate = floor(tMouseY / mPxHt) + 1
                 If tDate > 16 Then tDate = 16
             Else
-                tDate = 17 + floor(tMth / mPxHt)
+                tDate = 17 + floor(tMouseY / mPxHt)
                 If tDate > LastDate Then tDate = LastDate
             End If
 

@@ -11,7 +11,7 @@ Partial Public Class frmSaturnMoons
             Dim TempDate As System.DateTime
             Dim D As Integer
             Dim M As Integer
-            Dim HH As Integer
+            Dim Yr As Integer
             Dim whatToText As String = ""
             Dim Hour As Integer
             Dim i As Integer
@@ -23,7 +23,7 @@ Partial Public Class frmSaturnMoons
             PointTwips = gOrbitTwips
 
             'test the date to Animate on
-            If Not utlValidDateRange(gAnimStartDate, MIN_YEAR, MAX_YEAR, TempDate, D, M, HH, whatToText) Then
+            If Not utlValidDateRange(gAnimStartDate, MIN_YEAR, MAX_YEAR, TempDate, D, M, Yr, whatToText) Then
                 AWBMsg(whatToText, "Date", msgType.Info)
                 Exit Sub
             End If
@@ -60,7 +60,7 @@ Partial Public Class frmSaturnMoons
             ' 00:30 on the next day.
             For i = 1 To gCurrAnimatePoint
                 'increase minutes
-                Minute += 15
+                Minute += ANIMATIONSTEP
                 'if minutes reach 60 then roll over to the next hour
                 If Minute >= 60 Then
                     Minute = 0     'reset minutes
@@ -71,7 +71,7 @@ Partial Public Class frmSaturnMoons
                     Hour = 0     'reset hour
                     TempDate = TempDate.AddDays(1) ' increment day
                     'test the date to Animate on
-                    If Not utlValidDate(TempDate, TempDate, D, M, HH, whatToText) Then
+                    If Not utlValidDate(TempDate, TempDate, D, M, Yr, whatToText) Then
                         AWBMsg(whatToText, "Date", msgType.Info)
                         Exit Sub
                     End If
@@ -362,25 +362,25 @@ Partial Public Class frmSaturnMoons
         'draw positions for all moons 
         Try
             Dim TempDate As System.DateTime, whatToText As String = ""
-            Dim toTaskHour As Short
-            Dim D As Short, M As Short, HH As Short
+            Dim forHours As Short
+            Dim D As Short, M As Short, Yr As Short
 
             ' This is checked here as well as in CalcAndDrawPositions so that txtAnimateForHr is
             ' never altered for a bad date.
             If Not utlValidDateRange(TxtDate.Text, MIN_YEAR, MAX_YEAR, _
-                TempDate, HH, M, D, whatToText) Then
+                TempDate, D, M, Yr, whatToText) Then
                 AWBMsg(whatToText, "Date", msgType.Info)
                 TxtDate.Focus()
                 Exit Sub
             End If
             'copy current HrsToGet in local var
-            toTaskHour = txtAnimateForHr.Text
+            forHours = txtAnimateForHr.Text
             'set Animate for hour to zero so it calculates one days data
             txtAnimateForHr.Text = 0
             'sub draw positions one for each planet
             CalcAndDrawPositions()
             'set Animate for hour as user entered it
-            txtAnimateForHr.Text = toTaskHour
+            txtAnimateForHr.Text = forHours
             ' CalcAndDrawPositions catches its own errors, so even when it fails, txtAnimateForHr
             ' is restored above to the user's value, rounded to a whole number by the Short.
             TxtDate.Focus()
@@ -397,11 +397,11 @@ Partial Public Class frmSaturnMoons
         ' this sub plots positions in month grid.calculates and draws a whole month
         Try
             Dim TempDate As System.DateTime, whatToText As String = ""
-            Dim D As Short, M As Short, HH As Short
+            Dim D As Short, M As Short, Yr As Short
 
             'test the date before you start
             If Not utlValidDateRange(TxtDate.Text, MIN_YEAR, MAX_YEAR, _
-                TempDate, HH, M, D, whatToText) Then
+                TempDate, D, M, Yr, whatToText) Then
                 AWBMsg(whatToText, "Date", msgType.Info)
                 TxtDate.Focus()
                 Exit Sub
@@ -409,13 +409,13 @@ Partial Public Class frmSaturnMoons
 
             DrawKey()
 
-            DrawDayBounadries()
+            DrawDayBoundaries()
             'calculate the monthly data
             CalculateMonthsData()
             ' plot the monthly data
             PlotMonthsData()
             'test the date to check if it ran into next month
-            If Not utlValidDateRange(TxtDate.Text, MIN_YEAR, MAX_YEAR, TempDate, HH, M, D, whatToText) Then
+            If Not utlValidDateRange(TxtDate.Text, MIN_YEAR, MAX_YEAR, TempDate, D, M, Yr, whatToText) Then
                 AWBMsg(whatToText, "Date", msgType.Info)
                 Exit Sub
             End If
@@ -443,25 +443,25 @@ Partial Public Class frmSaturnMoons
     Private Sub picGraph_Click(ByVal Index As Integer, ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' this sub works out the day of month from the point clicked on the graph
 
-        Dim D As Short, newDayofMonth As Short
+        Dim D As Short, mouseY As Short
         Dim H As Short
         Dim DaysInMonth As Short
         Try
             'get the signs dimension from the form
             H = _picGraph(Index).Height / 16
-            'get the new day of month selected
-            newDayofMonth = gpicGraphMouseY
+            'get the mouse Y from the last MouseMove
+            mouseY = gpicGraphMouseY
             'get the last day of the selected month 
             DaysInMonth = cal.LastDayinMonth(TxtDate.Text)
             'first grap box it is 1 to 18
             If Index = 0 Then
                 'calculate new day of month from the y point of mouse click
-                D = floor(newDayofMonth / H) + 1
+                D = floor(mouseY / H) + 1
                 Return
             End If
             'second grap box it is 17/18 to end of the month or 
             'second graph box is filled in such a way that it starts from 17/18, which ever end of month is less stop
-            D = 17 + floor(newDayofMonth / H)
+            D = 17 + floor(mouseY / H)
             If D > DaysInMonth Then D = DaysInMonth
 
         Catch ex As Exception
@@ -544,14 +544,14 @@ Partial Public Class frmSaturnMoons
             If txtAnimateStartHr.Text = "" Then txtAnimateStartHr.Text = 0
             If txtAnimateForHr.Text = "" Then txtAnimateForHr.Text = "0"
 
-            Dim toTaskHour As Short
+            Dim forHours As Short
 
             ' Writing 0 and then the value back raises TextChanged on txtAnimateForHr (unless it
             ' is already 0) and leaves the text as a plain whole number, for example 05 becomes 5.
             ' A non-numeric value throws here before the field is touched.
-            toTaskHour = txtAnimateForHr.Text
+            forHours = txtAnimateForHr.Text
             txtAnimateForHr.Text = 0
-            txtAnimateForHr.Text = toTaskHour
+            txtAnimateForHr.Text = forHours
             TxtDate.Focus()
 
         Catch ex As Exception
@@ -574,7 +574,7 @@ Partial Public Class frmSaturnMoons
             'increment current animate pointer
             gCurrAnimatePoint = gCurrAnimatePoint + 1
             ' draw at pointer
-            DrawAnimation(22, gOrbitTwips)
+            DrawAnimation(gmaxElong, gOrbitTwips)
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name)
         End Try

@@ -175,8 +175,8 @@ Partial Public Class frmSaturnMoons
                 ' return to their idle state.
                 If gCurrAnimatePoint < gAnimatePoints Then
                     gCurrAnimatePoint = gCurrAnimatePoint + 1
-                    ' 22 is the same orbit scale used when gOrbitTwips was set.
-                    DrawAnimation(22, gOrbitTwips)
+                    ' gmaxElong is the same orbit scale used when gOrbitTwips was set.
+                    DrawAnimation(gmaxElong, gOrbitTwips)
                 Else
                     cmdPauseStepAnimation.Text = "Pa&use"
                     cmdStartStopAnimation.Text = "&Start"
@@ -254,12 +254,12 @@ Partial Public Class frmSaturnMoons
         Dim X As Integer
         Dim d1 As DateTime
         Dim d2 As DateTime
-        Dim AnimateYear As Integer
-        Dim AnimateMonth As Integer
         Dim AnimateDay As Integer
+        Dim AnimateMonth As Integer
+        Dim AnimateYear As Integer
         Dim errorMsg As String = ""
         Dim Hour As Integer
-        Dim MinuteOfDay As Integer
+        Dim MinutePastHour As Integer
         Dim sm As New EvroRio.saturn
         Dim saturn1 As SaturnData
         Dim ok As Boolean
@@ -284,7 +284,7 @@ Partial Public Class frmSaturnMoons
 
                 ' The cursor changes here while positions are computed and is set back after the
                 ' loop.
-                utlChangeCursor(0)
+                utlChangeCursor(cursorType.cursorHourGlass)
 
                 'determine number of points to plot
                 gAnimatePoints = CDbl(txtAnimateForHr.Text) * 4
@@ -322,8 +322,8 @@ Partial Public Class frmSaturnMoons
 
                 ' The date is checked against MIN_YEAR to MAX_YEAR before any positions are
                 ' computed. On failure nothing is calculated.
-                If Not utlValidDateRange(TxtDate.Text, MIN_YEAR, MAX_YEAR, d2, AnimateYear, AnimateMonth, AnimateDay, errorMsg) Then
-                    utlChangeCursor(1)
+                If Not utlValidDateRange(TxtDate.Text, MIN_YEAR, MAX_YEAR, d2, AnimateDay, AnimateMonth, AnimateYear, errorMsg) Then
+                    utlChangeCursor(cursorType.cursorDefault)
                     cmdStartStopAnimation.Text = "&Start"
                     cmdPauseStepAnimation.Enabled = False
                     txtAnimateStartHr.Enabled = True
@@ -338,10 +338,10 @@ Partial Public Class frmSaturnMoons
                 Hour = txtAnimateStartHr.Text
                 gAnimStartDate = d2
                 gAnimStartHour = Hour
-                MinuteOfDay = 0
+                MinutePastHour = 0
 
                 For X = 0 To gAnimatePoints
-                    sm.calcSaturnData(AnimateYear, AnimateMonth, AnimateDay, Hour, MinuteOfDay,
+                    sm.calcSaturnData(AnimateDay, AnimateMonth, AnimateYear, Hour, MinutePastHour,
                                        MimasU0.Value, EncU0.Value, TethysU0.Value, DioneU0.Value, RheaU0.Value,
                                        txtTitanU0.Value, HyperionU0.Value, IapetusU0.Value)
                     saturn1 = sm.calculatedData
@@ -376,10 +376,10 @@ Partial Public Class frmSaturnMoons
 
                     ' Steps are 15 minutes past the hour. Starting at hour 22, the eighth step
                     ' brings Hour to 24, which rolls the date below.
-                    MinuteOfDay += 15
-                    'inc hour if >= 60 minutes. this is minutes past the hour
-                    If MinuteOfDay >= 60 Then
-                        MinuteOfDay = 0
+                    MinutePastHour += ANIMATIONSTEP
+                    'inc hour if >= 60 minutes
+                    If MinutePastHour >= 60 Then
+                        MinutePastHour = 0
                         Hour = Hour + 1
                     End If
 
@@ -388,10 +388,10 @@ Partial Public Class frmSaturnMoons
                         Hour = 0
                         d1 = d1.AddDays(1)
 
-                        ok = utlValidDate(d1, d2, AnimateYear, AnimateMonth, AnimateDay, errorMsg)
+                        ok = utlValidDate(d1, d2, AnimateDay, AnimateMonth, AnimateYear, errorMsg)
 
                         If Not ok Then
-                            utlChangeCursor(1)
+                            utlChangeCursor(cursorType.cursorDefault)
                             cmdStartStopAnimation.Text = "&Start"
                             cmdPauseStepAnimation.Enabled = False
                             txtAnimateStartHr.Enabled = True
@@ -403,10 +403,10 @@ Partial Public Class frmSaturnMoons
 
                 Next X
 
-                'set scale to 22 World Diameter Units (diameter of saturn, radius of orbit)
-                gOrbitTwips = CDbl(picAnim.Width / 2) / 22
+                'set scale to gmaxElong (22) World Diameter Units (diameter of saturn, radius of orbit)
+                gOrbitTwips = CDbl(picAnim.Width / 2) / gmaxElong
 
-                utlChangeCursor(1)
+                utlChangeCursor(cursorType.cursorDefault)
 
                 ' Timer.Interval is in milliseconds, so a larger slider value gives a slower
                 ' animation.

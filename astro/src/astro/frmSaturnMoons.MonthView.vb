@@ -45,12 +45,12 @@ Partial Public Class frmSaturnMoons
     ''' </summary>
     Private Sub CalculateMonthsData()
 
-        Dim theCal As EvroRio.saturn = New saturn()
+        Dim saturnCalc As EvroRio.saturn = New saturn()
         Dim errStr As String = ""
 
         Try
 
-            utlChangeCursor(0)
+            utlChangeCursor(cursorType.cursorHourGlass)
 
             Dim testDateD As Date                               'utl validation requires any date object - even though we want just a month/year 
             Dim newDay As Short
@@ -71,11 +71,11 @@ Partial Public Class frmSaturnMoons
 
             ' This call only feeds the ring tilt display, since daysValue is still 0 here; its
             ' moon positions are replaced by the hourly loop.
-            theCal.calcSaturnData(daysValue, newMonthNo, newYear, _
+            saturnCalc.calcSaturnData(daysValue, newMonthNo, newYear, _
           0, 0, MimasU0.Value, EncU0.Value, TethysU0.Value, DioneU0.Value, _
           RheaU0.Value, txtTitanU0.Value, HyperionU0.Value, IapetusU0.Value)
 
-            With theCal.calculatedData
+            With saturnCalc.calculatedData
                 txtRingInclination.Text = .ringInclination.ToString("#.0")
                 txtRingInclination2.Text = .ringInclination.ToString("#.0")
             End With
@@ -86,12 +86,12 @@ Partial Public Class frmSaturnMoons
 
                 For J = 0 To 23
                     daysValue = I : hoursValue = J : minutesValue = 0
-                    theCal.calcSaturnData(daysValue, newMonthNo, newYear, _
+                    saturnCalc.calcSaturnData(daysValue, newMonthNo, newYear, _
                                           hoursValue, minutesValue, MimasU0.Value, EncU0.Value, _
                                           TethysU0.Value, DioneU0.Value, RheaU0.Value, txtTitanU0.Value, _
                                           HyperionU0.Value, IapetusU0.Value)
 
-                    With theCal.calculatedData
+                    With saturnCalc.calculatedData
                         ' satdata 0-7 runs Mimas to Iapetus; PlotMonthsData's moonsLoop 1-8 relies
                         ' on this same order.
                         MimasData.X(I, J) = .satdata(0).X
@@ -130,7 +130,7 @@ Partial Public Class frmSaturnMoons
             UtlErr(ex.Message, MethodBase.GetCurrentMethod.Name)
 
         Finally
-            utlChangeCursor(1)
+            utlChangeCursor(cursorType.cursorDefault)
         End Try
 
     End Sub
@@ -141,15 +141,15 @@ Partial Public Class frmSaturnMoons
     ''' on today's row, and adds the Saturn band and East/West labels. The moon traces are drawn on
     ''' top of these bitmaps afterwards.
     ''' </summary>
-    Private Sub DrawDayBounadries()
+    Private Sub DrawDayBoundaries()
 
         Dim useCol As Color                             'a colout
 
         Try
 
             Dim dateD As Date
-            ' Receives the day of the month from validation and is used as the selected row.
-            Dim newRow As Byte                          'start day = 1
+            ' Receives the day of the month from validation.
+            Dim selectedDay As Byte                     'start day = 1
 
             Dim newMonthNo As Short, newYear As Short
             Dim testDate As Date                        'utlvalidation requires a date object - even though we won't need time
@@ -159,7 +159,7 @@ Partial Public Class frmSaturnMoons
             Dim lastRow As Short
 
             'validate date
-            If Not (utlValidDateRange(TxtDate.Text, MIN_YEAR, MAX_YEAR, testDate, newRow, newMonthNo, newYear, errStr)) Then
+            If Not (utlValidDateRange(TxtDate.Text, MIN_YEAR, MAX_YEAR, testDate, selectedDay, newMonthNo, newYear, errStr)) Then
                 AWBMsg(errStr, "Date", msgType.Warning)
                 Exit Sub
             End If
@@ -180,7 +180,7 @@ Partial Public Class frmSaturnMoons
             ' The first chart holds 16 rows (days 1-16) and the second 15 (days 17-31). All 31
             ' rows are drawn even in shorter months.
             lastRow = 15
-            For monthloop = 0 To 1
+            For chartIndex = 0 To 1
 
                 For row = 0 To lastRow
 
@@ -195,59 +195,59 @@ Partial Public Class frmSaturnMoons
                     'obviously the date row will be darker
                     dayNumber += 1
                     ' The selected day overrides the alternating colour.
-                    If dayNumber = newRow Then useCol = Color.White
+                    If dayNumber = selectedDay Then useCol = Color.White
 
                     'Draw Day Line
-                    drg.AWBFillRectangle(bmp(monthloop), 0, row * newHeight, newWidth, newHeight, useCol)
+                    drg.AWBFillRectangle(bmp(chartIndex), 0, row * newHeight, newWidth, newHeight, useCol)
 
                     'if on today's date and month worth highlighting current time
-                    If (TxtDate.Text = utlGetTodayShortDate()) And (newRow = dayNumber) Then
+                    If (TxtDate.Text = utlGetTodayShortDate()) And (selectedDay = dayNumber) Then
                         ' hour / 23 puts hour 0 at the top of the row and hour 23 at its bottom.
                         ' With a 30 px row, hour 12 sits about 15.7 px down.
-                        drg.AWBDrawLine(bmp(monthloop), 0, row * newHeight + newHeight * (hour / 23), newWidth, row * newHeight + newHeight * (hour / 23), Color.Black, 1, DashStyle.Solid)
+                        drg.AWBDrawLine(bmp(chartIndex), 0, row * newHeight + newHeight * (hour / 23), newWidth, row * newHeight + newHeight * (hour / 23), Color.Black, 1, DashStyle.Solid)
                     End If
 
                     'Day Number
-                    drg.AWBPrintText(bmp(monthloop), dayNumber.ToString, 0, row * newHeight + 4, Color.Black, Nothing)
+                    drg.AWBPrintText(bmp(chartIndex), dayNumber.ToString, 0, row * newHeight + 4, Color.Black, Nothing)
 
                 Next row
 
                 lastRow = 14
-            Next monthloop
+            Next chartIndex
 
             'this is the selected row - use BLOCK as it seems to highlight the day better
             'than just a line
 
             'find out which month
 
-            If newRow <= 16 Then
+            If selectedDay <= 16 Then
                 'top picture box
-                drg.AWBEmptyRectangle(bmp(0), 0, (newRow - 1) * newHeight, newWidth, newHeight, Color.Black, 1)
+                drg.AWBEmptyRectangle(bmp(0), 0, (selectedDay - 1) * newHeight, newWidth, newHeight, Color.Black, 1)
             Else
                 'bottom picture box
-                drg.AWBEmptyRectangle(bmp(1), 0, (newRow - 17) * newHeight, newWidth, newHeight, Color.Black, 1)
+                drg.AWBEmptyRectangle(bmp(1), 0, (selectedDay - 17) * newHeight, newWidth, newHeight, Color.Black, 1)
             End If
 
-            'Draw Saturn in centre - width 8
-            drg.AWBFillRectangle(bmp(0), CInt(Round(newWidth / 2 - 4)), 0, 8, _picGraph(0).Height(), SaturnColour)
-            ' An 8 px band centred on the chart: half the width minus 4.
-            drg.AWBFillRectangle(bmp(1), CInt(Round(newWidth / 2 - 4)), 0, 8, _picGraph(1).Height(), SaturnColour)
+            'Draw Saturn in centre - width SaturnWIDTH
+            drg.AWBFillRectangle(bmp(0), CInt(Round(newWidth / 2 - SaturnWIDTH / 2)), 0, SaturnWIDTH, _picGraph(0).Height(), SaturnColour)
+            ' A SaturnWIDTH (8 px) band centred on the chart: half the width minus half the band.
+            drg.AWBFillRectangle(bmp(1), CInt(Round(newWidth / 2 - SaturnWIDTH / 2)), 0, SaturnWIDTH, _picGraph(1).Height(), SaturnColour)
 
-            For monthLoop = 0 To 1
+            For chartIndex = 0 To 1
                 ' View 0 puts East on the left; any other view mirrors it.
                 If CmbView.SelectedIndex = 0 Then
-                    drg.AWBPrintText(bmp(monthLoop), "East", 25, 5, Color.Black, Nothing)
+                    drg.AWBPrintText(bmp(chartIndex), "East", 25, 5, Color.Black, Nothing)
                 Else
-                    drg.AWBPrintText(bmp(monthLoop), "West", 25, 5, Color.Black, Nothing)
+                    drg.AWBPrintText(bmp(chartIndex), "West", 25, 5, Color.Black, Nothing)
                 End If
 
                 If CmbView.SelectedIndex = 0 Then
-                    drg.AWBPrintText(bmp(monthLoop), "West", _picGraph(0).Width - 65, 5, Color.Black, Nothing)
+                    drg.AWBPrintText(bmp(chartIndex), "West", _picGraph(0).Width - 65, 5, Color.Black, Nothing)
                 Else
-                    drg.AWBPrintText(bmp(monthLoop), "East", _picGraph(0).Width - 65, 5, Color.Black, Nothing)
+                    drg.AWBPrintText(bmp(chartIndex), "East", _picGraph(0).Width - 65, 5, Color.Black, Nothing)
                 End If
 
-            Next monthLoop
+            Next chartIndex
 
             _picGraph(0).Image = bmp(0)
             _picGraph(1).Image = bmp(1)
@@ -336,7 +336,7 @@ Partial Public Class frmSaturnMoons
 
         Try
 
-            utlChangeCursor(0)
+            utlChangeCursor(cursorType.cursorHourGlass)
 
             Dim screenXwidth As Single
 
@@ -394,7 +394,7 @@ Partial Public Class frmSaturnMoons
                              (moonsLoop = 8 And chkShowIapetus.Checked)
                 If satPlotted Then
                     ' Reset per moon so each trace starts on the first chart.
-                    Dim satellite As Short = 0
+                    Dim chartIndex As Short = 0
 
                     'which colour
                     Select Case moonsLoop
@@ -420,12 +420,12 @@ Partial Public Class frmSaturnMoons
                         For HourLoop = 0 To 23
 
                             ' Day indexes 16 and later (day 17 onward) go to the second chart,
-                            ' which matches the 16 rows drawn on the first chart; satellite never
+                            ' which matches the 16 rows drawn on the first chart; chartIndex never
                             ' goes back to 0 for this moon.
-                            If DayLoop > 15 Then satellite = 1                          'use bottom picture box -- second image - for second half of month
+                            If DayLoop > 15 Then chartIndex = 1                         'use bottom picture box -- second image - for second half of month
 
                             'Work out screenYpos -- take to day start position and add fraction of day               
-                            If satellite = 0 Then
+                            If chartIndex = 0 Then
                                 screenYpos = CShort(rowHeight * DayLoop + HourLoop * hourHeight)                'take day position and add fraction of current day
                             Else
                                 ' Subtracting 16 restarts the second chart at its top row.
@@ -455,7 +455,7 @@ Partial Public Class frmSaturnMoons
                             End Select
 
                             ' A non-zero view mirrors east and west, matching the swapped labels
-                            ' in DrawDayBounadries.
+                            ' in DrawDayBoundaries.
                             If CmbView.SelectedIndex <> 0 Then
                                 If screenXpos < 0 Then
                                     screenXpos = Abs(screenXpos)
@@ -468,9 +468,9 @@ Partial Public Class frmSaturnMoons
                             ' positive X is east, matching the East label on the left. With a 600
                             ' px chart, 50 becomes 250 and -50 becomes 350.
                             If screenXpos < 0 Then
-                                screenXpos = CShort((_picGraph(satellite).Width() / 2) + Abs(screenXpos))
+                                screenXpos = CShort((_picGraph(chartIndex).Width() / 2) + Abs(screenXpos))
                             Else
-                                screenXpos = CShort((_picGraph(satellite).Width() / 2) - screenXpos)
+                                screenXpos = CShort((_picGraph(chartIndex).Width() / 2) - screenXpos)
                             End If
 
                             ' At the first hour of each chart the point only sets AWBCurrentX/Y,
@@ -480,7 +480,7 @@ Partial Public Class frmSaturnMoons
                                 drg.AWBCurrentX = screenXpos
                                 drg.AWBCurrentY = screenYpos
                             Else
-                                drg.AWBDrawLineTo(bmp(satellite), screenXpos, screenYpos, colorRGBx, 1, DashStyle.Solid)
+                                drg.AWBDrawLineTo(bmp(chartIndex), screenXpos, screenYpos, colorRGBx, 1, DashStyle.Solid)
                             End If
 
                         Next HourLoop
@@ -497,7 +497,7 @@ Partial Public Class frmSaturnMoons
             UtlErr(ex.Message, MethodBase.GetCurrentMethod.Name)
 
         Finally
-            utlChangeCursor(1)
+            utlChangeCursor(cursorType.cursorDefault)
         End Try
 
 
