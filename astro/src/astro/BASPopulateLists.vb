@@ -175,7 +175,7 @@ Module BASPopulateLists
         Dim msg As String = ""
         Dim dt As DateTime
         Dim iHr As Integer, iMin As Integer, dRA As Single, dDEC As Single
-        Dim dCoAlt As Single, dCoAz As Single, dCoHa As Single, dLatR As Single
+        Dim dGST As Single, dLST As Single, dUT As Single, dLatR As Single
         Dim dYear As Integer
         Dim iDay As Integer, iMonth As Integer
         Dim alt As Single, az As Single
@@ -219,7 +219,7 @@ Module BASPopulateLists
             For x As Integer = 1 To 8
                 ' Only alt decides whether the object is listed; the other outputs are overwritten
                 ' on each call.
-                Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dCoHa, dCoAlt, dCoAz, EvroRio.globalVars.planetData.Ra(x), EvroRio.globalVars.planetData.Dec(x), alt, az)
+                Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dUT, dGST, dLST, EvroRio.globalVars.planetData.Ra(x), EvroRio.globalVars.planetData.Dec(x), alt, az)
                 ' The test is strictly greater than, so an object standing exactly at the minimum
                 ' altitude is left out. Every section below uses the same rule.
                 If alt > pMinAltitude Then
@@ -240,7 +240,7 @@ Module BASPopulateLists
             For Each dr As DataRow In myDT.Rows
                 Call calc.HMStoDecimal(dr.Item("ra_hrs"), 0, dr.Item("ra_mins") * 60, dRA)
                 Call calc.HMStoDecimal(dr.Item("dec_degs"), dr.Item("dec_mins"), 0, dDEC)
-                Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dCoHa, dCoAlt, dCoAz, dRA, dDEC, alt, az)
+                Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dUT, dGST, dLST, dRA, dDEC, alt, az)
                 If alt > pMinAltitude Then
                     sNotes = ""
                     ' Comments come first, joined to the notes by " - ", e.g. "Bright" and "Easy
@@ -264,7 +264,7 @@ Module BASPopulateLists
             For Each dr As DataRow In myDT.Rows
                 Call calc.HMStoDecimal(dr.Item("ra_hrs"), 0, dr.Item("ra_mins") * 60, dRA)
                 Call calc.HMStoDecimal(dr.Item("dec_degs"), dr.Item("dec_mins"), 0, dDEC)
-                Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dCoHa, dCoAlt, dCoAz, dRA, dDEC, alt, az)
+                Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dUT, dGST, dLST, dRA, dDEC, alt, az)
                 If alt > pMinAltitude Then
                     sNotes = ""
                     If dr.Item("comments") = "" Then
@@ -287,7 +287,7 @@ Module BASPopulateLists
                 Dim decSign As Integer = If(dr.Item("dec_sign") = "-", -1, 1)
                 Call calc.HMStoDecimal(dr.Item("ra_hours"), dr.Item("ra_mins"), 0, dRA)
                 Call calc.HMStoDecimal(decSign * dr.Item("dec_degrees"), decSign * dr.Item("dec_mins"), 0, dDEC)
-                Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dCoHa, dCoAlt, dCoAz, dRA, dDEC, alt, az)
+                Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dUT, dGST, dLST, dRA, dDEC, alt, az)
                 If alt > pMinAltitude Then
                     Obj = New ConstObjectList("Best", dr.Item("nbr"), dr.Item("type"), dr.Item("primary_mag"), dr.Item("ra_hours"), dr.Item("ra_mins"), decSign * dr.Item("dec_degrees"), decSign * dr.Item("dec_mins"), dr.Item("Description"))
                     GetAllVisibleObjects.Add(Obj)
@@ -302,7 +302,7 @@ Module BASPopulateLists
             For Each dr As DataRow In myDT.Rows
                 Call calc.HMStoDecimal(dr.Item("ra_hrs"), 0, dr.Item("ra_mins") * 60, dRA)
                 Call calc.HMStoDecimal(dr.Item("dec_degs"), dr.Item("dec_mins"), 0, dDEC)
-                Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dCoHa, dCoAlt, dCoAz, dRA, dDEC, alt, az)
+                Call coord.RADecToAltaz(My.Settings.DayLightSaving, My.Settings.TimeZone, My.Settings.longitude, dLatR, iDay, iMonth, dYear, pdTime, dUT, dGST, dLST, dRA, dDEC, alt, az)
                 If alt > pMinAltitude Then
                     sNotes = ""
                     ' Both are cleared for each row so a row never keeps the decoded text of the

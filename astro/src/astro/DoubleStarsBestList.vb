@@ -177,15 +177,11 @@ Public Class DoubleStarsBestList
         mag2 = pmag2
         separation = pseparation
         notes = pnotes
-        Dim sdecdegs As String
-        Dim sdecmins As String
         'format ra/dec strings
         raStr = Format(praHrs, "00") & ":" & Format(praMins, "00")
         ' Minutes are whole numbers here, so the "00" format only pads, e.g. 7 becomes "07".
         ' Seconds are passed as 0 to the decimal conversions.
-        sdecdegs = Format(pdecDegs, "00")
-        sdecmins = Format(pdecMins, "00")
-        decStr = sdecdegs & ":" & sdecmins
+        decStr = Format(pdecDegs, "00") & ":" & Format(pdecMins, "00")
         HMStoDecimal(praHrs, praMins, 0, ra)
         ' dec is converted from the unsigned degrees and minutes, and the sign is applied
         ' afterwards from decSign, so decDegs must carry the magnitude only.

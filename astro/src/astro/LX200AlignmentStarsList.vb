@@ -172,8 +172,6 @@ Public Class LX200AlignmentStarsList
         dblYN = pdblYN
         ' Below, raMins is a Single and the "00" format rounds it to whole minutes in raStr, e.g.
         ' 5 h 34.6 min shows as "05:35", while the unrounded value goes to HMStoDecimal.
-        Dim sdecdegs As String
-        Dim sdecmins As String
         'compute/format the RA/Dec strings
         Dim sraHrs As Integer = praHrs
         Dim sraMins As String = Format(praMins, "00")
@@ -182,9 +180,7 @@ Public Class LX200AlignmentStarsList
             sraMins = "00"
         End If
         raStr = Format(sraHrs, "00") & ":" & sraMins
-        sdecdegs = Format(pdecDegs, "00")
-        sdecmins = Format(pdecMins, "00")
-        decStr = sdecdegs & ":" & sdecmins
+        decStr = Format(pdecDegs, "00") & ":" & Format(pdecMins, "00")
         'compute the RA and dec in decimals
         HMStoDecimal(praHrs, 0, praMins * 60, ra)
         ' Seconds are passed as 0 here. Declination is converted unsigned and the

@@ -154,12 +154,12 @@ Public Class PPMList
         starClass = pclass
         starName = pStarName
         'convert
-        Dim raDeg As Double = ra / 15
+        Dim raHours As Double = ra / 15
         ' ra is taken as degrees, and dividing by 15 gives hours, e.g. 83.8 becomes 5.587. secs
         ' only receives the seconds from both conversions and is then dropped, so raStr and decStr
         ' show minutes at most.
         Dim secs As Double
-        decimalToHMS(raDeg, raHrs, raMins, secs)
+        decimalToHMS(raHours, raHrs, raMins, secs)
         decimalToHMS(dec, decDegs, decMins, secs)
         ' raMins is a Single, and "00" rounds it to whole minutes in the text.
         raStr = Format(raHrs, "00") & ":" & Format(raMins, "00")

@@ -170,13 +170,13 @@ Module SQLRoutines
                     Return False
             End Select
             Dim raHrs As Integer
-            Dim raMds As Integer
-            Dim raScs As Single
+            Dim raMins As Integer
+            Dim raSecs As Single
             Dim decDegs As Integer
             Dim decMins As Integer
             Dim decSecs As Single
             Dim decSign As String = ""
-            calculatiions.decimalToHMS(pRA, raHrs, raMds, raScs)
+            calculatiions.decimalToHMS(pRA, raHrs, raMins, raSecs)
             calculatiions.decimalToHMS(pDec, decDegs, decMins, decSecs)
             ' The sign is taken from pDec rather than from decDegs, because a declination between
             ' 0 and -1 has 0 whole degrees, which cannot carry a sign. Degrees are then stored
@@ -208,7 +208,7 @@ Module SQLRoutines
             intSeqNo = intSeqNo
             ' Run the INSERT method which accepts the arguments below
             ta.Insert(fieldValidation.utlGetTodayShortDate, intSeqNo, pstrType, pNbrOrName,
-                      pConst, raHrs, raMds, raScs, decSign, decDegs, decMins, decSecs,
+                      pConst, raHrs, raMins, raSecs, decSign, decDegs, decMins, decSecs,
                       pMag, 0, pDesc, "", pintNextSeq)
             insertAgenda = True
 
@@ -632,10 +632,8 @@ Module SQLRoutines
     ''' </summary>
     Public Function getImage(ByVal pCode As String,
                              ByVal pType As String) As Byte()
-        Dim pbyteImage As Byte()
         Dim client As New DataSetCTableAdapters.imagesTableAdapter
-        pbyteImage = client.getImageForCodeAndType(pCode, pType)
-        getImage = pbyteImage
+        getImage = client.getImageForCodeAndType(pCode, pType)
     End Function
 
     ''' <summary>

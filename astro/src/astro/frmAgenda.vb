@@ -19,7 +19,7 @@ Public Class frmAgenda
         Try
             ' An empty date skips validation, and PopulateGrid("") then lists every date.
             If f_date.Text <> "" Then
-                If utlValidDate(f_date.Text, ldTestDate, lYear, lMonth, lDay, lsMessage) = False Then
+                If utlValidDate(f_date.Text, ldTestDate, lDay, lMonth, lYear, lsMessage) = False Then
                     AWBMsg(lsMessage, "Date", msgType.msgError)
                     Exit Sub
                 End If

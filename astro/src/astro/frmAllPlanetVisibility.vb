@@ -44,7 +44,7 @@ Public Class frmAllPlanetVisibility
 
     Private Sub CmdAnimate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdAnimate.Click
 
-        Dim pDateTime As DateTime, hour As Short, minute As Short, second As Short, day As Short, month As Short, year As Short
+        Dim pDateTime As DateTime, day As Short, month As Short, year As Short
         Dim errText As String
         Dim ret As Boolean
 
@@ -52,7 +52,7 @@ Public Class frmAllPlanetVisibility
             errText = ""
             ' Animation only starts or stops when the current date is valid. An invalid date
             ' leaves the timer as it was.
-            ret = fieldValidation.utlValidDate(f_date.Text, pDateTime, hour, minute, second, errText)
+            ret = fieldValidation.utlValidDate(f_date.Text, pDateTime, day, month, year, errText)
             If Not ret Then
                 AWBMsg(errText, "Date", msgType.Warning)
                 f_date.Focus()
@@ -149,7 +149,7 @@ Public Class frmAllPlanetVisibility
         Dim idx As Integer
         Dim hour As Integer, minute As Integer, second As Double
         Dim decSign As String
-        Dim pDateTime As DateTime, minutes As Integer, day As Integer, month As Integer, year As Integer
+        Dim pDateTime As DateTime, day As Integer, month As Integer, year As Integer
         Dim errText As String = "", retText As String = ""
         Dim ret As Boolean
         Dim planetCount As Integer
@@ -157,7 +157,7 @@ Public Class frmAllPlanetVisibility
         Try
             ' Leaves before ShowSunRiseSet and drawing when the date is invalid, so srs is never
             ' read for a bad date.
-            ret = fieldValidation.utlValidDate(f_date.Text, pDateTime, minutes, day, month, retText)
+            ret = fieldValidation.utlValidDate(f_date.Text, pDateTime, day, month, year, retText)
             If Not ret Then
                 AWBMsg(retText, "Date", msgType.Warning)
                 Exit Sub
@@ -305,13 +305,13 @@ Public Class frmAllPlanetVisibility
 
     Private Sub ShowSunRiseSet(ByVal pDate As String)
         Dim hour As Integer, minute As Integer, second As Double
-        Dim pDateTime As DateTime, minutes As Short, day As Short, month As Short, year As Short
+        Dim pDateTime As DateTime, day As Short, month As Short, year As Short
         Dim errText As String = "", retMsg As String = ""
         Dim ret As Boolean
 
         Try
             ' Sun times are not computed for an invalid date, and srs keeps its previous value.
-            ret = fieldValidation.utlValidDate(pDate, pDateTime, minutes, day, month, retMsg)
+            ret = fieldValidation.utlValidDate(pDate, pDateTime, day, month, year, retMsg)
             If Not ret Then
                 AWBMsg(retMsg, "Date", msgType.Warning)
                 Exit Sub

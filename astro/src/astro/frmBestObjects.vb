@@ -596,14 +596,14 @@ Public Class frmBestObjects
             End If
 
             'Change mouse cursor to indicate busy and perform the renumbering
-            utlChangeCursor(0)
+            utlChangeCursor(cursorType.cursorHourGlass)
             ' Numbers are reassigned in steps of 10, which leaves gaps for later inserts.
             SQLRoutines.renumberBestObjects(10)
 
             'Repopulate the grid to reflect the changes then change back the cursor
             PopulateGrid(txtFindConstCode.Text)
             ' The cursor is restored only after the grid has been refreshed.
-            utlChangeCursor(1)
+            utlChangeCursor(cursorType.cursorDefault)
 
         Catch ex As Exception
             UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod.Name)
@@ -1510,16 +1510,16 @@ Public Class frmBestObjects
         Dim d_ra As Double
         Dim d_dec As Double
         Dim currentDate As Date
-        Dim Str As String = ""
-        Dim i As Short
-        Dim j As Short
-        Dim k As Short
+        Dim strErrMsg As String = ""
+        Dim lDay As Short
+        Dim lMon As Short
+        Dim lYr As Short
         Dim objectNo As Integer
 
         Try
             'translate the date set from a string to a date
-            If Not (utlValidDate(CObj(f_date.Text), currentDate, i, j, k, Str)) Then
-                AWBMsg(Str, "Date", msgType.errMsg)
+            If Not (utlValidDate(f_date.Text, currentDate, lDay, lMon, lYr, strErrMsg)) Then
+                AWBMsg(strErrMsg, "Date", msgType.errMsg)
                 f_date.Focus()
                 Exit Sub
             End If

@@ -635,12 +635,12 @@ Public Class FrmChartStereoGraphicView
                     basSQLGetAllTableData.GetAllBestObjects()
                 End If
             End If
-            fieldValidation.utlChangeCursor(0)
+            fieldValidation.utlChangeCursor(cursorType.cursorHourGlass)
             basSQLGetAllTableData.GetAllStarsToMagLimit(CByte(Math.Max(0, Convert.ToInt32(starsToMag.Text))))
 
             DrawAll()
 
-            fieldValidation.utlChangeCursor(1)
+            fieldValidation.utlChangeCursor(cursorType.cursorDefault)
 
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name)
@@ -679,7 +679,7 @@ Public Class FrmChartStereoGraphicView
     ''' </summary>
     Private Sub DoScroll(ByVal Index As Short, ByVal lAmnt As Short)
         Try
-            fieldValidation.utlChangeCursor(0)
+            fieldValidation.utlChangeCursor(cursorType.cursorHourGlass)
 
             Select Case Index
                 Case 0
@@ -712,7 +712,7 @@ Public Class FrmChartStereoGraphicView
             End Select
 
             DrawAll()
-            fieldValidation.utlChangeCursor(1)
+            fieldValidation.utlChangeCursor(cursorType.cursorDefault)
 
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name)
@@ -748,7 +748,7 @@ Public Class FrmChartStereoGraphicView
                     CmdChartScroll_Click(0, sender, e) 'scroll up
                     CmdZoom_Click(1, sender, e) 'then zoom out further
                 End If
-                fieldValidation.utlChangeCursor(1)
+                fieldValidation.utlChangeCursor(cursorType.cursorDefault)
                 Exit Sub
             End If
             'sin(90) is the top of the chart
@@ -766,11 +766,11 @@ Public Class FrmChartStereoGraphicView
                     CmdChartScroll_Click(1, sender, e) 'scroll down
                     CmdZoom_Click(1, sender, e) 'then zoom out further
                 End If
-                fieldValidation.utlChangeCursor(1)
+                fieldValidation.utlChangeCursor(cursorType.cursorDefault)
                 Exit Sub
             End If
 
-            fieldValidation.utlChangeCursor(0)
+            fieldValidation.utlChangeCursor(cursorType.cursorHourGlass)
 
             Select Case Index
                 Case 0 'Zoom in
@@ -810,7 +810,7 @@ Public Class FrmChartStereoGraphicView
                 End Select
             End If
 
-            fieldValidation.utlChangeCursor(1)
+            fieldValidation.utlChangeCursor(cursorType.cursorDefault)
 
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name)
@@ -836,7 +836,7 @@ Public Class FrmChartStereoGraphicView
             ' meanwhile are ignored.
             Me.gLoading = True
             RefreshAllOptions()
-            fieldValidation.utlChangeCursor(0)
+            fieldValidation.utlChangeCursor(cursorType.cursorHourGlass)
             If My.Settings.OptMaximizeStarCharts = "N" Then
                 frmMDI.utlCenterForm(Me, True)
             End If
@@ -847,7 +847,7 @@ Public Class FrmChartStereoGraphicView
             bmp = New Bitmap(Img.Width, Img.Height)  'Creates a bitmap the size of the PictureBox
             dco.gObject = Graphics.FromImage(bmp)
 
-            fieldValidation.utlChangeCursor(1)
+            fieldValidation.utlChangeCursor(cursorType.cursorDefault)
             Startup()
             Me.gLoading = False
 
@@ -883,7 +883,7 @@ Public Class FrmChartStereoGraphicView
     ''' </summary>
     Private Sub Startup()
         Try
-            fieldValidation.utlChangeCursor(0)
+            fieldValidation.utlChangeCursor(cursorType.cursorHourGlass)
             basSQLGetAllTableData.GetAllStarsToMagLimit(7)
             basSQLGetAllTableData.GetAllConstellations()
             basSQLGetAllTableData.getAllMessier()
@@ -903,7 +903,7 @@ Public Class FrmChartStereoGraphicView
             gDecMidPic = Img.Height / 2
 
             DrawAll()
-            fieldValidation.utlChangeCursor(1)
+            fieldValidation.utlChangeCursor(cursorType.cursorDefault)
         Catch ex As Exception
             messaging.UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name)
         End Try

@@ -80,7 +80,7 @@ Partial Public Class frmChartsClassicView
     ''' Fills chart entries 1 to 13, so the array must already reach index 13; entry 0 is not used.
     ''' RA is in hours and Dec in degrees.
     ''' </summary>
-    Private Sub InitChartParamrs()
+    Private Sub InitChartParams()
         Dim gc As Byte
 
         Try
@@ -154,7 +154,7 @@ Partial Public Class frmChartsClassicView
         Dim h1, m1 As Integer
         Dim dec As Single
         Dim ra As Single
-        Dim dgc180less As Single
+        Dim unusedSecs As Single
         Dim x_diff, y_diff As Long
         Dim rads As Single
         Dim angle As Single
@@ -229,10 +229,10 @@ Partial Public Class frmChartsClassicView
                         ' degrees, giving Dec 70. While DecPtsMin is 0 the readout shows only
                         ' "RA/Dec:".
                         dec = 90 - dec / gChart1.DecPtsMin / 60
-                        EvroRio.calculatiions.decimalToHMS(dec, h1, m1, dgc180less)
+                        EvroRio.calculatiions.decimalToHMS(dec, h1, m1, unusedSecs)
                         sRADec = If(dec < 0 And h1 = 0, "-", "") & h1.ToString("#00") & ":" & m1.ToString("00")
 
-                        EvroRio.calculatiions.decimalToHMS(ra, h1, m1, dgc180less)
+                        EvroRio.calculatiions.decimalToHMS(ra, h1, m1, unusedSecs)
                         statusStripRADec.Text = "RA/Dec: " & h1.ToString("#00") & ":" & m1.ToString("00") & "  " & sRADec
                     End If
                 End If
@@ -240,14 +240,14 @@ Partial Public Class frmChartsClassicView
             ElseIf gCurrChartSelect > 1 And gCurrChartSelect < 8 Then
                 Const ROTATION_OF_DEC = 5 'degrees
 
-                Dim degrees_left, new_x As Single
+                Dim centreRAHour, new_x As Single
 
-                ' With the 10-hour spans set in InitChartParamrs, MinRA + 5 is the chart's middle
+                ' With the 10-hour spans set in InitChartParams, MinRA + 5 is the chart's middle
                 ' hour and marks the vertical centre line. Past 23 it wraps, so a MinRA of 21
                 ' gives 2h.
-                degrees_left = gCurrChartParams.MinRA + ROTATION_OF_DEC
+                centreRAHour = gCurrChartParams.MinRA + ROTATION_OF_DEC
 
-                If degrees_left > 23 Then degrees_left = degrees_left Mod 24
+                If centreRAHour > 23 Then centreRAHour = centreRAHour Mod 24
 
                 ' The origin lies |DecOriginY| above the top edge, so the horizontal offset from
                 ' the centre line becomes an angle seen from it. Right of the line RA falls and
@@ -255,14 +255,14 @@ Partial Public Class frmChartsClassicView
                 If e.X > gChart2to7.DecOriginX Then
                     angle = (e.X - gChart2to7.DecOriginX) / (e.Y + Abs(gChart2to7.DecOriginY))
 
-                    ra = degrees_left - calc.RadsToDegrees(Atan(angle)) / gChart2to7.DegreesPerRA
+                    ra = centreRAHour - calc.RadsToDegrees(Atan(angle)) / gChart2to7.DegreesPerRA
 
                     dec = Sqrt(((e.X - gChart2to7.DecOriginX) ^ 2 + (e.Y + Math.Abs(gChart2to7.DecOriginY)) ^ 2))
                 Else
 
                     angle = (gChart2to7.DecOriginX - e.X) / (e.Y + Abs(gChart2to7.DecOriginY))
 
-                    ra = degrees_left + calc.RadsToDegrees(Atan(angle)) / gChart2to7.DegreesPerRA
+                    ra = centreRAHour + calc.RadsToDegrees(Atan(angle)) / gChart2to7.DegreesPerRA
 
                     dec = Sqrt((gChart2to7.DecOriginX - e.X) ^ 2 + (e.Y + Math.Abs(gChart2to7.DecOriginY)) ^ 2)
                 End If
@@ -277,9 +277,9 @@ Partial Public Class frmChartsClassicView
 
                 dec = dec / gChart2to7.DecPtsMin / 60
 
-                EvroRio.calculatiions.decimalToHMS(dec, h1, m1, dgc180less)
+                EvroRio.calculatiions.decimalToHMS(dec, h1, m1, unusedSecs)
                 sRADec = If(dec < 0 And h1 = 0, "-", "") & h1.ToString("#00") & ":" & m1.ToString("00")
-                EvroRio.calculatiions.decimalToHMS(ra, h1, m1, dgc180less)
+                EvroRio.calculatiions.decimalToHMS(ra, h1, m1, unusedSecs)
                 statusStripRADec.Text = "RA/Dec: " & h1.ToString("#00") & ":" & m1.ToString("00") & "  " & sRADec
 
             Else
@@ -301,27 +301,24 @@ Partial Public Class frmChartsClassicView
                 NoYPts = NoYPts / ((gCurrChartParams.MaxDec - gCurrChartParams.MinDec) * 60)
 
                 dec = gCurrChartParams.MaxDec - (e.Y - DecShift) / NoYPts / 60
-                EvroRio.calculatiions.decimalToHMS(dec, h1, m1, dgc180less)
+                EvroRio.calculatiions.decimalToHMS(dec, h1, m1, unusedSecs)
                 sRADec = If(dec < 0 And h1 = 0, "-", "") & h1.ToString("#00") & ":" & m1.ToString("00")
 
                 ra = gCurrChartParams.MaxRA - (e.X - RAShift) / NoXPts / 60
-                EvroRio.calculatiions.decimalToHMS(ra, h1, m1, dgc180less)
+                EvroRio.calculatiions.decimalToHMS(ra, h1, m1, unusedSecs)
                 ' At the left margin RA equals MaxRA, which is 24 on the last strip, so it is
                 ' shown as 00.
                 If (h1 = 24) Then h1 = 0
                 statusStripRADec.Text = "RA/Dec: " & h1.ToString("#00") & ":" & m1.ToString("00") & "  " & sRADec
             End If
 
-            cxLow = CLng(e.X) - My.Settings.StarChartMouseProximity
-            cxHigh = CLng(e.X) + My.Settings.StarChartMouseProximity
+            cxLow = e.X - My.Settings.StarChartMouseProximity
+            cxHigh = e.X + My.Settings.StarChartMouseProximity
 
-            ' The names are crossed: cyHigh holds the smaller value and is passed as lyLow, so the
-            ' box handed to CheckForMouseObject runs from Y minus the proximity to Y plus the
-            ' proximity.
-            cyHigh = CLng(e.Y) - My.Settings.StarChartMouseProximity
-            cyLow = CLng(e.Y) + My.Settings.StarChartMouseProximity
+            cyLow = e.Y - My.Settings.StarChartMouseProximity
+            cyHigh = e.Y + My.Settings.StarChartMouseProximity
 
-            If CheckForMouseObject(cxLow, cxHigh, cyHigh, cyLow) Then
+            If CheckForMouseObject(cxLow, cxHigh, cyLow, cyHigh) Then
                 picStarChart.Cursor = System.Windows.Forms.Cursors.Cross
             Else
                 picStarChart.Cursor = System.Windows.Forms.Cursors.Arrow

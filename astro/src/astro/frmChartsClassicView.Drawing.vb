@@ -23,7 +23,7 @@ Partial Public Class frmChartsClassicView
             showNGC.Checked = My.Settings.chartClassicNGC
             showBestObjects.Checked = My.Settings.chartClassicBestObjects
 
-            fieldValidation.utlChangeCursor(0)
+            fieldValidation.utlChangeCursor(cursorType.cursorHourGlass)
             If My.Settings.OptMaximizeStarCharts = "N" Then
                 frmMDI.utlCenterForm(Me, True)
             End If
@@ -31,7 +31,7 @@ Partial Public Class frmChartsClassicView
 
             _rgChart1.AddRange(New RadioButton() {rgChart1_0, rgChart1_1, rgChart1_2, rgChart1_3, rgChart1_4, rgChart1_5, rgChart1_6, rgChart1_7, rgChart1_8, rgChart1_9, rgChart1_10, rgChart1_11, rgChart1_12})
             ReDim gConstChartParams(13)
-            InitChartParamrs()
+            InitChartParams()
             ReDim gMapScrollOrientation(13, 4)
             InitMapScrollOrientation()
 
@@ -47,7 +47,7 @@ Partial Public Class frmChartsClassicView
             gCurrChartSelect = 1
             rgChart1_0.Checked = True
             DrawAll()
-            fieldValidation.utlChangeCursor(1)
+            fieldValidation.utlChangeCursor(cursorType.cursorDefault)
             gLoading = False
         Catch ex As Exception
             EvroRio.messaging.UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name)
@@ -89,10 +89,10 @@ Partial Public Class frmChartsClassicView
     ''' </summary>
     Private Sub ApplySelections()
         Try
-            fieldValidation.utlChangeCursor(0)
+            fieldValidation.utlChangeCursor(cursorType.cursorHourGlass)
             basSQLGetAllTableData.GetAllStarsToMagLimit(CByte(Math.Max(0, Convert.ToInt32(starsToMag.Text))))
             DrawAll()
-            fieldValidation.utlChangeCursor(1)
+            fieldValidation.utlChangeCursor(cursorType.cursorDefault)
         Catch ex As Exception
             EvroRio.messaging.UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name)
         End Try
@@ -109,7 +109,7 @@ Partial Public Class frmChartsClassicView
     ''' </summary>
     Private Sub DrawAll()
         Try
-            fieldValidation.utlChangeCursor(0)
+            fieldValidation.utlChangeCursor(cursorType.cursorHourGlass)
             FrameSelectChart.Visible = False
             If scBmp Is Nothing OrElse scBmp.Width <> picStarChart.Width OrElse scBmp.Height <> picStarChart.Height Then
                 scBmp = New Bitmap(picStarChart.Width, picStarChart.Height)
@@ -173,7 +173,7 @@ Partial Public Class frmChartsClassicView
             picStarChart.Image = scBmp
             picStarChart.Invalidate()
             gAnyChartDrawn = True
-            fieldValidation.utlChangeCursor(1)
+            fieldValidation.utlChangeCursor(cursorType.cursorDefault)
         Catch ex As Exception
             EvroRio.messaging.UtlErr(ex.Message, System.Reflection.MethodBase.GetCurrentMethod().Name)
         End Try

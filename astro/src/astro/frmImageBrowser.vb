@@ -138,7 +138,7 @@ Public Class frmImageBrowser
                 lblFileName.Text = selected(0).SubItems(3).Text
                 ' Paired with the call in Finally, so the second call runs even when loading the
                 ' image throws.
-                utlChangeCursor(0)
+                utlChangeCursor(cursorType.cursorHourGlass)
                 Try
                     ' Try to display the selected file
                     ' if it's not a valid graphic display
@@ -148,7 +148,7 @@ Public Class frmImageBrowser
                     ImgQuick.Image = Nothing
                     ImgQuick.Invalidate()
                 Finally
-                    utlChangeCursor(1)
+                    utlChangeCursor(cursorType.cursorDefault)
                 End Try
 
             End If
@@ -324,7 +324,7 @@ Public Class frmImageBrowser
             ImgQuick.Invalidate()
         Finally
             ' Runs on every exit, including when no cursor change was made first.
-            utlChangeCursor(1)
+            utlChangeCursor(cursorType.cursorDefault)
         End Try
 
     End Sub

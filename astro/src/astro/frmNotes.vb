@@ -151,7 +151,7 @@ Public Class frmNotes
                 AWBMsg("No records displayed - cannot select one for deletion")
                 Exit Sub
             End If
-            Dim mShortDerScription As String = grdDataGrid2.CurrentRow.Cells("shortdescription").Value & ""
+            Dim mShortDescription As String = grdDataGrid2.CurrentRow.Cells("shortdescription").Value & ""
             Dim mIdToBeDeleted As Integer
             Dim mMsgResponse As Short
             mIdToBeDeleted = grdDataGrid2.CurrentRow.Cells("ID").Value
@@ -159,7 +159,7 @@ Public Class frmNotes
                 AWBMsg("Select a record to delete")
                 grdDataGrid2.Focus()
             Else
-                mMsgResponse = AWBMsgOK("Delete record for  '" & mShortDerScription & "'; are you sure?", MsgBoxStyle.OkCancel)
+                mMsgResponse = AWBMsgOK("Delete record for  '" & mShortDescription & "'; are you sure?", MsgBoxStyle.OkCancel)
                 If mMsgResponse = MsgBoxResult.Ok Then
                     deleteFromFileManager(mIdToBeDeleted)
                     PopulateGrid()

@@ -30,13 +30,13 @@ Public Class frmPlanets
         Dim lDate As Date
         Dim lDay As Short
         Dim lErrMsg As String
-        Dim lHrs, lMins As Short
+        Dim lMonth, lYear As Short
 
         Try
 
             lErrMsg = ""
 
-            If Not utlValidDate(f_date.Text, lDate, lDay, lHrs, lMins, lErrMsg) Then
+            If Not utlValidDate(f_date.Text, lDate, lDay, lMonth, lYear, lErrMsg) Then
                 AWBMsg(lErrMsg, "Date")
                 f_date.Focus()
                 Exit Sub
@@ -228,7 +228,7 @@ Public Class frmPlanets
 
         Dim vDate As Date
         Dim vDay As Integer, vErrMsg As String
-        Dim vHrs, vMins As Integer
+        Dim vMonth, vYear As Integer
         Dim vDisplayMsg As String
 
         Try
@@ -240,7 +240,7 @@ Public Class frmPlanets
             frmMDI.utlCenterForm(Me, True)
             f_date.Text = utlGetTodayShortDate()
 
-            If Not utlValidDate(f_date.Text, vDate, vDay, vHrs, vMins, vErrMsg) Then
+            If Not utlValidDate(f_date.Text, vDate, vDay, vMonth, vYear, vErrMsg) Then
                 AWBMsg(vErrMsg, "Date")
                 Exit Sub
             End If
@@ -363,13 +363,13 @@ Public Class frmPlanets
         Dim vDate As Date
         Dim lErrMsg As String
 
-        Dim lHrs, lMins As Short
+        Dim lMonth, lYear As Short
 
         Try
 
             lErrMsg = ""
 
-            If Not utlValidDate(f_date.Text, vDate, lDay, lHrs, lMins, lErrMsg) Then
+            If Not utlValidDate(f_date.Text, vDate, lDay, lMonth, lYear, lErrMsg) Then
                 AWBMsg(lErrMsg, "Date")
                 f_date.Focus()
                 Exit Sub
@@ -422,7 +422,7 @@ Public Class frmPlanets
         Dim vDate As Date
         Dim vErrMsg As String
 
-        Dim lHrs, lMins As Integer
+        Dim lMonth, lYear As Integer
         Dim vDisplayMsg As String
 
         Dim nCols As Integer
@@ -545,7 +545,7 @@ Public Class frmPlanets
 
             grdPlanets2.Focus()
 
-            If Not utlValidDate(f_date.Text, vDate, vDay, lHrs, lMins, vErrMsg) Then
+            If Not utlValidDate(f_date.Text, vDate, vDay, lMonth, lYear, vErrMsg) Then
                 AWBMsg(vErrMsg, "Date")
                 Exit Sub
             End If
@@ -568,11 +568,11 @@ Public Class frmPlanets
         Dim vDate As Date
         Dim vDay As Short
         Dim vDisplayMsg As String = ""
-        Dim vHr, vMin As Short
+        Dim vMonth, vYear As Short
 
         Try
 
-            If Not utlValidDate(pDate, vDate, vDay, vHr, vMin, vErrMsg) Then
+            If Not utlValidDate(pDate, vDate, vDay, vMonth, vYear, vErrMsg) Then
                 AWBMsg(vErrMsg, "Date")
                 Exit Sub
             End If

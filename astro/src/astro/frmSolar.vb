@@ -35,7 +35,7 @@ Public Class frmSolar
         Dim mm, dd, yyyy As Short
 
         Try
-            If utlValidDate(f_date.Text, pd, yyyy, mm, dd, outMessage) = False Then
+            If utlValidDate(f_date.Text, pd, dd, mm, yyyy, outMessage) = False Then
                 AWBMsg(outMessage, "Date", msgType.Warning)
                 f_date.Focus()
                 Return
@@ -99,7 +99,7 @@ Public Class frmSolar
             '------------------------------------
             'check date
             '------------------------------------
-            If utlValidDate(f_date.Text, pdate, t_yyyy, t_mm, t_dd, sMessage) = False Then
+            If utlValidDate(f_date.Text, pdate, t_dd, t_mm, t_yyyy, sMessage) = False Then
                 ' Load calls this directly, so the date is checked here too. On failure the
                 ' previous chart image stays.
                 AWBMsg(sMessage, "Date", msgType.Warning)
@@ -218,49 +218,49 @@ Public Class frmSolar
             '------------------------------------
             'display text
             '------------------------------------
-            Dim mm, ss As Short
+            Dim hh, mm As Short
 
             If My.Settings.PrefTimeDisplay = "U" Then
 
                 ' The whole part gives hours and the fraction times 60 gives minutes, truncated.
                 ' For example, 18.75 shows 18:45 and 18.999 shows 18:59.
-                mm = Int(sunSetUT(0))
-                ss = Int((sunSetUT(0) - mm) * 60)
-                txtSunSet.Text = mm.ToString("00") & ":" & ss.ToString("00")
+                hh = Int(sunSetUT(0))
+                mm = Int((sunSetUT(0) - hh) * 60)
+                txtSunSet.Text = hh.ToString("00") & ":" & mm.ToString("00")
 
-                mm = Int(sunRiseUT(3))
-                ss = Int((sunRiseUT(3) - mm) * 60)
-                txtSunRise.Text = mm.ToString("00") & ":" & ss.ToString("00")
+                hh = Int(sunRiseUT(3))
+                mm = Int((sunRiseUT(3) - hh) * 60)
+                txtSunRise.Text = hh.ToString("00") & ":" & mm.ToString("00")
 
-                mm = Int(sunSetUT(3))
-                ss = Int((sunSetUT(3) - mm) * 60)
-                txtAstroSet.Text = mm.ToString("00") & ":" & ss.ToString("00")
+                hh = Int(sunSetUT(3))
+                mm = Int((sunSetUT(3) - hh) * 60)
+                txtAstroSet.Text = hh.ToString("00") & ":" & mm.ToString("00")
                 ' Any astronomical time under one minute past midnight reads 00:00 and is shown as
                 ' None.
                 If txtAstroSet.Text = "00:00" Then txtAstroSet.Text = "None"
 
-                mm = Int(sunRiseUT(0))
-                ss = Int((sunRiseUT(0) - mm) * 60)
-                txtAstroRise.Text = mm.ToString("00") & ":" & ss.ToString("00")
+                hh = Int(sunRiseUT(0))
+                mm = Int((sunRiseUT(0) - hh) * 60)
+                txtAstroRise.Text = hh.ToString("00") & ":" & mm.ToString("00")
                 If txtAstroRise.Text = "00:00" Then txtAstroRise.Text = "None"
             Else
-                mm = Int(sunSetLocal(0))
-                ss = Int((sunSetLocal(0) - mm) * 60)
-                txtSunSet.Text = mm.ToString("00") & ":" & ss.ToString("00")
+                hh = Int(sunSetLocal(0))
+                mm = Int((sunSetLocal(0) - hh) * 60)
+                txtSunSet.Text = hh.ToString("00") & ":" & mm.ToString("00")
 
-                mm = Int(sunRiseLocal(3))
-                ss = Int((sunRiseLocal(3) - mm) * 60)
-                txtSunRise.Text = mm.ToString("00") & ":" & ss.ToString("00")
+                hh = Int(sunRiseLocal(3))
+                mm = Int((sunRiseLocal(3) - hh) * 60)
+                txtSunRise.Text = hh.ToString("00") & ":" & mm.ToString("00")
 
-                mm = Int(sunSetLocal(3))
-                ss = Int((sunSetLocal(3) - mm) * 60)
-                txtAstroSet.Text = mm.ToString("00") & ":" & ss.ToString("00")
+                hh = Int(sunSetLocal(3))
+                mm = Int((sunSetLocal(3) - hh) * 60)
+                txtAstroSet.Text = hh.ToString("00") & ":" & mm.ToString("00")
                 If txtAstroSet.Text = "00:00" Then txtAstroSet.Text = "None"
 
 
-                mm = Int(sunRiseLocal(0))
-                ss = Int((sunRiseLocal(0) - mm) * 60)
-                txtAstroRise.Text = mm.ToString("00") & ":" & ss.ToString("00")
+                hh = Int(sunRiseLocal(0))
+                mm = Int((sunRiseLocal(0) - hh) * 60)
+                txtAstroRise.Text = hh.ToString("00") & ":" & mm.ToString("00")
                 If txtAstroRise.Text = "00:00" Then txtAstroRise.Text = "None"
             End If
 

@@ -99,7 +99,7 @@ Public Class frmWhatsVisible
             Dim pYear As Short
 
             'validate date
-            If Not utlValidDate(f_date.Text, pDate, dateMonth, lDay, pYear, dateTxt) Then
+            If Not utlValidDate(f_date.Text, pDate, lDay, dateMonth, pYear, dateTxt) Then
                 AWBMsg(dateTxt, "Date")
                 f_date.Focus()
                 Exit Sub
@@ -126,9 +126,9 @@ Public Class frmWhatsVisible
 
             ' DisplayData catches its own exceptions, so the cursor is always restored here even
             ' when the query fails.
-            utlChangeCursor(0)
+            utlChangeCursor(cursorType.cursorHourGlass)
             DisplayData()
-            utlChangeCursor(1)
+            utlChangeCursor(cursorType.cursorDefault)
             GrdVisible2.Focus()
 
         Catch ex As Exception
@@ -217,7 +217,7 @@ Public Class frmWhatsVisible
             f_date.Text = utlGetTodayShortDate()
             fTime.Text = utlGetTodayShortTime()
 
-            If Not utlValidDate(Today(), pDate, dateMonth, dateDay, dateYear, dateTxt) Then
+            If Not utlValidDate(Today(), pDate, dateDay, dateMonth, dateYear, dateTxt) Then
                 AWBMsg(dateTxt, "Date")
                 Exit Sub
             End If
@@ -252,7 +252,7 @@ Public Class frmWhatsVisible
             Dim lDay As Integer
 
             'validate date - the date must be valid as we diplay the sun rise & set times for the selected date
-            If Not utlValidDate(f_date.Text, pDate, pMonth, lDay, pYear, dateTxt) Then
+            If Not utlValidDate(f_date.Text, pDate, lDay, pMonth, pYear, dateTxt) Then
                 AWBMsg(dateTxt, "Date")
                 f_date.Focus()
                 Exit Sub
@@ -306,7 +306,7 @@ Public Class frmWhatsVisible
             ' Notes takes the width left over after the auto-sized columns.
             GrdVisible2.Columns("notes").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
-            utlChangeCursor(1)             'set the mouse back to the default
+            utlChangeCursor(cursorType.cursorDefault)             'set the mouse back to the default
             txtTotalFound.Text = totalObjects.Count.ToString()
             GrdVisible2.Focus()
 
@@ -339,7 +339,7 @@ Public Class frmWhatsVisible
             Dim pYear As Short
 
             'validate date
-            If Not utlValidDate(f_date.Text, pDate, dateMonth, lDay, pYear, dateTxt) Then
+            If Not utlValidDate(f_date.Text, pDate, lDay, dateMonth, pYear, dateTxt) Then
                 AWBMsg(dateTxt, "Date")
                 f_date.Focus()
                 Exit Sub
