@@ -406,7 +406,7 @@ namespace astro
                     return;
                 }
                 ASCOMscopeCtl.ScopePosition scopePos = ASCOMscopeCtl.getPositionFromASCOM();
-                if (scopePos.RAStr == "NA")
+                if (scopePos.RAStr == ASCOMscopeCtl.ASCOMERR)
                 {
                     return;
                 }

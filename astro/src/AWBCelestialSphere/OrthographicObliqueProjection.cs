@@ -49,7 +49,7 @@ namespace AWBCelestialSphere
             try
             {
                 // pi / 180.
-                return pDegs * 0.017453292519943295;
+                return pDegs * astro.globalConsts.DEGTORAD;
             }
             catch (Exception ex)
             {

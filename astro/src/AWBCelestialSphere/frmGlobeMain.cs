@@ -357,11 +357,9 @@ namespace AWBCelestialSphere
 
         private void pic_MouseMove(object sender, MouseEventArgs e)
         {
-            MouseEventArgs me = e;
-
-            if (me.Button == MouseButtons.Left)
+            if (e.Button == MouseButtons.Left)
             {
-                Point mp = me.Location;
+                Point mp = e.Location;
                 // Mouse + Image offset moves but +/- 
                 int dx = mp.X - gLeftMouseDown.X;
                 int dy = mp.Y - gLeftMouseDown.Y;
@@ -406,8 +404,7 @@ namespace AWBCelestialSphere
         {
             try
             {
-                MouseEventArgs me = e;
-                if (me.Button == MouseButtons.Left)
+                if (e.Button == MouseButtons.Left)
                 {
                     if (gLeftMousePressed == false)
                     {
@@ -415,7 +412,7 @@ namespace AWBCelestialSphere
                         // press. MouseMove then measures each drag from this snapshot instead of
                         // accumulating small steps.
                         gLeftMousePressed = true;
-                        gLeftMouseDown = me.Location;
+                        gLeftMouseDown = e.Location;
                         gImgMouseClickPos.X = gImgCurrOffset.X;
                         gImgMouseClickPos.Y = gImgCurrOffset.Y;
                         gMouseClickGlobeLongitudeOrigin = GlobeLongitudeOrigin;

@@ -78,8 +78,7 @@ namespace AWBScopeCalculations
             try
             {
                 // calc arc seconds per pixel for x and y assuming pixels are squared 
-                double arcsecsperpix = Math.Sqrt(pCCDPixelSizeX * pCCDBinning * (pCCDPixelSizeY * pCCDBinning)) / (0.00485 * pScopeFocalLength);
-                pArcSecsPerPixel = arcsecsperpix;
+                pArcSecsPerPixel = Math.Sqrt(pCCDPixelSizeX * pCCDBinning * (pCCDPixelSizeY * pCCDBinning)) / (0.00485 * pScopeFocalLength);
 
                 // Chip width in µm over focal length in µm (mm × 1000), times 3438 arcmin per
                 // radian. Binning does not change the field. Example: 1000 px × 9 µm at 1000 mm ≈

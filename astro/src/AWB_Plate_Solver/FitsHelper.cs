@@ -256,12 +256,12 @@ namespace AWB_Plate_Solver
                 if (lName == "COMMENT")
                 {
                     // Takes columns 9 to 79, leaving out the last character of the card.
-                    lComment = lRecord.Substring(8, 71 /* 80-8-1 */).Trim();
+                    lComment = lRecord.Substring(8, HeaderRecSize - 8 - 1).Trim();
                     return true;
                 }
                 if (lName == "HISTORY")
                 {
-                    lComment = lRecord.Substring(8, 71 /* 80-8-1 */).Trim();
+                    lComment = lRecord.Substring(8, HeaderRecSize - 8 - 1).Trim();
                     return true;
                 }
                 int eqPos = lRecord.IndexOf('=');
@@ -628,8 +628,7 @@ namespace AWB_Plate_Solver
                 pixelCount += ImgStats.histo[lastBin];
                 lastBin++;
             }
-            double tempMedianValue = ImgStats.min + ImgStats.range * lastBin / ImgStats.histo.Length;
-            ImgStats.median = Math.Floor(tempMedianValue);
+            ImgStats.median = Math.Floor(ImgStats.min + ImgStats.range * lastBin / ImgStats.histo.Length);
         }
 
         private void RenderHistogram(int pHistogramWidth, int pHistogramHeight)

@@ -116,7 +116,7 @@ namespace astro
 
                 // "NA" in RAStr is how a failed ASCOM read shows up here; the plate-solve dialog
                 // is only opened with real coordinates.
-                if (sPos.RAStr == "NA")
+                if (sPos.RAStr == ASCOMscopeCtl.ASCOMERR)
                 {
                     AwbMsg.MsgOK("Error obtaining RA and Dec from ASCOM.", "");
                     return;

@@ -30,10 +30,9 @@ public partial class frmPlanisphere : Form
         double decSec = 0.0;
         try
         {
-            MouseEventArgs mouseEventArgs = e;
-            if (mouseEventArgs.Button == MouseButtons.Left)
+            if (e.Button == MouseButtons.Left)
             {
-                Point location = mouseEventArgs.Location;
+                Point location = e.Location;
                 // While the left button is held, the drag offset is measured from the press point
                 // and added to the image offset recorded at that press.
                 int deltaX = location.X - gLeftMouseDown.X;

@@ -467,10 +467,8 @@ namespace astro
                 // convert to x,y position
                 var result = radec.RADecToAltAz(scopePos.RADbl, scopePos.DecDbl, currDateTimeLatLong.longitudeDegrees, currDateTimeLatLong.latitudeRads, currDateTimeLatLong.localDay, currDateTimeLatLong.localMonth, currDateTimeLatLong.localYear, currDateTimeLatLong.localTime, currDateTimeLatLong.daylightSaving, currDateTimeLatLong.timeZoneHrs);
                 var xYpos = calcPlanesphereXYfromAltAZ(result.Alt, result.Az);
-                int X = xYpos.Item1;
-                int Y = xYpos.Item2;
-                pX = X;
-                pY = Y;
+                pX = xYpos.Item1;
+                pY = xYpos.Item2;
 
                 // show scope position in display
                 // display result in the scope status
@@ -722,13 +720,12 @@ namespace astro
         {
             try
             {
-                var vEvn = e;
                 // The pressed flag ignores repeated down events until the button is released, so
                 // the starting point is not reset in the middle of a drag.
-                if (vEvn.Button == MouseButtons.Left && !gLeftMousePressed)
+                if (e.Button == MouseButtons.Left && !gLeftMousePressed)
                 {
                     gLeftMousePressed = true;
-                    gLeftMouseDown = vEvn.Location;
+                    gLeftMouseDown = e.Location;
                     gImgMouseClickPos.X = gImgCurrOffset.X;
                     gImgMouseClickPos.Y = gImgCurrOffset.Y;
                 }

@@ -263,12 +263,11 @@ public partial class frmDefineChartHorizon
     {
         try
         {
-            var evt = e;
-            if (evt.Button == MouseButtons.Left)
+            if (e.Button == MouseButtons.Left)
             {
                 // Returns -1 if the click is not on a point. The drag then does nothing, but
                 // IsMouseDown is still set until release.
-                indexOfItemDragging = IsNearHorizonPoint(evt.X, evt.Y);
+                indexOfItemDragging = IsNearHorizonPoint(e.X, e.Y);
                 IsMouseDown = true;
             }
         }
@@ -306,10 +305,9 @@ public partial class frmDefineChartHorizon
         try
         {
             txtDebug.Clear();
-            var evt = e;
-            if (evt.Button == MouseButtons.Left & IsMouseDown)
+            if (e.Button == MouseButtons.Left & IsMouseDown)
             {
-                var p = evt.Location;
+                var p = e.Location;
                 IsMouseDown = false;
                 if (indexOfItemDragging > -1)
                 {
@@ -341,10 +339,9 @@ public partial class frmDefineChartHorizon
     {
         try
         {
-            var evt = e;
-            if (evt.Button == MouseButtons.Left & IsMouseDown)
+            if (e.Button == MouseButtons.Left & IsMouseDown)
             {
-                var p = evt.Location;
+                var p = e.Location;
                 if (indexOfItemDragging > -1)
                 {
                     var scale = (picBoxMain.Height - 80) / 90.0d;
