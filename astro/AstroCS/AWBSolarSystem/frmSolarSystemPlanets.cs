@@ -384,13 +384,13 @@ namespace AWBSolarSystem
                 int[] kinds = new int[31];
                 int total = 0;
                 moonCalc.MoonNewFullDates(year, ref dates, ref kinds, ref total);
-                var full = new List<string>();
-                var fresh = new List<string>();
+                var fullMoons = new List<string>();
+                var newMoons = new List<string>();
                 for (int i = 0; i < total; i++)
-                    (kinds[i] == 1 ? full : fresh).Add(dates[i].ToString("dd MMM yyyy", Inv));
+                    (kinds[i] == 1 ? fullMoons : newMoons).Add(dates[i].ToString("dd MMM yyyy", Inv));
                 dgMoonNewFullDates.Rows.Clear();
-                for (int i = 0; i < Math.Max(full.Count, fresh.Count); i++)
-                    dgMoonNewFullDates.Rows.Add(i < full.Count ? full[i] : "", i < fresh.Count ? fresh[i] : "");
+                for (int i = 0; i < Math.Max(fullMoons.Count, newMoons.Count); i++)
+                    dgMoonNewFullDates.Rows.Add(i < fullMoons.Count ? fullMoons[i] : "", i < newMoons.Count ? newMoons[i] : "");
             }
             catch (Exception ex)
             {

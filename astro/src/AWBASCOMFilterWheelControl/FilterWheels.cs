@@ -102,7 +102,7 @@ namespace AWBASCOMFilterWheelControl
                 var ly = 0;
                 // The current position is drawn first, at the top, and the remaining slots follow
                 // it around the circle.
-                var lsolidFill = pCurrentPoisition;
+                var lSlot = pCurrentPoisition;
 
                 for (int i = 0, loopTo = pNbrOfFilters - 1; i <= loopTo; i++)
                 {
@@ -129,7 +129,7 @@ namespace AWBASCOMFilterWheelControl
                         {
                             // Names are compared trimmed and in invariant upper case, so "red "
                             // matches "Red".
-                            if (FilterMmatrix[lsolidFill].FilterName.Trim().ToUpper(System.Globalization.CultureInfo.InvariantCulture) == AutoColour[j].filterName.Trim().ToUpper(System.Globalization.CultureInfo.InvariantCulture))
+                            if (FilterMmatrix[lSlot].FilterName.Trim().ToUpper(System.Globalization.CultureInfo.InvariantCulture) == AutoColour[j].filterName.Trim().ToUpper(System.Globalization.CultureInfo.InvariantCulture))
                             {
                                 using (var solid = new SolidBrush(AutoColour[j].filterColour))
                                 {
@@ -148,9 +148,9 @@ namespace AWBASCOMFilterWheelControl
                             lg.DrawEllipse(p, lFilter);
                         }
                     }
-                    else if (FilterMmatrix[lsolidFill].ColourFillYN)
+                    else if (FilterMmatrix[lSlot].ColourFillYN)
                     {
-                        using (var solid = new SolidBrush(FilterMmatrix[lsolidFill].ColourFill))
+                        using (var solid = new SolidBrush(FilterMmatrix[lSlot].ColourFill))
                         {
                             lg.FillEllipse(solid, lFilter);
                         }
@@ -167,21 +167,21 @@ namespace AWBASCOMFilterWheelControl
                     lNxtPosition += lAngle;
                     // Each slot's on-screen centre is stored back into the matrix so it matches
                     // the last drawn image.
-                    FilterMmatrix[lsolidFill].PixelX = lx;
-                    FilterMmatrix[lsolidFill].PixelY = ly;
+                    FilterMmatrix[lSlot].PixelX = lx;
+                    FilterMmatrix[lSlot].PixelY = ly;
                     using (Brush fontFill = new SolidBrush(Color.White))
                     {
                         // The label starts at the circle's left edge, 10 px above its centre, and
                         // reads as "position: name".
-                        lg.DrawString(FilterMmatrix[lsolidFill].FilterPoisition.ToString(System.Globalization.CultureInfo.InvariantCulture) + ": " + FilterMmatrix[lsolidFill].FilterName, lScaleFont, fontFill, lx - lFilterCircleRadius, ly - 10);
+                        lg.DrawString(FilterMmatrix[lSlot].FilterPoisition.ToString(System.Globalization.CultureInfo.InvariantCulture) + ": " + FilterMmatrix[lSlot].FilterName, lScaleFont, fontFill, lx - lFilterCircleRadius, ly - 10);
                     }
-                    lsolidFill += 1;
+                    lSlot += 1;
                     // Slot indices run from 1 to pNbrOfFilters and wrap back to 1. FilterMmatrix
                     // therefore needs at least pNbrOfFilters + 1 entries, and the loop visits
                     // every slot once, starting at the current one.
-                    if (lsolidFill > pNbrOfFilters)
+                    if (lSlot > pNbrOfFilters)
                     {
-                        lsolidFill = 1;
+                        lSlot = 1;
                     }
                 }
             }

@@ -385,7 +385,7 @@ namespace AWBScopeCalculations {
 		//Do not modify it using the code editor.
 		[DebuggerStepThrough()]
 		private void InitializeComponent() {
-			var withBlock = new System.Windows.Forms.DataGridViewCellStyle();
+			var alternatingRowStyle = new System.Windows.Forms.DataGridViewCellStyle();
 			var resources = new System.ComponentModel.ComponentResourceManager(typeof(frmMaintainTelescopes));
 			TelescopesDataGridView = new System.Windows.Forms.DataGridView();
 			TelescopesDataGridView.CellEnter += new System.Windows.Forms.DataGridViewCellEventHandler(TelescopesDataGridView_CellEnter);
@@ -406,8 +406,8 @@ namespace AWBScopeCalculations {
 			//
 			TelescopesDataGridView.AllowUserToResizeColumns = false;
 			TelescopesDataGridView.AllowUserToResizeRows = false;
-			withBlock.BackColor = System.Drawing.Color.FromArgb(192, 255, 255);
-			TelescopesDataGridView.AlternatingRowsDefaultCellStyle = withBlock;
+			alternatingRowStyle.BackColor = System.Drawing.Color.FromArgb(192, 255, 255);
+			TelescopesDataGridView.AlternatingRowsDefaultCellStyle = alternatingRowStyle;
 			TelescopesDataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize;
 			TelescopesDataGridView.Location = new System.Drawing.Point(3, 2);
 			TelescopesDataGridView.Name = "TelescopesDataGridView";

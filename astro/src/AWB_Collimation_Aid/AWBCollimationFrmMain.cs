@@ -350,12 +350,12 @@ namespace AWB_Collimation_Aid
                 // length, centre Y).
                 for (float angle = 0; angle < 360; angle += 120)
                 {
-                    float def = angle + tbAdjusterAngle.Value;
+                    float labelAngle = angle + tbAdjusterAngle.Value;
                     xPos = frmCentre.X;
                     yPos = frmCentre.Y;
 
-                    xPos += length * Math.Cos((def * Math.PI) / 180);
-                    yPos += length * Math.Sin((def * Math.PI) / 180);
+                    xPos += length * Math.Cos((labelAngle * Math.PI) / 180);
+                    yPos += length * Math.Sin((labelAngle * Math.PI) / 180);
 
                     // step pairs the 1st, 2nd and 3rd angle with labels 1, 2 and 3.
                     switch (step)

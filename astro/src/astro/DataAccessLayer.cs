@@ -2125,8 +2125,8 @@ public class DataAccessLayer
     {
         int i;
         string letter;
-        int raHr, raMin, descDeg, descMin;
-        double raSecs, descSecs;
+        int raHr, raMin, decDeg, decMin;
+        double raSecs, decSecs;
         string decSign;
         string nbr;
         string constCode;
@@ -2154,9 +2154,9 @@ public class DataAccessLayer
                     raMin = Convert.ToInt32(node.SelectSingleNode(XMLTagRAMins).InnerText, CultureInfo.InvariantCulture);
                     raSecs = Convert.ToDouble(node.SelectSingleNode(XMLTagRASecs).InnerText, CultureInfo.InvariantCulture);
                     decSign = node.SelectSingleNode(XMLTagDecSign).InnerText;
-                    descDeg = Convert.ToInt32(node.SelectSingleNode(XMLTagDecDegs).InnerText, CultureInfo.InvariantCulture);
-                    descMin = Convert.ToInt32(node.SelectSingleNode(XMLTagDecMins).InnerText, CultureInfo.InvariantCulture);
-                    descSecs = Convert.ToDouble(node.SelectSingleNode(XMLTagDecSecs).InnerText, CultureInfo.InvariantCulture);
+                    decDeg = Convert.ToInt32(node.SelectSingleNode(XMLTagDecDegs).InnerText, CultureInfo.InvariantCulture);
+                    decMin = Convert.ToInt32(node.SelectSingleNode(XMLTagDecMins).InnerText, CultureInfo.InvariantCulture);
+                    decSecs = Convert.ToDouble(node.SelectSingleNode(XMLTagDecSecs).InnerText, CultureInfo.InvariantCulture);
                     string name = xmlGetOptionalNodeValue(node, XMLTagName);
                     size = xmlGetOptionalNodeValue(node, XMLTagSize);
                     caldwell = xmlGetOptionalNodeValue(node, XMLTagCaldwellNbr);
@@ -2170,7 +2170,7 @@ public class DataAccessLayer
                     ChartObjectsDataSets.NGCFinest.pos[i].RA = calc.HmsToDecimal(raHr, raMin, raSecs);
                     // Degrees go in without a sign, so a "-" stored in the degree field is not
                     // applied twice. The sign comes only from DecSign.
-                    ChartObjectsDataSets.NGCFinest.pos[i].Dec = calc.HmsToDecimal(Math.Abs(descDeg), descMin, descSecs);
+                    ChartObjectsDataSets.NGCFinest.pos[i].Dec = calc.HmsToDecimal(Math.Abs(decDeg), decMin, decSecs);
                     ChartObjectsDataSets.NGCFinest.pos[i].size = size;
                     ChartObjectsDataSets.NGCFinest.pos[i].maxSizeArcMins = getDSOMaxSize(ref size);
                     ChartObjectsDataSets.NGCFinest.pos[i].CaldwellNbr = caldwell;
@@ -2215,9 +2215,9 @@ public class DataAccessLayer
             EvroRio.NGC2021 NGC2021 = new EvroRio.NGC2021();
             string decSign = "";
             int raHrs = 0, raMins = 0;
-            double raSecss;
+            double raSecs;
             int decDegs = 0, decMins = 0;
-            double decSecss;
+            double decSecs;
             // The setting is compared in upper case against "NGC", "IC" and "BOTH". Any other
             // value keeps no rows at all.
             string NGCorIC = globalSettings.NGCShowNGCorICorBoth;
@@ -2320,11 +2320,11 @@ public class DataAccessLayer
                             raMins = xmlReader.ReadElementContentAsInt();
                             break;
                         case XMLTagRASecs:
-                            raSecss = xmlReader.ReadElementContentAsFloat();
+                            raSecs = xmlReader.ReadElementContentAsFloat();
                             // RA is built when the seconds element arrives, using the hours and
                             // minutes read earlier. The file must list RAhrs and RAmins before
                             // RAsecs in each row, or stale values from the previous row are used.
-                            ChartObjectsDataSets.NGC2021.pos[i].RA = calc.HmsToDecimal(raHrs, raMins, raSecss);
+                            ChartObjectsDataSets.NGC2021.pos[i].RA = calc.HmsToDecimal(raHrs, raMins, raSecs);
                             break;
                         case XMLTagDecSign:
                             decSign = xmlReader.ReadElementContentAsString();
@@ -2336,11 +2336,11 @@ public class DataAccessLayer
                             decMins = xmlReader.ReadElementContentAsInt();
                             break;
                         case XMLTagDecSecs:
-                            decSecss = xmlReader.ReadElementContentAsFloat();
+                            decSecs = xmlReader.ReadElementContentAsFloat();
                             // Dec is built the same way, so DecSign, DecDegs and DecMins must come
                             // before DecSecs. The sign is applied to the magnitude afterwards,
                             // which lets a value such as -0° 30' keep its sign.
-                            ChartObjectsDataSets.NGC2021.pos[i].Dec = calc.HmsToDecimal(decDegs, decMins, decSecss);
+                            ChartObjectsDataSets.NGC2021.pos[i].Dec = calc.HmsToDecimal(decDegs, decMins, decSecs);
                             if (decSign == "-") ChartObjectsDataSets.NGC2021.pos[i].Dec = -ChartObjectsDataSets.NGC2021.pos[i].Dec;
                             break;
                         case "BMAG":

@@ -180,8 +180,8 @@ public partial class FrmChartAltAzView : Form
 
         double lAz;
         double lAlt;
-        double hroff;
-        double LST;
+        double latRads;
+        double localHours;
 
         int Y;
         int Mo;
@@ -217,9 +217,7 @@ public partial class FrmChartAltAzView : Form
 
                     gGraphics.AwbPrintText(ChartObjectsDataSets.constellations[i].Name, gGraphics.AWBCurrentX, gGraphics.AWBCurrentY, globalSettings.ColourChartConstNames, globalSettings.FontChartConstellationName);
 
-                    // Despite its name, hroff is the observer's latitude in radians, and
-                    // RADecToAltAz takes it in that form.
-                    hroff = gCalc.DegreesToRads(gObserversLatitude);
+                    latRads = gCalc.DegreesToRads(gObserversLatitude);
                     D = dtpDateLocal.Value.Day;
                     Mo = dtpDateLocal.Value.Month;
                     Y = dtpDateLocal.Value.Year;
@@ -229,8 +227,8 @@ public partial class FrmChartAltAzView : Form
                     // The decimal hour is built from the local clock time. The time-zone offset
                     // and daylight-saving flag are passed alongside so the callee can relate it to
                     // the sky.
-                    LST = gCalc.HmsToDecimal(H, Mi, S);
-                    RADecToAltAzType.RADecResult azAlt = gradec.RADecToAltAz(ChartObjectsDataSets.constellations[i].MidRA, ChartObjectsDataSets.constellations[i].MidDec, gObserversLongitude, hroff, D, Mo, Y, LST, daylightSaving, tzOffSet);
+                    localHours = gCalc.HmsToDecimal(H, Mi, S);
+                    RADecToAltAzType.RADecResult azAlt = gradec.RADecToAltAz(ChartObjectsDataSets.constellations[i].MidRA, ChartObjectsDataSets.constellations[i].MidDec, gObserversLongitude, latRads, D, Mo, Y, localHours, daylightSaving, tzOffSet);
 
                     // Alt and Az are stored as whole degrees, recomputed here separately from the
                     // values calcXYfromRADec returned.
@@ -616,14 +614,14 @@ public partial class FrmChartAltAzView : Form
             var daylightSaving = 0;
             if (globalSettings.UserTZInfo.IsDaylightSavingTime(dtpDateLocal.Value)) daylightSaving = 1;
 
-            var hroff = gCalc.DegreesToRads(globalSettings.UserLatitude);
+            var latRads = gCalc.DegreesToRads(globalSettings.UserLatitude);
             var D = dtpDateLocal.Value.Day;
             var Mo = dtpDateLocal.Value.Month;
             var Y = dtpDateLocal.Value.Year;
             var H = dtpTimeLocal.Value.Hour;
             var Mi = dtpTimeLocal.Value.Minute;
             var S = dtpTimeLocal.Value.Second;
-            var LST = gCalc.HmsToDecimal(H, Mi, S);
+            var localHours = gCalc.HmsToDecimal(H, Mi, S);
 
             var x = 0;
             var y = 0;
@@ -646,7 +644,7 @@ public partial class FrmChartAltAzView : Form
                     // RADecToAltAz is given the chosen date and time, not the sample date, so the
                     // altitude and azimuth used belong to the Sun's RA/Dec as seen at the chart's
                     // moment.
-                    RADecToAltAzType.RADecResult azAlt = gradec.RADecToAltAz(sunRA, sunDec, globalSettings.UserLongitude, hroff, D, Mo, Y, LST, daylightSaving, tzOffSet);
+                    RADecToAltAzType.RADecResult azAlt = gradec.RADecToAltAz(sunRA, sunDec, globalSettings.UserLongitude, latRads, D, Mo, Y, localHours, daylightSaving, tzOffSet);
                     k = (int)Math.Round(azAlt.Az);
                     // Every sample is projected and stored whatever its altitude or azimuth, so
                     // the curve is drawn through points below the horizon and out of view as well.

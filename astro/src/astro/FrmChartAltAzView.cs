@@ -222,28 +222,28 @@ namespace astro
 
                 // The quasar table is read from index 1 up to and including the loaded count, so
                 // slot 0 is never used.
-                for (int StarCount = 1, loopTo = AWBDALLib.ChartObjectsDataSets.brightQuasarsNbrLoaded; StarCount <= loopTo; StarCount++)
+                for (int quasarIndex = 1, loopTo = AWBDALLib.ChartObjectsDataSets.brightQuasarsNbrLoaded; quasarIndex <= loopTo; quasarIndex++)
                 {
                     // The magnitude is stored as text and parsed with the invariant culture. A
                     // value that does not parse throws, and the catch below ends the whole loop.
-                    if (System.Convert.ToSingle(brightQuasars[StarCount].mag, CultureInfo.InvariantCulture) <= globalSettings.DSOQuasarsToMag)
+                    if (System.Convert.ToSingle(brightQuasars[quasarIndex].mag, CultureInfo.InvariantCulture) <= globalSettings.DSOQuasarsToMag)
                     {
-                        lRA = brightQuasars[StarCount].RA;
-                        lDec = brightQuasars[StarCount].Dec;
+                        lRA = brightQuasars[quasarIndex].RA;
+                        lDec = brightQuasars[quasarIndex].Dec;
                         calcXYfromRADec(lRA, lDec, ref posX, ref posY, ref lAzimuth, ref lAltitude);
                         if (isAltAzInProjectionView((int)Math.Round(lAltitude), (int)Math.Round(lAzimuth)))
                         {
                             if (lAltitude > 0d) // Radio Sources shows many below terrain etc
                             {
-                                gdco.DrawDSO(ObneFen.DrawConstObject.DSOCatalogue.dsoQuasar, "QSR", chkDisplaySizeMagDSO.Checked, posX, posY, System.Convert.ToSingle(brightQuasars[StarCount].mag, CultureInfo.InvariantCulture));
+                                gdco.DrawDSO(ObneFen.DrawConstObject.DSOCatalogue.dsoQuasar, "QSR", chkDisplaySizeMagDSO.Checked, posX, posY, System.Convert.ToSingle(brightQuasars[quasarIndex].mag, CultureInfo.InvariantCulture));
                                 // The stored index points into brightQuasars so that a later chart
                                 // hit can find this object again.
-                                aCO = currentDSOobject.setValues(AWBDALLib.ChartObjectsDataSets.CatalogueType.BrightCatalogue, StarCount, posX, posY); // Index into brightQuasars
+                                aCO = currentDSOobject.setValues(AWBDALLib.ChartObjectsDataSets.CatalogueType.BrightCatalogue, quasarIndex, posX, posY); // Index into brightQuasars
                                 gChartObjects.Add(aCO);
 
                                 gGraphics.AWBCurrentX = aCO.Xpos + TEXT_OFF;
                                 gGraphics.AWBCurrentY = aCO.YPos - TEXT_OFF;
-                                gGraphics.AwbPrintText("Qsr "+ brightQuasars[StarCount].ObjectName + " m" + AWBDALLib.ChartObjectsDataSets.brightQuasars[StarCount].mag, gGraphics.AWBCurrentX, gGraphics.AWBCurrentY, globalSettings.ColourChartObjectText, globalSettings.FontChartConstellationObject);
+                                gGraphics.AwbPrintText("Qsr "+ brightQuasars[quasarIndex].ObjectName + " m" + AWBDALLib.ChartObjectsDataSets.brightQuasars[quasarIndex].mag, gGraphics.AWBCurrentX, gGraphics.AWBCurrentY, globalSettings.ColourChartObjectText, globalSettings.FontChartConstellationObject);
                             }
                         }
                     }
@@ -434,7 +434,7 @@ namespace astro
             try
             {
                 int x = 0, y = 0;
-                bool isDrawed;
+                bool raLabelDrawn;
                 double lAltitude = 0.0, lAzimuth = 0.0;
 
                 int Hours = 0, Mins = 0;
@@ -459,20 +459,20 @@ namespace astro
                 for (rAscension = 0.0; rAscension <= 23.0; rAscension += hincr)
                 {
                     {
-                        isDrawed = false;
+                        raLabelDrawn = false;
                         for (int Declination = -75; Declination <= 75; Declination += dincr)
                         {
                             
-                            calcXYfromRADec(rAscension, Convert.ToDouble(Declination), ref x, ref y, ref lAltitude, ref lAzimuth);
+                            calcXYfromRADec(rAscension, Convert.ToDouble(Declination), ref x, ref y, ref lAzimuth, ref lAltitude);
                             if (rAscension == 0.0 & Declination == -75)
                             {
                                 gGraphics.AWBCurrentX = x;
                                 gGraphics.AWBCurrentY = y;
                             }
 
-                            // A line segment is drawn only while lAzimuth is positive. Otherwise
+                            // A line segment is drawn only while lAltitude is positive. Otherwise
                             // the pen just moves, which leaves gaps where the line is not drawn.
-                            if (lAzimuth > 0)
+                            if (lAltitude > 0)
                             {
                                 gGraphics.AwbDrawLineTo(x, y, Color.FromArgb(128, globalSettings.ColourChartGridRADecLines));
                                 gGraphics.AWBCurrentX = x;
@@ -486,15 +486,15 @@ namespace astro
                             }
 
                             {
-                                // Each RA line is labelled once, at the first point whose value
+                                // Each RA line is labelled once, at the first point whose altitude
                                 // falls in [0, 5).
-                                if ((lAzimuth >= 0.0) & (lAzimuth < 5.0) & (isDrawed == false))
+                                if ((lAltitude >= 0.0) & (lAltitude < 5.0) & (raLabelDrawn == false))
                                 {
                                     gGraphics.AWBCurrentX = x;
                                     gGraphics.AWBCurrentY = y;
                                     gCalc.DecimalToHMS(rAscension, ref Hours, ref Mins, ref Secs);
                                     gGraphics.AwbPrintText(Hours.ToString("00", CultureInfo.InvariantCulture) + ":" + Mins.ToString("00", CultureInfo.InvariantCulture) + " Hr", gGraphics.AWBCurrentX - 20, gGraphics.AWBCurrentY, Color.FromArgb(128, globalSettings.ColourChartGridRADecLines), globalSettings.FontChartGridRADecLabels);
-                                    isDrawed = true;
+                                    raLabelDrawn = true;
                                 }
                             }
                         }
@@ -523,9 +523,9 @@ namespace astro
                             gGraphics.AWBCurrentY = y;
                         }
 
-                        calcXYfromRADec(rAscension, Convert.ToDouble(Declination), ref x, ref y, ref lAltitude, ref lAzimuth);
+                        calcXYfromRADec(rAscension, Convert.ToDouble(Declination), ref x, ref y, ref lAzimuth, ref lAltitude);
 
-                        if (lAzimuth > 0)
+                        if (lAltitude > 0)
                         {
                             gGraphics.AwbDrawLineTo(x, y, Color.FromArgb(128, globalSettings.ColourChartGridRADecLines));
                             gGraphics.AWBCurrentX = x;
@@ -554,9 +554,9 @@ namespace astro
                     {
                         for (rAscension = 0.0; rAscension <= 23.0; rAscension += hincr)
                         {
-                            calcXYfromRADec(rAscension, Convert.ToDouble(Declination), ref x, ref y, ref lAltitude, ref lAzimuth);
+                            calcXYfromRADec(rAscension, Convert.ToDouble(Declination), ref x, ref y, ref lAzimuth, ref lAltitude);
                             
-                            if (lAzimuth >= 0)
+                            if (lAltitude >= 0)
                             {
                                 gGraphics.AWBCurrentX = x;
                                 gGraphics.AWBCurrentY = y;
@@ -622,8 +622,8 @@ namespace astro
                         // is 180/10 + 1 = 19 points.
                         xycds = new Point[(int)Math.Round(180.0 / dega) + 1]; // dimension an array to use for  the circles of Az around for this Altitude
                         i = 0;
-                        var startAz = (int)Math.Round(-90.0);
-                        var endAz = (int)Math.Round(90.0);
+                        var startAz = -90;
+                        var endAz = 90;
                         for (int azStep = startAz; dega >= 0 ? azStep <= endAz : azStep >= endAz; azStep += dega)
                         {
                             Alt = altStep;

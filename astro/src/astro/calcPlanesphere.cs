@@ -140,32 +140,32 @@ namespace astro
                 {
                     secW = System.Math.Abs(newX);
                     secH = System.Math.Abs(newY);
-                    double radss = secH / (double)secW;
-                    azm = 270.0 + System.Math.Atan(radss) * 180 / System.Math.PI;
+                    double ratio = secH / (double)secW;
+                    azm = 270.0 + System.Math.Atan(ratio) * 180 / System.Math.PI;
                 }
 
                 if ((newX < 0) & (newY < 0))
                 {
                     secW = System.Math.Abs(newX);
                     secH = System.Math.Abs(newY);
-                    double radss = secH / (double)secW;
-                    azm = 90.0 - System.Math.Atan(radss) * 180 / System.Math.PI;
+                    double ratio = secH / (double)secW;
+                    azm = 90.0 - System.Math.Atan(ratio) * 180 / System.Math.PI;
                 }
 
                 if ((newX < 0) & (newY > 0))
                 {
                     secW = System.Math.Abs(newX);
                     secH = System.Math.Abs(newY);
-                    double radss = secH / (double)secW;
-                    azm = 90.0 + System.Math.Atan(radss) * 180 / System.Math.PI;
+                    double ratio = secH / (double)secW;
+                    azm = 90.0 + System.Math.Atan(ratio) * 180 / System.Math.PI;
                 }
 
                 if ((newX > 0) & (newY > 0))
                 {
                     secW = System.Math.Abs(newX);
                     secH = System.Math.Abs(newY);
-                    double radss = secH / (double)secW;
-                    azm = 270.0 - System.Math.Atan(radss) * 180 / System.Math.PI;
+                    double ratio = secH / (double)secW;
+                    azm = 270.0 - System.Math.Atan(ratio) * 180 / System.Math.PI;
                 }
 
                 double theta = System.Math.Atan2(newY, newX);

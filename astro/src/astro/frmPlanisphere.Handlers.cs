@@ -143,15 +143,15 @@ namespace astro
         {
             try
             {
-                var gdg = new DateTime(dtpDateLocal.Value.Year, dtpDateLocal.Value.Month, dtpDateLocal.Value.Day, dtpTimeLocal.Value.Hour, dtpTimeLocal.Value.Minute, dtpTimeLocal.Value.Second);
+                var chartDateTime = new DateTime(dtpDateLocal.Value.Year, dtpDateLocal.Value.Month, dtpDateLocal.Value.Day, dtpTimeLocal.Value.Hour, dtpTimeLocal.Value.Minute, dtpTimeLocal.Value.Second);
                 // The date and time pickers are split, so they are merged into one DateTime,
                 // shifted, then written back; adding minutes can roll the date over midnight, e.g.
                 // 23:50 plus 15 minutes becomes 00:05 on the next day.
-                gdg = gdg.AddMinutes(globalSettings.StarChartTimeButtonMinuteIncrement);
+                chartDateTime = chartDateTime.AddMinutes(globalSettings.StarChartTimeButtonMinuteIncrement);
                 // The date picker is set first so that the new date is already in place when the
                 // time picker changes and any redraw runs.
-                dtpDateLocal.Value = gdg.Date;
-                dtpTimeLocal.Value = new DateTime(gdg.Year, gdg.Month, gdg.Day, gdg.Hour, gdg.Minute, gdg.Second);
+                dtpDateLocal.Value = chartDateTime.Date;
+                dtpTimeLocal.Value = new DateTime(chartDateTime.Year, chartDateTime.Month, chartDateTime.Day, chartDateTime.Hour, chartDateTime.Minute, chartDateTime.Second);
             }
             catch (Exception ex)
             {
@@ -163,12 +163,12 @@ namespace astro
         {
             try
             {
-                var gdg = new DateTime(dtpDateLocal.Value.Year, dtpDateLocal.Value.Month, dtpDateLocal.Value.Day, dtpTimeLocal.Value.Hour, dtpTimeLocal.Value.Minute, dtpTimeLocal.Value.Second);
+                var chartDateTime = new DateTime(dtpDateLocal.Value.Year, dtpDateLocal.Value.Month, dtpDateLocal.Value.Day, dtpTimeLocal.Value.Hour, dtpTimeLocal.Value.Minute, dtpTimeLocal.Value.Second);
                 // The same increment is negated, so one back press undoes one forward press; at
                 // 00:10 minus 15 minutes the date steps back a day to 23:55.
-                gdg = gdg.AddMinutes(-globalSettings.StarChartTimeButtonMinuteIncrement);
-                dtpDateLocal.Value = gdg.Date;
-                dtpTimeLocal.Value = new DateTime(gdg.Year, gdg.Month, gdg.Day, gdg.Hour, gdg.Minute, gdg.Second);
+                chartDateTime = chartDateTime.AddMinutes(-globalSettings.StarChartTimeButtonMinuteIncrement);
+                dtpDateLocal.Value = chartDateTime.Date;
+                dtpTimeLocal.Value = new DateTime(chartDateTime.Year, chartDateTime.Month, chartDateTime.Day, chartDateTime.Hour, chartDateTime.Minute, chartDateTime.Second);
             }
             catch (Exception ex)
             {
@@ -266,8 +266,8 @@ namespace astro
         {
             try
             {
-                var gb = (ToolStripButton)sender;
-                ControlPaint.DrawBorder(e.Graphics, new Rectangle(0, 0, gb.Width, gb.Height), Color.Black, ButtonBorderStyle.Solid);
+                var button = (ToolStripButton)sender;
+                ControlPaint.DrawBorder(e.Graphics, new Rectangle(0, 0, button.Width, button.Height), Color.Black, ButtonBorderStyle.Solid);
             }
             catch (Exception ex)
             {
@@ -644,7 +644,7 @@ namespace astro
 
                 // getPositionFromASCOM reports a failed read by putting "NA" in RAStr, and the
                 // solver is not opened in that case.
-                if (ps1.RAStr == "NA")
+                if (ps1.RAStr == ASCOMscopeCtl.ASCOMERR)
                 {
                     AwbMsg.MsgOK("Error obtaining RA and Dec from ASCOM.", "");
                     return;

@@ -1092,7 +1092,7 @@ public sealed class globalSettings
 			Color tC15 = Color.Red;
 			string sC15 = fromColour.ConvertToString(tC15);
 			Color tC16 = Color.LightPink;
-			string sCeq = fromColour.ConvertToString(tC16);
+			string sC16 = fromColour.ConvertToString(tC16);
 			Color tC17 = Color.Yellow;
 			string sC17 = fromColour.ConvertToString(tC17);
 			Color tC18 = Color.Magenta;
@@ -1152,7 +1152,7 @@ public sealed class globalSettings
 			myAppSettings.ColourChartConstShapesColour = sC18;
 			myAppSettings.ColourChartObjectTextColour = sC13;
 			myAppSettings.ColourChartConstNamesColour = sC17;
-			myAppSettings.ColourChartConstBorderColour = sCeq;
+			myAppSettings.ColourChartConstBorderColour = sC16;
 			myAppSettings.ColourChartEclipticLine = sC3;
 			myAppSettings.ColourChartCelestialEquator = sC5;
 			myAppSettings.ColourChartGridAxisLineColour = sC8;

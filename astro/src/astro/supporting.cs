@@ -325,31 +325,31 @@ namespace astro
             {
                 ChartObjectsDataSets.MilkyWayPointsType x;
                 ChartObjectsDataSets.MilkyWayPointsType z;
-                int startino = 0;
+                int startIndex = 0;
                 ChartObjectsDataSets.MilkyWayPointsType[] localPoints = new ChartObjectsDataSets.MilkyWayPointsType[pPtCount];
                 int tolerance = Convert.ToInt32(Math.Round(pAltAzCircleRadius / 2d));
                 // If the first point is above the horizon, the line was cut in the middle. The
                 // list is rotated so it starts at the last zero-altitude point: the points from
-                // startino to the end go first, then the points before startino. If no point has
-                // zero altitude, startino stays 0 and the order does not change.
+                // startIndex to the end go first, then the points before startIndex. If no point has
+                // zero altitude, startIndex stays 0 and the order does not change.
                 if ((pPoints[0].Alt > 0))
                 {
                     for (int i = pPtCount - 1; i >= 0; i += -1)
                     {
                         if (pPoints[i].Alt == 0)
                         {
-                            startino = i;
+                            startIndex = i;
                             break;
                         }
                     }
                     
                     int lctr = 0;
-                    for (int i = startino, toBound = pPtCount - 1; i <= toBound; i++)
+                    for (int i = startIndex, toBound = pPtCount - 1; i <= toBound; i++)
                     {
                         localPoints[lctr] = pPoints[i];
                         lctr++;
                     }
-                    for (int i = 0, toBound = startino - 1; i <= toBound; i++)
+                    for (int i = 0, toBound = startIndex - 1; i <= toBound; i++)
                     {
                         localPoints[lctr] = pPoints[i];
                         lctr++;
@@ -410,10 +410,10 @@ namespace astro
                 int i, toBound, increaseDecrease;
                 int x;
                 int y;
-                bool wrappsamepoint = false;
-                bool wrappEndpoint = false;
-                int missingCount = Math.Abs(calcPlanesphere.degreesBewteen(startAz, startBottomAz, ref wrappsamepoint));
-                int missingCountEnd = Math.Abs(calcPlanesphere.degreesBewteen(endBottomAz, endAz, ref wrappEndpoint));
+                bool startCrossesNorth = false;
+                bool endCrossesNorth = false;
+                int missingCount = Math.Abs(calcPlanesphere.degreesBewteen(startAz, startBottomAz, ref startCrossesNorth));
+                int missingCountEnd = Math.Abs(calcPlanesphere.degreesBewteen(endBottomAz, endAz, ref endCrossesNorth));
                 // The array has one extra slot for each horizon loop, because each loop runs
                 // missingCount + 1 times (from 0 to the count inclusive). Both input lines must
                 // hold at least one point, since the first and last entries are read.
@@ -439,7 +439,7 @@ namespace astro
                 // When the path between the two azimuths crosses north (degreesBewteen reported a
                 // wrap), the step is reversed so the walk goes through 0 instead of the long way
                 // round.
-                if (wrappEndpoint)
+                if (endCrossesNorth)
                 {
                     increaseDecrease = -increaseDecrease;
                 }
@@ -457,7 +457,7 @@ namespace astro
                     currentAz = currentAz + increaseDecrease;
                     // When the azimuth reaches 0 during a wrapped walk, it is set to 359 so the
                     // next points carry on past north.
-                    if (currentAz == 0 & wrappEndpoint)
+                    if (currentAz == 0 & endCrossesNorth)
                     {
                         currentAz = 359;
                     }
@@ -476,7 +476,7 @@ namespace astro
                 {
                     increaseDecrease = -1;
                 }
-                if (wrappsamepoint)
+                if (startCrossesNorth)
                 {
                     increaseDecrease = -increaseDecrease;
                 }
@@ -490,7 +490,7 @@ namespace astro
                     localPointSet[localPointCtr].Y = y;
                     localPointCtr++;
                     currentAz = currentAz + increaseDecrease;
-                    if (currentAz == 0 & wrappsamepoint)
+                    if (currentAz == 0 & startCrossesNorth)
                     {
                         currentAz = 359;
                     }
