@@ -173,13 +173,8 @@ Public Class LX200AlignmentStarsList
         ' Below, raMins is a Single and the "00" format rounds it to whole minutes in raStr, e.g.
         ' 5 h 34.6 min shows as "05:35", while the unrounded value goes to HMStoDecimal.
         'compute/format the RA/Dec strings
-        Dim sraHrs As Integer = praHrs
-        Dim sraMins As String = Format(praMins, "00")
-        If sraMins = "60" Then
-            sraHrs = (praHrs + 1) Mod 24
-            sraMins = "00"
-        End If
-        raStr = Format(sraHrs, "00") & ":" & sraMins
+        Dim raRoundMins As Integer = CInt(Math.Round(praMins, MidpointRounding.AwayFromZero))
+        raStr = Format((praHrs + raRoundMins \ 60) Mod 24, "00") & ":" & Format(raRoundMins Mod 60, "00")
         decStr = Format(pdecDegs, "00") & ":" & Format(pdecMins, "00")
         'compute the RA and dec in decimals
         HMStoDecimal(praHrs, 0, praMins * 60, ra)

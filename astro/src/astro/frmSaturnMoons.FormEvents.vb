@@ -323,11 +323,7 @@ Partial Public Class frmSaturnMoons
                 ' The date is checked against MIN_YEAR to MAX_YEAR before any positions are
                 ' computed. On failure nothing is calculated.
                 If Not utlValidDateRange(TxtDate.Text, MIN_YEAR, MAX_YEAR, d2, AnimateDay, AnimateMonth, AnimateYear, errorMsg) Then
-                    utlChangeCursor(cursorType.cursorDefault)
-                    cmdStartStopAnimation.Text = "&Start"
-                    cmdPauseStepAnimation.Enabled = False
-                    txtAnimateStartHr.Enabled = True
-                    txtAnimateForHr.Enabled = True
+                    ResetAnimationControls()
                     AWBMsg(errorMsg, "Date", msgType.Error)
                     Exit Sub
                 End If
@@ -391,11 +387,7 @@ Partial Public Class frmSaturnMoons
                         ok = utlValidDate(d1, d2, AnimateDay, AnimateMonth, AnimateYear, errorMsg)
 
                         If Not ok Then
-                            utlChangeCursor(cursorType.cursorDefault)
-                            cmdStartStopAnimation.Text = "&Start"
-                            cmdPauseStepAnimation.Enabled = False
-                            txtAnimateStartHr.Enabled = True
-                            txtAnimateForHr.Enabled = True
+                            ResetAnimationControls()
                             AWBMsg(errorMsg, "Date", msgType.Error)
                             Exit Sub
                         End If
@@ -426,6 +418,14 @@ Partial Public Class frmSaturnMoons
             UtlErr(ex.Message, System.Reflection.MethodInfo.GetCurrentMethod.Name)
         End Try
 
+    End Sub
+
+    Private Sub ResetAnimationControls()
+        utlChangeCursor(cursorType.cursorDefault)
+        cmdStartStopAnimation.Text = "&Start"
+        cmdPauseStepAnimation.Enabled = False
+        txtAnimateStartHr.Enabled = True
+        txtAnimateForHr.Enabled = True
     End Sub
 
 End Class
