@@ -96,6 +96,15 @@ namespace AstroCS.Tests
             Assert.Equal(expected.Min(), fits.ImgStats.min);
             Assert.Equal(expected.Max(), fits.ImgStats.max);
             Assert.Equal(new Size(7, 5), fits.Imagebitmap.Size);
+
+            // A header whose END card closes its block exactly (36 cards) is followed by the data at once.
+            int cards = Enumerable.Range(0, 36).First(i => Encoding.ASCII.GetString(File.ReadAllBytes(path), i * 80, 8) == "END     ");
+            path = WriteFits("roundtrip.fits", Greys(7, 5, grey), "2x2", Enumerable.Repeat("COMMENT", 35 - cards).ToArray());
+            fits = new FitsHelper();
+            bool read = false;
+            Assert.Empty(app.Answering(() => read = fits.ReadFITSfile(path, false, 256, 100, 100, 0, 1.0)));
+            Assert.True(read);
+            Assert.Equal(expected, fits.ImageData16);
         }
 
         /// <summary>

@@ -199,8 +199,9 @@ namespace AWB_Plate_Solver
                     fptr += HeaderRecSize;   // point to start of next header record
                 }
 
-                // point fptr to 1st byte in the first HDU, which is an integral multiple of the 2880 HDU block size
-                fptr = HDUsize * (1 + fptr / HDUsize);
+                // point fptr to 1st byte in the first HDU, which is an integral multiple of the 2880 HDU block size;
+                // a header that fills its last block exactly is followed by the data at once
+                fptr = HDUsize * ((fptr + HDUsize - 1) / HDUsize);
 
                 return CheckPrimaryMandatoryHeaderRecs();   // false if invalid FITS file format
             }
@@ -701,7 +702,7 @@ namespace AWB_Plate_Solver
                             break;
 
                         case StretchModeType.square:
-                            int i2 = (int)((imgVal - black) / range);
+                            double i2 = (imgVal - black) / range;
                             imgByte = (byte)(255 * i2 * i2);
                             break;
 
@@ -710,7 +711,7 @@ namespace AWB_Plate_Solver
                             break;
 
                         case StretchModeType.log:
-                            imgByte = (byte)((byte)(65535d / Math.Log10(1 + ImgStats.max)) * Math.Log10(1 + imgVal));
+                            imgByte = (byte)(255d / Math.Log10(1 + ImgStats.max) * Math.Log10(1 + imgVal));
                             break;
 
                         case StretchModeType.gamma:
