@@ -297,6 +297,8 @@ namespace AstroCS.Tests
                 Click(camera, "btnSelectCamera");
                 Click(camera, "btnConnectCamera");
                 Assert.Equal("Connected", Part<TextBox>(camera, "txtCameraStatus").Text);
+                // The stand-in camera cannot set its sensor's temperature.
+                Assert.False(Part<GroupBox>(camera, "gbCooling").Enabled);
             });
             return camera;
         }

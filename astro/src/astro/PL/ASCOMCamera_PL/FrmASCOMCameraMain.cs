@@ -191,11 +191,11 @@ partial class FrmASCOMCameraMain : Form
           }
         if (ASCOMcameraCtl.gASCOMCameraConn.CanSetCCDTemperature == true)
           {
-          gbCooling.Enabled = false;
+          gbCooling.Enabled = true;
           }
         else
           {
-          gbCooling.Enabled = true;
+          gbCooling.Enabled = false;
           }
         gbExposure.Text = "Exposure (" + ASCOMcameraCtl.gASCOMCameraConn.ExposureMin.ToString() + " to " +
           ASCOMcameraCtl.gASCOMCameraConn.ExposureMax.ToString() + ")";
@@ -398,8 +398,8 @@ partial class FrmASCOMCameraMain : Form
           for (int calx = 0; calx != imgWidth; calx++)
             {
             // Two paths. A camera whose MaxADU is exactly 255 is copied as is. Any other camera is
-            // divided by 255 and clamped to 255. For example, 12750 becomes 50, and 65535 becomes
-            // 257, which is clamped to 255. Convert.ToByte below throws for anything outside 0 to
+            // scaled from 0..MaxADU to 0..255 and clamped to 255. For example, 2048 of a 12-bit
+            // camera's 4095 becomes 127. Convert.ToByte below throws for anything outside 0 to
             // 255, so every value must end up in that range.
             if (pADU == g8bitADU)   // no conversion necessary.
               {
@@ -408,7 +408,7 @@ partial class FrmASCOMCameraMain : Form
             else
               {
               pixColorVal = pData[calx, caly]; ;
-              pixColorVal /= g8bitADU;
+              pixColorVal = (int)((long)pixColorVal * g8bitADU / pADU);
               if (pixColorVal > g8bitADU) pixColorVal = g8bitADU;
               
               }
@@ -472,7 +472,7 @@ partial class FrmASCOMCameraMain : Form
         if (ofdFolder.ShowDialog() == DialogResult.OK)
           {
           txtFileSaveLocation.Text = ofdFolder.SelectedPath;
-          globalSettings.UCAC4DataPath = ofdFolder.SelectedPath;   // make it a global default.
+          globalSettings.FITSPSSaveTempFitsFileLocation = ofdFolder.SelectedPath;   // make it a global default.
           }
         }
       catch (Exception ex)
