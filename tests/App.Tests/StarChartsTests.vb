@@ -184,6 +184,18 @@ Public Class StarChartsTests
                          classic.starsToMag.SelectedIndex = classic.starsToMag.Items.IndexOf("6")
                          Hover(classic.picStarChart, x, y)
                          Assert.StartsWith("Star: Dubhe", classic.statusStripMouseObject.Text)
+
+                         ' Names to magnitude -1, picked from its list, redraws the chart without star names.
+                         Dim named = Pixels(classic.picStarChart.Image)
+                         classic.namesToMag.SelectedIndex = classic.namesToMag.Items.IndexOf("-1")
+                         Assert.NotEqual(named, Pixels(classic.picStarChart.Image))
+                         ' A digit typed into the stars' limit is kept; only Return is swallowed.
+                         Dim typed As New KeyPressEventArgs("5"c)
+                         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(classic.starsToMag.ComboBox, {typed})
+                         Assert.False(typed.Handled)
+                         ' Every way out of the polar chart leads to chart 2.
+                         classic.lookRight.PerformClick()
+                         Assert.True(classic.rgChart1_1.Checked)
                      End Sub)
         Finally
             app.OnUI(Sub() classic.Close())

@@ -360,8 +360,8 @@ My.Settings.NGCShowPnebs, My.Settings.NGCShowRemarkable, My.Settings.NGCShowVRem
         Try
             gMapScrollOrientation(1, 1) = 2
             gMapScrollOrientation(1, 2) = 2
-            gMapScrollOrientation(1, 2) = 2
             gMapScrollOrientation(1, 3) = 2
+            gMapScrollOrientation(1, 4) = 2
 
             gMapScrollOrientation(2, 1) = 1
             gMapScrollOrientation(2, 2) = 8
@@ -624,7 +624,7 @@ My.Settings.NGCShowPnebs, My.Settings.NGCShowRemarkable, My.Settings.NGCShowVRem
 
     Private Sub starsToMag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles starsToMag.KeyPress
         ' used to supress 'ding' sound associated with return key presses
-        e.Handled = True
+        If e.KeyChar = ChrW(Keys.Return) Then e.Handled = True
     End Sub
 
 End Class

@@ -98,13 +98,13 @@ Partial Public Class frmChartsClassicView
         End Try
     End Sub
 
-    Private Sub namesToMag_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles namesToMag.Click
+    Private Sub namesToMag_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles namesToMag.SelectedIndexChanged
         Try
             If gLoading Then
                 Return
             End If
-            ' The same -1 to 10 rule as starsToMag applies, but this runs on Click, and an
-            ' out-of-range value is put back to "3".
+            ' The same -1 to 10 rule as starsToMag applies, but an out-of-range value is put back
+            ' to "3".
             If Convert.ToInt32(namesToMag.Text) < -1 Or Convert.ToInt32(namesToMag.Text) > 10 Then
                 MsgBox("Star magnitude must be between -1 and 10", MsgBoxStyle.OkOnly)
                 namesToMag.Text = "3"
