@@ -232,6 +232,8 @@ namespace AstroCS.Tests
         public void ImagesLeftOutStayOutOfTheVideoAndTheTrailerFramesFollow()
         {
             string[] files = MakeImages(Path.Combine(folder, "second night"));
+            // The first file is not an image: the frames take their size from the first that is.
+            File.WriteAllText(files[0], "cloudy");
             string video = Path.Combine(folder, "second night", "time lapse.mp4");
             FrmAllSkyCameraReviewMain screen = Open();
             Assert.Empty(Browse(screen, files));
@@ -266,8 +268,8 @@ namespace AstroCS.Tests
                 Field<Button>(screen, "btnCreateVideo").PerformClick();
             });
             Assert.Empty(said);
-            // 10 images and 2 s of trailer at 30 frames a second: 10 + 60 frames, one output frame each.
-            Assert.Equal("1920,1080,70", Probe(video));
+            // 9 images and 2 s of trailer at 30 frames a second: 9 + 60 frames, one output frame each.
+            Assert.Equal("1920,1080,69", Probe(video));
             app.OnUI(() => screen.Close());
         }
 

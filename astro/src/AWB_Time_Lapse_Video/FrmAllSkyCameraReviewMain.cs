@@ -771,9 +771,9 @@ namespace AWB_Time_Lapse_Video
                     txtProgressBar.Text = "Checking file " + i.ToString(System.Globalization.CultureInfo.InvariantCulture) + " of " + gImageFileList.Length.ToString(System.Globalization.CultureInfo.InvariantCulture);
                 });
 
-                // The first file is always fully checked, even when checks are skipped. Its size,
+                // Files are fully checked, even when checks are skipped, until one passes. Its size,
                 // extension and pixel format are then copied to every later file.
-                if (crtVideo.CheckImageFileIsValid(fileName, i != 0 && lskipValidityCheck, ref lComment, ref creationTime, ref lFileSize, ref FrameImageHeight, ref FrameImageWidth, ref FrameImageFileExtension, ref FrameImagePixelFormat))
+                if (crtVideo.CheckImageFileIsValid(fileName, FrameImageWidthFirstImage != 0 && lskipValidityCheck, ref lComment, ref creationTime, ref lFileSize, ref FrameImageHeight, ref FrameImageWidth, ref FrameImageFileExtension, ref FrameImagePixelFormat))
                 {
                     // Determine largest and smallest images
                     if (lFileSize < lMinFileSize)
@@ -786,10 +786,10 @@ namespace AWB_Time_Lapse_Video
                     }
 
                     // Store the first resolution details
-                    if (i == 0)
+                    if (FrameImageWidthFirstImage == 0)
                     {
-                        // These values and the video target size are set only when the first file
-                        // in the list passes the check.
+                        // These values and the video target size are taken from the first file
+                        // in the list that passes the check.
                         FrameImageHeightFirstImage = FrameImageHeight;
                         FrameImageWidthFirstImage = FrameImageWidth;
                         FrameImageFileExtensionFirstImage = FrameImageFileExtension;
