@@ -48,7 +48,8 @@ Public Class Calculatiions
     End Function
 
     Private Function CalcLif(ByVal pW As Double)
-        Return Int(pW) - -1 * Int((Math.Sign(pW) - 1) / 2)
+        ' Int already rounds down, negative values included.
+        Return Int(pW)
     End Function
     Public Function CalcITG(ByVal pW As Double, ByVal pFlag0 As Integer) As Double
         Return Int(pW) + (pFlag0 * Math.Sign(pW) * Int((Math.Sign(pW) - 1) / 2)) * Math.Sign(pW - Int(pW))

@@ -18,6 +18,10 @@ Public Class TimeOfDayTests
         calc.ConvertToGMT("N", "15/03/2024", "22:00", -5, True, h, m, mon, d, y, nextDay, prevDay)
         Assert.True(nextDay)
         Assert.Equal(16 + 3.0 / 24, d, 6)
+        ' Before 1900 the day count is negative: 00:30 on 1 March 1850 at UTC+1 is 23:30 on 28 February.
+        calc.ConvertToGMT("N", "01/03/1850", "00:30", 1, True, h, m, mon, d, y, nextDay, prevDay)
+        Assert.Equal({1850.0, 2.0}, {y, mon})
+        Assert.Equal(28 + 23.5 / 24, d, 6)
     End Sub
 
     <Fact>
