@@ -344,8 +344,9 @@ namespace astro
                 try
                 {
                     // Each group of reads has its own try block, so one unsupported property does
-                    // not blank the others. A failure in either the coordinate group or the Alt/Az
-                    // group resets all four coordinate pairs, not just its own.
+                    // not blank the others. A failure in the coordinate group resets all four
+                    // coordinate pairs before Alt/Az is read; one in the Alt/Az group resets only
+                    // Alt/Az.
                     tScopePositionData.RADbl = gASCOMScopeConn!.RightAscension;
                     tScopePositionData.DecDbl = gASCOMScopeConn!.Declination;
                     // RA and Dec are read a second time for the strings, so the text and the
@@ -375,14 +376,10 @@ namespace astro
                 }
                 catch (Exception)
                 {
-                    tScopePositionData.DecStr = ASCOMERR;
-                    tScopePositionData.RAStr = ASCOMERR;
                     tScopePositionData.AltStr = ASCOMERR;
                     tScopePositionData.AzStr = ASCOMERR;
                     tScopePositionData.AltDbl = 0.0;
                     tScopePositionData.AzDbl = 0.0;
-                    tScopePositionData.RADbl = 0.0;
-                    tScopePositionData.DecDbl = 0.0;
                 }
                 //Parked
                 try

@@ -37,8 +37,8 @@ Public Class PopulateNGC
                             End If
                         Else
                             ' Shorter sizes split on X in either case, so "10x5" gives 10; a
-                            ' single value such as "12" is used as is. Convert.ToSingle parses
-                            ' with the current culture.
+                            ' single value such as "12" is used as is, and an empty or non-numeric
+                            ' one leaves the row as it is. Values parse with the current culture.
                             If InStr(UCase(row("size")), "X") > 0 Then
                                 s1 = Convert.ToSingle(Mid(row("size"), 1, InStr(UCase(row("size")), "X") - 1))
                                 s2 = Convert.ToSingle(Mid(row("size"), InStr(UCase(row("size")), "X") + 1))
@@ -46,8 +46,8 @@ Public Class PopulateNGC
                                     size = s1
                                 Else : size = s2
                                 End If
-                            Else
-                                size = Convert.ToSingle(row("size"))
+                            ElseIf Not Single.TryParse(row("size").ToString(), size) Then
+                                Continue For
                             End If
                         End If
                         Dim sQlCmd As String = "update ngc2000 set diameter = @size where ( nbr = @nbr );"

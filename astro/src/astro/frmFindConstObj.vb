@@ -151,6 +151,8 @@ Public Class frmFindConstObj
                 Return
             End If
 
+            ' The type is the list position counted from 1, as 0 stands for no type (Cancel).
+            FindObjectType = CShort(cmbObjectType.SelectedIndex + 1)
             FindObjectNbr = TxtObjectNbr.Text
             FindObjectConst = TxtObjectConst.Text
 

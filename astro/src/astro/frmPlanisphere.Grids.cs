@@ -296,9 +296,8 @@ public partial class frmPlanisphere : Form
                     points[pointCount++].Y = y;
                 }
 
-                // Only lines with more than two visible points are drawn. When a line has two or
-                // fewer points, pointCount is not reset, so those points carry over into the next
-                // line's array.
+                // Only lines with more than two visible points are drawn; the points of a shorter
+                // line are dropped, so they never join the next line.
                 if (pointCount > 2)
                 {
                     // The segment count passed is pointCount - 2, so the last visible point of
@@ -306,8 +305,8 @@ public partial class frmPlanisphere : Form
                     // projected points.
                     gGraphics.AwbDrawCurve(points, Color.FromArgb(128, globalSettings.ColourChartGridRADecLines),
                         pointCount - 2, 1, 0.5f);
-                    pointCount = 0;
                 }
+                pointCount = 0;
             }
 
             // A parallel must not pick up points left over from a short RA line, so the counter is
@@ -336,8 +335,8 @@ public partial class frmPlanisphere : Form
                 {
                     gGraphics.AwbDrawCurve(points, Color.FromArgb(128, globalSettings.ColourChartGridRADecLines),
                         pointCount - 2, 1, 0.5f);
-                    pointCount = 0;
                 }
+                pointCount = 0;
             }
 
             int labelCounter = 0;

@@ -688,7 +688,7 @@ namespace astro
                             // Opens a sample of zone files and the index to show they can be read.
                             // The first file that cannot be opened throws, so the files after it
                             // are not tried.
-                            using (var fileStream = new FileStream(globalSettings.UCAC4DataPath + '/' + fn, FileMode.Open))
+                            using (var fileStream = new FileStream(globalSettings.UCAC4DataPath + '/' + fn, FileMode.Open, FileAccess.Read))
                             {
                                 if (fileStream.CanRead == false)
                                 {
