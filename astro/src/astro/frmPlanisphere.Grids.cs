@@ -309,9 +309,6 @@ public partial class frmPlanisphere : Form
                 pointCount = 0;
             }
 
-            // A parallel must not pick up points left over from a short RA line, so the counter is
-            // cleared before the declination loop.
-            pointCount = 0;
             for (double dec = -90.0 + decStep; decStep >= 0.0 ? dec <= 90.0 - decStep : dec >= 90.0 - decStep; dec += decStep)
             {
                 for (double ra = 0.0; ra <= 24.0; ra += 0.5)
