@@ -634,14 +634,7 @@ Public Class frmJupiterMoons
 
             ElseIf cmdStartStopAnimation.Text = "&Stop" Then
                 ' STOPPING ANIMATION
-
-                cmdStartStopAnimation.Text = "&Start"
-                cmdPauseStepAnimation.Text = "Pa&use"
-                cmdPauseStepAnimation.Enabled = False
-
-                TmrAnimate.Enabled = False
-                txtAnimateStartHr.Enabled = True
-                txtAnimateForHr.Enabled = True
+                ResetAnimationControls()
 
             End If
         Catch ex As Exception

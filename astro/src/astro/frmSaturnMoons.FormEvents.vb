@@ -406,12 +406,7 @@ Partial Public Class frmSaturnMoons
                 TmrAnimate.Interval = sldAnimateSpeed.Value
 
             ElseIf cmdStartStopAnimation.Text = "&Stop" Then
-                cmdStartStopAnimation.Text = "&Start"
-                cmdPauseStepAnimation.Text = "Pa&use"
-                cmdPauseStepAnimation.Enabled = False
-                TmrAnimate.Enabled = False
-                txtAnimateStartHr.Enabled = True
-                txtAnimateForHr.Enabled = True
+                ResetAnimationControls()
             End If
 
         Catch ex As Exception
@@ -423,7 +418,9 @@ Partial Public Class frmSaturnMoons
     Private Sub ResetAnimationControls()
         utlChangeCursor(cursorType.cursorDefault)
         cmdStartStopAnimation.Text = "&Start"
+        cmdPauseStepAnimation.Text = "Pa&use"
         cmdPauseStepAnimation.Enabled = False
+        TmrAnimate.Enabled = False
         txtAnimateStartHr.Enabled = True
         txtAnimateForHr.Enabled = True
     End Sub
